@@ -1,0 +1,6 @@
+Partial Class DsPrintScorte
+    Partial Class DTScorteDataTable
+
+    End Class
+
+End Class

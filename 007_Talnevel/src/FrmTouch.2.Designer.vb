@@ -1,0 +1,54 @@
+Partial Class FrmTouch
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanTast As System.Windows.Forms.Panel
+    Friend WithEvents Button13 As System.Windows.Forms.Button
+    Friend WithEvents Button12 As System.Windows.Forms.Button
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents LabDescrizione As System.Windows.Forms.Label
+    Friend WithEvents LabPrezzo As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents LabTot As System.Windows.Forms.Label
+    Friend WithEvents PhotoListView1 As Talnevel.PhotoListView
+    Friend WithEvents Button14 As System.Windows.Forms.Button
+    Friend WithEvents Button15 As System.Windows.Forms.Button
+    Friend WithEvents ListView1 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Button17 As System.Windows.Forms.Button
+    Friend WithEvents ToolBar2 As System.Windows.Forms.ToolBar
+    Friend WithEvents ToolBarButton9 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton10 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton11 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton12 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton13 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton14 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton15 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton16 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton17 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton18 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ButtonScontrino As System.Windows.Forms.Button
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents BSottoCat3 As System.Windows.Forms.Button
+    Friend WithEvents BSottoCat2 As System.Windows.Forms.Button
+    Friend WithEvents BSottoCat1 As System.Windows.Forms.Button
+    Friend WithEvents BSottoCat6 As System.Windows.Forms.Button
+    Friend WithEvents BSottoCat5 As System.Windows.Forms.Button
+    Friend WithEvents BSottoCat4 As System.Windows.Forms.Button
+End Class

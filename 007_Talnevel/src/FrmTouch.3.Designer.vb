@@ -1,0 +1,57 @@
+Partial Class FrmTouch
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CsButt06 As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents MenuPhotoList As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents MnPhRinomina As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProprietàToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NascondiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TxtEnter As System.Windows.Forms.TextBox
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Button20 As System.Windows.Forms.Button
+    Friend WithEvents LabPrzLib As System.Windows.Forms.Label
+    Friend WithEvents PanelListV As System.Windows.Forms.Panel
+    Friend WithEvents ListView2 As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Button16 As System.Windows.Forms.Button
+    Friend WithEvents Button23 As System.Windows.Forms.Button
+    Friend WithEvents Button24 As System.Windows.Forms.Button
+    Friend WithEvents Button25 As System.Windows.Forms.Button
+    Friend WithEvents Button26 As System.Windows.Forms.Button
+    Friend WithEvents PanelListini As System.Windows.Forms.Panel
+    Friend WithEvents ButtList1 As System.Windows.Forms.Button
+    Friend WithEvents ButtList4 As System.Windows.Forms.Button
+    Friend WithEvents ButtList3 As System.Windows.Forms.Button
+    Friend WithEvents ButtList2 As System.Windows.Forms.Button
+    Friend WithEvents ButtList8 As System.Windows.Forms.Button
+    Friend WithEvents ButtList7 As System.Windows.Forms.Button
+    Friend WithEvents ButtList6 As System.Windows.Forms.Button
+    Friend WithEvents ButtList5 As System.Windows.Forms.Button
+    Friend WithEvents TickOrario As System.Windows.Forms.Timer
+    Friend WithEvents CMenuPrzLib As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents RinominaEtichettaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpostaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TxtEtichettaCatego As System.Windows.Forms.TextBox
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents FatturaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RicevutaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolBarButton2 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton1 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolTip2 As System.Windows.Forms.ToolTip
+    Friend WithEvents ContextMenuStrip3 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TxtEtichettaSottoCatego As System.Windows.Forms.TextBox
+    Friend WithEvents ToolBarButton3 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton4 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton5 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton6 As System.Windows.Forms.ToolBarButton
+End Class
