@@ -1,6 +1,6 @@
 # Sourced by test.sh and start.sh: the Debian packages the suite needs, Mono's settings and a display.
 ROOT=$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)
-PACKAGES="mono-complete xvfb x11-apps imagemagick"
+PACKAGES="mono-complete xvfb x11-utils"
 
 need_packages() {
     local missing=""
