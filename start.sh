@@ -6,5 +6,6 @@ name=${1:?usage: ./start.sh PROGRAM [args]}; shift
 need_packages
 [ -f "$ROOT/bin/$name.exe" ] || build_all
 start_display
+run_setup_steps
 cd "$ROOT/bin"
 exec mono "$name.exe" "$@"

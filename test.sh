@@ -4,8 +4,9 @@ set -euo pipefail
 source "$(dirname "$0")/scripts/env.sh"
 need_packages
 build_all
-start_display
 export HOME=$(mktemp -d)
+start_display
+run_setup_steps
 cd "$ROOT/tests/bin"
 set +e
 mono runner/xunit.console.exe Tests.dll -noappdomain -nologo -xml "$HOME/results.xml" | tee "$HOME/out.txt"

@@ -1,6 +1,9 @@
-# Sourced by test.sh and start.sh: the Debian packages the suite needs, Mono's settings and a display.
+# Sourced by test.sh and start.sh: the Debian packages the suite needs, Mono's settings, a display,
+# and the setup steps that the files in scripts/steps/ add (stand-ins to start, data files to lay out).
 ROOT=$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)
 PACKAGES="mono-complete xvfb x11-utils"
+SETUP_STEPS=()
+for f in "$ROOT"/scripts/steps/*.sh; do [ -e "$f" ] && source "$f"; done
 
 need_packages() {
     local missing=""
@@ -25,4 +28,10 @@ start_display() {
             for _ in $(seq 50); do xdpyinfo -display "$DISPLAY" >/dev/null 2>&1 && break; sleep 0.1; done
         fi
     fi
+}
+
+# Runs every step that scripts/steps/*.sh registered, in file-name order.
+run_setup_steps() {
+    local s
+    for s in "${SETUP_STEPS[@]}"; do "$s"; done
 }
