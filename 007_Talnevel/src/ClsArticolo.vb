@@ -1,6 +1,6 @@
 Public Class ClsArticolo
     ''' <summary>
-    ''' Column names that Save passes to set_SQLField. Some member names differ from their column:
+    ''' Column names that Save passes to SQLField. Some member names differ from their column:
     ''' IDArtImg is the "IDArt" column of Touch_Img, and Posizione is "Position".
     ''' </summary>
     Private Class Campo
@@ -1017,13 +1017,13 @@ Public Class ClsArticolo
 
             For Each cmp As ClsComposti In _Composti
                 If cmp.ID = 0 Then
-                    .set_SQLField("IDArt", _ID)
-                    .set_SQLField("IDDose", cmp.IDDose)
-                    .set_SQLField("IDArtIntero", cmp.IDArtIntero)
+                    .SQLField("IDArt") = _ID
+                    .SQLField("IDDose") = cmp.IDDose
+                    .SQLField("IDArtIntero") = cmp.IDArtIntero
                     .SQLAddrecord("Bar_Composti")
                 Else
-                    .set_SQLField("IDDose", cmp.IDDose)
-                    .set_SQLField("IDArtIntero", cmp.IDArtIntero)
+                    .SQLField("IDDose") = cmp.IDDose
+                    .SQLField("IDArtIntero") = cmp.IDArtIntero
                     .SQLUpdateRecord("Bar_Composti", "ID = " & cmp.ID)
                 End If
             Next
@@ -1076,15 +1076,15 @@ Public Class ClsArticolo
 
             Dim IDDose As Integer = 0
             If _Dosi(0).IDAbbinato > 0 Then
-                .set_SQLField("IDArt", _ID)
-                .set_SQLField("DoseIntera", _Dosi(0).QuDoseIntera)
-                .set_SQLField("AbbinaDosi", _Dosi(0).IDAbbinato)
+                .SQLField("IDArt") = _ID
+                .SQLField("DoseIntera") = _Dosi(0).QuDoseIntera
+                .SQLField("AbbinaDosi") = _Dosi(0).IDAbbinato
                 ' Updates the existing header, and inserts one only when SQLUpdateEsito returns
                 ' False.
                 If Not .SQLUpdateEsito("Bar_Dose", "IDArt = " & _ID) Then
-                    .set_SQLField("IDArt", _ID)
-                    .set_SQLField("DoseIntera", _Dosi(0).QuDoseIntera)
-                    .set_SQLField("AbbinaDosi", _Dosi(0).IDAbbinato)
+                    .SQLField("IDArt") = _ID
+                    .SQLField("DoseIntera") = _Dosi(0).QuDoseIntera
+                    .SQLField("AbbinaDosi") = _Dosi(0).IDAbbinato
                     .SQLAddrecord("Bar_Dose")
                     IDDose = .LastID("Bar_Dose")
                 End If
@@ -1093,14 +1093,14 @@ Public Class ClsArticolo
                 ' IDDoseS 0 means no header row is stored yet. The new header's ID from LastID
                 ' becomes the parent key (IDose) of every portion written below.
                 If _Dosi(0).IDDoseS = 0 Then
-                    .set_SQLField("IDArt", _ID)
-                    .set_SQLField("DoseIntera", _Dosi(0).QuDoseIntera)
-                    .set_SQLField("AbbinaDosi", _Dosi(0).IDAbbinato)
+                    .SQLField("IDArt") = _ID
+                    .SQLField("DoseIntera") = _Dosi(0).QuDoseIntera
+                    .SQLField("AbbinaDosi") = _Dosi(0).IDAbbinato
                     .SQLAddrecord("Bar_Dose")
                     IDDose = .LastID("Bar_Dose")
                 Else
-                    .set_SQLField("AbbinaDosi", _Dosi(0).IDAbbinato)
-                    .set_SQLField("DoseIntera", _Dosi(0).QuDoseIntera)
+                    .SQLField("AbbinaDosi") = _Dosi(0).IDAbbinato
+                    .SQLField("DoseIntera") = _Dosi(0).QuDoseIntera
                     .SQLUpdateRecord("Bar_Dose", "IDArt = " & _ID)
                     IDDose = _Dosi(0).IDDoseS
                 End If
@@ -1118,23 +1118,23 @@ Public Class ClsArticolo
                     ' ID 0 marks a portion not yet stored. Its price rows are inserted with the ID
                     ' that LastID returns.
                     If strDose.ID = 0 Then
-                        .set_SQLField("IDose", IDDose)
-                        .set_SQLField("Descrizione", strDose.Descrizione)
-                        .set_SQLField("Dose", strDose.Quantita)
-                        .set_SQLField("visibile", strDose.Visibile)
+                        .SQLField("IDose") = IDDose
+                        .SQLField("Descrizione") = strDose.Descrizione
+                        .SQLField("Dose") = strDose.Quantita
+                        .SQLField("visibile") = strDose.Visibile
                         .SQLAddrecord("Bar_Dosi")
                         IDdosi = .LastID("Bar_Dosi")
                         For Each drListino As ClsDosi.StrListini In strDose.ArrayListini
-                            .set_SQLField("IDDosi", IDdosi)
-                            .set_SQLField("IDListino", drListino.IDlistino)
-                            .set_SQLField("PrzVendita", drListino.Prezzo)
+                            .SQLField("IDDosi") = IDdosi
+                            .SQLField("IDListino") = drListino.IDlistino
+                            .SQLField("PrzVendita") = drListino.Prezzo
                             .SQLAddrecord("Bar_Dosi_PrzVendita")
                         Next
                     Else
-                        .set_SQLField("IDose", IDDose)
-                        .set_SQLField("Descrizione", strDose.Descrizione)
-                        .set_SQLField("Dose", strDose.Quantita)
-                        .set_SQLField("visibile", strDose.Visibile)
+                        .SQLField("IDose") = IDDose
+                        .SQLField("Descrizione") = strDose.Descrizione
+                        .SQLField("Dose") = strDose.Quantita
+                        .SQLField("visibile") = strDose.Visibile
                         .SQLUpdateRecord("Bar_Dosi", "ID = " & strDose.ID)
                         IDdosi = strDose.ID
                         For Each drListino As ClsDosi.StrListini In strDose.ArrayListini
@@ -1142,13 +1142,13 @@ Public Class ClsArticolo
                             ' ReturnDosi gives those price lists ID 0 and price 0. Such entries
                             ' are inserted now.
                             If drListino.ID = 0 Then
-                                .set_SQLField("IDDosi", strDose.ID)
-                                .set_SQLField("IDListino", drListino.IDlistino)
-                                .set_SQLField("PrzVendita", drListino.Prezzo)
+                                .SQLField("IDDosi") = strDose.ID
+                                .SQLField("IDListino") = drListino.IDlistino
+                                .SQLField("PrzVendita") = drListino.Prezzo
                                 .SQLAddrecord("Bar_Dosi_PrzVendita")
                             Else
-                                .set_SQLField("IDListino", drListino.IDlistino)
-                                .set_SQLField("PrzVendita", drListino.Prezzo)
+                                .SQLField("IDListino") = drListino.IDlistino
+                                .SQLField("PrzVendita") = drListino.Prezzo
                                 .SQLUpdateRecord("Bar_Dosi_PrzVendita", "ID = " & drListino.ID)
                             End If
                         Next
@@ -1342,40 +1342,40 @@ Public Class ClsArticolo
     Public Sub Save()
         Dim Field As New Campo
 
-        Generale.Dbase.set_SQLField(Field.CodiceArticolo, _CodiceArticolo)
+        Generale.Dbase.SQLField(Field.CodiceArticolo) = _CodiceArticolo
         ' Example: a 200-character description is stored as its first 189 characters; one of
         ' exactly 190 is kept whole.
         If _Descrizione.Length > 190 Then _Descrizione = _Descrizione.Substring(0, 189)
-        Generale.Dbase.set_SQLField(Field.Descrizione, _Descrizione)
-        Generale.Dbase.set_SQLField(Field.IDCatego, _IDCatego)
-        Generale.Dbase.set_SQLField(Field.IDSottoCatego, _IDSottocatego)
-        Generale.Dbase.set_SQLField(Field.UM, _UM)
-        Generale.Dbase.set_SQLField(Field.IDTipologia, _IDTipologia)
-        Generale.Dbase.set_SQLField(Field.IDTipoProduzione, _IDTipoProduzione)
-        Generale.Dbase.set_SQLField(Field.IDTipoVendita, _IDTipoVendita)
-        Generale.Dbase.set_SQLField(Field.IDTipoArticolo, _IDTipoArticolo)
-        Generale.Dbase.set_SQLField(Field.IDGaranzia, _IDGaranzia)
-        Generale.Dbase.set_SQLField(Field.FuoriProduzione, _FuoriProduzione)
-        Generale.Dbase.set_SQLField(Field.Sospeso, _Sospeso)
-        Generale.Dbase.set_SQLField(Field.Attivo, _Attivo)
-        Generale.Dbase.set_SQLField(Field.NumSerie, _NumSerie)
-        Generale.Dbase.set_SQLField(Field.IDUbicazione, _IDUbicazione)
-        Generale.Dbase.set_SQLField(Field.Rapporto, _rapporto)
-        Generale.Dbase.set_SQLField(Field.Visibile, _visibile)
+        Generale.Dbase.SQLField(Field.Descrizione) = _Descrizione
+        Generale.Dbase.SQLField(Field.IDCatego) = _IDCatego
+        Generale.Dbase.SQLField(Field.IDSottoCatego) = _IDSottocatego
+        Generale.Dbase.SQLField(Field.UM) = _UM
+        Generale.Dbase.SQLField(Field.IDTipologia) = _IDTipologia
+        Generale.Dbase.SQLField(Field.IDTipoProduzione) = _IDTipoProduzione
+        Generale.Dbase.SQLField(Field.IDTipoVendita) = _IDTipoVendita
+        Generale.Dbase.SQLField(Field.IDTipoArticolo) = _IDTipoArticolo
+        Generale.Dbase.SQLField(Field.IDGaranzia) = _IDGaranzia
+        Generale.Dbase.SQLField(Field.FuoriProduzione) = _FuoriProduzione
+        Generale.Dbase.SQLField(Field.Sospeso) = _Sospeso
+        Generale.Dbase.SQLField(Field.Attivo) = _Attivo
+        Generale.Dbase.SQLField(Field.NumSerie) = _NumSerie
+        Generale.Dbase.SQLField(Field.IDUbicazione) = _IDUbicazione
+        Generale.Dbase.SQLField(Field.Rapporto) = _rapporto
+        Generale.Dbase.SQLField(Field.Visibile) = _visibile
         ' The direct code is checked for duplicates only on insert. When the code is taken, "0" is
         ' stored instead, the user is warned, and the save carries on.
         If _ID = 0 Then
             If Not (verifyExistCodDir(_codDir)) Then
-                Generale.Dbase.set_SQLField(Field.CodDir, _codDir)
+                Generale.Dbase.SQLField(Field.CodDir) = _codDir
             Else
-                Generale.Dbase.set_SQLField(Field.CodDir, "0")
+                Generale.Dbase.SQLField(Field.CodDir) = "0"
                 MsgBox("Codice Diretto già esistente, non salvato!", MsgBoxStyle.Exclamation)
             End If
         Else
-            Generale.Dbase.set_SQLField(Field.CodDir, _codDir)
+            Generale.Dbase.SQLField(Field.CodDir) = _codDir
         End If
-        Generale.Dbase.set_SQLField(Field.IDIva, _IDIva)
-        Generale.Dbase.set_SQLField(Field.PrzAcquistoNoDoc, _PrzA)
+        Generale.Dbase.SQLField(Field.IDIva) = _IDIva
+        Generale.Dbase.SQLField(Field.PrzAcquistoNoDoc) = _PrzA
 
         ' salvato is True when an existing Articolo row was updated. It selects update or insert
         ' for the dependent rows below.
@@ -1388,24 +1388,24 @@ Public Class ClsArticolo
             Generale.Dbase.SQLUpdateRecord("Articolo", "ID=" & _ID)
         End If
 
-        Generale.Dbase.set_SQLField(Field.Img, _Img)
-        Generale.Dbase.set_SQLField(Field.IDArtImg, _ID)
+        Generale.Dbase.SQLField(Field.Img) = _Img
+        Generale.Dbase.SQLField(Field.IDArtImg) = _ID
         ' A new article always gets a Touch_Img row with label and position. The label is cut to
         ' 49 characters when it is longer than 50.
         If Not (salvato) Then
             If _etichetta.Length > 50 Then
-                Generale.Dbase.set_SQLField(Field.Etichetta, _etichetta.Substring(0, 49))
+                Generale.Dbase.SQLField(Field.Etichetta) = _etichetta.Substring(0, 49)
             Else
-                Generale.Dbase.set_SQLField(Field.Etichetta, _etichetta)
+                Generale.Dbase.SQLField(Field.Etichetta) = _etichetta
             End If
 
-            Generale.Dbase.set_SQLField(Field.Posizione, _posizione)
+            Generale.Dbase.SQLField(Field.Posizione) = _posizione
             Generale.Dbase.SQLAddrecord("Touch_Img")
         Else
             ' For an existing article, an existing Touch_Img row gets only image and IDArt
             ' updated. Position is written only when the row has to be created.
             If VerificaExistRecord("Touch_Img") = False Then
-                Generale.Dbase.set_SQLField(Field.Posizione, _posizione)
+                Generale.Dbase.SQLField(Field.Posizione) = _posizione
                 Generale.Dbase.SQLAddrecord("Touch_Img")
             Else
                 Generale.Dbase.SQLUpdateRecord("Touch_Img", "IDArt=" & _ID)
@@ -1414,8 +1414,8 @@ Public Class ClsArticolo
 
         ' Stock quantity row. An existing article may lack it, so its presence is checked before
         ' updating.
-        Generale.Dbase.set_SQLField(Field.Quantita, _Quantita)
-        Generale.Dbase.set_SQLField("IDArt", _ID)
+        Generale.Dbase.SQLField(Field.Quantita) = _Quantita
+        Generale.Dbase.SQLField("IDArt") = _ID
         If Not (salvato) Then
             Generale.Dbase.SQLAddrecord("Qu_Ordinario")
         Else
@@ -1629,12 +1629,12 @@ Public Class ClsArticolo
             ' returned by LastID, and a second save updates them instead of inserting them again.
             For Each confItem As Confezioni In _Conf
                 If confItem.IDConf = 0 Then
-                    Generale.Dbase.set_SQLField("Confezione", confItem.Confezione)
-                    Generale.Dbase.set_SQLField("IDArt", _ID)
+                    Generale.Dbase.SQLField("Confezione") = confItem.Confezione
+                    Generale.Dbase.SQLField("IDArt") = _ID
                     Generale.Dbase.SQLAddrecord("Art_Confezioni")
                     confItem.IDConf = Generale.Dbase.LastID("Art_Confezioni")
                 Else
-                    Generale.Dbase.set_SQLField("Confezione", confItem.Confezione)
+                    Generale.Dbase.SQLField("Confezione") = confItem.Confezione
                     Generale.Dbase.SQLUpdateRecord("Art_Confezioni", "ID = " & confItem.IDConf)
                 End If
                 strconf = confItem

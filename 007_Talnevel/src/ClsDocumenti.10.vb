@@ -114,23 +114,23 @@ Partial Public Class ClsDocumenti
             ' Without a document ID there is nothing to attach the transport data to, so nothing
             ' is written.
             If _Trasporto.IDDOC = 0 Then Exit Sub
-            ' Each set_SQLField call stages one column; the staged fields are written together by
+            ' Each SQLField assignment stages one column; the staged fields are written together by
             ' the add or update below.
-            Generale.Dbase.set_SQLField("IDDoc", _Trasporto.IDDOC)
-            Generale.Dbase.set_SQLField("TipoVettore", _Trasporto.TipoVettore)
-            Generale.Dbase.set_SQLField("IDVettore", _Trasporto.IDVettore)
-            Generale.Dbase.set_SQLField("IDAspetto", _Trasporto.IDAspetto)
-            Generale.Dbase.set_SQLField("IDPorto", _Trasporto.IDPorto)
-            Generale.Dbase.set_SQLField("NumColli", _Trasporto.NumColli)
-            Generale.Dbase.set_SQLField("Peso", _Trasporto.peso)
-            Generale.Dbase.set_SQLField("dataTrasporto", _Trasporto.dataTrasporto)
+            Generale.Dbase.SQLField("IDDoc") = _Trasporto.IDDOC
+            Generale.Dbase.SQLField("TipoVettore") = _Trasporto.TipoVettore
+            Generale.Dbase.SQLField("IDVettore") = _Trasporto.IDVettore
+            Generale.Dbase.SQLField("IDAspetto") = _Trasporto.IDAspetto
+            Generale.Dbase.SQLField("IDPorto") = _Trasporto.IDPorto
+            Generale.Dbase.SQLField("NumColli") = _Trasporto.NumColli
+            Generale.Dbase.SQLField("Peso") = _Trasporto.peso
+            Generale.Dbase.SQLField("dataTrasporto") = _Trasporto.dataTrasporto
             ' Time is stored as hours and minutes joined by a colon without zero padding, so 9 and
             ' 5 become "9:5"; loading reads it back through a Date conversion.
-            Generale.Dbase.set_SQLField("ora", _Trasporto.ora & ":" & _Trasporto.minuti)
-            Generale.Dbase.set_SQLField("recapiti", _Trasporto.recapiti)
-            Generale.Dbase.set_SQLField("IDDestinazione", _Trasporto.IDDestinazione)
+            Generale.Dbase.SQLField("ora") = _Trasporto.ora & ":" & _Trasporto.minuti
+            Generale.Dbase.SQLField("recapiti") = _Trasporto.recapiti
+            Generale.Dbase.SQLField("IDDestinazione") = _Trasporto.IDDestinazione
             ' Only the first 30 characters of the notes are saved; anything longer is cut off.
-            Generale.Dbase.set_SQLField("Annotazioni", Microsoft.VisualBasic.Left(_Trasporto.Annotazioni, 30))
+            Generale.Dbase.SQLField("Annotazioni") = Microsoft.VisualBasic.Left(_Trasporto.Annotazioni, 30)
             ' ID 0 means no transport row exists yet, so a new record is added; otherwise the row
             ' with this ID is updated.
             If _Trasporto.ID = 0 Then
@@ -209,19 +209,6 @@ Partial Public Class ClsDocumenti
             Next
         End Sub
     End Class
-
-    Public Enum EnumFiltroSQL
-        Nessuno = 0
-        Provincia = 1
-        Ragione_Sociale = 2
-        PIva_CodFisc = 3
-        Comune = 4
-    End Enum
-
-    Public Structure StrFiltro
-        Dim FiltroCorrente As EnumFiltroSQL
-        Dim Valore As String
-    End Structure
 
     Public Structure StrIva
         Dim Iva As Double

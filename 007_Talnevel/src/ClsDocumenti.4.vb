@@ -20,43 +20,43 @@ Partial Public Class ClsDocumenti
                 prz = "Prezzo"
             End If
 
-            Dbase.set_SQLField("IDFornitore", Doc.fornitore.ID)
-            Dbase.set_SQLField("NumDoc", Doc.Num.Numero)
-            Dbase.set_SQLField("LettDoc", Doc.Num.Lettera)
-            Dbase.set_SQLField("DataDoc", Doc.data.Date)
-            Dbase.set_SQLField("IDTipoDoc", IDTipoDoc(Doc.TipoDoc))
-            Dbase.set_SQLField("Accompagnatoria", Doc.accompagnatoria)
-            Dbase.set_SQLField("Immediata", Doc.Immediata)
-            Dbase.set_SQLField("differita", Doc.Differita)
+            Dbase.SQLField("IDFornitore") = Doc.fornitore.ID
+            Dbase.SQLField("NumDoc") = Doc.Num.Numero
+            Dbase.SQLField("LettDoc") = Doc.Num.Lettera
+            Dbase.SQLField("DataDoc") = Doc.data.Date
+            Dbase.SQLField("IDTipoDoc") = IDTipoDoc(Doc.TipoDoc)
+            Dbase.SQLField("Accompagnatoria") = Doc.accompagnatoria
+            Dbase.SQLField("Immediata") = Doc.Immediata
+            Dbase.SQLField("differita") = Doc.Differita
             ' A credit note is always saved with NotaCredito set, whatever the caller passed.
             If Doc.TipoDoc = TypeDocumento.NotaAccredito Then
                 Doc.NotaCredito = True
             End If
-            Dbase.set_SQLField("NotadiCredito", Doc.NotaCredito)
+            Dbase.SQLField("NotadiCredito") = Doc.NotaCredito
             ' Date columns are sent only when the date is valid, so an unset date leaves the
             ' column out of the write.
             If Funzioni.DataValida(Doc.pagato) Then
-                Dbase.set_SQLField("pagato", Doc.pagato)
+                Dbase.SQLField("pagato") = Doc.pagato
             End If
-            If Funzioni.DataValida(Doc.Evaso) Then Dbase.set_SQLField("evaso", Doc.Evaso)
-            If Funzioni.DataValida(Doc.Spedito) Then Dbase.set_SQLField("spedito", Doc.Spedito)
-            If Funzioni.DataValida(Doc.caricato) Then Dbase.set_SQLField("caricato", Doc.caricato)
-            Dbase.set_SQLField("Convertito", Doc.Convertito)
-            Dbase.set_SQLField("IDConvertito", Doc.IDConvertito)
-            Dbase.set_SQLField("Sconto1", Doc.sconti.sconto1)
-            Dbase.set_SQLField("Sconto2", Doc.sconti.sconto2)
-            Dbase.set_SQLField("Sconto3", Doc.sconti.sconto3)
-            Dbase.set_SQLField("Sconto4", Doc.sconti.sconto4)
-            Dbase.set_SQLField("Sconto5", Doc.sconti.sconto5)
-            Dbase.set_SQLField("protocollo", Doc.Protocollo)
-            Dbase.set_SQLField("IDMagazzino", Doc.IDMagazzino)
-            Dbase.set_SQLField("IDAgente", Doc.IDAgente)
+            If Funzioni.DataValida(Doc.Evaso) Then Dbase.SQLField("evaso") = Doc.Evaso
+            If Funzioni.DataValida(Doc.Spedito) Then Dbase.SQLField("spedito") = Doc.Spedito
+            If Funzioni.DataValida(Doc.caricato) Then Dbase.SQLField("caricato") = Doc.caricato
+            Dbase.SQLField("Convertito") = Doc.Convertito
+            Dbase.SQLField("IDConvertito") = Doc.IDConvertito
+            Dbase.SQLField("Sconto1") = Doc.sconti.sconto1
+            Dbase.SQLField("Sconto2") = Doc.sconti.sconto2
+            Dbase.SQLField("Sconto3") = Doc.sconti.sconto3
+            Dbase.SQLField("Sconto4") = Doc.sconti.sconto4
+            Dbase.SQLField("Sconto5") = Doc.sconti.sconto5
+            Dbase.SQLField("protocollo") = Doc.Protocollo
+            Dbase.SQLField("IDMagazzino") = Doc.IDMagazzino
+            Dbase.SQLField("IDAgente") = Doc.IDAgente
             ' A credit note is always saved with causale 2, overriding any value the caller
             ' set.
             If Doc.TipoDoc = TypeDocumento.NotaAccredito Then
                 Doc.IDCausale = 2
             End If
-            Dbase.set_SQLField("IDCausale", Doc.IDCausale)
+            Dbase.SQLField("IDCausale") = Doc.IDCausale
 
 
             ' Credit notes are stored with negative amounts, and the held document is changed
@@ -76,10 +76,10 @@ Partial Public Class ClsDocumenti
                 Doc.Totale = Doc.Imponibile
             End If
 
-            Dbase.set_SQLField("Imponibile", Doc.Imponibile)
-            Dbase.set_SQLField("Imposta", Doc.Imposta)
-            Dbase.set_SQLField("Totale", Doc.Totale)
-            Dbase.set_SQLField("Abbuono", Doc.Abbuono)
+            Dbase.SQLField("Imponibile") = Doc.Imponibile
+            Dbase.SQLField("Imposta") = Doc.Imposta
+            Dbase.SQLField("Totale") = Doc.Totale
+            Dbase.SQLField("Abbuono") = Doc.Abbuono
             ' The header has to be written first because every line below stores Doc.ID as
             ' IDDoc. A new document gets its ID back here.
             If Doc.ID = 0 Then
@@ -116,15 +116,15 @@ Partial Public Class ClsDocumenti
                 Dim z As Integer = d
                 'inserisco articolo
                 If Not Artidocs(d).Articolo Is Nothing Then
-                    Generale.Dbase.set_SQLField("IDArt", Artidocs(z).Articolo.ID)
+                    Generale.Dbase.SQLField("IDArt") = Artidocs(z).Articolo.ID
                 End If
-                Dbase.set_SQLField("Codice", Artidocs(z).Codice)
+                Dbase.SQLField("Codice") = Artidocs(z).Codice
                 ' A description over 190 characters is stored as its first 189 characters.
                 If Artidocs(z).Descrizione.Length > 190 Then
                     Artidocs(z).Descrizione = Artidocs(z).Descrizione.Substring(0, 189)
                 End If
-                Dbase.set_SQLField("Descrizione", Artidocs(z).Descrizione)
-                Dbase.set_SQLField(prz, Artidocs(z).Prezzo)
+                Dbase.SQLField("Descrizione") = Artidocs(z).Descrizione
+                Dbase.SQLField(prz) = Artidocs(z).Prezzo
                 If Not Artidocs(z).Articolo Is Nothing Then
                     If Artidocs(z).Articolo.ID <> 0 And Doc.Modalita = TypeDocModalita.Acquisto Then
                         ' The price is turned into text, so a decimal comma is swapped for a
@@ -133,34 +133,34 @@ Partial Public Class ClsDocumenti
                         Generale.Dbase.EseguiComando("update Articolo set PrzAcquistoNoDoc = " & Replace(Artidocs(z).Prezzo, ",", ".") & " where ID = " & Artidocs(z).Articolo.ID)
                     End If
                 End If
-                Dbase.set_SQLField("IDDoc", Doc.ID)
+                Dbase.SQLField("IDDoc") = Doc.ID
                 ' Credit note quantities are negated on the line held in Artidocs, so callers
                 ' reading ArticoliDocs afterwards see the negative value.
                 If Doc.TipoDoc = TypeDocumento.NotaAccredito Then
                     Artidocs(z).Quantita = Artidocs(z).Quantita * -1
                 End If
-                Dbase.set_SQLField("Quantita", Artidocs(z).Quantita)
-                Dbase.set_SQLField("Confezione", Artidocs(z).Confezione)
-                Dbase.set_SQLField("Sconto_Articolo1", Artidocs(z).sconti.sconto1)
-                Dbase.set_SQLField("Sconto_Articolo2", Artidocs(z).sconti.sconto2)
-                Dbase.set_SQLField("Sconto_Articolo3", Artidocs(z).sconti.sconto3)
-                Dbase.set_SQLField("Sconto_Articolo4", Artidocs(z).sconti.sconto4)
-                Dbase.set_SQLField("Sconto_Articolo5", Artidocs(z).sconti.sconto5)
-                Dbase.set_SQLField("Integrativo", Artidocs(z).Integrativo)
-                Dbase.set_SQLField("PzConf", Artidocs(z).PzConf)
-                Dbase.set_SQLField("PzColli", Artidocs(z).PzColli)
-                Dbase.set_SQLField("IDMagazzino", Artidocs(z).IDMagazzino)
-                Dbase.set_SQLField("TipoCaricoPezzi", Artidocs(z).TipoCaricoPezzi)
-                Dbase.set_SQLField("IDIvaAcquisto", Artidocs(z).IvaAcquisto.ID)
-                Dbase.set_SQLField("IDIvaVendita", Artidocs(z).IvaVendita.ID)
-                Dbase.set_SQLField("IDServizio", Artidocs(z).IDServizio)
+                Dbase.SQLField("Quantita") = Artidocs(z).Quantita
+                Dbase.SQLField("Confezione") = Artidocs(z).Confezione
+                Dbase.SQLField("Sconto_Articolo1") = Artidocs(z).sconti.sconto1
+                Dbase.SQLField("Sconto_Articolo2") = Artidocs(z).sconti.sconto2
+                Dbase.SQLField("Sconto_Articolo3") = Artidocs(z).sconti.sconto3
+                Dbase.SQLField("Sconto_Articolo4") = Artidocs(z).sconti.sconto4
+                Dbase.SQLField("Sconto_Articolo5") = Artidocs(z).sconti.sconto5
+                Dbase.SQLField("Integrativo") = Artidocs(z).Integrativo
+                Dbase.SQLField("PzConf") = Artidocs(z).PzConf
+                Dbase.SQLField("PzColli") = Artidocs(z).PzColli
+                Dbase.SQLField("IDMagazzino") = Artidocs(z).IDMagazzino
+                Dbase.SQLField("TipoCaricoPezzi") = Artidocs(z).TipoCaricoPezzi
+                Dbase.SQLField("IDIvaAcquisto") = Artidocs(z).IvaAcquisto.ID
+                Dbase.SQLField("IDIvaVendita") = Artidocs(z).IvaVendita.ID
+                Dbase.SQLField("IDServizio") = Artidocs(z).IDServizio
 
-                Dbase.set_SQLField("movimentato", Artidocs(z).Movimentato)
+                Dbase.SQLField("movimentato") = Artidocs(z).Movimentato
                 If Funzioni.DataValida(Artidocs(z).Scadenza.Date) Then
-                    Dbase.set_SQLField("Scadenza", Artidocs(z).Scadenza)
+                    Dbase.SQLField("Scadenza") = Artidocs(z).Scadenza
                 End If
                 If Funzioni.DataValida(Artidocs(z).Garanzia.Date) Then
-                    Dbase.set_SQLField("GaranziaData", Artidocs(z).Garanzia)
+                    Dbase.SQLField("GaranziaData") = Artidocs(z).Garanzia
 
                 End If
 
@@ -177,8 +177,8 @@ Partial Public Class ClsDocumenti
                 ' A line converted from another document is linked in the _Convertiti table. A
                 ' failed link only shows a message, and the save still ends as successful.
                 If Artidocs(z).IDConvertito <> 0 Then
-                    Generale.Dbase.set_SQLField("IDDoc", Artidocs(z).IDConvertito)
-                    Generale.Dbase.set_SQLField("IDDocArts", Artidocs(z).ID)
+                    Generale.Dbase.SQLField("IDDoc") = Artidocs(z).IDConvertito
+                    Generale.Dbase.SQLField("IDDocArts") = Artidocs(z).ID
                     If Not Generale.Dbase.SQLUpdateEsito(articoliSql & "_Convertiti", "IDDoc = " & Artidocs(z).IDConvertito & " and IDDocArts = " & Artidocs(z).ID) Then
                         MsgBox("Articolo non convertito!", vbExclamation)
                     End If

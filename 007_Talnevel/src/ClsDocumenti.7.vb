@@ -392,29 +392,29 @@ Partial Public Class ClsDocumenti
                     End If
                 Case Else
                     ' All fields are set first, and the record call comes last.
-                    Dbase.set_SQLField("IDAgente", _Agente.ID)
-                    Dbase.set_SQLField("IDTipoProvvigione", ReturnIDTProvv(Item_Provvigione.TipoProvvigione))
+                    Dbase.SQLField("IDAgente") = _Agente.ID
+                    Dbase.SQLField("IDTipoProvvigione") = ReturnIDTProvv(Item_Provvigione.TipoProvvigione)
 
                     Select Case Item_Provvigione.TipoProvvigione
 
                         Case Agenti.EnTipoProvvigioni.Articolo
-                            Dbase.set_SQLField("IDArticolo", Item_Provvigione.IDRiferimento)
+                            Dbase.SQLField("IDArticolo") = Item_Provvigione.IDRiferimento
 
                         Case Agenti.EnTipoProvvigioni.Categoria
-                            Dbase.set_SQLField("IDCategoria", Item_Provvigione.IDRiferimento)
+                            Dbase.SQLField("IDCategoria") = Item_Provvigione.IDRiferimento
 
                         Case Agenti.EnTipoProvvigioni.Cliente
-                            Dbase.set_SQLField("IDCliente", Item_Provvigione.IDRiferimento)
+                            Dbase.SQLField("IDCliente") = Item_Provvigione.IDRiferimento
 
                         Case Agenti.EnTipoProvvigioni.Fornitore
-                            Dbase.set_SQLField("IDFornitore", Item_Provvigione.IDRiferimento)
+                            Dbase.SQLField("IDFornitore") = Item_Provvigione.IDRiferimento
 
                         Case Agenti.EnTipoProvvigioni.Zona
-                            Dbase.set_SQLField("IDZona", Item_Provvigione.IDRiferimento)
+                            Dbase.SQLField("IDZona") = Item_Provvigione.IDRiferimento
 
                     End Select
 
-                    Dbase.set_SQLField("provvigione", Item_Provvigione.Provvigione)
+                    Dbase.SQLField("provvigione") = Item_Provvigione.Provvigione
                     Dbase.SQLAddrecord("Agenti_Provvigioni")
 
                     CaricaProvvigioni()
@@ -440,13 +440,13 @@ Partial Public Class ClsDocumenti
         ''' </summary>
         Public Sub Save()
 
-            Dbase.set_SQLField("Nome_Agente", _Agente.Nome)
-            Dbase.set_SQLField("Telefono", _Agente.Telefono)
-            Dbase.set_SQLField("Telefono2", _Agente.Telefono2)
-            Dbase.set_SQLField("email", _Agente.email)
-            Dbase.set_SQLField("Provvigione_Fissa", _Agente.ProvvigioneFissa)
-            Dbase.set_SQLField("TipoProvvigione", _Agente.TipoProvvigione)
-            Dbase.set_SQLField("VariTipoProvvigione", _Agente.VaritipiProvvigioni)
+            Dbase.SQLField("Nome_Agente") = _Agente.Nome
+            Dbase.SQLField("Telefono") = _Agente.Telefono
+            Dbase.SQLField("Telefono2") = _Agente.Telefono2
+            Dbase.SQLField("email") = _Agente.email
+            Dbase.SQLField("Provvigione_Fissa") = _Agente.ProvvigioneFissa
+            Dbase.SQLField("TipoProvvigione") = _Agente.TipoProvvigione
+            Dbase.SQLField("VariTipoProvvigione") = _Agente.VaritipiProvvigioni
 
             If _Agente.ID = Nothing Then
                 Dbase.SQLAddrecord("Agenti")
@@ -469,8 +469,8 @@ Partial Public Class ClsDocumenti
 
                 For c = 0 To _Agente.Provvigioni.Length - 1
 
-                    Dbase.set_SQLField("IDTipoProvvigione", ReturnIDTProvv(_Agente.Provvigioni(c).Tipo))
-                    Dbase.set_SQLField("provvigione", _Agente.Provvigioni(c).Provvigione)
+                    Dbase.SQLField("IDTipoProvvigione") = ReturnIDTProvv(_Agente.Provvigioni(c).Tipo)
+                    Dbase.SQLField("provvigione") = _Agente.Provvigioni(c).Provvigione
 
                     ' f is reset for each row, so a column name from the previous rate is never
                     ' reused.
@@ -493,7 +493,7 @@ Partial Public Class ClsDocumenti
                             f = "IDZona"
 
                     End Select
-                    Dbase.set_SQLField(f, _Agente.Provvigioni(c).IDRiferimento)
+                    Dbase.SQLField(f) = _Agente.Provvigioni(c).IDRiferimento
                     Dbase.SQLUpdateRecord("Agenti_Provvigioni", "ID = " & _Agente.Provvigioni(c).ID)
 
                 Next
@@ -504,9 +504,9 @@ Partial Public Class ClsDocumenti
 
                 For Each s In _NuovoAgenteImpostaProvvigioni
 
-                    Dbase.set_SQLField("IDAgente", _Agente.ID)
-                    Dbase.set_SQLField("IDTipoProvvigione", ReturnIDTProvv(s.TipoProvvigione))
-                    Dbase.set_SQLField("provvigione", s.Provvigione)
+                    Dbase.SQLField("IDAgente") = _Agente.ID
+                    Dbase.SQLField("IDTipoProvvigione") = ReturnIDTProvv(s.TipoProvvigione)
+                    Dbase.SQLField("provvigione") = s.Provvigione
                     f = ""
                     Select Case s.TipoProvvigione
 
@@ -526,7 +526,7 @@ Partial Public Class ClsDocumenti
                             f = "IDZona"
 
                     End Select
-                    Dbase.set_SQLField(f, s.IDRiferimento)
+                    Dbase.SQLField(f) = s.IDRiferimento
                     Dbase.SQLAddrecord("Agenti_Provvigioni")
                 Next
 
@@ -635,8 +635,8 @@ Partial Public Class ClsDocumenti
         ''' </summary>
         Public Sub add(ByVal item As Magazzino)
 
-            Dbase.set_SQLField("Descrizione", item.Descrizione)
-            Dbase.set_SQLField("Puntovendita", item.PuntoVendita)
+            Dbase.SQLField("Descrizione") = item.Descrizione
+            Dbase.SQLField("Puntovendita") = item.PuntoVendita
 
             If item.ID = Nothing Then
                 Dbase.SQLAddrecord("Magazzini")
@@ -675,11 +675,11 @@ Partial Public Class ClsDocumenti
                     End If
                 Next
 
-                Dbase.set_SQLField("ID", m.ID)
-                Dbase.set_SQLField("IDArt", IDArt)
-                Dbase.set_SQLField("IDMaga", IDMaga)
-                Dbase.set_SQLField("Predefinito", m.Predefinito)
-                Dbase.set_SQLField("Quantita", m.Quantita)
+                Dbase.SQLField("ID") = m.ID
+                Dbase.SQLField("IDArt") = IDArt
+                Dbase.SQLField("IDMaga") = IDMaga
+                Dbase.SQLField("Predefinito") = m.Predefinito
+                Dbase.SQLField("Quantita") = m.Quantita
 
                 ' The insert path has no result check. Only a failed update is reported to the
                 ' user.

@@ -147,15 +147,15 @@ Partial Public Class ClsDocumenti
 
             For i As Int16 = 0 To _TipiSpesa.Length - 1
 
-                Dbase.set_SQLField("Attivo", _TipiSpesa(i).Attivo)
-                Dbase.set_SQLField("Descrizione", _TipiSpesa(i).Descrizione)
-                Dbase.set_SQLField("esenteIVA", _TipiSpesa(i).esenteIva)
-                Dbase.set_SQLField("IDIVA", _TipiSpesa(i).IDIva)
+                Dbase.SQLField("Attivo") = _TipiSpesa(i).Attivo
+                Dbase.SQLField("Descrizione") = _TipiSpesa(i).Descrizione
+                Dbase.SQLField("esenteIVA") = _TipiSpesa(i).esenteIva
+                Dbase.SQLField("IDIVA") = _TipiSpesa(i).IDIva
                 ' IDRifLex is sent only for VAT-exempt types. For other types an update leaves the
                 ' stored reference as it was.
-                If _TipiSpesa(i).esenteIva = True Then Dbase.set_SQLField("IDRifLex", _TipiSpesa(i).IDRifLex)
-                Dbase.set_SQLField("VisualizzaTabella", _TipiSpesa(i).VisualizzaInTabella)
-                Dbase.set_SQLField("DescrizioneInFatt", _TipiSpesa(i).DescrizioneInFattura)
+                If _TipiSpesa(i).esenteIva = True Then Dbase.SQLField("IDRifLex") = _TipiSpesa(i).IDRifLex
+                Dbase.SQLField("VisualizzaTabella") = _TipiSpesa(i).VisualizzaInTabella
+                Dbase.SQLField("DescrizioneInFatt") = _TipiSpesa(i).DescrizioneInFattura
 
                 If _TipiSpesa(i).ID = 0 Then
 
@@ -176,11 +176,11 @@ Partial Public Class ClsDocumenti
             ' Nothing means no charge was ever added or loaded, so there is nothing to write.
             If _Spese Is Nothing Then Exit Sub
             For i As Int16 = 0 To _Spese.Length - 1
-                ' Fields queued with set_SQLField are consumed by the next add or update call, so
+                ' Fields queued with SQLField are consumed by the next add or update call, so
                 ' they must all be set before the branch below.
-                Dbase.set_SQLField("IDSchedaPaga", _Spese(i).IDSchedaPagamento)
-                Dbase.set_SQLField("IDSpesa", _Spese(i).IDSpesa)
-                Dbase.set_SQLField("Importo", _Spese(i).Importo)
+                Dbase.SQLField("IDSchedaPaga") = _Spese(i).IDSchedaPagamento
+                Dbase.SQLField("IDSpesa") = _Spese(i).IDSpesa
+                Dbase.SQLField("Importo") = _Spese(i).Importo
                 ' ID 0 marks a row not yet in the table. The new ID is stored back so that a
                 ' second Save updates the row instead of inserting it again.
                 If _Spese(i).ID = 0 Then
@@ -199,9 +199,9 @@ Partial Public Class ClsDocumenti
             For i As Int16 = 0 To _Spese.Length - 1
                 ' In this table IDSchedaPagamento is written as the parent ID, and the table name
                 ' is prefixed by Intestatari.
-                Dbase.set_SQLField("IDPadre", _Spese(i).IDSchedaPagamento)
-                Dbase.set_SQLField("IDSpesa", _Spese(i).IDSpesa)
-                Dbase.set_SQLField("Importo", _Spese(i).Importo)
+                Dbase.SQLField("IDPadre") = _Spese(i).IDSchedaPagamento
+                Dbase.SQLField("IDSpesa") = _Spese(i).IDSpesa
+                Dbase.SQLField("Importo") = _Spese(i).Importo
                 If _Spese(i).ID = 0 Then
                     Dbase.SQLAddrecord(Intestatari & "_Spese")
                     _Spese(i).ID = Dbase.LastID(Intestatari & "_Spese")
@@ -373,9 +373,9 @@ Partial Public Class ClsDocumenti
 
         Public Sub RifLex_save()
             For i As Integer = 0 To _VociRifLex.Length - 1
-                Dbase.set_SQLField("Descrizione", _VociRifLex(i).Descrizione)
-                Dbase.set_SQLField("DescRif", _VociRifLex(i).DescrizioneInElenco)
-                Dbase.set_SQLField("attivo", _VociRifLex(i).Attivo)
+                Dbase.SQLField("Descrizione") = _VociRifLex(i).Descrizione
+                Dbase.SQLField("DescRif") = _VociRifLex(i).DescrizioneInElenco
+                Dbase.SQLField("attivo") = _VociRifLex(i).Attivo
                 If _VociRifLex(i).ID = 0 Then
                     Dbase.SQLAddrecord("Spese_RiferimentiLex")
                     _VociRifLex(i).ID = Dbase.LastID("Spese_RiferimentiLex")
@@ -566,14 +566,14 @@ Partial Public Class ClsDocumenti
 
                 ' comune and prov are not written. They come back through IDComune when Open
                 ' reloads.
-                Dbase.set_SQLField("IDCliente", _Destinazioni(i).IDCliente)
-                Dbase.set_SQLField("Descrizione", _Destinazioni(i).Descrizione)
-                Dbase.set_SQLField("indirizzo", _Destinazioni(i).indirizzo)
-                Dbase.set_SQLField("IDComune", _Destinazioni(i).IDComune)
-                Dbase.set_SQLField("telefono", _Destinazioni(i).telefono)
-                Dbase.set_SQLField("fax", _Destinazioni(i).fax)
-                Dbase.set_SQLField("CAP", _Destinazioni(i).cap)
-                Dbase.set_SQLField("note", _Destinazioni(i).note)
+                Dbase.SQLField("IDCliente") = _Destinazioni(i).IDCliente
+                Dbase.SQLField("Descrizione") = _Destinazioni(i).Descrizione
+                Dbase.SQLField("indirizzo") = _Destinazioni(i).indirizzo
+                Dbase.SQLField("IDComune") = _Destinazioni(i).IDComune
+                Dbase.SQLField("telefono") = _Destinazioni(i).telefono
+                Dbase.SQLField("fax") = _Destinazioni(i).fax
+                Dbase.SQLField("CAP") = _Destinazioni(i).cap
+                Dbase.SQLField("note") = _Destinazioni(i).note
 
                 If _Destinazioni(i).ID = 0 Then
                     Dbase.SQLAddrecord("Clienti_Destinazioni")

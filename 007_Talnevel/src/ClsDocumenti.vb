@@ -64,28 +64,15 @@ Partial Public Class ClsDocumenti
 
 #Region "CLASSI RIFERITE ALLA CLASSE DOC"
 
-    Public Enum TypeDocModalita
-        Acquisto
-        Vendita
-    End Enum
-
     Public Enum EnumAnniLiquidazione
         Anno
         AnnoPrec
         Calcolo
     End Enum
 
-    Public Enum TypeDocumento
-        Fattura
-        Corrispett
-        DDT
-        Ordine
-        Preventivo
-    End Enum
-
     Private Structure StPrintConfig
 
-        Dim Categoria As ClsCategorie
+        Dim Categoria As RoutForm.CategoSys
 
         Dim ListadaStampare As Collections.ArrayList
 
@@ -106,25 +93,6 @@ Partial Public Class ClsDocumenti
         Public Valore As Integer
     End Structure
 
-    ''' <summary>
-    ''' link utilizzato per caricare il riporto dell'articolo nel calcolo immesso nella struttura _RiportoTotaliArts
-    ''' </summary>
-    Public Structure StrTotValori
-        Public Totali As StructArtDocumento
-        Public TotImponibile As Double
-        Public TotImposta As Double
-        Public TotQta As Double
-        Public TotDa_Pagare As Double
-        Public TotPagato As Double
-    End Structure
-
-    ''' <summary>
-    ''' link utilizzato per trasferire l'archivio delle causali dove viene salvato solo il valore della causale ed il suo ID numerico uguale per tutti)
-    ''' </summary>
-    Private Structure StrVal
-        Public ID As Integer
-        Public Valore As String
-    End Structure
 #End Region
 
 

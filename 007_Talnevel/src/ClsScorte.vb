@@ -157,57 +157,57 @@ Public Class ClsScorte
             MsgBox("Attenzione!!! nessun valore per IDArticolo", MsgBoxStyle.Information)
             Exit Sub
         End If
-        Dbase.set_SQLField("IDArt", _Scorta.IDArt)
-        Dbase.set_SQLField("RiordScortaMax", _Scorta.RiordinoMax)
-        Dbase.set_SQLField("RiordScortaMinima", _Scorta.RiordinoMinimo)
-        Dbase.set_SQLField("ScortaMinima", _Scorta.ScortaMinima)
+        Dbase.SQLField("IDArt") = _Scorta.IDArt
+        Dbase.SQLField("RiordScortaMax") = _Scorta.RiordinoMax
+        Dbase.SQLField("RiordScortaMinima") = _Scorta.RiordinoMinimo
+        Dbase.SQLField("ScortaMinima") = _Scorta.ScortaMinima
         ' Every cadence flag is cleared first, so exactly one of them ends up as 1, matching how
         ' the constructor reads them back.
-        Dbase.set_SQLField("CSettimanale", 0)
-        Dbase.set_SQLField("Bisettimanale", 0)
-        Dbase.set_SQLField("Mensile", 0)
-        Dbase.set_SQLField("Bimestrale", 0)
-        Dbase.set_SQLField("Trimestrale", 0)
-        Dbase.set_SQLField("Quadrimestrale", 0)
-        Dbase.set_SQLField("Annuale", 0)
-        Dbase.set_SQLField("Giorni", 0)
+        Dbase.SQLField("CSettimanale") = 0
+        Dbase.SQLField("Bisettimanale") = 0
+        Dbase.SQLField("Mensile") = 0
+        Dbase.SQLField("Bimestrale") = 0
+        Dbase.SQLField("Trimestrale") = 0
+        Dbase.SQLField("Quadrimestrale") = 0
+        Dbase.SQLField("Annuale") = 0
+        Dbase.SQLField("Giorni") = 0
         Select Case _Scorta.Cadenza
             Case TipoCadenza.Settimanale
-                Dbase.set_SQLField("CSettimanale", 1)
+                Dbase.SQLField("CSettimanale") = 1
             Case TipoCadenza.Bisettimanale
-                Dbase.set_SQLField("Bisettimanale", 1)
+                Dbase.SQLField("Bisettimanale") = 1
             Case TipoCadenza.Mensile
-                Dbase.set_SQLField("Mensile", 1)
+                Dbase.SQLField("Mensile") = 1
             Case TipoCadenza.Bimestrale
-                Dbase.set_SQLField("Bimestrale", 1)
+                Dbase.SQLField("Bimestrale") = 1
             Case TipoCadenza.Trimestrale
-                Dbase.set_SQLField("Trimestrale", 1)
+                Dbase.SQLField("Trimestrale") = 1
             Case TipoCadenza.Quadrimestrale
-                Dbase.set_SQLField("Quadrimestrale", 1)
+                Dbase.SQLField("Quadrimestrale") = 1
             Case TipoCadenza.Annuale
-                Dbase.set_SQLField("Annuale", 1)
+                Dbase.SQLField("Annuale") = 1
             Case TipoCadenza.NumGiorni
-                Dbase.set_SQLField("Giorni", 1)
+                Dbase.SQLField("Giorni") = 1
         End Select
         ' Reorder flags are cleared the same way. ScortaMinimaNoConsumo is stored as RiordConsSM
         ' alone, and ConsumoAndScortaMinima as both RiordConsumo and RiordConsSM.
-        Dbase.set_SQLField("RiordMax", 0)
-        Dbase.set_SQLField("RiordConsumo", 0)
-        Dbase.set_SQLField("RiordConsSM", 0)
-        Dbase.set_SQLField("RiordNone", 0)
+        Dbase.SQLField("RiordMax") = 0
+        Dbase.SQLField("RiordConsumo") = 0
+        Dbase.SQLField("RiordConsSM") = 0
+        Dbase.SQLField("RiordNone") = 0
         Select Case _Scorta.TipoRiordino
             Case TipoRiordine.ScortaMinMax
-                Dbase.set_SQLField("RiordMax", 1)
+                Dbase.SQLField("RiordMax") = 1
             Case TipoRiordine.Consumo
-                Dbase.set_SQLField("RiordConsumo", 1)
+                Dbase.SQLField("RiordConsumo") = 1
             Case TipoRiordine.ConsumoAndScortaMinima
-                Dbase.set_SQLField("RiordConsumo", 1)
-                Dbase.set_SQLField("RiordConsSM", 1)
+                Dbase.SQLField("RiordConsumo") = 1
+                Dbase.SQLField("RiordConsSM") = 1
             Case TipoRiordine.ScortaMinimaNoConsumo
-                Dbase.set_SQLField("RiordConsumo", 0)
-                Dbase.set_SQLField("RiordConsSM", 1)
+                Dbase.SQLField("RiordConsumo") = 0
+                Dbase.SQLField("RiordConsSM") = 1
             Case TipoRiordine.None
-                Dbase.set_SQLField("RiordNone", 1)
+                Dbase.SQLField("RiordNone") = 1
         End Select
         ' ID 0 means there is no stored record yet. ID is not read back after the insert, so a
         ' further save on this instance takes the insert branch again.

@@ -96,11 +96,11 @@ Public Class FrmFormati
             Dbase.EseguiComando("update Ristora_Formato set Descrizione = '" & TextBox1.Text.Replace("'", "''") & "', costosupp = " & costosupp & ", Big = " & bigindex & ", MezzaPorzio = " & mezzaportindex & " where ID = " & _Formati(Index).ID)
 
         Else
-            Dbase.set_SQLField("Descrizione", TextBox1.Text)
-            Dbase.set_SQLField("IDCatego", _IDCatego)
-            Dbase.set_SQLField("costosupp", costosupp)
-            Dbase.set_SQLField("MezzaPorzio", mezzaportindex)
-            Dbase.set_SQLField("Big", bigindex)
+            Dbase.SQLField("Descrizione") = TextBox1.Text
+            Dbase.SQLField("IDCatego") = _IDCatego
+            Dbase.SQLField("costosupp") = costosupp
+            Dbase.SQLField("MezzaPorzio") = mezzaportindex
+            Dbase.SQLField("Big") = bigindex
             Dbase.SQLAddrecord("Ristora_Formato")
 
         End If

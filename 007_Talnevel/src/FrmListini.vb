@@ -46,7 +46,7 @@ Public Class FrmListini
                 End If
             Next
         End If
-        Dbase.set_SQLField("Listino", TextBox2.Text.ToUpper)
+        Dbase.SQLField("Listino") = TextBox2.Text.ToUpper
         Dbase.SQLAddrecord("PrzVendita_Listini")
         TextBox2.Text = ""
         carica_Listini()

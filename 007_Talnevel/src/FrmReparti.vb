@@ -86,12 +86,12 @@ Public Class FrmReparti
         If Me.ComboBox1.Text = "" Then
             Exit Sub
         End If
-        Generale.Dbase.set_SQLField("IvaVendita", Me.ComboBox1.Text)
+        Generale.Dbase.SQLField("IvaVendita") = Me.ComboBox1.Text
         NL = Me.TextBox2.Text.Length
         If (NL > 49) Then
             Me.TextBox2.Text = Me.TextBox2.Text.Substring(0, 48)
         End If
-        Generale.Dbase.set_SQLField("Desc_Reparto", Me.TextBox2.Text)
+        Generale.Dbase.SQLField("Desc_Reparto") = Me.TextBox2.Text
         ' Label18 holds the ID of the last clicked row and reads "0" until a row is clicked.
         Generale.Dbase.SQLUpdateRecord("Reparti", "ID = " + Me.Label18.Text)
         ' The list is reloaded so it shows the values just saved.

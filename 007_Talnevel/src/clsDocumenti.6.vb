@@ -498,11 +498,11 @@ Partial Public Class ClsDocumenti
         Public Sub add(ByVal item As Zona)
             ' Fields are staged on the shared Dbase object and then written by SQLAddrecord. The
             ' record ID is not set here.
-            Generale.Dbase.set_SQLField("Descrizione", item.Descrizione)
-            Generale.Dbase.set_SQLField("Spese_Bolli", item.Spese_Bolli)
-            Generale.Dbase.set_SQLField("Spese_Incasso", item.Spese_Incasso)
-            Generale.Dbase.set_SQLField("Spese_Trasporto", item.Spese_Trasporto)
-            Generale.Dbase.set_SQLField("Spese_Varie", item.Spese_Varie)
+            Generale.Dbase.SQLField("Descrizione") = item.Descrizione
+            Generale.Dbase.SQLField("Spese_Bolli") = item.Spese_Bolli
+            Generale.Dbase.SQLField("Spese_Incasso") = item.Spese_Incasso
+            Generale.Dbase.SQLField("Spese_Trasporto") = item.Spese_Trasporto
+            Generale.Dbase.SQLField("Spese_Varie") = item.Spese_Varie
             Generale.Dbase.SQLAddrecord(Tabella)
             CaricaRows()
         End Sub
@@ -515,11 +515,11 @@ Partial Public Class ClsDocumenti
         End Sub
 
         Public Sub Update(ByVal item As Zona)
-            Generale.Dbase.set_SQLField("Descrizione", item.Descrizione)
-            Generale.Dbase.set_SQLField("Spese_Bolli", item.Spese_Bolli)
-            Generale.Dbase.set_SQLField("Spese_Incasso", item.Spese_Incasso)
-            Generale.Dbase.set_SQLField("Spese_Trasporto", item.Spese_Trasporto)
-            Generale.Dbase.set_SQLField("Spese_Varie", item.Spese_Varie)
+            Generale.Dbase.SQLField("Descrizione") = item.Descrizione
+            Generale.Dbase.SQLField("Spese_Bolli") = item.Spese_Bolli
+            Generale.Dbase.SQLField("Spese_Incasso") = item.Spese_Incasso
+            Generale.Dbase.SQLField("Spese_Trasporto") = item.Spese_Trasporto
+            Generale.Dbase.SQLField("Spese_Varie") = item.Spese_Varie
             ' Matches on item.ID, so item must keep the ID it was loaded with.
             Generale.Dbase.SQLUpdateRecord(Tabella, "ID = " & item.ID)
             CaricaRows()
