@@ -242,7 +242,7 @@ Partial Public Class FrmTouch
     End Sub
 
     Private Sub Button33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button33.Click
-        If _Operatore.Cassiere("Consumo interno") = False Then
+        If _Operatore("Consumo interno") = False Then
             MsgBox("Operatore non abilitato!", MsgBoxStyle.Information) : Exit Sub
         End If
         TransazioneInCorso.ConsumoInterno = True
@@ -253,7 +253,7 @@ Partial Public Class FrmTouch
     End Sub
 
     Private Sub Button31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button31.Click
-        If _Operatore.Cassiere(EnuOperatore.ModificaTotale) = False Then
+        If _Operatore(EnuOperatore.ModificaTotale) = False Then
             MsgBox("Operatore non abilitato!", MsgBoxStyle.Information) : Exit Sub
         End If
         ' Conto is set only for this one close and cleared right after, so the next close is a
