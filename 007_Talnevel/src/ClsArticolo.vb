@@ -65,6 +65,20 @@ Public Class ClsArticolo
         Postali = 12
         Peso = 13
         Complesso = 14
+        ChiusaVedo = 15
+        Ecologia = 16
+        Corriere = 17
+        Eventi = 18
+        LineaCredito = 19
+        Omaggi = 20
+        vetrina = 21
+        StockAgenzia = 22
+        Fattura = 23
+        Ricariche = 24
+        ClienteFido = 25
+        Talnevel = 26
+        Ricevitoria = 27
+        BuonoAcquisto = 28
     End Enum
     ''' <summary>
     ''' The stored IDTipoArticolo is the enum value plus one; for example, Composto (3) is stored as

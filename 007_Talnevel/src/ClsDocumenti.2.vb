@@ -275,9 +275,9 @@ Partial Public Class ClsDocumenti
                 tabella = "Doc_Vendita"
         End Select
         Dim q As New QueryGest("Doc_Vedo_DocConvertito")
-        q.Parametri(0).Valore = tabella
-        q.Parametri(1).Valore = tabella & "_Convertiti"
-        q.Parametri(2).Valore = Doc.ID
+        q(0).Valore = tabella
+        q(1).Valore = tabella & "_Convertiti"
+        q(2).Valore = Doc.ID
 
         ' Rows are grouped by document ID as they arrive, so rows of one source document must be
         ' adjacent.

@@ -257,29 +257,29 @@ Partial Public Class ClsDocumenti
         ' its first value.
         If Doc.fornitore.ID = 0 Then
             qg = New QueryGest("Doc_Num_NoForn")
-            qg.Campi(0).Valore = _tabella
-            qg.Campi(1).Valore = "01/01/" & Date.Today.Year
-            qg.Campi(2).Valore = IDTipoDoc(Doc.TipoDoc)
+            qg(0).Valore = _tabella
+            qg(1).Valore = "01/01/" & Date.Today.Year
+            qg(2).Valore = IDTipoDoc(Doc.TipoDoc)
             dt = qg.Dtable
         Else
             ' Any mode other than these two leaves the table empty, so the number falls back
             ' to 1.
             Select Case Doc.Modalita
-                Case TypeDocModalita.PerFornitore
+                Case TypeDocModalita.Acquisto
                     ' The dataset table is emptied before the query fills it again.
                     If Generale.Dbase.myDataSet.Tables("Doc_Num_" & _tabella) IsNot Nothing Then
                         Generale.Dbase.myDataSet.Tables("Doc_Num_" & _tabella).Clear()
                     End If
                     qg = New QueryGest("Doc_Num_" & _tabella)
-                    qg.Campi(0).Valore = Doc.fornitore.ID
-                    qg.Campi(1).Valore = "01/01/" & Date.Today.Year
-                    qg.Campi(2).Valore = IDTipoDoc(Doc.TipoDoc)
+                    qg(0).Valore = Doc.fornitore.ID
+                    qg(1).Valore = "01/01/" & Date.Today.Year
+                    qg(2).Valore = IDTipoDoc(Doc.TipoDoc)
                     dt = qg.Dtable
-                Case TypeDocModalita.Generale
+                Case TypeDocModalita.Vendita
                     qg = New QueryGest("Doc_Num_" & _tabella)
-                    qg.Campi(0).Valore = Doc.fornitore.ID
-                    qg.Campi(1).Valore = "01/01/" & Date.Today.Year
-                    qg.Campi(2).Valore = IDTipoDoc(Doc.TipoDoc)
+                    qg(0).Valore = Doc.fornitore.ID
+                    qg(1).Valore = "01/01/" & Date.Today.Year
+                    qg(2).Valore = IDTipoDoc(Doc.TipoDoc)
                     dt = qg.Dtable
             End Select
         End If
@@ -663,7 +663,7 @@ Partial Public Class ClsDocumenti
             Dim dt As DataTable
             Dim qg As New QueryGest("Ordini_Open")
 
-            qg.Campi(0).Valore = IDOrdine
+            qg(0).Valore = IDOrdine
 
             dt = qg.Dtable
             ' An empty result gives a zero-length array, not Nothing.

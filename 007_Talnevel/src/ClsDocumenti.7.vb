@@ -695,8 +695,8 @@ Partial Public Class ClsDocumenti
 
         End Sub
         ''' <summary>
-        ''' PerArticolo lists the warehouses holding an article, and DescMagazzino gets the
-        ''' warehouse name. PerMagazzino lists the articles in a warehouse, and DescMagazzino gets
+        ''' IDArticolo lists the warehouses holding an article, and DescMagazzino gets the
+        ''' warehouse name. IDMagazzino lists the articles in a warehouse, and DescMagazzino gets
         ''' the article name instead.
         ''' </summary>
         Public Function ReturnMagazzinoQu(ByVal IDRif As Integer, ByVal TipoRic As TipoRicerca) As MagazzinoQuantita()
@@ -708,10 +708,10 @@ Partial Public Class ClsDocumenti
             Dim Somma As String = ""
 
             Select Case TipoRic
-                Case TipoRicerca.PerArticolo
+                Case TipoRicerca.IDArticolo
                     c_ID = "IDArt"
                     Somma = "DescMaga"
-                Case TipoRicerca.PerMagazzino
+                Case TipoRicerca.IDMagazzino
                     c_ID = "IDMaga"
                     Somma = "DescArt"
             End Select

@@ -892,7 +892,6 @@ Public Class ClsPrimaNota
             Titolo.Titolo = f.Riga(i, 1)
             _Titoli(i) = Titolo
         Next
-        f.Close()
     End Sub
 
 

@@ -146,15 +146,15 @@ Partial Public Class FrmClientiFornitori
                 Dim IDAgente As Integer = Riga.Item("IDAgente")
                 If Agenti.Agenti_Count > 0 Then
                     For A As Short = 0 To CShort(Agenti.Agenti_Count - 1)
-                        With Agenti.Item(A)
+                        With Agenti(A)
                             If .ID = IDAgente Then
                                 ComboBox7.SelectedIndex = A
                                 ' The agent's fixed commission is the default; an entry of type
                                 ' Cliente whose IDRiferimento is this party overrides it.
-                                TextBox26.Text = Agenti.Item(A).ProvvigioneFissa
-                                For I As Short = 0 To CShort(Agenti.Item(A).Provvigioni.Length - 1)
-                                    If Agenti.Item(A).Provvigioni(I).Tipo = ClsDocumenti.Agenti.EnTipoProvvigioni.Cliente And Agenti.Item(A).Provvigioni(I).IDRiferimento = _IDIntestatario Then
-                                        TextBox26.Text = Agenti.Item(A).Provvigioni(I).Provvigione
+                                TextBox26.Text = Agenti(A).ProvvigioneFissa
+                                For I As Short = 0 To CShort(Agenti(A).Provvigioni.Length - 1)
+                                    If Agenti(A).Provvigioni(I).Tipo = ClsDocumenti.Agenti.EnTipoProvvigioni.Cliente And Agenti(A).Provvigioni(I).IDRiferimento = _IDIntestatario Then
+                                        TextBox26.Text = Agenti(A).Provvigioni(I).Provvigione
                                         Exit For
                                     End If
                                 Next

@@ -209,7 +209,7 @@ Partial Public Class FrmClientiFornitori
         ComboBox7.Items.Clear()
         For i As Int16 = 0 To Agenti.Agenti_Count - 1
 
-            ComboBox7.Items.Add(Agenti.Agenti(i).Nome)
+            ComboBox7.Items.Add(Agenti(i).Nome)
 
         Next i
 
@@ -499,7 +499,7 @@ Partial Public Class FrmClientiFornitori
 
     Private Sub ComboBox7_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Provvigioni As ClsDocumenti.Agenti.StrProvvigioni()
-        Provvigioni = Agenti.Agenti(ComboBox7.SelectedIndex).Provvigioni
+        Provvigioni = Agenti(ComboBox7.SelectedIndex).Provvigioni
         ' With no commissions, TextBox26 keeps its current value.
         If Provvigioni.Length = 0 Then Exit Sub
 

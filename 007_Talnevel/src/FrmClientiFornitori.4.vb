@@ -82,7 +82,7 @@ Partial Public Class FrmClientiFornitori
         Dim item As Int16 = e.Item.Index
         ' A payment already marked paid cannot be unticked. Setting Checked back raises this event
         ' again, which exits here at once.
-        With Pagamenti.ItemPagamenti(item)
+        With Pagamenti(item)
             If .pagato Then
                 ListView1.Items(item).Checked = True
                 'imposto il lock
@@ -92,7 +92,7 @@ Partial Public Class FrmClientiFornitori
             ' belongs to.
             _indexListV1 = item
 
-            With Pagamenti.ItemPagamenti(item)
+            With Pagamenti(item)
                 If .ElencoAcconti.Length > 1 Then
                     If ListView1.Items(item).Checked Then
                         Dim pnt As New System.Drawing.Point
@@ -107,8 +107,8 @@ Partial Public Class FrmClientiFornitori
                         'Se sono pagamenti dilazionati apro il listview 3
                         ListView3.Items.Clear()
                         Dim ListItem As ListViewItem
-                        For Cont As Int16 = 0 To Pagamenti.ItemPagamenti(item).ElencoAcconti.Length - 1
-                            With Pagamenti.ItemPagamenti(item).ElencoAcconti(Cont)
+                        For Cont As Int16 = 0 To Pagamenti(item).ElencoAcconti.Length - 1
+                            With Pagamenti(item).ElencoAcconti(Cont)
                                 DataRowItems(0) = ""
                                 DataRowItems(1) = .Data
                                 DataRowItems(2) = Format(.Importo, CifreDec)
@@ -132,7 +132,7 @@ Partial Public Class FrmClientiFornitori
                 End If
                 ' Only single payments set ItemChecked and the date here. Instalment payments are
                 ' handled through ItemDilazionatiChecked.
-                If Pagamenti.ItemPagamenti(item).ElencoAcconti.Length = 1 Then
+                If Pagamenti(item).ElencoAcconti.Length = 1 Then
                     If .pagato = False Then
                         Pagamenti.ItemChecked(item) = ListView1.Items(item).Checked
                         'A seconda della Data 
@@ -147,32 +147,32 @@ Partial Public Class FrmClientiFornitori
     Private Sub ListView3_ItemChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs)
         Dim item As Int16 = e.Item.Index
         ' A paid instalment is forced back to ticked and cannot be changed.
-        If Pagamenti.ItemPagamenti(_indexListV1).ElencoAcconti(item).Pagato Then
+        If Pagamenti(_indexListV1).ElencoAcconti(item).Pagato Then
             ListView3.Items(item).Checked = True
             Exit Sub
         End If
         Pagamenti.ItemDilazionatiChecked(_indexListV1, item) = e.Item.Checked
         ' The instalment takes the payment date shown when it is ticked or unticked. Button2 sets
         ' it again on save.
-        Pagamenti.ItemPagamenti(_indexListV1).ElencoAcconti(item).Data = DateTimePicker1.Value
+        Pagamenti(_indexListV1).ElencoAcconti(item).Data = DateTimePicker1.Value
     End Sub
     Private Sub Button2_Click(sender As Object, e As EventArgs)
         Dim ElimAllChecked As Boolean
         For Cont As Int16 = 0 To Pagamenti.Count - 1
             If Pagamenti.ItemChecked(Cont) Then
                 'Se sono pagamenti dilazionati li segno come pagati
-                If Pagamenti.ItemPagamenti(Cont).ElencoAcconti.Length > 1 Then
+                If Pagamenti(Cont).ElencoAcconti.Length > 1 Then
                     ' Starts true, and any unticked instalment clears it. For example, with 3
                     ' instalments and 2 ticked, those 2 are marked paid but the payment gets no
                     ' payment date.
                     ElimAllChecked = True
-                    For ContSS As Int16 = 0 To Pagamenti.ItemPagamenti(Cont).ElencoAcconti.Length - 1
+                    For ContSS As Int16 = 0 To Pagamenti(Cont).ElencoAcconti.Length - 1
                         If Pagamenti.ItemDilazionatiChecked(Cont, ContSS) Then
-                            Pagamenti.ItemPagamenti(Cont).ElencoAcconti(ContSS).Data = DateTimePicker1.Value
+                            Pagamenti(Cont).ElencoAcconti(ContSS).Data = DateTimePicker1.Value
                             ' The due date is only overwritten when the two pickers differ.
                             ' Leaving them equal keeps the existing due date.
-                            If DateTimePicker2.Value <> DateTimePicker1.Value Then Pagamenti.ItemPagamenti(Cont).ElencoAcconti(ContSS).Scadenza = DateTimePicker2.Value
-                            Pagamenti.ItemPagamenti(Cont).ElencoAcconti(ContSS).Pagato = True
+                            If DateTimePicker2.Value <> DateTimePicker1.Value Then Pagamenti(Cont).ElencoAcconti(ContSS).Scadenza = DateTimePicker2.Value
+                            Pagamenti(Cont).ElencoAcconti(ContSS).Pagato = True
                         Else
                             'Se c'è almeno un pagamento non verificato
                             ElimAllChecked = False

@@ -85,7 +85,7 @@ Public Class FrmComposizio
         ' This assumes ListCatego lists categories in the same order as ComboBox1. Setting
         ' SelectedIndex reloads ListView8 through CaricaCatego.
         For i = 0 To ListCatego.count - 1
-            If ListCatego.item(i) = _IDCatego Then
+            If ListCatego.IDCatego(i) = _IDCatego Then
                 ComboBox1.SelectedIndex = i
                 Exit For
             End If
@@ -262,9 +262,9 @@ Public Class FrmComposizio
 
         Qr = New QueryGest("Articoli_Categoria")
 
-        Qr.Param(0).Valore = ListCatego(ComboBox1.SelectedIndex)
-        Qr.Param(1).Valore = True
-        Qr.Param(2).Valore = "dbo.Articolo.Descrizione"
+        Qr(0).Valore = ListCatego(ComboBox1.SelectedIndex)
+        Qr(1).Valore = True
+        Qr(2).Valore = "dbo.Articolo.Descrizione"
 
 
         ListView8.Items.Clear()

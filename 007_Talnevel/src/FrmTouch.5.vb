@@ -35,8 +35,8 @@ Partial Public Class FrmTouch
         ' left open. This must match the Exit Sub after InviaNoFiscale, or a bill printed several
         ' times is counted again each time.
         If Not (TransazioneInCorso.Conto And SetVendita.Default.StampaPreContoMFDitron And Not SetVendita.Default.ChiudiTransazionedopoContoDitron) Then
-            ImportoTransazioni += TransazioneInCorso.Totale
-            ImportoTransazioniOperatore += TransazioneInCorso.Totale
+            Stato.ImportoTransazioni += TransazioneInCorso.Totale
+            Stato.ImportoTransazioniOperatore += TransazioneInCorso.Totale
         End If
 
         ' Nothing is printed here, but the sale below is still closed and counted.
@@ -105,7 +105,7 @@ Partial Public Class FrmTouch
         Label2.Text = "UT " & Format(UltimoTotale, "###0.00")
         TransazioneInCorso.ChiudiTransazione()
         ' Counted whether or not a document was printed.
-        NumeroTransazioni = NumeroTransazioni + 1
+        Stato.NumeroTransazioni = Stato.NumeroTransazioni + 1
         InizializzaVendita()
         GestioneStato()
         Button35.Enabled = False
@@ -126,7 +126,7 @@ Partial Public Class FrmTouch
         ListView1.Items.Clear()
         SvuotaLabelPrz()
         regcassa.Clear()
-        TipoOperazione = CLSRegCassa.EnuOperazione.Vendita
+        Stato.TipoOperazione = CLSRegCassa.EnuOperazione.Vendita
 
         DocumentoInStampa = False
         TRistoraSupplementocorrente = Nothing
@@ -189,8 +189,8 @@ Partial Public Class FrmTouch
             Case "Button10"
                 tasto = ""
                 LabPrzLib.Text = ""
-                Quantita = 1
-                PrezzoLibero = False
+                Stato.Quantita = 1
+                Stato.PrezzoLibero = False
                 SpostaFocus()
                 Exit Sub
 
@@ -203,10 +203,10 @@ Partial Public Class FrmTouch
                     Exit Sub
                 Else
                     ' The typed value becomes the multiplier and the display clears for the price.
-                    Quantita = CType(LabPrzLib.Text, Double)
+                    Stato.Quantita = CType(LabPrzLib.Text, Double)
                     LabPrzLib.Text = ""
-                    LabDescrizione.Text = CStr(Quantita) & " X"
-                    PrezzoLibero = True
+                    LabDescrizione.Text = CStr(Stato.Quantita) & " X"
+                    Stato.PrezzoLibero = True
                     SpostaFocus()
 
                     Exit Sub
@@ -228,10 +228,10 @@ Partial Public Class FrmTouch
 
         LabPrzLib.Text = LabPrzLib.Text & tasto
 
-        If PrezzoLibero = False Then   'Se c'è il prezzo libero non calcolo Quantita (chiaro no?) la converto solo in double
+        If Stato.PrezzoLibero = False Then   'Se c'è il prezzo libero non calcolo Quantita (chiaro no?) la converto solo in double
             ' After the X key sets PrezzoLibero, later digits are a price and Quantita keeps the
             ' multiplier. Without X, Quantita simply follows the typed digits.
-            Quantita = CType(LabPrzLib.Text, Double)
+            Stato.Quantita = CType(LabPrzLib.Text, Double)
         End If
 
 
@@ -244,9 +244,9 @@ Partial Public Class FrmTouch
         End If
 
         ' Keeps a quantity set with the X key; otherwise the item counts as one.
-        If PrezzoLibero = False Then
+        If Stato.PrezzoLibero = False Then
 
-            Quantita = 1
+            Stato.Quantita = 1
         End If
 
         With FrmPlu
@@ -315,10 +315,10 @@ Partial Public Class FrmTouch
         LabPrezzo.Text = ("0,00")
         If InStr(LabDescrizione.Text, "Resto") = 0 Then LabDescrizione.Text = ""
         LabQu.Text = "Qu.0"
-        Quantita = 1
-        TipoOperazione = CLSRegCassa.EnuOperazione.Vendita
+        Stato.Quantita = 1
+        Stato.TipoOperazione = CLSRegCassa.EnuOperazione.Vendita
         LabPrzLib.Text = ""
-        PrezzoLibero = False
+        Stato.PrezzoLibero = False
 
     End Sub
 
@@ -541,8 +541,8 @@ Partial Public Class FrmTouch
         For contatore As Short = 0 To Listini.count - 1
             ' The list is found by its button caption, so with duplicate names the first one wins.
             If sender.text = Listini.Item(contatore).Listino Then
-                Listino = sender.text
-                IDListino = Listini.Item(contatore).IDListino
+                Stato.Listino = sender.text
+                Stato.IDListino = Listini.Item(contatore).IDListino
                 PanelListini.Visible = False
                 GestioneStato()
                 Exit For
@@ -664,21 +664,21 @@ Partial Public Class FrmTouch
 
         ' The typed percentage also set Quantita through the keypad (typing "10" makes Quantita
         ' 10), so it goes back to 1 before the line is loaded.
-        Quantita = 1
+        Stato.Quantita = 1
         LabPrzLib.Text = ""
 
         ' Without rounding the discount goes to the register as a percentage; with rounding it
         ' goes as a fixed allowance.
         If SetVendita.Default.ArrotondaSconti = False Then
-            TipoOperazione = CLSRegCassa.EnuOperazione.ScontoPercentuale
+            Stato.TipoOperazione = CLSRegCassa.EnuOperazione.ScontoPercentuale
         Else
-            TipoOperazione = CLSRegCassa.EnuOperazione.Abbuono
+            Stato.TipoOperazione = CLSRegCassa.EnuOperazione.Abbuono
         End If
 
         CaricaTransazione(oArticolo, 1)
 
         ' Back to Vendita so the next item is not booked as a discount.
-        TipoOperazione = CLSRegCassa.EnuOperazione.Vendita
+        Stato.TipoOperazione = CLSRegCassa.EnuOperazione.Vendita
         SpostaFocus()
 
     End Sub

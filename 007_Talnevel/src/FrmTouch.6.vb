@@ -278,20 +278,20 @@ Partial Public Class FrmTouch
             .ShowDialog()
 
             Select Case .TipoChiusura
-                Case FrmSubtotale.EnuTipoPagamento.ContanteAConto
+                Case FrmSubtotale.EnuTipoPagamento.Scontrino
                     TransazioneInCorso.Conto = False
                     ButtonScontrino_Click(ButtonScontrino, Nothing)
                     Timer1.Enabled = True
-                Case FrmSubtotale.EnuTipoPagamento.SconoToConto
+                Case FrmSubtotale.EnuTipoPagamento.Conto
                     TransazioneInCorso.Conto = True
                     ButtonScontrino_Click(ButtonScontrino, Nothing)
                     TransazioneInCorso.Conto = False
                     Timer1.Enabled = True
-                Case FrmSubtotale.EnuTipoPagamento.StampaFatturaDitron
+                Case FrmSubtotale.EnuTipoPagamento.Fattura
                     If SetVendita.Default.StampaFatturaMFDitron Then
                         Button35_Click(Button35, Nothing)
                     End If
-                Case FrmSubtotale.EnuTipoPagamento.Annulla
+                Case FrmSubtotale.EnuTipoPagamento.Niente
                     'nessuna operazione
             End Select
 

@@ -207,11 +207,11 @@ Public Class FrmVincite
         ' The _02 queries filter by date only, and the _03 queries add the operator.
         If ComboBox1.SelectedIndex = -1 Then
             MyQueryVinte = New QueryGest("Lotterie_Vincite_02")
-            MyQueryVinte.Criterio(0).Valore = MonthCalendar1.SelectionStart
+            MyQueryVinte(0).Valore = MonthCalendar1.SelectionStart
         Else
             MyQueryVinte = New QueryGest("Lotterie_Vincite_03")
-            MyQueryVinte.Criterio(0).Valore = MonthCalendar1.SelectionStart
-            MyQueryVinte.Criterio(1).Valore = COperatori(ComboBox1.SelectedIndex).ID
+            MyQueryVinte(0).Valore = MonthCalendar1.SelectionStart
+            MyQueryVinte(1).Valore = COperatori(ComboBox1.SelectedIndex).ID
         End If
 
         MyDtVinte = MyQueryVinte.Dtable
@@ -220,14 +220,14 @@ Public Class FrmVincite
 
         If ComboBox1.SelectedIndex = -1 Then
             MyQueryVendi = New QueryGest("Lotterie_Vendite_02")
-            MyQueryVendi.Criterio(0).Valore = MonthCalendar1.SelectionStart
+            MyQueryVendi(0).Valore = MonthCalendar1.SelectionStart
         Else
             MyQueryVendi = New QueryGest("Lotterie_Vendite_03")
-            MyQueryVendi.Criterio(0).Valore = MonthCalendar1.SelectionStart
+            MyQueryVendi(0).Valore = MonthCalendar1.SelectionStart
             ' The sold query filters by the operator's displayed name, while the paid query above
             ' filters by the operator's ID. Both criteria are positional: index 0 is the date,
             ' index 1 the operator.
-            MyQueryVendi.Criterio(1).Valore = ComboBox1.Text.Trim
+            MyQueryVendi(1).Valore = ComboBox1.Text.Trim
 
         End If
 

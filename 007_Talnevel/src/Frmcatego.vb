@@ -390,6 +390,28 @@ Public Class FrmCatego
         End If
     End Sub
 
+    ''' <summary>
+    ''' Button4 (wired in New): saves the category in TextBox1 with its department, typology, flags,
+    ''' commission and image. Label18 holds the ID of the category being edited; "0" adds a new one.
+    ''' </summary>
+    Private Sub SALVA_CATEGORIA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If TextBox1.Text = "" Then Exit Sub
+        Dbase.SQLField("Categoria") = TextBox1.Text.ToUpper
+        If ListRepart.SelectedItems.Count > 0 Then Dbase.SQLField("IDReparto") = ListRepart.SelectedItems(0).SubItems(0).Text
+        If ComboTipologia.SelectedIndex >= 0 Then Dbase.SQLField("IDTipologia") = _TipoCatego(ComboTipologia.SelectedIndex).ID
+        Dbase.SQLField("Nofiscale") = CheckBox1.Checked
+        If IsNumeric(TxtAggio.Text) Then Dbase.SQLField("Aggio") = TxtAggio.Text
+        Dbase.SQLField("invisibile") = CheckBox2.Checked
+        Dbase.SQLField("abilita") = CheckBox3.Checked
+        Dbase.SQLField("ImgIndex") = Button5.ImageIndex
+        If Label18.Text = "0" Then
+            Dbase.SQLAddrecord("Categorie")
+        Else
+            Dbase.SQLUpdateRecord("Categorie", "ID = " & CInt(Label18.Text))
+        End If
+        CaricaCategorie()
+    End Sub
+
     Private Sub SALVA_SOTTOCATEGORIA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If TextBox2.Text = "" Then
             Exit Sub
