@@ -55,8 +55,8 @@ Module Module1
 
     Private PosLanlara As Integer = InStr(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, "reg_nofiscale")
     Public MyPercorsoProtect As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData.Substring(0, PosLanlara - 2)
-    Private DriveLab As String = System.Environment.SystemDirectory.Substring(0, 2) & "\Talnevel\"
-    Dim pathECR As String = MyPercorsoProtect & "\lanlara\talnevel\ScontrinoCassa.txt"
+    Private DriveLab As String = Left(System.Environment.SystemDirectory, 2) & "\Talnevel\"
+    Dim pathECR As String = MyPercorsoProtect & "\Lanlara\Talnevel\ScontrinoCassa.txt"
 
 
     Sub Main()
@@ -477,8 +477,6 @@ Module Module1
 
                             Case EnuTipoOperazione.abbuono
 
-                                PosVoceNonFiscale = PosVoceNonFiscale + 1
-
                                 Doc(Riga) = "=" & Chr(34) & "/(€.-" & PrzConPunt & " " & "ABBUONO)"
                                 Riga = Riga + 1
 
@@ -517,6 +515,7 @@ Module Module1
                         Continue For
                 End Select
 
+                If _Misuratore <> EnuMisuratore.Micrelec Then Continue For
                 If _Operazioni(i).Descrizione.Length > 15 Then
                     Descrizione = _Operazioni(i).Descrizione.Substring(0, 15)
                 Else

@@ -9,8 +9,8 @@ Partial Module Module1
     Dim DatiPath As String = AppPath & "ECR\"
     Dim PosLanlara As Integer = InStr(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, "regfattura")
     Public MyPercorsoProtect As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData.Substring(0, PosLanlara - 2)
-    Dim DriveLab As String = Environment.SystemDirectory.Substring(0, 2) & "\Talnevel\"
-    Dim pathECR As String = MyPercorsoProtect & "\lanlara\talnevel\ScontrinoCassa.txt"
+    Dim DriveLab As String = Left(Environment.SystemDirectory, 2) & "\Talnevel\"
+    Dim pathECR As String = MyPercorsoProtect & "\Lanlara\Talnevel\ScontrinoCassa.txt"
     Enum EnuMisuratore
         SWEDA = 0
         Galdara = 1
@@ -468,8 +468,8 @@ Partial Module Module1
                 Case EnuMisuratore.Fasy
                     IO.File.Copy(Path, ExecPath)
                 Case EnuMisuratore.RCH
-                    IO.File.Copy(Path, ExecPath)
-                    Shell(ExecPath, AppWinStyle.Hide)
+                    IO.File.Copy(Path, ExecPath, True)
+                    Shell(DatiRCH(1), AppWinStyle.Hide)
                 Case EnuMisuratore.Micrelec
                     If IO.File.Exists(ExecPath) Then IO.File.Delete(ExecPath)
                     IO.File.Copy(Path, ExecPath)
