@@ -1,0 +1,86 @@
+# SQL Server stand-in (stubs/SqlServer): a throwaway Kerberos realm on loopback, so that Mono's
+# SqlClient can log in to .\SQLEXPRESS with integrated security, then the stand-in itself.
+# Sourced by scripts/env.sh; the setup step runs with HOME set and exports to the program:
+#   KRB5_CONFIG, KRB5CCNAME   the realm's configuration and the user's ticket cache
+#   SQLSERVER_STANDIN_DIR     the stand-in's catalog and database files: $HOME/.sqlserver-standin
+#   SQLSERVER_CREATE_SCRIPT   T-SQL script that makes the database when sp_attach_db names a data file
+#                             that does not exist yet (default: 007_Talnevel/src/Dati/TalnevelArch.sql
+#                             when that file is there; set it beforehand to use another)
+# The realm lives in $HOME/.sqlserver-standin/krb5; the KDC listens on 127.0.0.1:$SQLSERVER_KDC_PORT,
+# the stand-in on UDP 127.0.0.1:1434 (browser) and a TCP port of its own. A stand-in or KDC that an
+# earlier run started for another HOME (pids in /tmp/talnevel-sqlserver.pids) is stopped first.
+PACKAGES="$PACKAGES krb5-kdc krb5-admin-server krb5-user"
+SQLSERVER_KDC_PORT=${SQLSERVER_KDC_PORT:-18088}
+SQLSERVER_PIDS=/tmp/talnevel-sqlserver.pids
+
+sqlserver_realm() {
+    local d=$1 realm=TALNEVEL.TEST
+    mkdir -p "$d"
+    cat > "$d/krb5.conf" <<EOF
+[libdefaults]
+    default_realm = $realm
+    dns_lookup_realm = false
+    dns_lookup_kdc = false
+    dns_canonicalize_hostname = false
+    rdns = false
+    udp_preference_limit = 1
+[realms]
+    $realm = {
+        kdc = 127.0.0.1:$SQLSERVER_KDC_PORT
+    }
+[domain_realm]
+    localhost = $realm
+EOF
+    cat > "$d/kdc.conf" <<EOF
+[kdcdefaults]
+    kdc_listen = 127.0.0.1:$SQLSERVER_KDC_PORT
+    kdc_tcp_listen = 127.0.0.1:$SQLSERVER_KDC_PORT
+[realms]
+    $realm = {
+        database_name = $d/principal
+        key_stash_file = $d/stash
+        acl_file = $d/kadm5.acl
+    }
+EOF
+    : > "$d/kadm5.acl"
+    export KRB5_CONFIG=$d/krb5.conf KRB5_KDC_PROFILE=$d/kdc.conf KRB5CCNAME=FILE:$d/ccache
+    if [ ! -f "$d/principal" ]; then
+        kdb5_util create -s -r $realm -P "$(head -c 12 /dev/urandom | base64)" >/dev/null
+        kadmin.local -q "addprinc -randkey MSSQLSvc/localhost:sqlexpress" >/dev/null 2>&1
+        kadmin.local -q "addprinc -randkey $(id -un)" >/dev/null 2>&1
+        kadmin.local -q "ktadd -k $d/user.keytab $(id -un)" >/dev/null 2>&1
+    fi
+}
+
+sqlserver_stop_old() {
+    [ -f "$SQLSERVER_PIDS" ] || return 0
+    local home pid
+    read -r home < "$SQLSERVER_PIDS"
+    if [ "$home" = "$HOME" ] && tail -n +2 "$SQLSERVER_PIDS" | while read -r pid; do kill -0 "$pid" 2>/dev/null || exit 1; done; then
+        return 1
+    fi
+    for pid in $(tail -n +2 "$SQLSERVER_PIDS"); do
+        kill "$pid" 2>/dev/null
+        for _ in $(seq 50); do kill -0 "$pid" 2>/dev/null || break; sleep 0.1; done
+    done
+    rm -f "$SQLSERVER_PIDS"
+}
+
+start_sqlserver() {
+    local d=$HOME/.sqlserver-standin
+    export SQLSERVER_STANDIN_DIR=$d
+    if [ -z "${SQLSERVER_CREATE_SCRIPT:-}" ] && [ -f "$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql" ]; then
+        export SQLSERVER_CREATE_SCRIPT=$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql
+    fi
+    [ -f "$ROOT/stubs/SqlServer/bin/SqlServer.dll" ] || dotnet build "$ROOT/stubs/SqlServer/SqlServer.csproj" -nologo -v:q -clp:ErrorsOnly
+    sqlserver_realm "$d/krb5"
+    if sqlserver_stop_old; then
+        krb5kdc -P "$d/krb5/kdc.pid"
+        for _ in $(seq 50); do [ -s "$d/krb5/kdc.pid" ] && break; sleep 0.1; done
+        dotnet "$ROOT/stubs/SqlServer/bin/SqlServer.dll" > "$d/server.log" 2>&1 &
+        printf '%s\n%s\n%s\n' "$HOME" "$(cat "$d/krb5/kdc.pid")" "$!" > "$SQLSERVER_PIDS"
+        for _ in $(seq 100); do grep -q "instance SQLEXPRESS" "$d/server.log" && break; sleep 0.1; done
+    fi
+    kinit -k -t "$d/krb5/user.keytab" "$(id -un)"
+}
+SETUP_STEPS+=(start_sqlserver)
