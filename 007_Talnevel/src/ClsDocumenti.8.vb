@@ -37,7 +37,7 @@ Partial Public Class ClsDocumenti
                 appMagQu.PuntoVendita = dr("PuntoVendita")
                 appMagQu.Quantita = dr("Quantita")
                 appMagQu.Predefinito = dr("Predefinito")
-                ReturnMagazzinoQuArts(i) = appMagQu
+                ReturnMagazzinoQuArts.SetValue(appMagQu, i)
                 i += 1
             Next
 
@@ -480,6 +480,32 @@ Partial Public Class ClsDocumenti
         ''' Impostazioni_Iniziali must run first: it sets the table name and loads the frequency
         ''' list, and CaricaScheda needs both.
         ''' </summary>
+        ''' <summary>
+        ''' Writes the schedule into Doc_&lt;Tabella&gt;_SchedaPagamenti with the columns CaricaScheda
+        ''' reads: a schedule with an ID updates its row, one without is added and takes the new ID.
+        ''' </summary>
+        Overloads Sub save(ByVal Scheda As StrucSchedaPagamento)
+            With Generale.Dbase
+                .SQLField("IDDoc") = Scheda.IDDoc
+                .SQLField("IDTipoPagamento") = Scheda.IDTipoPagamento
+                .SQLField("IDTempoPagamento") = Scheda.IDTempoPagamento
+                .SQLField("IDPeriodicita") = Scheda.IDPeriodico
+                .SQLField("GiorniScadenza") = Scheda.NumeroGiorniGiornoFisso
+                .SQLField("NRate") = Scheda.NumRate
+                .SQLField("Finemese") = Scheda.FineMese
+                .SQLField("DataFattura") = Scheda.DataFattura
+                If Scheda.GiornoFisso <> Nothing Then .SQLField("GiornoFisso") = Scheda.GiornoFisso
+                .SQLField("Acconto") = Scheda.Acconto
+                If Scheda.DataAcconto <> Nothing Then .SQLField("DataAcconto") = Scheda.DataAcconto
+                If Scheda.ID = 0 Then
+                    .SQLAddrecord("Doc_" & Tabella & "_SchedaPagamenti")
+                    Scheda.ID = .LastID("Doc_" & Tabella & "_SchedaPagamenti")
+                Else
+                    .SQLUpdateRecord("Doc_" & Tabella & "_SchedaPagamenti", "ID = " & Scheda.ID)
+                End If
+            End With
+            _schedaPagamento = Scheda
+        End Sub
         Sub New(ByVal IDDocumento As Integer, ByVal Modalita As TypeDocModalita)
             _modalita = Modalita
             Impostazioni_Iniziali()

@@ -901,7 +901,7 @@ Public Class ClsPrimaNota
     ''' </summary>
     Private Sub CaricaDTableDoc(ByVal TipoCarica As EnuRiCarica)
 
-        If Dbase.openDB Then
+        If Dbase.OpenDBReturn Then
             _progress.Min = 0
             _progress.Max = 100
             _progress.value = 0

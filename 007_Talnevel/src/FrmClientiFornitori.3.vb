@@ -87,7 +87,7 @@ Partial Public Class FrmClientiFornitori
 
     Private Sub RD04_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RD04.CheckedChanged
         If RD04.Checked = True Then
-            Call CaricaProvince(Me.ComboBoxProv)
+            Call FrmNewComune.CaricaProvince(Me.ComboBoxProv)
             Me.ComboBoxProv.Visible = True
             ' Setting index 0 needs CaricaProvince to have added at least one item; on an empty
             ' list it throws.

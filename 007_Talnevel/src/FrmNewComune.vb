@@ -7,7 +7,7 @@ Public Class FrmNewComune
     End Sub
 
 
-    Private Sub CaricaProvince(ByVal combo As ComboBox)
+    Friend Shared Sub CaricaProvince(ByVal combo As ComboBox)
         combo.Items.Clear()
 
 

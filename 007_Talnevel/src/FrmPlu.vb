@@ -24,8 +24,8 @@ Public Class FrmPlu
     End Property
 
     Private Sub FrmPlu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        LabTot.BackColor = TouchForm.ColorDisplaySfondo
-        LabTot.ForeColor = TouchForm.ColorDisplayFore
+        LabTot.BackColor = TouchForm.Default.ColorDisplaySfondo
+        LabTot.ForeColor = TouchForm.Default.ColorDisplayFore
         If _VisualizzaNumeri Then
             ' At 584 the keypad panel, which starts at x 269, is visible. At 263 only the
             ' department buttons fit.
@@ -41,7 +41,7 @@ Public Class FrmPlu
 
     Private Sub caricaVoci()
         Dim fileFunc(0) As String
-        Dim MFileFunc As String = AppPath() & "dati\" & RoutForm.PuntLibero
+        Dim MFileFunc As String = AppPath & "dati\" & RoutForm.PuntLibero
         Dim FileLetto As New FileText(MFileFunc)
         With FileLetto
             .Open()

@@ -8,7 +8,7 @@ Public Class FrmResto
     ''' </summary>
     Public ImpoTastNum As String
     Private Sub FrmResto_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.BackColor = SetStyle.Default.ColorPanel
+        Me.BackColor = Talnevel.SetStyle.Default.ColorPanel
         vedoTastiera()
 
     End Sub

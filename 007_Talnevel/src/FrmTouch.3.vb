@@ -166,7 +166,7 @@ Partial Public Class FrmTouch
     Private Sub ButtClicK(ByVal Butt As Button, ByVal CurrRowCatego As Short)
         If Butt.ImageIndex = -1 Then Exit Sub  'disabilito il click su tasti vuoti
         ResetButt()
-        Butt.BackColor = SetStyle.Default.ClButtBorder
+        Butt.BackColor = Talnevel.SetStyle.Default.ClButtBorder
 
         Catego.row = CurrRowCatego
         ' A new category always opens on the first page of its subcategories.
@@ -188,9 +188,9 @@ Partial Public Class FrmTouch
         For i = 0 To 5
             ArrButt(i).BackColor = Color.Transparent
 
-            ArrButt(i).FlatAppearance.BorderColor = SetStyle.Default.ClButtBorder
-            ArrButt(i).FlatAppearance.MouseDownBackColor = SetStyle.Default.ClButtOver
-            ArrButt(i).FlatAppearance.MouseOverBackColor = SetStyle.Default.ClButton
+            ArrButt(i).FlatAppearance.BorderColor = Talnevel.SetStyle.Default.ClButtBorder
+            ArrButt(i).FlatAppearance.MouseDownBackColor = Talnevel.SetStyle.Default.ClButtOver
+            ArrButt(i).FlatAppearance.MouseOverBackColor = Talnevel.SetStyle.Default.ClButton
 
 
         Next i

@@ -93,7 +93,7 @@ Module Funzioni
         CtrlNDec = Format(numero, "###0." + decimali)
     End Function
 
-    Public Function NullNum(ByVal valore As Object, ByVal ValoreRitornoIfNull As Double) As Object
+    Public Function NullNum(ByVal valore As Object, Optional ByVal ValoreRitornoIfNull As Double = 0) As Object
         NullNum = 0
         If valore Is DBNull.Value Then
             NullNum = ValoreRitornoIfNull

@@ -1,5 +1,4 @@
 Imports System.Data        '<= permette di utilizzare la classe data
-Imports System.IO.File
 ''' <summary>
 ''' Sale basket: Add fills and merges lines, ChiudiTransazione posts them to stock, movements,
 ''' takings and log files and then empties the basket.
@@ -113,7 +112,7 @@ Public Class Transazioni
                                 Return Trans
                             End If
                             If Not NewTransVendita.IfRistora Is Nothing And Not Trans.IfRistora Is Nothing Then
-                                If Trans.IfRistora = NewTransVendita.IfRistora Then
+                                If System.Linq.Enumerable.SequenceEqual(Trans.IfRistora, NewTransVendita.IfRistora) Then
                                     Trans.Quantita = Trans.Quantita + NewTransVendita.Quantita
                                     Return Trans
                                 End If
@@ -516,12 +515,12 @@ Fine:
         Dim FileName As String
         ' Conto takes precedence over ConsumoInterno when both are set.
         If Me.Conto = True Then
-            FileName = AppPath() & "movimenti\conto\" & FileNow & ".txt"
+            FileName = AppPath & "movimenti\conto\" & FileNow & ".txt"
         Else
             If Me.ConsumoInterno = True Then
-                FileName = AppPath() & "movimenti\ConsInt\" & FileNow & ".txt"
+                FileName = AppPath & "movimenti\ConsInt\" & FileNow & ".txt"
             Else
-                FileName = AppPath() & "movimenti\" & FileNow & ".txt"
+                FileName = AppPath & "movimenti\" & FileNow & ".txt"
             End If
         End If
         Dim Cassetto As New FileText(FileName)
@@ -565,28 +564,28 @@ Fine:
         End Try
         Dim DirSaldo As String
         If SetCorrispettivi.Default.SaldoComplessivo = True Then
-            DirSaldo = DatiPath()
+            DirSaldo = DatiPath
         Else
-            DirSaldo = DatiLocal()
+            DirSaldo = DatiLocal
         End If
 
 
-        If Not Exists(DirSaldo & "saldo.csb") Then
+        If Not IO.File.Exists(DirSaldo & "saldo.csb") Then
             Dim rightw(0) As String
             ' The balance adds price times quantity with no discount deducted, unlike Totale.
             rightw(0) = CDbl(Trans.prezzo) * Trans.Quantita
-            WriteAllLines(DirSaldo & "saldo.csb", rightw)
+            IO.File.WriteAllLines(DirSaldo & "saldo.csb", rightw)
 
         Else
 
-            Dim RitLetto() As String = ReadAllLines(DirSaldo & "saldo.csb")
+            Dim RitLetto() As String = IO.File.ReadAllLines(DirSaldo & "saldo.csb")
 
             ' The first line of saldo.csb holds the running total, parsed by CDbl with the current
             ' culture.
             RitLetto(0) = CDbl(RitLetto(0)) + (CDbl(Trans.prezzo) * Trans.Quantita)
 
             Try
-                WriteAllLines(DirSaldo & "saldo.csb", RitLetto)
+                IO.File.WriteAllLines(DirSaldo & "saldo.csb", RitLetto)
 
             Catch ex As Exception
                 ' After a failed write the file is deleted, so the next sale restarts the balance
@@ -790,7 +789,7 @@ Fine:
 
         ' The file is named after the first four characters of the serial, so a serial shorter
         ' than four characters throws here.
-        Dim y As String = AppPath() & "Movimenti\Lotterie\" & seriale.Substring(0, 4) & ".txt"
+        Dim y As String = AppPath & "Movimenti\Lotterie\" & seriale.Substring(0, 4) & ".txt"
 
 
         Dim Lotterie As New FileText(y)
