@@ -27,8 +27,9 @@ namespace Galdara {
             this.Load += new System.EventHandler(this.Form1_Load);
             AppPath = My.MyProject.Application.Info.DirectoryPath + "\\";
             DatiPath = (this.AppPath + "ECR\\");
-            // Drive of the system folder, e.g. "C:\" for "C:\Windows\system32".
-            this.DriveLab = (System.Environment.SystemDirectory.Substring(0, 2) + "\\");
+            // Drive of the system folder, e.g. "C:\" for "C:\Windows\system32"; "\" (the root) where
+            // there is none (Mono leaves SystemDirectory empty).
+            this.DriveLab = (Strings.Left(System.Environment.SystemDirectory, 2) + "\\");
             contatore = 0;
             this.InitializeComponent();
         }
