@@ -1,0 +1,16 @@
+# Devices (issue 8): the serial-port stand-in of stubs/SerialPort. A pty from socat is reachable
+# as COM1 in bin/ (Mono opens "COM1" relative to the working folder, bin/ for start.sh and the
+# programs Talnevel starts); what arrives is appended to $HOME/devices/COM1.txt. ptyserial.so,
+# preloaded into the programs, lets Mono's SerialPort open the pty.
+PACKAGES="$PACKAGES socat gcc libc6-dev xdotool"  # xdotool: tests/CSharpPartsTests.vb
+setup_devices() {
+    local so="$ROOT/bin/ptyserial.so" src="$ROOT/stubs/SerialPort/ptyserial.c"
+    mkdir -p "$ROOT/bin" "$HOME/devices"
+    [ "$so" -nt "$src" ] || gcc -shared -fPIC -O2 -o "$so" "$src" -ldl
+    export LD_PRELOAD="$so${LD_PRELOAD:+:$LD_PRELOAD}"
+    if [ ! -e "$ROOT/bin/COM1" ]; then
+        "$ROOT/stubs/SerialPort/device.sh" "$ROOT/bin/COM1" "$HOME/devices/COM1.txt" >/dev/null 2>&1 &
+        for _ in $(seq 20); do [ -e "$ROOT/bin/COM1" ] && break; sleep 0.1; done
+    fi
+}
+SETUP_STEPS+=(setup_devices)
