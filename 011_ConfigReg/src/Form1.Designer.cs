@@ -796,5 +796,13 @@ namespace ConfigReg
             DatiPorta[0] = TextBox9.Text;
             System.IO.File.WriteAllLines(DatiPath + "Fasypath.txt", DatiPorta);
         }
+
+        // Salvo il registratore scelto: in cassa.txt la riga selezionata a 1, le altre a 0
+        private void SalvaRegistratore()
+        {
+            for (short i = 0; i < RegCassa.numeroRighe; i++)
+                RegCassa[i, 1] = i == ComboBox1.SelectedIndex ? "1" : "0";
+            RegCassa.save();
+        }
     }
 }
