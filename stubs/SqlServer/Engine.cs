@@ -469,8 +469,9 @@ class Engine : IDisposable
                 throw new SqlError(5120, $"Unable to open the physical file \"{data}\". Operating system error 2: \"2(The system cannot find the file specified.)\".");
             Directory.CreateDirectory(Path.GetDirectoryName(Path.GetFullPath(data)));
             CreateFromScript(data, File.ReadAllText(Program.CreateScript));
-            foreach (var f in files.Skip(1)) if (!File.Exists(f)) File.WriteAllBytes(f, new byte[0]);
         }
+        // SQLite keeps no log file: a missing one is made anew, as attaching a cleanly closed database rebuilds it
+        foreach (var f in files.Skip(1)) if (!File.Exists(f) && Directory.Exists(Path.GetDirectoryName(Path.GetFullPath(f)))) File.WriteAllBytes(f, new byte[0]);
         Catalog.Set(db, Path.GetFullPath(data));
         return new Outcome();
     }

@@ -164,11 +164,11 @@ static class TSql
     static List<Tok> Rewrite(List<Tok> t, Engine e)
     {
         t = new List<Tok>(t);
+        for (int i = t.Count - 2; i >= 0; i--) if (t[i].Text == "." && t[i + 1].Text == ".") t.RemoveAt(i + 1);
         for (int i = 0; i < t.Count; i++)
         {
             // names: X..Y, dbo., the current database's prefix, master's sysdatabases
-            if (t[i].Text == "." && i + 1 < t.Count && t[i + 1].Text == ".") { t.RemoveAt(i + 1); i--; continue; }
-            if (i + 1 < t.Count && t[i + 1].Text == "." && (IsName(t[i], "dbo") || IsName(t[i], e.CurrentDatabase)))
+            if (i + 1 < t.Count && t[i + 1].Text == "." && (IsName(t[i], "dbo") || (IsName(t[i], e.CurrentDatabase) && !IsName(t[i], "master"))))
             { t.RemoveRange(i, 2); i--; continue; }
             if (IsName(t[i], "sysdatabases"))
             {
