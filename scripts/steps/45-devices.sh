@@ -7,10 +7,10 @@ setup_devices() {
     local so="$ROOT/bin/ptyserial.so" src="$ROOT/stubs/SerialPort/ptyserial.c"
     mkdir -p "$ROOT/bin" "$HOME/devices"
     [ "$so" -nt "$src" ] || gcc -shared -fPIC -O2 -o "$so" "$src" -ldl
-    export LD_PRELOAD="$so${LD_PRELOAD:+:$LD_PRELOAD}"
     if [ ! -e "$ROOT/bin/COM1" ]; then
         "$ROOT/stubs/SerialPort/device.sh" "$ROOT/bin/COM1" "$HOME/devices/COM1.txt" >/dev/null 2>&1 &
         for _ in $(seq 20); do [ -e "$ROOT/bin/COM1" ] && break; sleep 0.1; done
     fi
+    export LD_PRELOAD="$so${LD_PRELOAD:+:$LD_PRELOAD}"
 }
 SETUP_STEPS+=(setup_devices)
