@@ -36,7 +36,23 @@ Partial Public Class FrmClientiFornitori
         CaricaListini()
         CaricaVettori()
         CaricaSchedaPagamenti(PagamentiCaricaSezioneChecklist.Tutti)
+        FrmNewComune.CaricaProvince(ComboBox2)
         Carica_Intestatari()
+    End Sub
+
+    ''' <summary>
+    ''' The towns of the chosen province in ComboBox3, their IDs in MIDComune at the same positions.
+    ''' </summary>
+    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
+        ComboBox3.Items.Clear()
+        If ComboBox2.SelectedIndex = -1 Then Exit Sub
+        Dim Comuni As DataTable = Dbase.DatasetOpen("select ID, DESCRIZIONE, COMUPROV from COMUNI order by DESCRIZIONE", "ComuniProvincia")
+        Dim Righe() As DataRow = Comuni.Select("COMUPROV = '" & ComboBox2.Text.Replace("'", "''") & "'")
+        ReDim MIDComune(Righe.Length - 1)
+        For i As Integer = 0 To Righe.Length - 1
+            MIDComune(i) = Righe(i)("ID")
+            ComboBox3.Items.Add(Righe(i)("DESCRIZIONE").ToString.Trim)
+        Next
     End Sub
 
     ''' <summary>
