@@ -8,12 +8,14 @@ Public Class CSharpPartsTests
 
     Private Shared ReadOnly Bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(CSharpPartsTests).Assembly.Location), "..", "..", "bin"))
 
-    ' A folder with a copy of the programs and an empty ECR folder.
+    ' A folder with a copy of the programs (names or patterns) and an empty ECR folder.
     Private Shared Function Cartella(ByVal ParamArray files As String()) As String
         Dim d As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(Path.Combine(d, "ECR"))
         For Each f As String In files
-            File.Copy(Path.Combine(Bin, f), Path.Combine(d, f))
+            For Each p As String In Directory.GetFiles(Bin, f)
+                File.Copy(p, Path.Combine(d, Path.GetFileName(p)))
+            Next
         Next
         Return d
     End Function
@@ -59,7 +61,7 @@ Public Class CSharpPartsTests
 
     <Fact>
     Public Sub ConfigReg_SavesTheChosenRegisterAndItsComNumber()
-        Dim d As String = Cartella("ConfigReg.exe", "VedoCrediti.dll")
+        Dim d As String = Cartella("ConfigReg.exe", "VedoCrediti.*")
         Dim cassa As String = Path.Combine(d, "ECR", "cassa.txt")
         Dim rch As String = Path.Combine(d, "ECR", "RCHPath.txt")
         File.WriteAllLines(cassa, {"[SWEDA][0]", "[GALDARA][0]", "[DITRON][1]", "[DATAPROCESS][0]", "[RCH][0]", "[FASY][0]"})
