@@ -1,0 +1,195 @@
+-- TalnevelArch: the database of the suite, as a T-SQL creation script (issue 4).
+-- The tables and columns are those that the code of 002, 005, 007 and 008 reads and writes.
+-- Columns and tables that 007's migrations (Generale.VerificaAggiornamentiSplash) add later are left
+-- out: Bar_Dosi.etichetta, Doc_*_Articoli.movimentato, Doc_*_Convertiti, Edicola_Difformita,
+-- Ristora_Formato, Ristora_Formati, Ristora_Supplementi, Corrispettivi.Utili, Lotterie_Vincite.IDOperatore.
+-- Edicola_ArtBol.CDeposito is here: its migration adds it only where probing for it fails.
+-- The SQL Server stand-in runs it when sp_attach_db names a data file that does not exist yet
+-- (SQLSERVER_CREATE_SCRIPT, scripts/steps/20-sqlserver.sh); AddDB.exe does that attach.
+
+-- Articles
+CREATE TABLE Articolo (ID int IDENTITY(1,1) PRIMARY KEY, CodiceArticolo nvarchar(50) NULL, Descrizione nvarchar(200) NULL,
+  IDCatego int NULL, IDSottoCatego int NULL, UM nvarchar(10) NULL, IDTipologia int NULL DEFAULT 0, IDTipoProduzione int NULL DEFAULT 0,
+  IDTipoVendita int NULL DEFAULT 0, IDTipoArticolo int NULL DEFAULT 0, IDGaranzia int NULL DEFAULT 0, FuoriProduzione bit NULL DEFAULT 0,
+  Sospeso bit NULL DEFAULT 0, Attivo bit NULL DEFAULT 1, NumSerie nvarchar(50) NULL, IDUbicazione int NULL DEFAULT 0,
+  rapporto float NULL DEFAULT 1, visibile bit NULL DEFAULT 1, codDir nvarchar(50) NULL, IDIva int NULL, PrzAcquistoNoDoc float NULL DEFAULT 0)
+CREATE TABLE Touch_Img (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, img nvarchar(255) NULL, Etichetta nvarchar(50) NULL, Position int NULL DEFAULT 99)
+CREATE TABLE Qu_Ordinario (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, Quantita float NULL DEFAULT 0)
+CREATE TABLE CodBar (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, CodBar nvarchar(50) NULL, conf float NULL DEFAULT 1, IDConf int NULL DEFAULT 0)
+CREATE TABLE Art_Confezioni (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, Confezione float NULL, IDCodBar int NULL)
+CREATE TABLE PrzVendita_Listini (ID int IDENTITY(1,1) PRIMARY KEY, Listino nvarchar(50) NULL, IvaCompresa bit NULL DEFAULT 1)
+CREATE TABLE PrzVendita (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, IDListino int NULL, PrzVendita float NULL DEFAULT 0, Ricarico float NULL DEFAULT 0)
+CREATE TABLE Categorie (ID int IDENTITY(1,1) PRIMARY KEY, Categoria nvarchar(50) NULL, IDReparto int NULL, IDTipologia int NULL DEFAULT 0,
+  Aggio float NULL, Nofiscale bit NULL DEFAULT 0, invisibile bit NULL DEFAULT 0, abilita bit NULL DEFAULT 1, ImgIndex int NULL DEFAULT 0,
+  Posizione int NULL DEFAULT 0, etichetta nvarchar(50) NULL)
+CREATE TABLE Sottocatego (ID int IDENTITY(1,1) PRIMARY KEY, IDCatego int NULL, Sottocategoria nvarchar(50) NULL, IDReparto int NULL,
+  StTabacchi bit NULL DEFAULT 0, visibile bit NULL DEFAULT 1, Posizione int NULL DEFAULT 0)
+CREATE TABLE Reparti (ID int IDENTITY(1,1) PRIMARY KEY, Reparto int NULL, Desc_Reparto nvarchar(50) NULL, IvaVendita float NULL)
+CREATE TABLE Iva (ID int IDENTITY(1,1) PRIMARY KEY, Iva float NULL, attivo bit NULL DEFAULT 1)
+CREATE TABLE Tipologia (ID int IDENTITY(1,1) PRIMARY KEY, tipologia nvarchar(50) NULL, chiave nvarchar(50) NULL, Attiva bit NULL DEFAULT 1)
+CREATE TABLE TipoVendita (ID int IDENTITY(1,1) PRIMARY KEY, TipoVendita nvarchar(50) NULL)
+CREATE TABLE Ubicazione (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione nvarchar(50) NULL)
+CREATE TABLE Garanzia (ID int IDENTITY(1,1) PRIMARY KEY, Garanzia nvarchar(50) NULL, anno int NULL DEFAULT 0, giorno int NULL DEFAULT 0)
+CREATE TABLE Aggio_Variabile (ID int IDENTITY(1,1) PRIMARY KEY, IDCatego int NULL, Aggio float NULL)
+CREATE TABLE Riordino (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, ScortaMinima float NULL DEFAULT 0, Giorni int NULL DEFAULT 0,
+  RiordMax bit NULL DEFAULT 0, RiordConsumo bit NULL DEFAULT 0, RiordConsSM bit NULL DEFAULT 0, RiordNone bit NULL DEFAULT 0,
+  RiordScortaMax float NULL DEFAULT 0, RiordScortaMinima float NULL DEFAULT 0, CSettimanale bit NULL DEFAULT 0, Bisettimanale bit NULL DEFAULT 0,
+  Mensile bit NULL DEFAULT 0, Bimestrale bit NULL DEFAULT 0, Trimestrale bit NULL DEFAULT 0, Quadrimestrale bit NULL DEFAULT 0, Annuale bit NULL DEFAULT 0)
+CREATE TABLE Magazzini (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione nvarchar(50) NULL, PuntoVendita bit NULL DEFAULT 0)
+CREATE TABLE Magazzini_Qu (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, IDMaga int NULL, Quantita float NULL DEFAULT 0, Predefinito bit NULL DEFAULT 0)
+
+-- Bar: portions and composed articles
+CREATE TABLE Bar_Dose (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, DoseIntera float NULL, AbbinaDosi bit NULL DEFAULT 0)
+CREATE TABLE Bar_Dosi (ID int IDENTITY(1,1) PRIMARY KEY, IDose int NULL, Descrizione nvarchar(80) NULL, Dose float NULL, img nvarchar(255) NULL,
+  Posizione int NULL DEFAULT 99, visibile bit NULL DEFAULT 1)
+CREATE TABLE Bar_Dosi_PrzVendita (ID int IDENTITY(1,1) PRIMARY KEY, IDDosi int NULL, IDListino int NULL, PrzVendita float NULL DEFAULT 0)
+CREATE TABLE Bar_Composti (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, IDArtIntero int NULL, IDDose int NULL)
+
+-- Sales, cash book of the till
+CREATE TABLE Movimenti (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, Articolo nvarchar(200) NULL, Qu float NULL, Importo float NULL,
+  Operatore int NULL, DataMov datetime NULL, conto bit NULL DEFAULT 0, ConsInt bit NULL DEFAULT 0, scaricato bit NULL DEFAULT 0)
+CREATE TABLE Corrispettivi (ID int IDENTITY(1,1) PRIMARY KEY, Importo float NULL, Aliquota float NULL, Reparto int NULL, Operatore int NULL,
+  Datacorri datetime NULL, conto bit NULL DEFAULT 0, ConsInt bit NULL DEFAULT 0)
+CREATE TABLE Lotterie_Vincite (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, Seriale nvarchar(50) NULL, Importo float NULL, Data datetime NULL)
+
+-- Customers, suppliers, agents
+CREATE TABLE Comuni (ID int IDENTITY(1,1) PRIMARY KEY, CODICE nvarchar(10) NULL, DESCRIZIONE nvarchar(80) NULL, COMUPROV nvarchar(5) NULL,
+  COMUCAP nvarchar(10) NULL, COMUCAT nvarchar(10) NULL)
+CREATE TABLE Clienti (ID int IDENTITY(1,1) PRIMARY KEY, RagioneSoc nvarchar(100) NULL, Amministrativo nvarchar(50) NULL, Rappresentante nvarchar(50) NULL,
+  Commerciale nvarchar(50) NULL, IDComune int NULL, indirizzo nvarchar(100) NULL, url nvarchar(100) NULL, email nvarchar(100) NULL,
+  telComm nvarchar(30) NULL, TelAmm nvarchar(30) NULL, Telefono nvarchar(30) NULL, fax nvarchar(30) NULL, cell nvarchar(30) NULL,
+  p_iva nvarchar(20) NULL, CodFisc nvarchar(20) NULL, note nvarchar(500) NULL)
+CREATE TABLE Fornitori (ID int IDENTITY(1,1) PRIMARY KEY, RagioneSoc nvarchar(100) NULL, Amministrativo nvarchar(50) NULL, Rappresentante nvarchar(50) NULL,
+  Commerciale nvarchar(50) NULL, IDComune int NULL, indirizzo nvarchar(100) NULL, url nvarchar(100) NULL, email nvarchar(100) NULL,
+  telComm nvarchar(30) NULL, TelAmm nvarchar(30) NULL, Telefono nvarchar(30) NULL, fax nvarchar(30) NULL, cell nvarchar(30) NULL,
+  p_iva nvarchar(20) NULL, CodFisc nvarchar(20) NULL, note nvarchar(500) NULL)
+CREATE TABLE Clienti_SchedaPagamenti (ID int IDENTITY(1,1) PRIMARY KEY, IDPadre int NULL, IDZona int NULL, IDListino int NULL, IDAgente int NULL,
+  ProvvAgente float NULL DEFAULT 0, maxFido float NULL DEFAULT 0, IDVettore int NULL, TrasportoaCura int NULL DEFAULT 0, IDTipoPagamento int NULL,
+  IDTempoPagamento int NULL, IDPeriodicita int NULL, Accompagnatoria bit NULL DEFAULT 0, DataFattura bit NULL DEFAULT 0, Finemese bit NULL DEFAULT 0,
+  GiornoFisso bit NULL DEFAULT 0, GiorniScadenza int NULL DEFAULT 0, NRate int NULL DEFAULT 0,
+  scart01 float NULL DEFAULT 0, scart02 float NULL DEFAULT 0, scart03 float NULL DEFAULT 0, scart04 float NULL DEFAULT 0, scart05 float NULL DEFAULT 0,
+  sconto1 float NULL DEFAULT 0, sconto2 float NULL DEFAULT 0, sconto3 float NULL DEFAULT 0, sconto4 float NULL DEFAULT 0, sconto5 float NULL DEFAULT 0)
+CREATE TABLE Fornitori_SchedaPagamenti (ID int IDENTITY(1,1) PRIMARY KEY, IDPadre int NULL, IDZona int NULL, IDListino int NULL, IDAgente int NULL,
+  ProvvAgente float NULL DEFAULT 0, maxFido float NULL DEFAULT 0, IDVettore int NULL, TrasportoaCura int NULL DEFAULT 0, IDTipoPagamento int NULL,
+  IDTempoPagamento int NULL, IDPeriodicita int NULL, Accompagnatoria bit NULL DEFAULT 0, DataFattura bit NULL DEFAULT 0, Finemese bit NULL DEFAULT 0,
+  GiornoFisso bit NULL DEFAULT 0, GiorniScadenza int NULL DEFAULT 0, NRate int NULL DEFAULT 0,
+  scart01 float NULL DEFAULT 0, scart02 float NULL DEFAULT 0, scart03 float NULL DEFAULT 0, scart04 float NULL DEFAULT 0, scart05 float NULL DEFAULT 0,
+  sconto1 float NULL DEFAULT 0, sconto2 float NULL DEFAULT 0, sconto3 float NULL DEFAULT 0, sconto4 float NULL DEFAULT 0, sconto5 float NULL DEFAULT 0)
+CREATE TABLE Clienti_Spese (ID int IDENTITY(1,1) PRIMARY KEY, IDPadre int NULL, IDSpesa int NULL, Importo float NULL DEFAULT 0)
+CREATE TABLE Fornitori_Spese (ID int IDENTITY(1,1) PRIMARY KEY, IDPadre int NULL, IDSpesa int NULL, Importo float NULL DEFAULT 0)
+CREATE TABLE Clienti_Destinazioni (ID int IDENTITY(1,1) PRIMARY KEY, IDCliente int NULL, Descrizione nvarchar(100) NULL, indirizzo nvarchar(100) NULL,
+  IDComune int NULL, CAP nvarchar(10) NULL, telefono nvarchar(30) NULL, fax nvarchar(30) NULL, note nvarchar(500) NULL)
+CREATE TABLE Zone_Vendita (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione nvarchar(50) NULL, Spese_Bolli float NULL DEFAULT 0, Spese_Incasso float NULL DEFAULT 0,
+  Spese_Trasporto float NULL DEFAULT 0, Spese_Varie float NULL DEFAULT 0)
+CREATE TABLE Agenti (ID int IDENTITY(1,1) PRIMARY KEY, Nome_Agente nvarchar(80) NULL, email nvarchar(100) NULL, Telefono nvarchar(30) NULL,
+  Telefono2 nvarchar(30) NULL, TipoProvvigione int NULL DEFAULT 0, VariTipoProvvigione bit NULL DEFAULT 0, Provvigione_Fissa float NULL DEFAULT 0,
+  attivo bit NULL DEFAULT 1)
+CREATE TABLE Agenti_TipoProvvigioni (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione_Provvigione nvarchar(80) NULL)
+CREATE TABLE Agenti_Provvigioni (ID int IDENTITY(1,1) PRIMARY KEY, IDAgente int NULL, IDTipoProvvigione int NULL, IDArticolo int NULL, IDCategoria int NULL,
+  IDCliente int NULL, IDFornitore int NULL, IDZona int NULL, provvigione float NULL DEFAULT 0)
+
+-- Operators and their permissions
+CREATE TABLE Operatori (ID int IDENTITY(1,1) PRIMARY KEY, NomeOperatore nvarchar(50) NULL, Password nvarchar(50) NULL, IDGruppoOperatori int NULL DEFAULT 1,
+  abilita bit NULL DEFAULT 1)
+CREATE TABLE Operatori_Gruppi (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione nvarchar(50) NULL, abilita bit NULL DEFAULT 1)
+CREATE TABLE operatori_TipoPermessi (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione nvarchar(80) NULL, IDGruppoPermessi int NULL, [default] bit NULL DEFAULT 1)
+CREATE TABLE Operatori_AssoPermessi (ID int IDENTITY(1,1) PRIMARY KEY, IDGruppoOperatore int NULL, IDPermesso int NULL, abilitato bit NULL DEFAULT 1)
+
+-- Documents (Vendita = sales, Acquisti = purchases)
+CREATE TABLE Doc_Vendita (ID int IDENTITY(1,1) PRIMARY KEY, IDTipoDoc int NULL, NumDoc int NULL, LettDoc nvarchar(10) NULL, DataDoc datetime NULL,
+  IDFornitore int NULL, Immediata bit NULL DEFAULT 0, Accompagnatoria bit NULL DEFAULT 0, differita bit NULL DEFAULT 0, NotadiCredito bit NULL DEFAULT 0,
+  pagato datetime NULL, evaso datetime NULL, spedito datetime NULL, caricato datetime NULL, Convertito bit NULL DEFAULT 0, IDConvertito int NULL DEFAULT 0,
+  Sconto1 float NULL DEFAULT 0, Sconto2 float NULL DEFAULT 0, Sconto3 float NULL DEFAULT 0, Sconto4 float NULL DEFAULT 0, Sconto5 float NULL DEFAULT 0,
+  protocollo nvarchar(50) NULL, IDMagazzino int NULL, IDAgente int NULL, IDCausale int NULL, Imponibile float NULL DEFAULT 0, Imposta float NULL DEFAULT 0,
+  Totale float NULL DEFAULT 0, Abbuono float NULL DEFAULT 0)
+CREATE TABLE Doc_Acquisti (ID int IDENTITY(1,1) PRIMARY KEY, IDTipoDoc int NULL, NumDoc int NULL, LettDoc nvarchar(10) NULL, DataDoc datetime NULL,
+  IDFornitore int NULL, Immediata bit NULL DEFAULT 0, Accompagnatoria bit NULL DEFAULT 0, differita bit NULL DEFAULT 0, NotadiCredito bit NULL DEFAULT 0,
+  pagato datetime NULL, evaso datetime NULL, spedito datetime NULL, caricato datetime NULL, Convertito bit NULL DEFAULT 0, IDConvertito int NULL DEFAULT 0,
+  Sconto1 float NULL DEFAULT 0, Sconto2 float NULL DEFAULT 0, Sconto3 float NULL DEFAULT 0, Sconto4 float NULL DEFAULT 0, Sconto5 float NULL DEFAULT 0,
+  protocollo nvarchar(50) NULL, IDMagazzino int NULL, IDAgente int NULL, IDCausale int NULL, Imponibile float NULL DEFAULT 0, Imposta float NULL DEFAULT 0,
+  Totale float NULL DEFAULT 0, Abbuono float NULL DEFAULT 0)
+CREATE TABLE Doc_Vendita_Articoli (ID int IDENTITY(1,1) PRIMARY KEY, IDDoc int NULL, IDArt int NULL, Codice nvarchar(50) NULL, Descrizione nvarchar(200) NULL,
+  Prezzo float NULL DEFAULT 0, Quantita float NULL DEFAULT 0, Confezione float NULL DEFAULT 0, Sconto_Articolo1 float NULL DEFAULT 0,
+  Sconto_Articolo2 float NULL DEFAULT 0, Sconto_Articolo3 float NULL DEFAULT 0, Sconto_Articolo4 float NULL DEFAULT 0, Sconto_Articolo5 float NULL DEFAULT 0,
+  Integrativo bit NULL DEFAULT 0, PzConf float NULL DEFAULT 0, PzColli float NULL DEFAULT 0, IDMagazzino int NULL, TipoCaricoPezzi int NULL DEFAULT 0,
+  IDIvaAcquisto int NULL, IDIvaVendita int NULL, IDServizio int NULL DEFAULT 0, Scadenza datetime NULL, GaranziaData datetime NULL)
+CREATE TABLE Doc_Acquisti_Articoli (ID int IDENTITY(1,1) PRIMARY KEY, IDDoc int NULL, IDArt int NULL, Codice nvarchar(50) NULL, Descrizione nvarchar(200) NULL,
+  Prezzo float NULL DEFAULT 0, Quantita float NULL DEFAULT 0, Confezione float NULL DEFAULT 0, Sconto_Articolo1 float NULL DEFAULT 0,
+  Sconto_Articolo2 float NULL DEFAULT 0, Sconto_Articolo3 float NULL DEFAULT 0, Sconto_Articolo4 float NULL DEFAULT 0, Sconto_Articolo5 float NULL DEFAULT 0,
+  Integrativo bit NULL DEFAULT 0, PzConf float NULL DEFAULT 0, PzColli float NULL DEFAULT 0, IDMagazzino int NULL, TipoCaricoPezzi int NULL DEFAULT 0,
+  IDIvaAcquisto int NULL, IDIvaVendita int NULL, IDServizio int NULL DEFAULT 0, Scadenza datetime NULL, GaranziaData datetime NULL)
+CREATE TABLE Doc_Vendita_SchedaPagamenti (ID int IDENTITY(1,1) PRIMARY KEY, IDDoc int NULL, IDTipoPagamento int NULL, IDTempoPagamento int NULL,
+  IDPeriodicita int NULL, DataFattura bit NULL DEFAULT 0, Finemese bit NULL DEFAULT 0, GiornoFisso bit NULL DEFAULT 0, GiorniScadenza int NULL DEFAULT 0,
+  NRate int NULL DEFAULT 0, Acconto float NULL DEFAULT 0, DataAcconto datetime NULL)
+CREATE TABLE Doc_Acquisti_SchedaPagamenti (ID int IDENTITY(1,1) PRIMARY KEY, IDDoc int NULL, IDTipoPagamento int NULL, IDTempoPagamento int NULL,
+  IDPeriodicita int NULL, DataFattura bit NULL DEFAULT 0, Finemese bit NULL DEFAULT 0, GiornoFisso bit NULL DEFAULT 0, GiorniScadenza int NULL DEFAULT 0,
+  NRate int NULL DEFAULT 0, Acconto float NULL DEFAULT 0, DataAcconto datetime NULL)
+CREATE TABLE Doc_Vendita_PagamentiDilazionati (ID int IDENTITY(1,1) PRIMARY KEY, IDDoc int NULL, DataPagamento datetime NULL, Importo float NULL DEFAULT 0, pagato datetime NULL)
+CREATE TABLE Doc_Acquisti_PagamentiDilazionati (ID int IDENTITY(1,1) PRIMARY KEY, IDDoc int NULL, DataPagamento datetime NULL, Importo float NULL DEFAULT 0, pagato datetime NULL)
+CREATE TABLE Doc_Trasporto_Vendita (ID int IDENTITY(1,1) PRIMARY KEY, IDDoc int NULL, IDDestinazione int NULL, IDVettore int NULL, TipoVettore int NULL,
+  IDAspetto int NULL, IDPorto int NULL, NumColli int NULL, Peso float NULL, dataTrasporto datetime NULL, ora nvarchar(10) NULL,
+  recapiti nvarchar(200) NULL, Annotazioni nvarchar(500) NULL)
+CREATE TABLE Doc_Trasporto_Acquisti (ID int IDENTITY(1,1) PRIMARY KEY, IDDoc int NULL, IDDestinazione int NULL, IDVettore int NULL, TipoVettore int NULL,
+  IDAspetto int NULL, IDPorto int NULL, NumColli int NULL, Peso float NULL, dataTrasporto datetime NULL, ora nvarchar(10) NULL,
+  recapiti nvarchar(200) NULL, Annotazioni nvarchar(500) NULL)
+CREATE TABLE Spese_RiferimentiLex (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione nvarchar(80) NULL, DescRif nvarchar(200) NULL, attivo bit NULL DEFAULT 1)
+CREATE TABLE Spese (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione nvarchar(80) NULL, DescrizioneInFatt nvarchar(200) NULL, IDIVA int NULL,
+  esenteIVA bit NULL DEFAULT 0, IDRifLex int NULL, VisualizzaTabella bit NULL DEFAULT 1, Attivo bit NULL DEFAULT 1)
+CREATE TABLE Spese_SchedaPagamenti_Vendita (ID int IDENTITY(1,1) PRIMARY KEY, IDSchedaPaga int NULL, IDSpesa int NULL, Importo float NULL DEFAULT 0)
+CREATE TABLE Spese_SchedaPagamenti_Acquisti (ID int IDENTITY(1,1) PRIMARY KEY, IDSchedaPaga int NULL, IDSpesa int NULL, Importo float NULL DEFAULT 0)
+
+-- Cash book (prima nota)
+CREATE TABLE PrimaNota (ID int IDENTITY(1,1) PRIMARY KEY, DataRegistrazione datetime NULL, DataOperazione datetime NULL, IDTipoOperazione int NULL,
+  IDcategoria int NULL, IDSottoCategoria int NULL, IDConto int NULL, IDContoDa int NULL, IDContoA int NULL, IDBanca int NULL, IDCarta int NULL,
+  IDDocumento int NULL, IDTitolo int NULL, Numero nvarchar(50) NULL, SerieTitolo nvarchar(50) NULL, DataConsegnaTitolo datetime NULL,
+  Beneficiario nvarchar(100) NULL, Importo float NULL DEFAULT 0, Iva float NULL DEFAULT 0, Entrata bit NULL DEFAULT 0, Uscita bit NULL DEFAULT 0,
+  Trasferimento bit NULL DEFAULT 0, Prelievo bit NULL DEFAULT 0, Bancomat bit NULL DEFAULT 0, CartaCredito bit NULL DEFAULT 0,
+  Suddivisione bit NULL DEFAULT 0, Controllato bit NULL DEFAULT 0, Note nvarchar(500) NULL)
+CREATE TABLE PrimaNota_Banche (ID int IDENTITY(1,1) PRIMARY KEY, Banca nvarchar(80) NULL, Sede nvarchar(80) NULL, conto nvarchar(50) NULL,
+  IBAN nvarchar(50) NULL, fido float NULL DEFAULT 0, Principale bit NULL DEFAULT 0, attivo bit NULL DEFAULT 1)
+CREATE TABLE PrimaNota_Carte (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione nvarchar(80) NULL, fido float NULL DEFAULT 0, Principale bit NULL DEFAULT 0)
+CREATE TABLE PrimaNota_Conti (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione nvarchar(80) NULL, IDTipo int NULL, IDBanca int NULL, IDCarta int NULL,
+  Principale bit NULL DEFAULT 0, sistema bit NULL DEFAULT 0, attivo bit NULL DEFAULT 1)
+CREATE TABLE PrimaNota_Categorie (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione nvarchar(80) NULL, entrata bit NULL DEFAULT 0)
+CREATE TABLE PrimaNota_Sottocatego (ID int IDENTITY(1,1) PRIMARY KEY, IDCategoria int NULL, Descrizione nvarchar(80) NULL)
+CREATE TABLE PrimaNota_Suddividi (ID int IDENTITY(1,1) PRIMARY KEY, IDPrimaNota int NULL, IDCatego int NULL, IDSottoCatego int NULL,
+  Descrizione nvarchar(200) NULL, Importo float NULL DEFAULT 0, Iva float NULL DEFAULT 0)
+CREATE TABLE PrimaNota_Trasferimenti (ID int IDENTITY(1,1) PRIMARY KEY, IDDa int NULL, IDA int NULL)
+
+-- Newsagent (edicola) and bookshop
+CREATE TABLE Edicola_Bolle (ID int IDENTITY(1,1) PRIMARY KEY, NumBolla nvarchar(50) NULL, DataBolla datetime NULL, IDFornitore int NULL,
+  TipoBolla int NULL DEFAULT 0, ResaBolla bit NULL DEFAULT 0)
+CREATE TABLE Edicola_ArtBol (ID int IDENTITY(1,1) PRIMARY KEY, IDBolla int NULL, IDArt int NULL, Descrizione nvarchar(200) NULL, SottoTitolo nvarchar(200) NULL,
+  Uscita nvarchar(50) NULL, IDCadenza int NULL, IDSottoCatego int NULL, PrzAcquisto float NULL DEFAULT 0, PrzVendita float NULL DEFAULT 0,
+  QB float NULL DEFAULT 0, QM float NULL DEFAULT 0, QResa float NULL DEFAULT 0, Reso bit NULL DEFAULT 0, Scadenza datetime NULL, CDeposito bit NULL DEFAULT 0)
+CREATE TABLE Edicola_Resi (ID int IDENTITY(1,1) PRIMARY KEY, IDBolla int NULL, IDArtBol int NULL)
+CREATE TABLE Edicola_Provvisori (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, Descrizione nvarchar(200) NULL, Uscita nvarchar(50) NULL,
+  PrzAcquisto float NULL DEFAULT 0, PrzVendita float NULL DEFAULT 0, Qu float NULL DEFAULT 0)
+CREATE TABLE Edicola_Rapporto (ID int IDENTITY(1,1) PRIMARY KEY, IDFornitore int NULL, Rapporto float NULL DEFAULT 1)
+CREATE TABLE Edicola_Collezione (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, IDCliente int NULL)
+CREATE TABLE Edicola_StatoCollezioni (ID int IDENTITY(1,1) PRIMARY KEY, IDCollect int NULL, Uscita nvarchar(50) NULL, Evaso bit NULL DEFAULT 0)
+CREATE TABLE Lib_Autore (ID int IDENTITY(1,1) PRIMARY KEY, Autore nvarchar(100) NULL)
+CREATE TABLE Lib_Editore (ID int IDENTITY(1,1) PRIMARY KEY, Editore nvarchar(100) NULL)
+CREATE TABLE Lib_ArtAE (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, IDAutore int NULL, IDEditore int NULL)
+
+-- Restaurant (the migrations add Ristora_Formato, Ristora_Formati, Ristora_Supplementi)
+CREATE TABLE Ristora_Tav_Sale (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione nvarchar(50) NULL)
+CREATE TABLE Ristora_Tav_Camerieri (ID int IDENTITY(1,1) PRIMARY KEY, Nome nvarchar(50) NULL)
+CREATE TABLE Ristora_Transazioni_Elenco (ID int IDENTITY(1,1) PRIMARY KEY, DataT datetime NULL, Ora nvarchar(10) NULL, Minuti int NULL DEFAULT 0,
+  Cliente nvarchar(100) NULL, Operatore int NULL, Domicilio bit NULL DEFAULT 0, Differita bit NULL DEFAULT 0, Note nvarchar(500) NULL)
+CREATE TABLE Ristora_Transazioni (ID int IDENTITY(1,1) PRIMARY KEY, IDTrans int NULL, IDArticolo int NULL, Descrizione nvarchar(200) NULL,
+  Prezzo float NULL DEFAULT 0, Qu float NULL DEFAULT 0, Sconto float NULL DEFAULT 0, Reparto int NULL, Operatore int NULL,
+  Big bit NULL DEFAULT 0, Mini bit NULL DEFAULT 0, Porzio bit NULL DEFAULT 0)
+CREATE TABLE Ristora_Trans_Supple (ID int IDENTITY(1,1) PRIMARY KEY, IDTransazione int NULL, IDSupple int NULL, Descrizione nvarchar(80) NULL,
+  Prezzo float NULL DEFAULT 0, Aggiunta bit NULL DEFAULT 0)
+GO
+
+-- Reference rows that the code looks up by value: the VAT rates (the migrations turn ID 1, 20%, off
+-- and add 21%), the first price list, warehouse and operator group.
+INSERT INTO Iva (Iva, attivo) VALUES (20, 1)
+INSERT INTO Iva (Iva, attivo) VALUES (10, 1)
+INSERT INTO Iva (Iva, attivo) VALUES (4, 1)
+INSERT INTO Iva (Iva, attivo) VALUES (0, 1)
+INSERT INTO PrzVendita_Listini (Listino) VALUES ('Listino 1')
+INSERT INTO Magazzini (Descrizione, PuntoVendita) VALUES ('Punto vendita', 1)
+INSERT INTO Operatori_Gruppi (Descrizione, abilita) VALUES ('Amministratori', 1)
