@@ -17,7 +17,7 @@ CREATE TABLE Touch_Img (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, img nv
 CREATE TABLE Qu_Ordinario (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, Quantita float NULL DEFAULT 0)
 CREATE TABLE CodBar (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, CodBar nvarchar(50) NULL, conf float NULL DEFAULT 1, IDConf int NULL DEFAULT 0)
 CREATE TABLE Art_Confezioni (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, Confezione float NULL, IDCodBar int NULL)
-CREATE TABLE PrzVendita_Listini (ID int IDENTITY(1,1) PRIMARY KEY, Listino nvarchar(50) NULL, IvaCompresa bit NULL DEFAULT 1)
+CREATE TABLE PrzVendita_Listini (ID int IDENTITY(1,1) PRIMARY KEY, Listino nvarchar(50) NULL)
 CREATE TABLE PrzVendita (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, IDListino int NULL, PrzVendita float NULL DEFAULT 0, Ricarico float NULL DEFAULT 0)
 CREATE TABLE Categorie (ID int IDENTITY(1,1) PRIMARY KEY, Categoria nvarchar(50) NULL, IDReparto int NULL, IDTipologia int NULL DEFAULT 0,
   Aggio float NULL, Nofiscale bit NULL DEFAULT 0, invisibile bit NULL DEFAULT 0, abilita bit NULL DEFAULT 1, ImgIndex int NULL DEFAULT 0,
@@ -47,8 +47,8 @@ CREATE TABLE Bar_Composti (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, IDA
 
 -- Sales, cash book of the till
 CREATE TABLE Movimenti (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, Articolo nvarchar(200) NULL, Qu float NULL, Importo float NULL,
-  Operatore int NULL, DataMov datetime NULL, conto bit NULL DEFAULT 0, ConsInt bit NULL DEFAULT 0, scaricato bit NULL DEFAULT 0)
-CREATE TABLE Corrispettivi (ID int IDENTITY(1,1) PRIMARY KEY, Importo float NULL, Aliquota float NULL, Reparto int NULL, Operatore int NULL,
+  Operatore nvarchar(50) NULL, DataMov datetime NULL, conto bit NULL DEFAULT 0, ConsInt bit NULL DEFAULT 0, scaricato bit NULL DEFAULT 0)
+CREATE TABLE Corrispettivi (ID int IDENTITY(1,1) PRIMARY KEY, Importo float NULL, Aliquota float NULL, Reparto int NULL, Operatore nvarchar(50) NULL,
   Datacorri datetime NULL, conto bit NULL DEFAULT 0, ConsInt bit NULL DEFAULT 0)
 CREATE TABLE Lotterie_Vincite (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, Seriale nvarchar(50) NULL, Importo float NULL, Data datetime NULL)
 
@@ -157,17 +157,17 @@ CREATE TABLE PrimaNota_Suddividi (ID int IDENTITY(1,1) PRIMARY KEY, IDPrimaNota 
 CREATE TABLE PrimaNota_Trasferimenti (ID int IDENTITY(1,1) PRIMARY KEY, IDDa int NULL, IDA int NULL)
 
 -- Newsagent (edicola) and bookshop
-CREATE TABLE Edicola_Bolle (ID int IDENTITY(1,1) PRIMARY KEY, NumBolla nvarchar(50) NULL, DataBolla datetime NULL, IDFornitore int NULL,
-  TipoBolla int NULL DEFAULT 0, ResaBolla bit NULL DEFAULT 0)
+CREATE TABLE Edicola_Bolle (ID int IDENTITY(1,1) PRIMARY KEY, NumBolla int NULL, DataBolla datetime NULL, IDFornitore int NULL,
+  TipoBolla bit NULL DEFAULT 0, ResaBolla bit NULL DEFAULT 0)
 CREATE TABLE Edicola_ArtBol (ID int IDENTITY(1,1) PRIMARY KEY, IDBolla int NULL, IDArt int NULL, Descrizione nvarchar(200) NULL, SottoTitolo nvarchar(200) NULL,
-  Uscita nvarchar(50) NULL, IDCadenza int NULL, IDSottoCatego int NULL, PrzAcquisto float NULL DEFAULT 0, PrzVendita float NULL DEFAULT 0,
+  Uscita int NULL, IDCadenza int NULL, IDSottoCatego int NULL, PrzAcquisto float NULL DEFAULT 0, PrzVendita float NULL DEFAULT 0,
   QB float NULL DEFAULT 0, QM float NULL DEFAULT 0, QResa float NULL DEFAULT 0, Reso bit NULL DEFAULT 0, Scadenza datetime NULL, CDeposito bit NULL DEFAULT 0)
 CREATE TABLE Edicola_Resi (ID int IDENTITY(1,1) PRIMARY KEY, IDBolla int NULL, IDArtBol int NULL)
-CREATE TABLE Edicola_Provvisori (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, Descrizione nvarchar(200) NULL, Uscita nvarchar(50) NULL,
+CREATE TABLE Edicola_Provvisori (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, Descrizione nvarchar(200) NULL, Uscita int NULL,
   PrzAcquisto float NULL DEFAULT 0, PrzVendita float NULL DEFAULT 0, Qu float NULL DEFAULT 0)
 CREATE TABLE Edicola_Rapporto (ID int IDENTITY(1,1) PRIMARY KEY, IDFornitore int NULL, Rapporto float NULL DEFAULT 1)
 CREATE TABLE Edicola_Collezione (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, IDCliente int NULL)
-CREATE TABLE Edicola_StatoCollezioni (ID int IDENTITY(1,1) PRIMARY KEY, IDCollect int NULL, Uscita nvarchar(50) NULL, Evaso bit NULL DEFAULT 0)
+CREATE TABLE Edicola_StatoCollezioni (ID int IDENTITY(1,1) PRIMARY KEY, IDCollect int NULL, Uscita int NULL, Evaso bit NULL DEFAULT 0)
 CREATE TABLE Lib_Autore (ID int IDENTITY(1,1) PRIMARY KEY, Autore nvarchar(100) NULL)
 CREATE TABLE Lib_Editore (ID int IDENTITY(1,1) PRIMARY KEY, Editore nvarchar(100) NULL)
 CREATE TABLE Lib_ArtAE (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, IDAutore int NULL, IDEditore int NULL)
@@ -176,9 +176,9 @@ CREATE TABLE Lib_ArtAE (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, IDAuto
 CREATE TABLE Ristora_Tav_Sale (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione nvarchar(50) NULL)
 CREATE TABLE Ristora_Tav_Camerieri (ID int IDENTITY(1,1) PRIMARY KEY, Nome nvarchar(50) NULL)
 CREATE TABLE Ristora_Transazioni_Elenco (ID int IDENTITY(1,1) PRIMARY KEY, DataT datetime NULL, Ora nvarchar(10) NULL, Minuti int NULL DEFAULT 0,
-  Cliente nvarchar(100) NULL, Operatore int NULL, Domicilio bit NULL DEFAULT 0, Differita bit NULL DEFAULT 0, Note nvarchar(500) NULL)
+  Cliente nvarchar(100) NULL, Operatore nvarchar(50) NULL, Domicilio bit NULL DEFAULT 0, Differita bit NULL DEFAULT 0, Note nvarchar(500) NULL)
 CREATE TABLE Ristora_Transazioni (ID int IDENTITY(1,1) PRIMARY KEY, IDTrans int NULL, IDArticolo int NULL, Descrizione nvarchar(200) NULL,
-  Prezzo float NULL DEFAULT 0, Qu float NULL DEFAULT 0, Sconto float NULL DEFAULT 0, Reparto int NULL, Operatore int NULL,
+  Prezzo float NULL DEFAULT 0, Qu float NULL DEFAULT 0, Sconto float NULL DEFAULT 0, Reparto int NULL, Operatore nvarchar(50) NULL,
   Big bit NULL DEFAULT 0, Mini bit NULL DEFAULT 0, Porzio bit NULL DEFAULT 0)
 CREATE TABLE Ristora_Trans_Supple (ID int IDENTITY(1,1) PRIMARY KEY, IDTransazione int NULL, IDSupple int NULL, Descrizione nvarchar(80) NULL,
   Prezzo float NULL DEFAULT 0, Aggiunta bit NULL DEFAULT 0)
