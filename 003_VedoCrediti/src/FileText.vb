@@ -15,6 +15,12 @@ Public Class FileText
 
     Dim objWriter As StreamWriter
 
+    ''' <summary>The fields of a two-field row such as agenzie.csb's: code, then description.</summary>
+    Public Enum typeInfo As Short
+        codice = 0
+        descrizione = 1
+    End Enum
+
     Public Sub New(ByVal PathFile As String)
 
         _PathFile = PathFile

@@ -71,7 +71,7 @@ Public Class ArtVendita
         Dim objart As ClsArticolo
         Dim qTouch As New QueryGest("Articolo_Tutti")
 
-        qTouch.Param(0).Valore = IDSottoCatego
+        qTouch(0).Valore = IDSottoCatego
         TDescr = qTouch.Dtable
 
         'leggo quanti tasti costruire da imm touch sottocatego
@@ -82,7 +82,7 @@ Public Class ArtVendita
         If ListCatego.CategoField(IDCatego, RoutForm.CategoSys.campo.Tipologia) = "BAR" Then
             'conto quante img prevedono il taglio sopra sottocategoria
             Dim qtCount As New QueryGest("CountIDST")
-            qtCount.Param(0).Valore = IDSottoCatego
+            qtCount(0).Valore = IDSottoCatego
             If qtCount.Dtable.Rows.Count > 0 Then
                 numRowSottoCat = qtCount.Dtable.Rows(0)(0)
             End If
@@ -91,9 +91,9 @@ Public Class ArtVendita
 
         Dim OArt As New ClsArticolo
         qSototcatArticoli = New QueryGest("Articoli_SottoCategoria")
-        qSototcatArticoli.Param(0).Valore = IDSottoCatego
-        qSototcatArticoli.Param(1).Valore = "AND (dbo.Articolo.visibile = 1)"
-        qSototcatArticoli.Param(2).Valore = "dbo.Touch_Img.Position"
+        qSototcatArticoli(0).Valore = IDSottoCatego
+        qSototcatArticoli(1).Valore = "AND (dbo.Articolo.visibile = 1)"
+        qSototcatArticoli(2).Valore = "dbo.Touch_Img.Position"
         Dim myTableSottoCatego As DataTable = qSototcatArticoli.Dtable
         ReDim Articoli(myTableSottoCatego.Rows.Count + numRowSottoCat)
         Dim i2 As Short = 0

@@ -419,13 +419,13 @@ Public Class ClsArticolo
             ' ID 0 marks an entry never saved, so it is inserted; any other ID updates its own
             ' row.
             If comp.ID = 0 Then
-                Generale.Dbase.set_SQLField("IDArt", _ID)
-                Generale.Dbase.set_SQLField("IDDose", comp.IDDose)
-                Generale.Dbase.set_SQLField("IDArtIntero", comp.IDArtIntero)
+                Generale.Dbase.SQLField("IDArt") = _ID
+                Generale.Dbase.SQLField("IDDose") = comp.IDDose
+                Generale.Dbase.SQLField("IDArtIntero") = comp.IDArtIntero
                 Generale.Dbase.SQLAddrecord("Bar_Composti")
             Else
-                Generale.Dbase.set_SQLField("IDDose", comp.IDDose)
-                Generale.Dbase.set_SQLField("IDArtIntero", comp.IDArtIntero)
+                Generale.Dbase.SQLField("IDDose") = comp.IDDose
+                Generale.Dbase.SQLField("IDArtIntero") = comp.IDArtIntero
                 Generale.Dbase.SQLUpdateRecord("Bar_Composti", "ID = " & comp.ID)
             End If
         Next
@@ -437,28 +437,28 @@ Public Class ClsArticolo
     Public Sub Save()
         Dim campo As Campo = New Campo
 
-        Generale.Dbase.set_SQLField(campo.CodiceArticolo, _CodiceArticolo)
+        Generale.Dbase.SQLField(campo.CodiceArticolo) = _CodiceArticolo
         ' Longer descriptions keep only their first 98 characters, so a 120-character text is
         ' stored as 98. Exactly 99 characters are kept as they are.
         If _Descrizione.Length > 99 Then
             _Descrizione = _Descrizione.Substring(0, 98)
         End If
-        Generale.Dbase.set_SQLField(campo.Descrizione, _Descrizione)
-        Generale.Dbase.set_SQLField(campo.IDCatego, _IDCatego)
-        Generale.Dbase.set_SQLField(campo.IDSottoCatego, _IDSottocatego)
-        Generale.Dbase.set_SQLField(campo.UM, _UM)
-        Generale.Dbase.set_SQLField(campo.IDTipologia, _IDTipologia)
-        Generale.Dbase.set_SQLField(campo.IDTipoProduzione, _IDTipoProduzione)
-        Generale.Dbase.set_SQLField(campo.IDTipoVendita, _IDTipoVendita)
-        Generale.Dbase.set_SQLField(campo.IDTipoArticolo, _IDTipoArticolo)
-        Generale.Dbase.set_SQLField(campo.IDGaranzia, _IDGaranzia)
-        Generale.Dbase.set_SQLField(campo.FuoriProduzione, _FuoriProduzione)
-        Generale.Dbase.set_SQLField(campo.Sospeso, _Sospeso)
-        Generale.Dbase.set_SQLField(campo.Attivo, _Attivo)
-        Generale.Dbase.set_SQLField(campo.NumSerie, _NumSerie)
-        Generale.Dbase.set_SQLField(campo.IDUbicazione, _IDUbicazione)
-        Generale.Dbase.set_SQLField(campo.Rapporto, _rapporto)
-        Generale.Dbase.set_SQLField(campo.Visibile, _visibile)
+        Generale.Dbase.SQLField(campo.Descrizione) = _Descrizione
+        Generale.Dbase.SQLField(campo.IDCatego) = _IDCatego
+        Generale.Dbase.SQLField(campo.IDSottoCatego) = _IDSottocatego
+        Generale.Dbase.SQLField(campo.UM) = _UM
+        Generale.Dbase.SQLField(campo.IDTipologia) = _IDTipologia
+        Generale.Dbase.SQLField(campo.IDTipoProduzione) = _IDTipoProduzione
+        Generale.Dbase.SQLField(campo.IDTipoVendita) = _IDTipoVendita
+        Generale.Dbase.SQLField(campo.IDTipoArticolo) = _IDTipoArticolo
+        Generale.Dbase.SQLField(campo.IDGaranzia) = _IDGaranzia
+        Generale.Dbase.SQLField(campo.FuoriProduzione) = _FuoriProduzione
+        Generale.Dbase.SQLField(campo.Sospeso) = _Sospeso
+        Generale.Dbase.SQLField(campo.Attivo) = _Attivo
+        Generale.Dbase.SQLField(campo.NumSerie) = _NumSerie
+        Generale.Dbase.SQLField(campo.IDUbicazione) = _IDUbicazione
+        Generale.Dbase.SQLField(campo.Rapporto) = _rapporto
+        Generale.Dbase.SQLField(campo.Visibile) = _visibile
 
         ' Verify Exist CodDir
         If _ID = 0 Then ' New Article
@@ -466,20 +466,20 @@ Public Class ClsArticolo
             ' is stored as "0" and the user is warned, but the article itself is still saved.
             ' Updates write codDir without this check.
             If Not verifyExistCodDir(_codDir) Then
-                Generale.Dbase.set_SQLField(campo.CodDir, _codDir)
+                Generale.Dbase.SQLField(campo.CodDir) = _codDir
             Else
-                Generale.Dbase.set_SQLField(campo.CodDir, "0")
+                Generale.Dbase.SQLField(campo.CodDir) = "0"
                 MsgBox("Codice Diretto già esistente, non salvato!", MsgBoxStyle.Exclamation)
             End If
         Else ' Update Article
-            Generale.Dbase.set_SQLField(campo.CodDir, _codDir)
+            Generale.Dbase.SQLField(campo.CodDir) = _codDir
         End If
 
-        Generale.Dbase.set_SQLField(campo.IDIva, _IDIva)
+        Generale.Dbase.SQLField(campo.IDIva) = _IDIva
 
         ' _PrzA may hold the first Prezzi purchase price rather than this column's value, so a
         ' save writes that price into PrzAcquistoNoDoc.
-        Generale.Dbase.set_SQLField(campo.PrzAcquistoNoDoc, _PrzA)
+        Generale.Dbase.SQLField(campo.PrzAcquistoNoDoc) = _PrzA
 
         Dim isModify As Boolean = False
         If _ID = 0 Then
@@ -494,18 +494,18 @@ Public Class ClsArticolo
 
         ' These fields are set after the Articolo write and belong to the Touch_Img write below,
         ' whose IDArt is the key just obtained.
-        Generale.Dbase.set_SQLField(campo.Img, _Img)
+        Generale.Dbase.SQLField(campo.Img) = _Img
 
 
         ' A 51-character label is stored as its first 49 characters; 50 or fewer are kept whole.
         If _etichetta.Length > 50 Then
-            Generale.Dbase.set_SQLField(campo.Etichetta, _etichetta.Substring(0, 49))
+            Generale.Dbase.SQLField(campo.Etichetta) = _etichetta.Substring(0, 49)
         Else
-            Generale.Dbase.set_SQLField(campo.Etichetta, _etichetta)
+            Generale.Dbase.SQLField(campo.Etichetta) = _etichetta
         End If
 
-        Generale.Dbase.set_SQLField(campo.Posizione, _posizione)
-        Generale.Dbase.set_SQLField(campo.IDArtImg, _ID)
+        Generale.Dbase.SQLField(campo.Posizione) = _posizione
+        Generale.Dbase.SQLField(campo.IDArtImg) = _ID
 
         ' A new article always gets fresh Touch_Img and Qu_Ordinario rows. An existing one may
         ' lack them, so VerificaExistRecord decides between insert and update.
@@ -520,8 +520,8 @@ Public Class ClsArticolo
         End If
 
         'Salvataggio quantitativo
-        Generale.Dbase.set_SQLField(campo.Quantita, _Quantita)
-        Generale.Dbase.set_SQLField("IDArt", _ID)
+        Generale.Dbase.SQLField(campo.Quantita) = _Quantita
+        Generale.Dbase.SQLField("IDArt") = _ID
         If Not isModify Then
             Generale.Dbase.SQLAddrecord("Qu_Ordinario")
         Else
@@ -722,12 +722,12 @@ Public Class ClsArticolo
         t = 0
         For Each c As Confezioni In _Conf
             If c.IDConf = 0 Then
-                Generale.Dbase.set_SQLField("Confezione", c.Confezione)
-                Generale.Dbase.set_SQLField("IDArt", _ID)
+                Generale.Dbase.SQLField("Confezione") = c.Confezione
+                Generale.Dbase.SQLField("IDArt") = _ID
                 Generale.Dbase.SQLAddrecord("Art_Confezioni")
                 c.IDConf = Generale.Dbase.LastID("Art_Confezioni")
             Else
-                Generale.Dbase.set_SQLField("Confezione", c.Confezione)
+                Generale.Dbase.SQLField("Confezione") = c.Confezione
                 Generale.Dbase.SQLUpdateRecord("Art_Confezioni", "ID = " & c.IDConf)
             End If
             ' Confezioni is a Structure, so c is a copy and the IDConf set from LastID lives only

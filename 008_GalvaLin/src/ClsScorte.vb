@@ -73,7 +73,7 @@ Public Class ClsScorte
 
         If _IDArt = 0 Then Exit Sub
         Qs = New QueryGest("Scorte")
-        Qs.parametro(0).Valore = IDArt
+        Qs(0).Valore = IDArt
 
         For Each RowS In Qs.Dtable.Rows
             _Scorta.ID = RowS("ID")
@@ -198,52 +198,52 @@ Public Class ClsScorte
             Exit Sub
         End If
 
-        Generale.Dbase.set_SQLField("IDArt", _Scorta.IDArt)
-        Generale.Dbase.set_SQLField("RiordScortaMax", _Scorta.RiordinoMax)
-        Generale.Dbase.set_SQLField("RiordScortaMinima", _Scorta.RiordinoMinimo)
-        Generale.Dbase.set_SQLField("ScortaMinima", _Scorta.ScortaMinima)
+        Generale.Dbase.SQLField("IDArt") = _Scorta.IDArt
+        Generale.Dbase.SQLField("RiordScortaMax") = _Scorta.RiordinoMax
+        Generale.Dbase.SQLField("RiordScortaMinima") = _Scorta.RiordinoMinimo
+        Generale.Dbase.SQLField("ScortaMinima") = _Scorta.ScortaMinima
         ' Every flag is first reset to 0, so the row ends with exactly one cadence flag and one
         ' reorder flag set. That keeps the load loops' "last set flag wins" unambiguous.
-        Generale.Dbase.set_SQLField("CSettimanale", 0)
-        Generale.Dbase.set_SQLField("Bisettimanale", 0)
-        Generale.Dbase.set_SQLField("Mensile", 0)
-        Generale.Dbase.set_SQLField("Bimestrale", 0)
-        Generale.Dbase.set_SQLField("Trimestrale", 0)
-        Generale.Dbase.set_SQLField("Quadrimestrale", 0)
-        Generale.Dbase.set_SQLField("Annuale", 0)
-        Generale.Dbase.set_SQLField("Giorni", 0)
+        Generale.Dbase.SQLField("CSettimanale") = 0
+        Generale.Dbase.SQLField("Bisettimanale") = 0
+        Generale.Dbase.SQLField("Mensile") = 0
+        Generale.Dbase.SQLField("Bimestrale") = 0
+        Generale.Dbase.SQLField("Trimestrale") = 0
+        Generale.Dbase.SQLField("Quadrimestrale") = 0
+        Generale.Dbase.SQLField("Annuale") = 0
+        Generale.Dbase.SQLField("Giorni") = 0
 
         Select Case _Scorta.Cadenza
             Case TipoCadenza.Settimanale
-                Generale.Dbase.set_SQLField("CSettimanale", 1)
+                Generale.Dbase.SQLField("CSettimanale") = 1
             Case TipoCadenza.Bisettimanale
-                Generale.Dbase.set_SQLField("Bisettimanale", 1)
+                Generale.Dbase.SQLField("Bisettimanale") = 1
             Case TipoCadenza.Mensile
-                Generale.Dbase.set_SQLField("Mensile", 1)
+                Generale.Dbase.SQLField("Mensile") = 1
             Case TipoCadenza.Bimestrale
-                Generale.Dbase.set_SQLField("Bimestrale", 1)
+                Generale.Dbase.SQLField("Bimestrale") = 1
             Case TipoCadenza.Trimestrale
-                Generale.Dbase.set_SQLField("Trimestrale", 1)
+                Generale.Dbase.SQLField("Trimestrale") = 1
             Case TipoCadenza.Quadrimestrale
-                Generale.Dbase.set_SQLField("Quadrimestrale", 1)
+                Generale.Dbase.SQLField("Quadrimestrale") = 1
             Case TipoCadenza.Annuale
-                Generale.Dbase.set_SQLField("Annuale", 1)
+                Generale.Dbase.SQLField("Annuale") = 1
             Case TipoCadenza.NumGiorni
-                Generale.Dbase.set_SQLField("Giorni", 1)
+                Generale.Dbase.SQLField("Giorni") = 1
         End Select
-        Generale.Dbase.set_SQLField("RiordMax", 0)
-        Generale.Dbase.set_SQLField("RiordConsumo", 0)
-        Generale.Dbase.set_SQLField("RiordConsSM", 0)
-        Generale.Dbase.set_SQLField("RiordNone", 0)
+        Generale.Dbase.SQLField("RiordMax") = 0
+        Generale.Dbase.SQLField("RiordConsumo") = 0
+        Generale.Dbase.SQLField("RiordConsSM") = 0
+        Generale.Dbase.SQLField("RiordNone") = 0
         Select Case _Scorta.TipoRiordino
             Case TipoRiordine.ScortaMinMax
-                Generale.Dbase.set_SQLField("RiordMax", 1)
+                Generale.Dbase.SQLField("RiordMax") = 1
             Case TipoRiordine.Consumo
-                Generale.Dbase.set_SQLField("RiordConsumo", 1)
+                Generale.Dbase.SQLField("RiordConsumo") = 1
             Case TipoRiordine.ConsumoAndScortaMinima
-                Generale.Dbase.set_SQLField("RiordConsSM", 1)
+                Generale.Dbase.SQLField("RiordConsSM") = 1
             Case TipoRiordine.None
-                Generale.Dbase.set_SQLField("RiordNone", 1)
+                Generale.Dbase.SQLField("RiordNone") = 1
         End Select
 
         If _Scorta.ID = 0 Then
@@ -277,8 +277,8 @@ Public Class ClsScorte
         ' Midnight seven days back. For example, run on a Wednesday at 15:30, it gives the
         ' previous Wednesday at 00:00.
         DateInizio = Date.Now.AddDays(-7).Date
-        Qs.parametro(0).Valore = IDCatego
-        Qs.parametro(1).Valore = DateInizio
+        Qs(0).Valore = IDCatego
+        Qs(1).Valore = DateInizio
         ' Sized to the row count. With no rows this gives an empty array, so AllScorteCount
         ' returns 0.
         ReDim _AllScorte(Qs.Dtable.Rows.Count - 1)

@@ -346,9 +346,9 @@ Public Class CodBar
         If _CodBar Is Nothing Then Exit Sub
         For i As Short = 0 To _CodBar.Length - 1
             ' These fields are set for both insert and update. IDArt is sent only on insert.
-            Dbase.set_SQLFieldTypeValue("Codbar", _CodBar(i).CodiceBarre)
-            Dbase.set_SQLFieldTypeValue("conf", _CodBar(i).Confezione)
-            Dbase.set_SQLFieldTypeValue("IDConf", _CodBar(i).IDConfezione)
+            Dbase.SQLFieldTypeValue("Codbar") = _CodBar(i).CodiceBarre
+            Dbase.SQLFieldTypeValue("conf") = _CodBar(i).Confezione
+            Dbase.SQLFieldTypeValue("IDConf") = _CodBar(i).IDConfezione
             If _CodBar(i).ID = 0 Then
 
 
@@ -363,7 +363,7 @@ Public Class CodBar
                 End If
 
 
-                Dbase.set_SQLField("IDArt", _CodBar(i).IDArticolo)
+                Dbase.SQLField("IDArt") = _CodBar(i).IDArticolo
                 Dbase.SQLAddrecord("codbar")
             Else
                 Dbase.SQLUpdateRecord("codbar", "ID = " & _CodBar(i).ID)

@@ -373,30 +373,30 @@ Public Class Prezzi
                         'se i prezzi sono uguali non lo devo modificare
                         If tmpPR(g).Prezzo = _PrzVendita(i).PrezzoVendita Then Exit For
 
-                        Dbase.set_SQLField("PrzVendita", _PrzVendita(i).PrezzoVendita)
-                        Dbase.set_SQLField("Ricarico", _PrzVendita(i).Ricarico)
+                        Dbase.SQLField("PrzVendita") = _PrzVendita(i).PrezzoVendita
+                        Dbase.SQLField("Ricarico") = _PrzVendita(i).Ricarico
 
                         Dbase.SQLUpdateRecord("PrzVendita", "IDListino = " & _PrzVendita(i).IDListino & " and IDArt = " & _IDArt)
                         Exit For
                     End If
                 Next
                 If Not trovato Then
-                    Dbase.set_SQLField("PrzVendita", _PrzVendita(i).PrezzoVendita)
-                    Dbase.set_SQLField("Ricarico", _PrzVendita(i).Ricarico)
+                    Dbase.SQLField("PrzVendita") = _PrzVendita(i).PrezzoVendita
+                    Dbase.SQLField("Ricarico") = _PrzVendita(i).Ricarico
                     If _PrzVendita(i).IDArt = 0 Then _PrzVendita(i).IDArt = _IDArt
-                    Dbase.set_SQLField("IDArt", _PrzVendita(i).IDArt)
-                    Dbase.set_SQLField("IDListino", _PrzVendita(i).IDListino)
+                    Dbase.SQLField("IDArt") = _PrzVendita(i).IDArt
+                    Dbase.SQLField("IDListino") = _PrzVendita(i).IDListino
                     Dbase.SQLAddrecord("PrzVendita")
                 End If
 
             Next
         Else
             For i = 0 To _PrzVendita.Length - 1
-                Dbase.set_SQLField("PrzVendita", _PrzVendita(i).PrezzoVendita)
-                Dbase.set_SQLField("Ricarico", _PrzVendita(i).Ricarico)
+                Dbase.SQLField("PrzVendita") = _PrzVendita(i).PrezzoVendita
+                Dbase.SQLField("Ricarico") = _PrzVendita(i).Ricarico
                 If _PrzVendita(i).IDArt = 0 Then _PrzVendita(i).IDArt = _IDArt
-                Dbase.set_SQLField("IDArt", _PrzVendita(i).IDArt)
-                Dbase.set_SQLField("IDListino", _PrzVendita(i).IDListino)
+                Dbase.SQLField("IDArt") = _PrzVendita(i).IDArt
+                Dbase.SQLField("IDListino") = _PrzVendita(i).IDListino
                 Dbase.SQLAddrecord("PrzVendita")
             Next
         End If

@@ -1,4 +1,4 @@
-Module RoutForm
+Public Module RoutForm
     ''' <summary>
     ''' Only the form's direct child controls are visited, so controls nested inside panels keep
     ''' their colour. "Panel" is matched case-sensitively, while "listview" is matched in any case.

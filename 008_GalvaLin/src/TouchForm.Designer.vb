@@ -1,5 +1,5 @@
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0")>  _
-Friend NotInheritable Class TouchForm
+Public NotInheritable Class TouchForm
     Inherits Global.System.Configuration.ApplicationSettingsBase
     
     Private Shared defaultInstance As TouchForm = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New TouchForm()),TouchForm)

@@ -1,5 +1,5 @@
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0")>  _
-Friend NotInheritable Class SetEdicola
+Public NotInheritable Class SetEdicola
     Inherits Global.System.Configuration.ApplicationSettingsBase
     
     Private Shared defaultInstance As SetEdicola = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New SetEdicola()),SetEdicola)
@@ -247,6 +247,18 @@ Friend NotInheritable Class SetEdicola
         End Get
         Set
             Me("IDFornitoreLiberia") = value
+        End Set
+    End Property
+    
+    <Global.System.Configuration.UserScopedSettingAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+    Public Property UscitaInforiv() As Integer
+        Get
+            Return CType(Me("UscitaInforiv"),Integer)
+        End Get
+        Set
+            Me("UscitaInforiv") = value
         End Set
     End Property
 End Class
