@@ -119,8 +119,6 @@ Public Class QueryTests
         "Create Table Doc_Vendita_Convertiti (ID INTEGER PRIMARY KEY IDENTITY NOT NULL, IDDoc INTEGER, IDDocArts INTEGER)",
         "Create Table Doc_Acquisti_Convertiti (ID INTEGER PRIMARY KEY IDENTITY NOT NULL, IDDoc INTEGER, IDDocArts INTEGER)",
         "Create Table Edicola_Difformita (ID INTEGER PRIMARY KEY IDENTITY NOT NULL, IDEdicArtBol INTEGER NOT NULL, QC SMALLINT NOT NULL)",
-        "Create Table Ristora_Formato (ID INTEGER PRIMARY KEY IDENTITY NOT NULL, Descrizione CHAR(80), IDCatego INTEGER NOT NULL)",
-        "Create Table Ristora_Formati (ID INTEGER PRIMARY KEY IDENTITY NOT NULL, IDArticolo INTEGER NOT NULL, IDFormato INTEGER NOT NULL)",
         "ALTER TABLE Corrispettivi ADD Utili FLOAT",
         "ALTER TABLE Lotterie_Vincite ADD IDOperatore INTEGER"}
 
