@@ -192,11 +192,27 @@ CREATE TABLE Ristora_Trans_Supple (ID int IDENTITY(1,1) PRIMARY KEY, IDTransazio
 GO
 
 -- Reference rows that the code looks up by value: the VAT rates (the migrations turn ID 1, 20%, off
--- and add 21%), the first price list, warehouse and operator group.
+-- and add 21%); the category types by ID (ClsArticolo.ReturnTipology) and name (BAR, FERRAMENTA, ...);
+-- the first price list, warehouse and operator group.
 INSERT INTO Iva (Iva, attivo) VALUES (20, 1)
 INSERT INTO Iva (Iva, attivo) VALUES (10, 1)
 INSERT INTO Iva (Iva, attivo) VALUES (4, 1)
 INSERT INTO Iva (Iva, attivo) VALUES (0, 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('ORDINARIO', 'ORDINARIO', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('TABACCHI', 'TABACCHI', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('BAR', 'BAR', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('EDICOLA', 'EDICOLA', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('LIBRERIA', 'LIBRERIA', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('RISTORANTE', 'RISTORANTE', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('PIZZERIA', 'PIZZERIA', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('ALIMENTARI', 'ALIMENTARI', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('PESO', 'PESO', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('FERRAMENTA', 'FERRAMENTA', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('LOTTERIE', 'LOTTERIE', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('AGGIO', 'AGGIO', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('POSTALI', 'POSTALI', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('COMPLESSO', 'COMPLESSO', 1)
+INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('ABBIGLIAMENTO', 'ABBIGLIAMENTO', 1)
 INSERT INTO PrzVendita_Listini (Listino) VALUES ('Listino 1')
 INSERT INTO Magazzini (Descrizione, PuntoVendita) VALUES ('Punto vendita', 1)
 INSERT INTO Operatori_Gruppi (Descrizione, abilita) VALUES ('Amministratori', 1)
