@@ -193,7 +193,8 @@ GO
 
 -- Reference rows that the code looks up by value: the VAT rates (the migrations turn ID 1, 20%, off
 -- and add 21%); the category types by ID (ClsArticolo.ReturnTipology) and name (BAR, FERRAMENTA, ...);
--- the first price list, warehouse and operator group.
+-- the first price list and warehouse; the administrators' group (ID 1, which skips permission checks) and
+-- an operator in it (Splash takes the first operator when operator management is off).
 INSERT INTO Iva (Iva, attivo) VALUES (20, 1)
 INSERT INTO Iva (Iva, attivo) VALUES (10, 1)
 INSERT INTO Iva (Iva, attivo) VALUES (4, 1)
@@ -216,3 +217,4 @@ INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('ABBIGLIAMENTO', 'ABBI
 INSERT INTO PrzVendita_Listini (Listino) VALUES ('Listino 1')
 INSERT INTO Magazzini (Descrizione, PuntoVendita) VALUES ('Punto vendita', 1)
 INSERT INTO Operatori_Gruppi (Descrizione, abilita) VALUES ('Amministratori', 1)
+INSERT INTO Operatori (NomeOperatore, Password, IDGruppoOperatori, abilita) VALUES ('Amministratore', '', 1, 1)
