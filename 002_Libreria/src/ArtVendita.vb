@@ -60,13 +60,13 @@ Public Class ArtVendita
             Dbase.myDataSet.Tables("Articolo_Tutti").Clear()
         End If
         Dim Q As New QueryGest("Articolo_Tutti")
-        Q.Parametro(0).Valore = IDSottoCatego
+        Q(0).Valore = IDSottoCatego
         Dim Alldt As DataTable = Q.Dtable
 
         Dim Num As Short = 0
         If ListCatego.CategoField(IDCategoria, RoutForm.CategoSys.campo.Tipologia) = "BAR" Then
             Q = New QueryGest("CountIDST")
-            Q.Parametro(0).Valore = IDSottoCatego
+            Q(0).Valore = IDSottoCatego
             If Q.Dtable.Rows.Count > 0 Then
                 Num = CShort(Q.Dtable.Rows(0)(0))
             End If
@@ -74,9 +74,9 @@ Public Class ArtVendita
 
         Dim ArtCls As New ClsArticolo
         Q = New QueryGest("Articoli_SottoCategoria")
-        Q.Parametro(0).Valore = IDSottoCatego
-        Q.Parametro(1).Valore = "AND (dbo.Articolo.visibile = 1)"
-        Q.Parametro(2).Valore = "dbo.Touch_Img.Position"
+        Q(0).Valore = IDSottoCatego
+        Q(1).Valore = "AND (dbo.Articolo.visibile = 1)"
+        Q(2).Valore = "dbo.Touch_Img.Position"
 
         dt = Q.Dtable
 

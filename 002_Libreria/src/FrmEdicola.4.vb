@@ -64,7 +64,7 @@ Partial Public Class FrmEdicola
                     ' quantity), with five decimals. For example 0.85 × 12 gives "10.20000" in the
                     ' current culture's format.
                     ss(7) = Format(Apriprima.ArtsCarico(i).PrzAcquisto * Apriprima.ArtsCarico(i).QBolla, "###0.00000")
-                    ss(8) = CType(.Cadenza, ClsEdicola.EnuCadenza).ToString
+                    ss(8) = CType(.Cadenza, ClsEdicola.EnuTipoCadenza).ToString
                 End With
                 Dim Voce As New ListViewItem(ss)
                 ListView1.Items.Add(Voce)
@@ -182,7 +182,7 @@ Partial Public Class FrmEdicola
                 newriga(0) = Apribolla.ArtsCarico(i).CodiceArticolo
                 newriga(1) = Apribolla.ArtsCarico(i).Descrizione
                 newriga(2) = Apribolla.ArtsCarico(i).Uscita
-                newriga(3) = CType(Apribolla.ArtsCarico(i).Cadenza, ClsEdicola.EnuCadenza).ToString
+                newriga(3) = CType(Apribolla.ArtsCarico(i).Cadenza, ClsEdicola.EnuTipoCadenza).ToString
                 newriga(4) = Apribolla.ArtsCarico(i).SottoCategoria
                 newriga(5) = Apribolla.ArtsCarico(i).QBolla
                 newriga(6) = Apribolla.ArtsCarico(i).PrzVendita
@@ -222,11 +222,11 @@ Partial Public Class FrmEdicola
 
         Dim tipobolla As String = ""
         Select Case Apribolla.Bolla.TipoBolla
-            Case ClsEdicola.EnuTipoBolla.EdIllustrati
+            Case ClsEdicola.EnuTipoBolla.Illustrati
                 tipobolla = "Illustrati"
-            Case ClsEdicola.EnuTipoBolla.EdQuotidiani
+            Case ClsEdicola.EnuTipoBolla.Quotidiani
                 tipobolla = "Quotidiani"
-            Case ClsEdicola.EnuTipoBolla.EdLibri
+            Case ClsEdicola.EnuTipoBolla.Libreria
                 tipobolla = "Libreria"
         End Select
 

@@ -141,6 +141,10 @@ Partial Public Class FrmEdicola
             Varia = 22
             Unico = 23
             Per_usi_futuri = 24
+            ' Cadences that ReturnCadenza dates and the distributor codes do not number.
+            ConsegSimultanee = 25
+            Quinquennale = 26
+            Libreria = 27
         End Enum
         Structure StrArticoloEdicola
             Dim ID As Integer
@@ -340,10 +344,9 @@ Partial Public Class FrmEdicola
 
         Private _artModificato As ClsEdicola.StrArticoloEdicola
 
-
-        Dim lvwColumnSorter As ClsListviewColumnSorter
-
     End Class
+
+    Dim lvwColumnSorter As ClsListviewColumnSorter
 
 #End Region
 

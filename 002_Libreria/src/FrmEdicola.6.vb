@@ -65,7 +65,7 @@ Partial Public Class FrmEdicola
                 Case ClsEdicola.EnuTipoBolla.Quotidiani
                     ' Newspaper notes pass 0 here; periodical and book notes pass 1.
                     query(0).Valore = 0
-                Case ClsEdicola.EnuTipoBolla.Periodici
+                Case ClsEdicola.EnuTipoBolla.Illustrati
                     query(0).Valore = 1
                 Case ClsEdicola.EnuTipoBolla.Libreria
                     query(0).Valore = 1
@@ -94,7 +94,7 @@ Partial Public Class FrmEdicola
             Dim DataBase As DateTime
             DataBase = _Bolla.DataBolla
             Select Case cadenza
-                Case ClsEdicola.EnuTipoCadenza.Giornaliero
+                Case ClsEdicola.EnuTipoCadenza.Quotidiano
                     RCadenza = DataBase
                 Case ClsEdicola.EnuTipoCadenza.Settimanale
                     RCadenza = DateAdd(DateInterval.Day, 7, DataBase)
@@ -108,7 +108,7 @@ Partial Public Class FrmEdicola
                     RCadenza = DateAdd(DateInterval.Month, 3, DataBase)
                 Case ClsEdicola.EnuTipoCadenza.Quadrimestrale
                     RCadenza = DateAdd(DateInterval.Month, 4, DataBase)
-                Case ClsEdicola.EnuTipoCadenza.Semestrile
+                Case ClsEdicola.EnuTipoCadenza.Semestrale
                     RCadenza = DateAdd(DateInterval.Month, 6, DataBase)
                 Case ClsEdicola.EnuTipoCadenza.Annuale
                     RCadenza = DateAdd(DateInterval.Year, 1, DataBase)
@@ -116,7 +116,7 @@ Partial Public Class FrmEdicola
                     RCadenza = DateAdd(DateInterval.Month, 1, DataBase)
                 Case ClsEdicola.EnuTipoCadenza.Biennale
                     RCadenza = DateAdd(DateInterval.Year, 2, DataBase)
-                Case ClsEdicola.EnuTipoCadenza.Decaduale
+                Case ClsEdicola.EnuTipoCadenza.Decadale
                     RCadenza = DateAdd(DateInterval.Day, 10, DataBase)
                 Case ClsEdicola.EnuTipoCadenza.ConsegSimultanee
                     RCadenza = DateAdd(DateInterval.Day, 35, DataBase)

@@ -7,10 +7,10 @@ Partial Public Class FrmEdicola
             Dim Artk As New ClsEdicola.StrArticoloEdicola
             Dim Qr As QueryGest
             Qr = New QueryGest("Edicola_ArtNoResiIDArtBol")
-            Qr.Parameters(0).Valore = 1
+            Qr(0).Valore = 1
             ' Only rows from notes within eight months before today are considered.
-            Qr.Parameters(1).Valore = DateAdd(DateInterval.Month, -8, Date.Today)
-            Qr.Parameters(2).Valore = IDArtBol
+            Qr(1).Valore = DateAdd(DateInterval.Month, -8, Date.Today)
+            Qr(2).Valore = IDArtBol
             Dim Dtbl As DataTable = Qr.Dtable
             If Dtbl.Rows.Count = 0 Then
                 ' Callers must handle Nothing when the row is not found.
@@ -67,9 +67,9 @@ Partial Public Class FrmEdicola
 
         Public Function ReturnAltriArticoli(ByVal IDArticolo As Integer) As ClsEdicola.StrArticoloEdicola()
             Dim Qr As New QueryGest("Edicola_ArtNoResiAltri")
-            Qr.Parameters(0).Valore = _TipoBolla
-            Qr.Parameters(1).Valore = DateAdd(DateInterval.Month, -8, Date.Today)
-            Qr.Parameters(2).Valore = IDArticolo
+            Qr(0).Valore = _TipoBolla
+            Qr(1).Valore = DateAdd(DateInterval.Month, -8, Date.Today)
+            Qr(2).Valore = IDArticolo
             Dim DtblArt As DataTable = Qr.Dtable
             Dim dRows() As DataRow
             ' Keeps only the rows of the requested article from what the query returned.
@@ -84,11 +84,11 @@ Partial Public Class FrmEdicola
             testo = Replace(testo, "'", "''")
 
             Select Case TipoRicerca
-                Case EnuTipoRicercaIDArticolo.Descrizione
+                Case EnuTipoRicercaIDArticolo.Testo
                     Dim Qr As New QueryGest("Edicola_ArtNoResiTxt")
-                    Qr.Parameters(0).Valore = 1
-                    Qr.Parameters(1).Valore = DateAdd(DateInterval.Month, -8, Date.Today)
-                    Qr.Parameters(2).Valore = testo
+                    Qr(0).Valore = 1
+                    Qr(1).Valore = DateAdd(DateInterval.Month, -8, Date.Today)
+                    Qr(2).Valore = testo
                     Dim DtblArt As DataTable = Qr.Dtable
                     Dim dRows() As DataRow
                     dRows = DtblArt.Select()
@@ -107,11 +107,11 @@ Partial Public Class FrmEdicola
 
         Public Function ReturnArticoliNoResiScaduti() As ClsEdicola.StrArticoloEdicola()
             Dim Qr As New QueryGest("Edicola_ArtNoResiScaduti")
-            Qr.Parameters(0).Valore = _TipoBolla
+            Qr(0).Valore = _TipoBolla
             ' Range passed is from three months ago up to tomorrow, so today's items are
             ' included.
-            Qr.Parameters(1).Valore = DateAdd(DateInterval.Month, -3, Date.Today)
-            Qr.Parameters(2).Valore = DateAdd(DateInterval.Day, +1, Date.Today)
+            Qr(1).Valore = DateAdd(DateInterval.Month, -3, Date.Today)
+            Qr(2).Valore = DateAdd(DateInterval.Day, +1, Date.Today)
             Dim Dtbl As DataTable = Qr.Dtable
             Dim dRows() As DataRow
             dRows = Dtbl.Select()
@@ -120,10 +120,10 @@ Partial Public Class FrmEdicola
 
         Public Function ReturnArticoliNoResiCDEposito() As ClsEdicola.StrArticoloEdicola()
             Dim Qr As New QueryGest("Edicola_ArtNoResiCDep")
-            Qr.Parameters(0).Valore = _TipoBolla
-            Qr.Parameters(1).Valore = DateAdd(DateInterval.Month, -8, Date.Today)
+            Qr(0).Valore = _TipoBolla
+            Qr(1).Valore = DateAdd(DateInterval.Month, -8, Date.Today)
             ' Range passed is from eight months ago to one week ahead.
-            Qr.Parameters(2).Valore = DateAdd(DateInterval.Day, +7, Date.Today)
+            Qr(2).Valore = DateAdd(DateInterval.Day, +7, Date.Today)
             Dim Dtbl As DataTable = Qr.Dtable
             Dim dRows() As DataRow
             dRows = Dtbl.Select()
@@ -223,7 +223,7 @@ Partial Public Class FrmEdicola
             Dbase.myDataSet.Tables("DTOpenBol").Clear()
 
             Dim Qr As New QueryGest("Edicola_ApriBollaCaricoAncheResi", "DTOpenArtsBolla")
-            Qr.Parameters(0).Valore = IDBolla
+            Qr(0).Valore = IDBolla
             Dim DtbArts As DataTable = Qr.Dtable
             If DtbArts.Rows.Count = 0 Then
                 ' A note with no article rows exits here, returning the function's default
@@ -245,7 +245,7 @@ Partial Public Class FrmEdicola
 
             If Not Dbase.myDataSet.Tables("DtDifformita") Is Nothing Then Dbase.myDataSet.Tables("DtDifformita").Clear()
             Qr = New QueryGest("Edicola_DifformitaOpenBol", "DtDifformita")
-            Qr.Parameters(0).Valore = _Bolla.ID
+            Qr(0).Valore = _Bolla.ID
             If Qr.Dtable.Rows.Count > 0 Then
                 For Each rd As DataRow In Qr.Dtable.Rows
                     For j As Short = 0 To Artsp.Length - 1
@@ -262,7 +262,7 @@ Partial Public Class FrmEdicola
 
             If Not Dbase.myDataSet.Tables("ArtsBollaResi") Is Nothing Then Dbase.myDataSet.Tables("ArtsBollaResi").Clear()
             Qr = New QueryGest("Edicola_ApriBollaResi", "ArtsBollaResi")
-            Qr.Parameters(0).Valore = IDBolla
+            Qr(0).Valore = IDBolla
             Dim DtbResiBolla As DataTable = Qr.Dtable
             If DtbResiBolla.Rows.Count > 0 Then
                 Dim ArtsReso(DtbResiBolla.Rows.Count - 1) As DataRow
@@ -442,7 +442,7 @@ Partial Public Class FrmEdicola
             ' The saved articles are reread and archived next to the header file, with the
             ' same ID padding.
             Dim Qr As New QueryGest("Edicola_ApriBollaCarico", "DTOpenArtsBolla")
-            Qr.Parameters(0).Valore = _Bolla.ID
+            Qr(0).Valore = _Bolla.ID
             DtbOpen = Qr.Dtable
             DtbOpen.WriteXml(AppPath & "\Edicola\Bolle\" & Format(_Bolla.ID, "###0000000000") & "Arts.xml")
             Qr.Kill()

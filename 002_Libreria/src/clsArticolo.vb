@@ -84,7 +84,7 @@ Public Class ClsArticolo
     Private _Conf() As Confezioni
     Private _IDCollega As Integer = 0
 
-    Private _Composti() As Libreria.ClsComposti
+    Private _Composti() As ClsComposti
 
     Public Enum ArtTipo
         Normale
@@ -496,7 +496,7 @@ Public Class ClsArticolo
     ''' <remarks></remarks>
     Public Sub composti_Del(ByVal ID As Integer)
         Dim i As Int16, k As Int16
-        Dim nComposti() As Libreria.ClsComposti
+        Dim nComposti() As ClsComposti
 
         If _Composti.Length = 0 Then
             Exit Sub

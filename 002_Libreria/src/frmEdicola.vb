@@ -9,14 +9,10 @@ Partial Public Class FrmEdicola
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
 
-    Public Property TipoBolla As ClsEdicola.EnuTipoBolla
-        Get
-            Return _TipoBolla
-        End Get
-        Set(ByVal value As ClsEdicola.EnuTipoBolla)
-            _TipoBolla = value
-        End Set
-    End Property
+    ' INFORIV_Cadenza.txt, read by ImpostazioniIniziali. _AvvioIniziale stays set until the
+    ' combos are filled at start-up.
+    Private fcadenza As FileText
+    Private _AvvioIniziale As Boolean = True
 
     Private Sub FrmEdicola_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Inizio()
