@@ -1,12 +1,13 @@
 Imports System.Data.SqlClient
 Imports System.IO
+Imports System.Threading
 Imports Xunit
 
 ' The named queries (issue 5): every Query\<name>.txt that the setup step lays out under <AppLocal>\Query runs once
-' against TalnevelArch (made by AddDB from the schema, issue 4) with the substitution that QueryGest (002/008) does:
-' each {placeholder}, in order of first appearance, is item(i), replaced as text. Selects fill a DataTable as
-' QueryGest.Dtable does, updates run as commandbool does. Until 008 builds this repeats that substitution here;
-' then it should go through GalvaLin.QueryGest itself.
+' through GalvaLin's QueryGest against TalnevelArch (made by AddDB from the schema, issue 4), with the values its
+' callers put in item(0), item(1), ...: selects through Dtable, commands through commandbool. QueryGest reports a
+' SQL error in a message box, so each query is first run here without it, with the same substitution (each
+' {placeholder}, in order of first appearance, replaced as text), and the QueryGest run has a time limit.
 Public Class QueryTests
 
     ' name | the values the callers put in item(0), item(1), ... | the columns the callers read from the result
@@ -122,6 +123,42 @@ Public Class QueryTests
         "ALTER TABLE Corrispettivi ADD Utili FLOAT",
         "ALTER TABLE Lotterie_Vincite ADD IDOperatore INTEGER"}
 
+    ' What GalvaLin's Generale.Inizio sets for QueryGest: <AppLocal> and the connection (Dbase).
+    Private Shared Sub ImpostaGenerale()
+        Dim g As Type = GetType(GalvaLin.QueryGest).Assembly.GetType("GalvaLin.Generale")
+        g.GetField("AppLocal").SetValue(Nothing, AppLocal() & "\")
+        g.GetField("Dbase").SetValue(Nothing, New GalvaLin.DBNet("TalnevelArch", ".\SQLEXPRESS"))
+    End Sub
+
+    ' One run through QueryGest: Nothing when it gives the columns, else what went wrong.
+    Private Shared Function ConQueryGest(ByVal nome As String, ByVal valori() As String, ByVal colonne() As String, ByVal comando As Boolean) As String
+        Dim esito As String = "no answer within 30 s"
+        Dim t As New Thread(Sub()
+                                Try
+                                    Dim q As New GalvaLin.QueryGest(nome)
+                                    If q.Count <> valori.Length Then esito = "QueryGest finds " & q.Count & " parameters" : Return
+                                    For i As Short = 0 To CShort(valori.Length - 1)
+                                        q(i).Valore = valori(i)
+                                    Next
+                                    If comando Then
+                                        q.commandbool()
+                                    Else
+                                        Dim dt As DataTable = q.Dtable
+                                        For Each col As String In colonne
+                                            If Not dt.Columns.Contains(col) Then esito = "QueryGest gives no column " & col : Return
+                                        Next
+                                    End If
+                                    esito = Nothing
+                                Catch ex As Exception
+                                    esito = ex.GetType().Name & ": " & ex.Message
+                                End Try
+                            End Sub)
+        t.IsBackground = True
+        t.Start()
+        t.Join(30000)
+        Return esito
+    End Function
+
     Friend Shared Function AppLocal() As String
         Dim home As String = Environment.GetEnvironmentVariable("HOME")
         Return Path.Combine(home, ".config", "Lanlara", "Talnevel")
@@ -144,6 +181,7 @@ Public Class QueryTests
 
     <Fact>
     Public Sub OgniQuery_GiraConIParametriDeiChiamanti_EDaLeColonneCheLeggono()
+        ImpostaGenerale()
         Using c As SqlConnection = Connessione()
             For Each m As String In Migrazioni
                 Try
@@ -170,19 +208,24 @@ Public Class QueryTests
                 For i As Integer = 0 To campi.Count - 1
                     sql = sql.Replace(campi(i), valori(i))
                 Next
+                Dim colonne() As String = p(2).Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries)
+                Dim comando As Boolean = sql.TrimStart().StartsWith("update", StringComparison.OrdinalIgnoreCase)
                 Try
-                    If sql.TrimStart().StartsWith("update", StringComparison.OrdinalIgnoreCase) Then
+                    If comando Then
                         Call New SqlCommand(sql, c).ExecuteNonQuery()
                     Else
                         Dim dt As New DataTable
                         Call New SqlDataAdapter(sql, c).Fill(dt)
-                        For Each col As String In p(2).Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries)
+                        For Each col As String In colonne
                             If Not dt.Columns.Contains(col) Then errori.Add(nome & ": no column " & col)
                         Next
                     End If
                 Catch ex As SqlException
                     errori.Add(nome & ": " & ex.Message)
+                    Continue For
                 End Try
+                Dim esito As String = ConQueryGest(nome, valori, colonne, comando)
+                If esito IsNot Nothing Then errori.Add(nome & ": " & esito)
             Next
             For Each f As String In file
                 errori.Add(f & ".txt: no caller listed here")
