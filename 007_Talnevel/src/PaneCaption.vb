@@ -13,7 +13,7 @@ Public Class PaneCaption
     Public Sub New()
         Me.SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or _
                     ControlStyles.ResizeRedraw Or ControlStyles.UserPaint, True)
-        Me.ForeColor = SystemColors.InactiveCaptionText
+        Me.ForeColor = SystemColors.ControlText
     End Sub
 
     Public Property InactiveGradientHighColor() As Color
