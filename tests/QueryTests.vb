@@ -21,7 +21,7 @@ Public Class QueryTests
         "Articoli_CodbarST||CodiceArticolo,Descrizione,PrzVendita,IDArt,IDSottocatego",
         "Articoli_SottoCategoria|1;AND (dbo.Articolo.visibile = 1);dbo.Touch_Img.Position|ID,IDTipoArticolo",
         "Articolo|1|Attivo,CodiceArticolo,Descrizione,FuoriProduzione,IDCatego,IDGaranzia,IDIva,IDSottocatego,IDTipoArticolo,IDTipoProduzione,IDTipoVendita,IDTipologia,IDUbicazione,Img,Iva,NumSerie,PrzAcquistoNoDoc,Sospeso,TipoVendita,UM,Ubicazione,categoria,codDir,etichetta,position,quantita,rapporto,sottocategoria,visibile",
-        "Articolo_Tutti|1|ID,IDTipoArticolo,CodiceArticolo,Descrizione,IDCatego,IDSottocatego,Img,etichetta,position,quantita,PrzAcquistoNoDoc,TipoVendita",
+        "Articolo_Tutti|1|ID,Attivo,CodiceArticolo,Descrizione,FuoriProduzione,IDCatego,IDGaranzia,IDIva,IDSottocatego,IDTipoArticolo,IDTipoProduzione,IDTipoVendita,IDTipologia,IDUbicazione,Img,Iva,NumSerie,PrzAcquistoNoDoc,Sospeso,TipoVendita,UM,Ubicazione,categoria,codDir,etichetta,position,quantita,rapporto,sottocategoria,visibile",
         "Bar_Dose|1|ID,DoseIntera,AbbinaDosi",
         "Bar_Dosi|1|Descrizione,ID,Img,Posizione,dose,etichetta,visibile",
         "Bar_Dosi_Prezzi|1|ID,IDDosi,IDListino,PrzVendita",
