@@ -20,12 +20,12 @@ setup_database() {
     for _ in $(seq 120); do
         kill -0 "$pid" 2>/dev/null || break
         for w in $(xdotool search --onlyvisible --name '^(Trasfert|SQL Error|General Error)$' 2>/dev/null); do
-            xdotool key --window "$w" Return 2>/dev/null
+            xdotool key --window "$w" Return 2>/dev/null || true
         done
         sleep 0.5
     done
-    kill "$pid" 2>/dev/null
-    wait "$pid" 2>/dev/null
+    kill "$pid" 2>/dev/null || true
+    wait "$pid" 2>/dev/null || true
     [ -f "$app/Dati/TalnevelDB/TalnevelArch_dat.mdf" ] || echo "setup_database: AddDB did not create $app/Dati/TalnevelDB/TalnevelArch_dat.mdf" >&2
 }
 SETUP_STEPS+=(setup_database)
