@@ -1,14 +1,15 @@
 # SQL Server stand-in (stubs/SqlServer): a throwaway Kerberos realm on loopback, so that Mono's
 # SqlClient can log in to .\SQLEXPRESS with integrated security, then the stand-in itself.
 # Sourced by scripts/env.sh; the setup step runs with HOME set and exports to the program:
-#   KRB5_CONFIG, KRB5CCNAME   the realm's configuration and the user's ticket cache
+#   KRB5_CONFIG, KRB5CCNAME   the realm's configuration and the user's ticket cache ($HOME/.krb5cc_sqlserver)
 #   SQLSERVER_STANDIN_DIR     the stand-in's catalog and database files: $HOME/.sqlserver-standin
 #   SQLSERVER_CREATE_SCRIPT   T-SQL script that makes the database when sp_attach_db names a data file
 #                             that does not exist yet (default: 007_Talnevel/src/Dati/TalnevelArch.sql
 #                             when that file is there; set it beforehand to use another)
 # The realm lives in $HOME/.sqlserver-standin/krb5; the KDC listens on 127.0.0.1:$SQLSERVER_KDC_PORT,
-# the stand-in on UDP 127.0.0.1:1434 (browser) and a TCP port of its own. A stand-in or KDC that an
-# earlier run started for another HOME (pids in /tmp/talnevel-sqlserver.pids) is stopped first.
+# the stand-in on UDP 127.0.0.1:1434 (browser) and a TCP port of its own. One stand-in serves the
+# machine: when one runs already (/tmp/talnevel-sqlserver.pids: the HOME it was started with, then the pids of the KDC and
+# of the stand-in), this run uses it, its realm and its catalog.
 PACKAGES="$PACKAGES krb5-kdc krb5-admin-server krb5-user"
 SQLSERVER_KDC_PORT=${SQLSERVER_KDC_PORT:-18088}
 SQLSERVER_PIDS=/tmp/talnevel-sqlserver.pids
@@ -43,7 +44,7 @@ EOF
     }
 EOF
     : > "$d/kadm5.acl"
-    export KRB5_CONFIG=$d/krb5.conf KRB5_KDC_PROFILE=$d/kdc.conf KRB5CCNAME=FILE:$d/ccache
+    export KRB5_CONFIG=$d/krb5.conf KRB5_KDC_PROFILE=$d/kdc.conf
     if [ ! -f "$d/principal" ]; then
         kdb5_util create -s -r $realm -P "$(head -c 12 /dev/urandom | base64)" >/dev/null
         kadmin.local -q "addprinc -randkey MSSQLSvc/localhost:sqlexpress" >/dev/null 2>&1
@@ -52,35 +53,43 @@ EOF
     fi
 }
 
-sqlserver_stop_old() {
-    [ -f "$SQLSERVER_PIDS" ] || return 0
-    local home pid
-    read -r home < "$SQLSERVER_PIDS"
-    if [ "$home" = "$HOME" ] && tail -n +2 "$SQLSERVER_PIDS" | while read -r pid; do kill -0 "$pid" 2>/dev/null || exit 1; done; then
-        return 1
-    fi
-    for pid in $(tail -n +2 "$SQLSERVER_PIDS"); do
-        kill "$pid" 2>/dev/null
-        for _ in $(seq 50); do kill -0 "$pid" 2>/dev/null || break; sleep 0.1; done
-    done
-    rm -f "$SQLSERVER_PIDS"
+# A stand-in that runs already (started by another run on this machine, pids and folder in
+# $SQLSERVER_PIDS) is used as it is when its realm gives this run a ticket; its catalog is then the one.
+sqlserver_running() {
+    [ -f "$SQLSERVER_PIDS" ] || return 1
+    local pid
+    for pid in $(tail -n +2 "$SQLSERVER_PIDS"); do kill -0 "$pid" 2>/dev/null || return 1; done
 }
 
 start_sqlserver() {
-    local d=$HOME/.sqlserver-standin
-    export SQLSERVER_STANDIN_DIR=$d
-    if [ -z "${SQLSERVER_CREATE_SCRIPT:-}" ] && [ -f "$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql" ]; then
-        export SQLSERVER_CREATE_SCRIPT=$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql
+    local d
+    export KRB5CCNAME=FILE:$HOME/.krb5cc_sqlserver
+    if sqlserver_running; then
+        read -r d < "$SQLSERVER_PIDS"
+        d=$d/.sqlserver-standin
+        KRB5_CONFIG=$d/krb5/krb5.conf kinit -k -t "$d/krb5/user.keytab" "$(id -un)" 2>/dev/null || d=
     fi
-    [ -f "$ROOT/stubs/SqlServer/bin/SqlServer.dll" ] || dotnet build "$ROOT/stubs/SqlServer/SqlServer.csproj" -nologo -v:q -clp:ErrorsOnly
-    sqlserver_realm "$d/krb5"
-    if sqlserver_stop_old; then
+    if [ -z "$d" ]; then
+        d=$HOME/.sqlserver-standin
+        if [ -z "${SQLSERVER_CREATE_SCRIPT:-}" ] && [ -f "$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql" ]; then
+            export SQLSERVER_CREATE_SCRIPT=$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql
+        fi
+        [ -f "$ROOT/stubs/SqlServer/bin/SqlServer.dll" ] || dotnet build "$ROOT/stubs/SqlServer/SqlServer.csproj" -nologo -v:q -clp:ErrorsOnly
+        if [ -f "$SQLSERVER_PIDS" ]; then
+            for pid in $(tail -n +2 "$SQLSERVER_PIDS"); do
+                kill "$pid" 2>/dev/null
+                for _ in $(seq 100); do kill -0 "$pid" 2>/dev/null || break; sleep 0.1; done
+            done
+        fi
+        sqlserver_realm "$d/krb5"
+        rm -f "$d/krb5/kdc.pid"
         krb5kdc -P "$d/krb5/kdc.pid"
         for _ in $(seq 50); do [ -s "$d/krb5/kdc.pid" ] && break; sleep 0.1; done
-        dotnet "$ROOT/stubs/SqlServer/bin/SqlServer.dll" > "$d/server.log" 2>&1 &
+        SQLSERVER_STANDIN_DIR=$d dotnet "$ROOT/stubs/SqlServer/bin/SqlServer.dll" > "$d/server.log" 2>&1 &
         printf '%s\n%s\n%s\n' "$HOME" "$(cat "$d/krb5/kdc.pid")" "$!" > "$SQLSERVER_PIDS"
         for _ in $(seq 100); do grep -q "instance SQLEXPRESS" "$d/server.log" && break; sleep 0.1; done
     fi
+    export SQLSERVER_STANDIN_DIR=$d KRB5_CONFIG=$d/krb5/krb5.conf
     kinit -k -t "$d/krb5/user.keytab" "$(id -un)"
 }
 SETUP_STEPS+=(start_sqlserver)

@@ -351,7 +351,6 @@ class Engine : IDisposable
                 c.BaseName = bcol;
                 if (sr["AllowDBNull"] is bool nul) c.Nullable = nul;
                 c.Identity = sr["IsAutoIncrement"] is bool ai && ai;
-                if (c.Identity) c.Nullable = false;
                 c.ReadOnly = c.Identity;
                 int t = rs.Tables.FindIndex(x => x.Equals(table, StringComparison.OrdinalIgnoreCase));
                 if (t < 0) { rs.Tables.Add(table); t = rs.Tables.Count - 1; }

@@ -266,7 +266,8 @@ class W
         foreach (var c in rs.Cols)
         {
             I32(0);
-            int flags = (c.Nullable ? 1 : 0) | (c.ReadOnly ? 0 : 8) | (c.Identity ? 0x10 : 0) | (c.Hidden ? 0x2000 : 0) | (c.Key ? 0x4000 : 0);
+            // every column goes as nullable: with a non-nullable one, Mono's SqlClient was seen to misread later rows
+            int flags = 1 | (c.ReadOnly ? 0 : 8) | (c.Identity ? 0x10 : 0) | (c.Hidden ? 0x2000 : 0) | (c.Key ? 0x4000 : 0);
             U16(flags);
             switch (c.Type)
             {

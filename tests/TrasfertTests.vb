@@ -1,0 +1,112 @@
+Imports System.Data.SqlClient
+Imports Trasfert
+Imports Xunit
+
+' Trasfert's DBNet (013) against the SQL Server stand-in (stubs/SqlServer), which
+' scripts/steps/20-sqlserver.sh starts. Each test works in a database of its own.
+Public Class TrasfertTests
+    Implements IDisposable
+
+    Private ReadOnly NomeDB As String = "Prova" & Guid.NewGuid().ToString("N").Substring(0, 8)
+    Private ReadOnly Db As DBNet
+
+    Public Sub New()
+        Master("CREATE DATABASE " & NomeDB)
+        Db = New DBNet(NomeDB, "SQLEXPRESS")
+        Db.TableCreate("Articoli", {"Codice", "Descrizione", "Prezzo", "Attivo", ""}, {"varchar(20)", "varchar(50)", "decimal(10,2)", "bit", ""})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        SqlConnection.ClearAllPools()
+        Master("DROP DATABASE " & NomeDB)
+    End Sub
+
+    Friend Shared Sub Master(ByVal sql As String)
+        Using c As New SqlConnection("Data Source=.\SQLEXPRESS;Integrated Security=True")
+            c.Open()
+            Call New SqlCommand(sql, c).ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ' The rows of a query, read through EseguiQuery as the callers do.
+    Private Function Righe(ByVal sql As String) As List(Of Object())
+        Dim r As SqlDataReader = Db.EseguiQuery(sql)
+        Dim l As New List(Of Object())
+        While r.Read()
+            Dim v(r.FieldCount - 1) As Object
+            r.GetValues(v)
+            l.Add(v)
+        End While
+        r.Close()
+        Return l
+    End Function
+
+    <Fact>
+    Public Sub SQLAddrecord_EseguiQuery_DatasetUpdate()
+        Db.SQLField("Codice") = "0123"
+        Db.SQLField("Descrizione") = "Pane d'oro"
+        Db.SQLField("Prezzo") = 1.5
+        Db.SQLField("Attivo") = True
+        Db.SQLAddrecord("Articoli")
+        Assert.True(Db.SQLCommandResult)
+
+        Dim r As List(Of Object()) = Righe("select ID, Codice, Descrizione, Prezzo, Attivo from Articoli")
+        Assert.Equal({CObj(1), "0123", "Pane d'oro", 1.5D, True}, r(0))
+
+        Dim dt As DataTable = Db.DatasetOpen("select * from Articoli", "Art")
+        dt.Rows(0)("Descrizione") = "Pane nero"
+        dt.Rows.Add(Nothing, "77", "Latte", 0.9D, False)
+        Db.DatasetUpdate(dt)
+        r = Righe("select ID, Descrizione, Prezzo from Articoli order by ID")
+        Assert.Equal({CObj(1), "Pane nero", 1.5D}, r(0))
+        Assert.Equal({CObj(2), "Latte", 0.9D}, r(1))
+    End Sub
+
+    <Fact>
+    Public Sub SQLAddrecordAndSQLUpdateRecord_FieldLists()
+        ' values go in as the caller writes them; the update quotes them itself
+        Db.SQLAddrecord("Articoli", {"Codice", "Descrizione", "Prezzo", ""}, {"'A1'", "'Uno'", "2.5", ""})
+        Db.SQLAddrecord("Articoli", {"Codice", "Descrizione", ""}, {"'A2'", "'Due'", ""})
+        Db.SQLUpdateRecord("Articoli", {"Descrizione", "Prezzo", ""}, {"L'uno", "3", ""}, "Codice = 'a1'")
+        Assert.True(Db.SQLCommandResult)
+        Dim r As List(Of Object()) = Righe("select Codice, Descrizione, Prezzo from Articoli order by Codice")
+        Assert.Equal({CObj("A1"), "L'uno", 3D}, r(0))
+        Assert.Equal({CObj("A2"), "Due", DBNull.Value}, r(1))
+
+        Db.SQLUpdateRecord("Articoli", {"Descrizione", ""}, {"Tre", ""}, "Codice = 'A3'")
+        Assert.False(Db.SQLCommandResult)
+    End Sub
+
+    <Fact>
+    Public Sub LastID_HighestIDAsTextOrDBNull()
+        Assert.Equal(DBNull.Value, Db.LastID("Articoli"))
+        Db.SQLAddrecord("Articoli", {"Codice", ""}, {"'A'", ""})
+        Db.SQLAddrecord("Articoli", {"Codice", ""}, {"'B'", ""})
+        Assert.Equal("2", Db.LastID("Articoli"))
+        Db.SQLDelRecord("Articoli", "ID = 2")
+        Assert.Equal("1", Db.LastID("Articoli"))
+    End Sub
+
+    <Fact>
+    Public Sub CommandBool_TrueOnRowsFalseOnNoneAndOnError()
+        Assert.True(Db.CommandBool("insert into Articoli (Codice) values ('X')"))
+        Assert.False(Db.CommandBool("delete from Articoli where Codice = 'Y'"))
+        Assert.True(Db.Stato())
+
+        ' a failing command shows the server's message in a box and closes the connection
+        Dim box As String = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms
+                                   If f.Text = "SQL Error" Then box = f.Text : f.Close() : Exit For
+                               Next
+                           End Sub
+        t.Start()
+        Dim esito As Boolean = Db.CommandBool("update NonEsiste set Codice = 'Z'")
+        t.Stop()
+        Assert.False(esito)
+        Assert.Equal("SQL Error", box)
+        Assert.False(Db.Stato())
+        Assert.Single(Righe("select * from Articoli"))
+    End Sub
+End Class
