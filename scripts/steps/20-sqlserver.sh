@@ -64,6 +64,9 @@ sqlserver_running() {
 start_sqlserver() {
     local d
     export KRB5CCNAME=FILE:$HOME/.krb5cc_sqlserver
+    if [ -z "${SQLSERVER_CREATE_SCRIPT:-}" ] && [ -f "$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql" ]; then
+        export SQLSERVER_CREATE_SCRIPT=$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql
+    fi
     if sqlserver_running; then
         read -r d < "$SQLSERVER_PIDS"
         d=$d/.sqlserver-standin
@@ -71,9 +74,6 @@ start_sqlserver() {
     fi
     if [ -z "$d" ]; then
         d=$HOME/.sqlserver-standin
-        if [ -z "${SQLSERVER_CREATE_SCRIPT:-}" ] && [ -f "$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql" ]; then
-            export SQLSERVER_CREATE_SCRIPT=$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql
-        fi
         [ -f "$ROOT/stubs/SqlServer/bin/SqlServer.dll" ] || dotnet build "$ROOT/stubs/SqlServer/SqlServer.csproj" -nologo -v:q -clp:ErrorsOnly
         if [ -f "$SQLSERVER_PIDS" ]; then
             for pid in $(tail -n +2 "$SQLSERVER_PIDS"); do

@@ -1,0 +1,77 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports Trasfert
+Imports Xunit
+
+' BackupDB.exe (009) run as a user runs it: under mono on the display, its button pressed, Enter on each
+' message box, until its End. TalnevelArch and /usr/share/Lanlara/Database are what the setup steps
+' (scripts/steps/20-sqlserver.sh, 30-database.sh, 35-backupdb.sh) laid out.
+Public Class BackupDBTests
+    Implements IDisposable
+
+    Private ReadOnly BinTest As String = Path.GetDirectoryName(GetType(BackupDBTests).Assembly.Location)
+    Private ReadOnly Home As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly Tabella As String = "Bk" & Guid.NewGuid().ToString("N").Substring(0, 8)
+    Private ReadOnly Copia As String = "Copia" & Guid.NewGuid().ToString("N").Substring(0, 8)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        SqlConnection.ClearAllPools()
+        TrasfertTests.Master("IF EXISTS (SELECT * FROM master..sysdatabases WHERE Name = '" & Copia & "') DROP DATABASE " & Copia)
+        Dim db As New DBNet("TalnevelArch", "SQLEXPRESS")
+        db.TableDelete(Tabella)
+        Directory.Delete(Home, True)
+    End Sub
+
+    Private Shared Function Xdotool(ByVal args As String) As String
+        Dim psi As New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        Using p As Process = Process.Start(psi)
+            Dim o As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return o
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Backup_SavesTheDatabaseInTheFolderOfPathBackup()
+        Dim db As New DBNet("TalnevelArch", "SQLEXPRESS")
+        db.TableCreate(Tabella, {"Nota", ""}, {"varchar(20)", ""})
+        db.SQLAddrecord(Tabella, {"Nota", ""}, {"'salvata'", ""})
+        db.closeDB()
+
+        Dim dati As String = Path.Combine(Home, ".config", "Lanlara", "Talnevel", "Dati")
+        Dim cartella As String = Path.Combine(Home, "Salvataggi")
+        Directory.CreateDirectory(dati)
+        Directory.CreateDirectory(cartella)
+        File.WriteAllLines(Path.Combine(dati, "pathBackup.csb"), {cartella, ".\SQLEXPRESS", "TalnevelArch"})
+
+        Dim bin As String = Path.GetFullPath(Path.Combine(BinTest, "..", "..", "bin"))
+        Dim psi As New ProcessStartInfo("mono", "BackupDB.exe") With {.UseShellExecute = False, .WorkingDirectory = bin}
+        psi.EnvironmentVariables("HOME") = Home
+        Using p As Process = Process.Start(psi)
+            Dim premuto As Boolean = False
+            Dim limite As Date = Now.AddSeconds(60)
+            While Not p.WaitForExit(500) AndAlso Now < limite
+                If Not premuto Then
+                    For Each w As String In Xdotool("search --onlyvisible --name ""^Avvia Backup Archivi$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                        Xdotool("key --window " & w & " Return")
+                        premuto = True
+                    Next
+                End If
+                For Each w As String In Xdotool("search --onlyvisible --name ""^(BackupDB|SQL Error|General Error)$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                    Xdotool("key --window " & w & " Return")
+                Next
+            End While
+            If Not p.HasExited Then p.Kill()
+            Assert.True(p.HasExited AndAlso premuto)
+        End Using
+
+        Assert.True(File.Exists(Path.Combine(cartella, "Backup.bak")))
+        Assert.True(New FileInfo(Path.Combine(cartella, "Backup.bak")).Length > 0)
+        ' the copy of the data file that BackupDB made beside it holds the table as it was
+        TrasfertTests.Master("EXECUTE sp_attach_db @dbname = N'" & Copia & "', @filename1 = N'" & Path.Combine(cartella, "TalnevelArch_dat.mdf") & "'")
+        Dim copiaDb As New DBNet(Copia, "SQLEXPRESS")
+        copiaDb.QueryReturn(Tabella, "ID = 1")
+        Assert.Equal("salvata", copiaDb("Nota"))
+        copiaDb.closeDB()
+    End Sub
+End Class
