@@ -110,3 +110,39 @@ Public Class TrasfertTests
         Assert.Single(Righe("select * from Articoli"))
     End Sub
 End Class
+
+' 008's copy of DBNet (GalvaLin), which connects to Generale's DBServer and DBNome (.\SQLEXPRESS,
+' TalnevelArch, which the setup steps attach), in a table of its own.
+Public Class GalvaLinDBNetTests
+
+    <Fact>
+    Public Sub SQLAddrecord_EseguiQuery_DatasetUpdate()
+        Dim tabella As String = "Gl" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim db As New GalvaLin.DBNet("TalnevelArch", ".\SQLEXPRESS")
+        Dim campi() As GalvaLin.DBNet.StrCreateTableField = {
+            New GalvaLin.DBNet.StrCreateTableField With {.NomeField = "Nome", .TipoField = GalvaLin.DBNet.TypoCampo._CHAR, .Lunghezza = 30, .ConsentiNull = True},
+            New GalvaLin.DBNet.StrCreateTableField With {.NomeField = "Prezzo", .TipoField = GalvaLin.DBNet.TypoCampo._FLOAT, .ConsentiNull = True}}
+        db.TableCreate(tabella, campi, New GalvaLin.DBNet.StrCreateTableRelazione)
+        Try
+            db.SQLField("Nome") = "Pane"
+            db.SQLField("Prezzo") = 1.2
+            db.SQLAddrecord(tabella)
+            Assert.True(db.SQLCommandResult)
+
+            Dim r As SqlDataReader = db.EseguiQuery("select ID, Nome, Prezzo from " & tabella)
+            Assert.True(r.Read())
+            Assert.Equal({CObj(1), "Pane", 1.2}, {r(0), r(1), r(2)})
+            r.Close()
+
+            Dim dt As DataTable = db.DatasetOpen("select * from " & tabella, "T")
+            dt.Rows(0)("Prezzo") = 1.35
+            db.DatasetUpdate(dt)
+            r = db.EseguiQuery("select Prezzo from " & tabella & " where Nome = 'pane'")
+            Assert.True(r.Read())
+            Assert.Equal(1.35, r(0))
+            r.Close()
+        Finally
+            db.TableDelete(tabella)
+        End Try
+    End Sub
+End Class

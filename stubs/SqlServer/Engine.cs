@@ -269,6 +269,7 @@ class Engine : IDisposable
             case "EXECUTE":
                 return Exec(s);
             case "BACKUP": return Backup(s);
+            case "DBCC": return Dbcc(s);
         }
         if (k2 == "DATABASE" && (k == "CREATE" || k == "DROP")) return k == "CREATE" ? CreateDatabase(s) : DropDatabase(s);
         if (k == "ALTER" && k2 == "TABLE" && TSql.HasWord(s, "CONSTRAINT") && !TSql.HasWord(s, "COLUMN")) return new Outcome();
@@ -462,6 +463,8 @@ class Engine : IDisposable
                         .Select(a => Native(Values.ToText(a.value))).ToList();
         if (Catalog.Get(db) != null) throw new SqlError(1801, $"Database '{db}' already exists. Choose a different database name.");
         string data = files[0];
+        if (!data.StartsWith('/'))
+            throw new SqlError(5133, $"Directory lookup for the file \"{data}\" failed with the operating system error 3(The system cannot find the path specified.).");
         if (!File.Exists(data))
         {
             if (Program.CreateScript == null || !File.Exists(Program.CreateScript))
@@ -520,6 +523,18 @@ class Engine : IDisposable
             Catalog.Set(db, null);
             File.Delete(file);
         }
+        return new Outcome();
+    }
+
+    // DBCC SHRINKDATABASE (name [, percent]): SQLite's VACUUM on that database's file.
+    Outcome Dbcc(List<Tok> s)
+    {
+        var sig = TSql.Significant(s);
+        if (TSql.Word(s, 1) != "SHRINKDATABASE" || sig.Count < 4) throw new SqlError(2526, "Incorrect DBCC statement.");
+        string db = TSql.Name(sig[3]);
+        string file = Catalog.Get(db) ?? throw new SqlError(911, $"Database '{db}' does not exist. Make sure that the name is entered correctly.");
+        using (var c = Connect(file))
+        using (var cmd = c.CreateCommand()) { cmd.CommandText = "VACUUM"; cmd.ExecuteNonQuery(); }
         return new Outcome();
     }
 

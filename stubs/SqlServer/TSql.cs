@@ -71,7 +71,7 @@ static class TSql
 
     static readonly HashSet<string> starts = new(StringComparer.OrdinalIgnoreCase) {
         "SELECT", "INSERT", "UPDATE", "DELETE", "CREATE", "ALTER", "DROP", "EXEC", "EXECUTE", "BACKUP", "GRANT", "DENY",
-        "REVOKE", "USE", "SET", "BEGIN", "COMMIT", "ROLLBACK", "DECLARE", "PRINT", "IF", "ELSE", "END", "TRUNCATE", "GO" };
+        "REVOKE", "USE", "SET", "BEGIN", "COMMIT", "ROLLBACK", "DECLARE", "PRINT", "IF", "ELSE", "END", "TRUNCATE", "GO", "DBCC" };
 
     public static List<List<Tok>> Split(List<Tok> toks)
     {
