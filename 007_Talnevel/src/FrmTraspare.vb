@@ -71,7 +71,7 @@ Public Class FrmTraspare
         Dim cartella As String = My.Application.Info.DirectoryPath & "\"
         Dim l As New List(Of StrVoce)
         Dim v As Action(Of String, Action) = Sub(t, a) l.Add(New StrVoce With {.Titolo = t, .Apri = a})
-        v("Punto vendita", Sub() CreazioneForms(New FrmTouch With {.WindowState = FormWindowState.Maximized}, "Punto vendita", False))
+        v("Punto vendita", Sub() CreazioneForms(New FrmTouch, "Punto vendita", False))
         v("Clienti", Sub() CreazioneForms(New FrmClientiFornitori With {.ImpostaAgente = FrmClientiFornitori.EnumIntestatario.Cliente}, "Clienti", False))
         v("Fornitori", Sub() CreazioneForms(New FrmClientiFornitori With {.ImpostaAgente = FrmClientiFornitori.EnumIntestatario.Fornitore}, "Fornitori", False))
         v("Prima nota: conti", Sub() CreazioneForms(New FrmContoPM, "Conti della prima nota", False))
