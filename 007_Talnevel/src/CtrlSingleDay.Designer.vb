@@ -50,7 +50,7 @@ Partial Class CtrlSingleDay
         Me.CustomPanel1.Controls.Add(Me.PictureBox1)
         Me.CustomPanel1.Curvature = 8
         Me.CustomPanel1.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.CustomPanel1.GradientMode = Talnevel.LinearGradientMode2.ForwardDiagonal
+        Me.CustomPanel1.GradientMode = LinearGradientMode2.ForwardDiagonal
         Me.CustomPanel1.Location = New System.Drawing.Point(0, 19)
         Me.CustomPanel1.Name = "CustomPanel1"
         Me.CustomPanel1.Size = New System.Drawing.Size(105, 73)
