@@ -144,7 +144,7 @@ Public Class FrmCodBar
         Dim IdSub As Integer
 
         Dim drs() As DataRow
-        IdSub = Generale.ListCatego.get_IDSottoCat(ComboBox2.SelectedIndex)
+        IdSub = Generale.ListCatego.IDSottoCat(ComboBox2.SelectedIndex)
 
         drs = AllArtsDT.Select("IDSottocatego = " & IdSub)
 
@@ -184,7 +184,7 @@ Public Class FrmCodBar
         If TextBox2.Text = "" Then Exit Sub
         lenSr = TextBox2.Text.Length
 
-        IdSub = Generale.ListCatego.get_IDSottoCat(ComboBox2.SelectedIndex)
+        IdSub = Generale.ListCatego.IDSottoCat(ComboBox2.SelectedIndex)
 
         ' Quotes are doubled so the search term stays inside the Select string literal.
         drs = AllArtsDT.Select("IDSottocatego = " & IdSub & " and Descrizione like '%" & TextBox2.Text.Replace("'", "''") & "%'")

@@ -1,7 +1,7 @@
 Imports RoutForm
 Imports System.IO
 Imports System.Data
-Module Generale
+Public Module Generale
     Public DBServer As String = ".\SQLEXPRESS"
     Public DBNome As String = "TalnevelArch"
     Public DBPwd As String = ""

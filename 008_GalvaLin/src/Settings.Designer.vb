@@ -1,5 +1,5 @@
 ' The settings that GalvaLin's Generale and RoutForm read (SetApp, SetCodBar, SetStyle), in GalvaLin
-' because the parts that hold them (007) reference GalvaLin. Libreria reads SetApp and SetCodBar here.
+' because the parts that hold them (007) reference GalvaLin. Libreria reads SetApp and SetCodBar here; CodBar reads SetCodBar's label layout.
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0")> _
 Public NotInheritable Class SetApp
     Inherits Global.System.Configuration.ApplicationSettingsBase
@@ -94,6 +94,186 @@ Public NotInheritable Class SetCodBar
         End Get
         Set(ByVal value As Integer)
             Me("NumeriInizialiGenerico") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("10")> _
+    Public Property margSx() As Integer
+        Get
+            Return CType(Me("margSx"), Integer)
+        End Get
+        Set(ByVal value As Integer)
+            Me("margSx") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("10")> _
+    Public Property margDx() As Integer
+        Get
+            Return CType(Me("margDx"), Integer)
+        End Get
+        Set(ByVal value As Integer)
+            Me("margDx") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("10")> _
+    Public Property margUp() As Integer
+        Get
+            Return CType(Me("margUp"), Integer)
+        End Get
+        Set(ByVal value As Integer)
+            Me("margUp") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("10")> _
+    Public Property margInf() As Integer
+        Get
+            Return CType(Me("margInf"), Integer)
+        End Get
+        Set(ByVal value As Integer)
+            Me("margInf") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("50")> _
+    Public Property altezza() As Integer
+        Get
+            Return CType(Me("altezza"), Integer)
+        End Get
+        Set(ByVal value As Integer)
+            Me("altezza") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("50")> _
+    Public Property larghezza() As Integer
+        Get
+            Return CType(Me("larghezza"), Integer)
+        End Get
+        Set(ByVal value As Integer)
+            Me("larghezza") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("20")> _
+    Public Property spaziovert() As Integer
+        Get
+            Return CType(Me("spaziovert"), Integer)
+        End Get
+        Set(ByVal value As Integer)
+            Me("spaziovert") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+    Public Property spaziooriz() As Integer
+        Get
+            Return CType(Me("spaziooriz"), Integer)
+        End Get
+        Set(ByVal value As Integer)
+            Me("spaziooriz") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("")> _
+    Public Property logoeventuale() As String
+        Get
+            Return CType(Me("logoeventuale"), String)
+        End Get
+        Set(ByVal value As String)
+            Me("logoeventuale") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("False")> _
+    Public Property logo() As Boolean
+        Get
+            Return CType(Me("logo"), Boolean)
+        End Get
+        Set(ByVal value As Boolean)
+            Me("logo") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("True")> _
+    Public Property Descrizione() As Boolean
+        Get
+            Return CType(Me("Descrizione"), Boolean)
+        End Get
+        Set(ByVal value As Boolean)
+            Me("Descrizione") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("True")> _
+    Public Property codice() As Boolean
+        Get
+            Return CType(Me("codice"), Boolean)
+        End Get
+        Set(ByVal value As Boolean)
+            Me("codice") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("True")> _
+    Public Property prezzo() As Boolean
+        Get
+            Return CType(Me("prezzo"), Boolean)
+        End Get
+        Set(ByVal value As Boolean)
+            Me("prezzo") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("False")> _
+    Public Property CodBarPiccolo() As Boolean
+        Get
+            Return CType(Me("CodBarPiccolo"), Boolean)
+        End Get
+        Set(ByVal value As Boolean)
+            Me("CodBarPiccolo") = value
+        End Set
+    End Property
+
+    <Global.System.Configuration.UserScopedSettingAttribute(), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Configuration.DefaultSettingValueAttribute("True")> _
+    Public Property A4() As Boolean
+        Get
+            Return CType(Me("A4"), Boolean)
+        End Get
+        Set(ByVal value As Boolean)
+            Me("A4") = value
         End Set
     End Property
 End Class
