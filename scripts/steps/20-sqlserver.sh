@@ -12,7 +12,7 @@
 # of the stand-in), this run uses it, its realm and its catalog.
 PACKAGES="$PACKAGES krb5-kdc krb5-admin-server krb5-user"
 SQLSERVER_KDC_PORT=${SQLSERVER_KDC_PORT:-18088}
-SQLSERVER_PIDS=/tmp/talnevel-sqlserver.pids
+SQLSERVER_PIDS=${SQLSERVER_PIDS:-/tmp/talnevel-sqlserver.pids}
 
 sqlserver_realm() {
     local d=$1 realm=TALNEVEL.TEST
@@ -62,7 +62,7 @@ sqlserver_running() {
 }
 
 start_sqlserver() {
-    local d
+    local d=
     export KRB5CCNAME=FILE:$HOME/.krb5cc_sqlserver
     if [ -z "${SQLSERVER_CREATE_SCRIPT:-}" ] && [ -f "$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql" ]; then
         export SQLSERVER_CREATE_SCRIPT=$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql
