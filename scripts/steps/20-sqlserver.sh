@@ -88,6 +88,7 @@ start_sqlserver() {
         SQLSERVER_STANDIN_DIR=$d dotnet "$ROOT/stubs/SqlServer/bin/SqlServer.dll" > "$d/server.log" 2>&1 &
         printf '%s\n%s\n%s\n' "$HOME" "$(cat "$d/krb5/kdc.pid")" "$!" > "$SQLSERVER_PIDS"
         for _ in $(seq 100); do grep -q "instance SQLEXPRESS" "$d/server.log" && break; sleep 0.1; done
+        grep -q "instance SQLEXPRESS" "$d/server.log" || { echo "SQL Server stand-in did not start:" >&2; cat "$d/server.log" >&2; }
     fi
     export SQLSERVER_STANDIN_DIR=$d KRB5_CONFIG=$d/krb5/krb5.conf
     kinit -k -t "$d/krb5/user.keytab" "$(id -un)"

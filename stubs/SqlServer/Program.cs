@@ -54,7 +54,7 @@ static class Program
             new Thread(() =>
             {
                 try { new Session(c).Run(); }
-                catch (Exception e) when (e is IOException || e is SocketException || e is EndOfStreamException) { Console.Error.WriteLine("session: " + e.Message); }
+                catch (Exception e) when (e is IOException || e is SocketException || e is EndOfStreamException) { }
                 catch (Exception e) { Console.Error.WriteLine(e); }
                 finally { c.Close(); }
             }) { IsBackground = true }.Start();
