@@ -304,6 +304,7 @@ class Engine : IDisposable
     {
         if (textColumns != null) return textColumns;
         var set = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+        var other = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
         var tables = new List<string>();
         using (var cmd = Command("SELECT name FROM sqlite_master WHERE type IN ('table','view')"))
         using (var r = cmd.ExecuteReader()) while (r.Read()) tables.Add(r.GetString(0));
@@ -314,9 +315,11 @@ class Engine : IDisposable
             while (r.Read())
             {
                 var c = MapType(r.IsDBNull(2) ? "" : r.GetString(2));
-                if (c.Type == T.NVarChar) set.Add(r.GetString(1));
+                (c.Type == T.NVarChar ? set : other).Add(r.GetString(1));
             }
         }
+        // a name that is not text in some table is left out
+        set.ExceptWith(other);
         return textColumns = set;
     }
 
