@@ -121,7 +121,8 @@ static class TSql
         switch (w)
         {
             case "SELECT":
-                return !(first == "INSERT" || first == "CREATE" || p == "UNION" || p == "ALL" || p == "EXCEPT" || p == "INTERSECT");
+                return !((first == "INSERT" && !cur.Any(x => x.Is("VALUES"))) || (first == "CREATE" && Word(cur, 1) == "VIEW")
+                    || p == "UNION" || p == "ALL" || p == "EXCEPT" || p == "INTERSECT");
             case "SET":
                 return !(first == "UPDATE" && !Significant(cur).Any(x => x.Is("SET")));
             case "UPDATE":
