@@ -1,0 +1,11 @@
+# GalvaLin's and Libreria's data files: lays out under <DatiPath> ($HOME/.config/Lanlara/Talnevel/Dati, as
+# their Generale.Inizio finds it under Mono) each file that ships in 008_GalvaLin/src/Dati, when absent
+# (ConfProg.ini, the settings that Inizio reads at every start).
+setup_galvalin_dati() {
+    local dati="$HOME/.config/Lanlara/Talnevel/Dati" f
+    mkdir -p "$dati"
+    for f in "$ROOT"/008_GalvaLin/src/Dati/*; do
+        [ -e "$dati/${f##*/}" ] || cp "$f" "$dati/"
+    done
+}
+SETUP_STEPS+=(setup_galvalin_dati)
