@@ -1,0 +1,73 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports Xunit
+
+' CodBar (005): FrmCodBar.EAN13's bars, and the print queue that FrmCodBar fills from the articles of a
+' subcategory (GalvaLin's Generale, the named queries, TalnevelArch through the SQL Server stand-in).
+Public Class CodBarTests
+
+    ' 4006381333931: first digit 4 picks the sets ABAABB for 0,0,6,3,8,1; then 3,3,3,9,3 and the check digit 1.
+    Private Const Barre4006381333931 As String = "101" & "0001101" & "0100111" & "0101111" & "0111101" & "0001001" & "0110011" &
+        "01010" & "1000010" & "1000010" & "1000010" & "1110100" & "1000010" & "1100110" & "101"
+
+    <Fact>
+    Public Sub EAN13_UnModuloPerPixelConIlControlloESenzaBarrePerUnCodiceNonNumerico()
+        Using f As New Global.CodBar.FrmCodBar()
+            Dim bmp As Bitmap = f.EAN13("4006381333931", 0, 0, 100, 30, "", "", "", True, 197, 197)
+            Dim letto As New System.Text.StringBuilder
+            For x As Integer = 0 To 95
+                letto.Append(If(bmp.GetPixel(x, 45).R < 128, "1", "0"))
+            Next
+            Assert.Equal(Barre4006381333931 & "0", letto.ToString())
+            Assert.Null(f.EAN13("40063813339X1", 0, 0, 100, 30, "", "", "", True, 197, 197))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Coda_ICodiciDegliArticoliSpuntatiEntranoUnaVoltaConUnaCopia()
+        Dim codici() As String = {"4006381333931", "5901234123457"}
+        Dim ids(1) As Integer
+        Dim xdg As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        Using c As SqlConnection = QueryTests.Connessione()
+            Dim idCat As Integer = CInt(New SqlCommand("insert into Categorie (Categoria) values ('PROVA CODBAR'); select SCOPE_IDENTITY()", c).ExecuteScalar())
+            Dim idSt As Integer = CInt(New SqlCommand("insert into Sottocatego (IDCatego, Sottocategoria) values (" & idCat & ", 'ETICHETTE'); select SCOPE_IDENTITY()", c).ExecuteScalar())
+            For i As Integer = 0 To 1
+                ids(i) = CInt(New SqlCommand("insert into Articolo (CodiceArticolo, Descrizione, IDCatego, IDSottoCatego) values ('PC" & i & "', 'PROVA CODBAR " & i & "', " & idCat & ", " & idSt & "); select SCOPE_IDENTITY()", c).ExecuteScalar())
+                Call New SqlCommand("insert into CodBar (IDArt, CodBar, conf) values (" & ids(i) & ", '" & codici(i) & "', 0); insert into PrzVendita (IDArt, IDListino, PrzVendita) values (" & ids(i) & ", 1, 1.5)", c).ExecuteNonQuery()
+            Next
+            Try
+                ' CodBar.exe's application-data folder is <config>/Lanlara Software/CodBar/<version>, where Inizio cuts it.
+                Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".config", "Lanlara Software"))
+                ' What Inizio's first run sets up (the connection, then AggiornaAllDtable), on .\SQLEXPRESS.
+                GalvaLin.Generale.AppLocal = QueryTests.AppLocal() & "\"
+                GalvaLin.Generale.Dbase = New GalvaLin.DBNet("TalnevelArch", ".\SQLEXPRESS")
+                GalvaLin.Generale.AggiornaAllDtable()
+                Using f As New Global.CodBar.FrmCodBar()
+                    f.Show()
+                    Dim categorie As ComboBox = CType(f.Controls.Find("ComboBox1", True)(0), ComboBox)
+                    categorie.SelectedIndex = categorie.Items.IndexOf("PROVA CODBAR")
+                    Dim articoli As ListView = CType(f.Controls.Find("ListView1", True)(0), ListView)
+                    Assert.Equal(2, articoli.Items.Count)
+                    For Each it As ListViewItem In articoli.Items
+                        it.Checked = True
+                    Next
+                    Dim accoda As Button = CType(f.Controls.Find("Button2", True)(0), Button)
+                    accoda.PerformClick()
+                    accoda.PerformClick()
+                    Dim coda As ListView = CType(f.Controls.Find("ListView2", True)(0), ListView)
+                    Assert.Equal(2, coda.Items.Count)
+                    For i As Integer = 0 To 1
+                        Assert.Equal(codici(i), coda.Items(i).SubItems(2).Text)
+                        Assert.Equal("1", coda.Items(i).SubItems(3).Text)
+                        Assert.Equal(CStr(ids(i)), coda.Items(i).SubItems(5).Text)
+                    Next
+                    Assert.True(f.Controls.Find("Button5", True)(0).Enabled)
+                End Using
+            Finally
+                Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", xdg)
+                Call New SqlCommand("delete from CodBar where IDArt in (" & ids(0) & ", " & ids(1) & "); delete from PrzVendita where IDArt in (" & ids(0) & ", " & ids(1) & "); " &
+                                    "delete from Articolo where IDCatego = " & idCat & "; delete from Sottocatego where ID = " & idSt & "; delete from Categorie where ID = " & idCat, c).ExecuteNonQuery()
+            End Try
+        End Using
+    End Sub
+End Class
