@@ -17,7 +17,7 @@ Partial Public Class FrmEdicola
     Friend WithEvents TextBox12 As System.Windows.Forms.TextBox
 
     Public _ClasseArticolo As FrmEdicola.ClsBolleEdicole
-    Private _TipoBolla As ClsEdicola.EnuTipoBolla
+    Private _TipoBolla As ClsEdicola.EnuTipoBolla = ClsEdicola.EnuTipoBolla.Libreria
     Private _Articolo As ClsEdicola.StrArticoloEdicola
     Private DTCollezioni As DataTable
     Private PicDefault As Image
