@@ -4,8 +4,8 @@
 # user that prints (the passwd home, e.g. /root/PDF; "Out ${HOME}/PDF" in /etc/cups/cups-pdf.conf).
 # Also CodBar's logo folder C:\Immagini: Mono (6.8, MONO_IOMAP=all) takes "C:\..." as a path relative to the
 # working folder; its directory checks use the name as written (one entry "C:\Immagini"), its file opens turn
-# the backslashes into slashes ("C:/Immagini/..."). So the working folder bin/ gets C: (a link to the drive
-# folder $HOME/drive_c) and the entry "C:\Immagini" (a link to C:/Immagini): both name the same folder.
+# the backslashes into slashes ("C:/Immagini/..."). So the working folder bin/ gets the folder C:/Immagini
+# and the entry "C:\Immagini", a link to it: both name the same folder.
 PACKAGES="$PACKAGES cups printer-driver-cups-pdf"
 
 start_printer() {
@@ -13,8 +13,8 @@ start_printer() {
     for _ in $(seq 50); do lpstat -r 2>/dev/null | grep -q 'is running' && break; sleep 0.1; done
     lpstat -v PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null
     cupsenable PDF; cupsaccept PDF; lpadmin -d PDF
-    mkdir -p "$HOME/drive_c/Immagini" "$ROOT/bin"
-    ln -sfn "$HOME/drive_c" "$ROOT/bin/C:"
+    if [ -L "$ROOT/bin/C:" ]; then rm "$ROOT/bin/C:"; fi
+    mkdir -p "$ROOT/bin/C:/Immagini"
     ln -sfn "C:/Immagini" "$ROOT/bin/C:\\Immagini"
 }
 SETUP_STEPS+=(start_printer)
