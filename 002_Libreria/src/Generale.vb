@@ -107,6 +107,17 @@ Module Generale
             Dbase = New DBNet(DBNome, DBServer, DBPwd)
             Dbase.openDB()
             AggiornaAllDtable()
+            ' GalvaLin's screens that open from here (stock, collections) work on GalvaLin's
+            ' Generale, whose Inizio finds no "GalvaLin" nor "Lanlara Software" in Libreria's path:
+            ' it gets these folders and this server.
+            GalvaLin.Generale.DatiPath = DatiPath
+            GalvaLin.Generale.AppPath = AppPath
+            GalvaLin.Generale.AppLocal = AppLocal
+            GalvaLin.Generale.DatiLocal = DatiLocal
+            GalvaLin.Generale.DBServer = DBServer
+            GalvaLin.Generale.DBNome = DBNome
+            GalvaLin.Generale.Dbase = New GalvaLin.DBNet(DBNome, DBServer, DBPwd)
+            GalvaLin.Generale.AggiornaAllDtable()
         End If
 
     End Sub
