@@ -689,7 +689,7 @@ prossimarecord:
 
             CodBar = New Bitmap(larghbar + 150, altezzaBar + 50, Imaging.PixelFormat.Format24bppRgb)
 
-            CodBar = EAN13(CodNum, 10, 0, larghbar, altezzaBar, CodText, Prezzo, "", False, larghbar, altezzaBar)
+            CodBar = EAN13(CodNum, 10, 0, larghbar, altezzaBar, CodText, Prezzo, "", False, larghbar + 150, altezzaBar + 50)
 
             e.Graphics.DrawImage(CodBar, 0, 0)
 
