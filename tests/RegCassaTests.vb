@@ -18,7 +18,7 @@ Public Class RegCassaTests
         Directory.CreateDirectory(Path.Combine(Cassa, "ECR"))
         Directory.CreateDirectory(Path.Combine(Cassa, "Ditron"))
         Directory.CreateDirectory(Path.Combine(Cassa, "RCH"))
-        For Each f As String In {"reg_nofiscale.exe", "regfattura.exe", "VedoCrediti.dll"}
+        For Each f As String In {"reg_nofiscale.exe", "regfattura.exe", "VedoCrediti.exe"}
             File.Copy(Path.Combine(BinTest, f), Path.Combine(Cassa, f))
         Next
         File.Copy(Path.Combine(BinTest, "RCHDriver.exe"), Path.Combine(Cassa, "RCH", "RCHDriver.exe"))
