@@ -57,7 +57,8 @@ Public Class BackupDBTests
                         premuto = True
                     Next
                 End If
-                For Each w As String In Xdotool("search --onlyvisible --name ""^(BackupDB|SQL Error|General Error)$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                ' its own boxes only (titled BackupDB): an "SQL Error" box stays until the time limit
+                For Each w As String In Xdotool("search --onlyvisible --name ""^BackupDB$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
                     Xdotool("key --window " & w & " Return")
                 Next
             End While

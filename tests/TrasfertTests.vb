@@ -95,7 +95,7 @@ Public Class TrasfertTests
 
         ' a failing command shows the server's message in a box and closes the connection
         Dim box As String = Nothing
-        Dim t As New Timer With {.Interval = 100}
+        Dim t As New Timer With {.Interval = 10}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms
                                    If f.Text = "SQL Error" Then box = f.Text : f.Close() : Exit For

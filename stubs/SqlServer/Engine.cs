@@ -113,7 +113,9 @@ class Engine : IDisposable
         Functions.Register(c);
         using (var cmd = c.CreateCommand())
         {
-            cmd.CommandText = "ATTACH ':memory:' AS master; CREATE TABLE master.sysdatabases (name TEXT COLLATE NOCASE, dbid INTEGER, filename TEXT);";
+            // WAL: a reader is never held up by a writer, as with SQL Server's row locks
+            cmd.CommandText = (file != null ? "PRAGMA journal_mode=WAL; " : "") +
+                "ATTACH ':memory:' AS master; CREATE TABLE master.sysdatabases (name TEXT COLLATE NOCASE, dbid INTEGER, filename TEXT);";
             cmd.ExecuteNonQuery();
         }
         return c;
@@ -135,6 +137,15 @@ class Engine : IDisposable
     {
         if (tx == null) throw new SqlError(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.");
         tx.Commit(); tx.Dispose(); tx = null;
+        Checkpoint();
+    }
+
+    // Committed pages go back into the database file, so that a copy of the file holds them.
+    void Checkpoint()
+    {
+        using var cmd = conn.CreateCommand();
+        cmd.CommandText = "PRAGMA main.wal_checkpoint(PASSIVE)";
+        cmd.ExecuteNonQuery();
     }
 
     public void Rollback()
@@ -250,7 +261,7 @@ class Engine : IDisposable
                 {
                     using var cmd = Command(ToSqlite(s));
                     long n = cmd.ExecuteNonQuery();
-                    textColumns = null;
+                    if (tx == null) Checkpoint();
                     return new Outcome { Count = noCount ? -1 : n };
                 }
             case "SET": Set(s); return new Outcome();
@@ -281,6 +292,7 @@ class Engine : IDisposable
                 cmd.ExecuteNonQuery();
             }
             textColumns = null;
+            if (tx == null) Checkpoint();
             return new Outcome();
         }
         throw new SqlError(102, $"Incorrect syntax near '{(s.Count > 0 ? s[0].Text : "")}'.");
@@ -524,7 +536,7 @@ class Engine : IDisposable
             if (file == null) throw new SqlError(3701, $"Cannot drop the database '{db}', because it does not exist or you do not have permission.");
             if (db.Equals(Database, StringComparison.OrdinalIgnoreCase)) throw new SqlError(3702, $"Cannot drop database \"{db}\" because it is currently in use.");
             Catalog.Set(db, null);
-            File.Delete(file);
+            foreach (var f in new[] { file, file + "-wal", file + "-shm" }) File.Delete(f);
         }
         return new Outcome();
     }
