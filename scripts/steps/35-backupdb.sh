@@ -8,10 +8,10 @@
 PACKAGES="$PACKAGES xdotool"
 
 layout_backupdb() {
-    local dati=$HOME/.config/Lanlara/Talnevel/Dati db=/usr/share/Lanlara/Database file
+    local dati=$HOME/.config/Lanlara/Talnevel/Dati db=/usr/share/Lanlara/Database file out
     mkdir -p "$dati" "$db"
     [ -f "$dati/pathBackup.csb" ] || cp "$ROOT/009_BackupDB/src/Dati/pathBackup.csb" "$dati/"
-    file=$(grep -i "^TalnevelArch	" "$SQLSERVER_STANDIN_DIR/catalog.tsv" 2>/dev/null | cut -f2)
+    file=$(grep -i "^TalnevelArch	" "$SQLSERVER_STANDIN_DIR/catalog.tsv" 2>/dev/null | cut -f2 || true)
     if [ -n "$file" ]; then
         if [ ! "$db/TalnevelArch_dat.mdf" -ef "$file" ]; then
             ln -sfn "$file" "$db/TalnevelArch_dat.mdf"
@@ -21,7 +21,8 @@ layout_backupdb() {
     fi
     [ -L "$db/TalnevelArch_dat.mdf" ] && rm -f "$db/TalnevelArch_dat.mdf" "$db/TalnevelArch_dat_log.LDF"
     [ -f "$db/TalnevelArch_dat.mdf" ] || [ -n "${SQLSERVER_CREATE_SCRIPT:-}" ] || : > "$db/TalnevelArch_dat.mdf"
-    csharp -r:System.Data -e "var c = new System.Data.SqlClient.SqlConnection(@\"Data Source=.\SQLEXPRESS;Integrated Security=True\"); c.Open();
-        new System.Data.SqlClient.SqlCommand(@\"EXECUTE sp_attach_db @dbname = N'TalnevelArch', @filename1 = N'$db/TalnevelArch_dat.mdf', @filename2 = N'$db/TalnevelArch_dat_log.LDF'\", c).ExecuteNonQuery(); c.Close();" >/dev/null
+    out=$(csharp -r:System.Data -e "var c = new System.Data.SqlClient.SqlConnection(@\"Data Source=.\SQLEXPRESS;Integrated Security=True\"); c.Open();
+        new System.Data.SqlClient.SqlCommand(@\"EXECUTE sp_attach_db @dbname = N'TalnevelArch', @filename1 = N'$db/TalnevelArch_dat.mdf', @filename2 = N'$db/TalnevelArch_dat_log.LDF'\", c).ExecuteNonQuery(); c.Close();" 2>&1 || true)
+    case "$out" in *Exception*) echo "layout_backupdb: attaching TalnevelArch failed: $out" >&2 ;; esac
 }
 SETUP_STEPS+=(layout_backupdb)
