@@ -25,6 +25,8 @@ Partial Public Class FrmEdicola
 
 
         ImpostazioniIniziali()
+        ' 14: the distributors' delivery notes (GalvaLin's frmInforiv), read into the load list.
+        ToolBar3.Buttons.Add("Inforiv")
         Me.Text = "Libreria"
         Dim strNumBolla As String
         'Carico Modifica nel caso la Bolla sia modificata
@@ -228,7 +230,7 @@ Partial Public Class FrmEdicola
                 CaricaBolle()
 
             Case 5
-                Dim frmDiff As New FrmDifformita
+                Dim frmDiff As New GalvaLin.FrmDifformita
                 frmDiff.ShowDialog()
             Case 7
                 NewArticolo()
@@ -250,7 +252,32 @@ Partial Public Class FrmEdicola
                 Dim frmImpostazioni As New frmEdicolaImpostazioni
                 frmImpostazioni.ShowDialog(Me)
 
+            Case 14
+                ImportaInforiv()
+
         End Select
+    End Sub
+
+    ''' <summary>
+    ''' Each article delivered on the chosen note is looked up by its barcode (a new one opens the new-article
+    ''' form) and added to the load with the note's quantity and prices, as the Aggiungi button does.
+    ''' </summary>
+    Private Sub ImportaInforiv()
+        Dim frm As New GalvaLin.frmInforiv
+        frm.ShowDialog(Me)
+        If Not frm.Esporta OrElse frm.ArtsIn Is Nothing Then Exit Sub
+        ' The genres (subcategories of 8), as after a new article, so that each article's own is chosen.
+        ListCatego.comboSottoCatego(ComboBox3, 8)
+        For Each a As GalvaLin.frmInforiv.StrBollaIN In frm.ArtsIn
+            If a.Descrizione Is Nothing Then Continue For
+            TextBox2.Text = a.Codbar
+            TextBox2_KeyPress(TextBox2, New KeyPressEventArgs(Chr(13)))
+            TextBox4.Text = CInt(a.ConsegnatoIN)
+            TextBox5.Text = TextBox4.Text
+            TextBox6.Text = CInt(a.PrezzoV.Substring(0, 4)) & "," & a.PrezzoV.Substring(4, 2)
+            TextBox7.Text = CInt(a.PrezzoA.Substring(0, 4)) & "," & a.PrezzoA.Substring(4, 6)
+            Button21_Click(Button21, EventArgs.Empty)
+        Next
     End Sub
 
     Private Sub ImpostazioniIniziali()
