@@ -18,9 +18,10 @@ build_all() {
     dotnet build "$ROOT/Talnevel.slnx" -nologo -v:q -clp:ErrorsOnly
 }
 
-# Mono resolves the code's backslash paths; Windows Forms needs a display.
+# Mono resolves the code's backslash paths; the code reads and writes numbers and dates the Italian
+# way (comma decimals); Windows Forms needs a display.
 start_display() {
-    export MONO_IOMAP=all
+    export MONO_IOMAP=all LANG=it_IT.UTF-8
     if [ -z "${DISPLAY:-}" ]; then
         export DISPLAY=:77
         if ! xdpyinfo -display "$DISPLAY" >/dev/null 2>&1; then
