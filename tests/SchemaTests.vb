@@ -9,7 +9,7 @@ Imports Xunit
 Public Class SchemaTests
 
     ' The tables named by the SQL text, SQLAddrecord/SQLUpdateRecord calls and named queries of 002, 005, 007 and 008;
-    ' those that 007's migrations create (Doc_*_Convertiti, Edicola_Difformita) come later.
+    ' those that 007's migrations create (Doc_*_Convertiti, Edicola_Difformita, Ristora_Formato/Formati/Supplementi) come later.
     Private Shared ReadOnly Tabelle() As String = {
         "Articolo", "Touch_Img", "Qu_Ordinario", "CodBar", "Art_Confezioni", "PrzVendita_Listini", "PrzVendita",
         "Categorie", "Sottocatego", "Reparti", "Iva", "Tipologia", "TipoVendita", "Ubicazione", "Garanzia",
@@ -25,7 +25,7 @@ Public Class SchemaTests
         "PrimaNota_Carte", "PrimaNota_Conti", "PrimaNota_Categorie", "PrimaNota_Sottocatego", "PrimaNota_Suddividi",
         "PrimaNota_Trasferimenti", "Edicola_Bolle", "Edicola_ArtBol", "Edicola_Resi", "Edicola_Provvisori",
         "Edicola_Rapporto", "Edicola_Collezione", "Edicola_StatoCollezioni", "Lib_Autore", "Lib_Editore", "Lib_ArtAE",
-        "Ristora_Formato", "Ristora_Formati", "Ristora_Supplementi", "Ristora_Tav_Sale", "Ristora_Tav_Camerieri",
+        "Ristora_Tav_Sale", "Ristora_Tav_Camerieri",
         "Ristora_Transazioni_Elenco", "Ristora_Transazioni", "Ristora_Trans_Supple"}
 
     <Fact>

@@ -587,7 +587,7 @@ Module Generale
 
         Dim FtLog As FileText
         If Not System.IO.File.Exists(DatiLocal & "logupdate.csb") Then
-            System.IO.File.Create(DatiLocal & "logupdate.csb")
+            System.IO.File.Create(DatiLocal & "logupdate.csb").Close()
         End If
         FtLog = New FileText(DatiLocal & "logupdate.csb")
         FtLog.CharOpen = "<"
@@ -751,7 +751,16 @@ Module Generale
                             RelForm.NomeCampo = "IDCatego"
                             RelForm.NomeCampoDestinazione = "ID"
                             RelForm.NomeTabellaDestinazione = "Categorie"
-                            Dbase.TableCreate("Ristora_Formato", VectorF, RelForm)
+                            Dbase.TableCreate("Ristora_Formato", VectorF.Skip(1).ToArray, RelForm)
+                            ' TableCreate makes the ID column itself (hence Skip(1)). FrmFormati also reads and writes each
+                            ' format's portion: costosupp, Big, MezzaPorzio.
+                            For Each NomeF As String In New String() {"costosupp", "Big", "MezzaPorzio"}
+                                DescrSupp = New DBNet.StrCreateTableField
+                                DescrSupp.NomeField = NomeF
+                                DescrSupp.TipoField = DBNet.TypoCampo._INTEGER
+                                DescrSupp.ConsentiNull = True
+                                Dbase.CreateField("Ristora_Formato", DescrSupp)
+                            Next
                             DescrSupp = New DBNet.StrCreateTableField
                             ReDim VectorF(2)
                             DescrSupp.NomeField = "ID"
@@ -777,7 +786,7 @@ Module Generale
                             relForm1.NomeCampo = "IDFormato"
                             relForm1.NomeCampoDestinazione = "ID"
                             relForm1.NomeTabellaDestinazione = "Ristora_Formato"
-                            Dbase.TableCreate("Ristora_Formati", VectorF, relForm1)
+                            Dbase.TableCreate("Ristora_Formati", VectorF.Skip(1).ToArray, relForm1)
                             relForm1 = New DBNet.StrCreateTableRelazione
                             relForm1.NomeCampo = "IDArticolo"
                             relForm1.NomeCampoDestinazione = "ID"
@@ -842,7 +851,7 @@ Module Generale
                             DescrSupp.ConsentiNull = False
                             VectorF(7) = DescrSupp
                             Dim relSupp As DBNet.StrCreateTableRelazione
-                            Dbase.TableCreate("Ristora_Supplementi", VectorF, relSupp)
+                            Dbase.TableCreate("Ristora_Supplementi", VectorF.Skip(1).ToArray, relSupp)
 
                             Aggiorn(p) = True
                         Case 8
@@ -886,7 +895,8 @@ Module Generale
 
                         Case 11
                             Dim ID_New As Integer = 1
-                            Dim D As DataTable = Dbase.DatasetOpen("select ID from Iva where Iva = 21")
+                            ' A table of its own: DatasetOpen(sql) fills one shared table, whose first column is case 10's Iva.
+                            Dim D As DataTable = Dbase.DatasetOpen("select ID from Iva where Iva = 21", "IvaNuova")
                             If D.Rows.Count > 0 Then
                                 ID_New = D.Rows(0).Item(0).ToString()
                             End If

@@ -2,10 +2,8 @@
 -- The tables and columns are those that the code of 002, 005, 007 and 008 reads and writes.
 -- Columns and tables that 007's migrations (Generale.VerificaAggiornamentiSplash) add later are left
 -- out: Bar_Dosi.etichetta, Doc_*_Articoli.movimentato, Doc_*_Convertiti, Edicola_Difformita,
--- Corrispettivi.Utili, Lotterie_Vincite.IDOperatore. Edicola_ArtBol.CDeposito is here: its migration adds it
--- only where probing for it fails. Ristora_Formato, Ristora_Formati and Ristora_Supplementi are here too: the
--- migration that would create them names ID twice (TableCreate adds ID itself), and FrmFormati reads columns
--- of Ristora_Formato (costosupp, Big, MezzaPorzio) that it does not make.
+-- Corrispettivi.Utili, Lotterie_Vincite.IDOperatore, Ristora_Formato, Ristora_Formati, Ristora_Supplementi.
+-- Edicola_ArtBol.CDeposito is here: its migration adds it only where probing for it fails.
 -- The SQL Server stand-in runs it when sp_attach_db names a data file that does not exist yet
 -- (SQLSERVER_CREATE_SCRIPT, scripts/steps/20-sqlserver.sh); AddDB.exe does that attach.
 
@@ -175,11 +173,6 @@ CREATE TABLE Lib_Editore (ID int IDENTITY(1,1) PRIMARY KEY, Editore nvarchar(100
 CREATE TABLE Lib_ArtAE (ID int IDENTITY(1,1) PRIMARY KEY, IDArt int NULL, IDAutore int NULL, IDEditore int NULL)
 
 -- Restaurant
-CREATE TABLE Ristora_Formato (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione char(80) NULL, IDCatego int NOT NULL, costosupp float NULL DEFAULT 0,
-  Big int NULL DEFAULT 0, MezzaPorzio int NULL DEFAULT 0)
-CREATE TABLE Ristora_Formati (ID int IDENTITY(1,1) PRIMARY KEY, IDArticolo int NOT NULL, IDFormato int NOT NULL)
-CREATE TABLE Ristora_Supplementi (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione char(80) NULL, Supplemento bit NOT NULL DEFAULT 0,
-  Esclusione bit NOT NULL DEFAULT 0, PrzSupp float NOT NULL DEFAULT 0, IDCatego int NULL, PosSupp smallint NOT NULL DEFAULT 0, PosEscl smallint NOT NULL DEFAULT 0)
 CREATE TABLE Ristora_Tav_Sale (ID int IDENTITY(1,1) PRIMARY KEY, Descrizione nvarchar(50) NULL)
 CREATE TABLE Ristora_Tav_Camerieri (ID int IDENTITY(1,1) PRIMARY KEY, Nome nvarchar(50) NULL)
 CREATE TABLE Ristora_Transazioni_Elenco (ID int IDENTITY(1,1) PRIMARY KEY, DataT datetime NULL, Ora nvarchar(10) NULL, Minuti int NULL DEFAULT 0,
