@@ -356,7 +356,7 @@ Partial Public Class FrmTouch
     End Sub
 
     Private Sub VerificaMisuratoreFiscale()
-        Dim FileRT As New FileText(AppLocal + "Cassa\ECR\Cassa.txt")
+        Dim FileRT As New FileText(AppLocal + "Cassa\ECR\cassa.txt")
         Dim MFDitron As Boolean
         With FileRT
             .CharOpen = "["

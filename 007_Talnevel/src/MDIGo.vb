@@ -18,6 +18,8 @@ Public Class MDIGo
     Private Sub RemoveMdiBorder()
         Dim objControl As System.Windows.Forms.Control
         Dim ret As Long
+        ' The client edge is a Windows style, set through user32, which other systems (Mono) lack.
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then Exit Sub
 
         For Each objControl In Me.Controls
             If TypeOf objControl Is MdiClient Then

@@ -125,6 +125,13 @@ Public NotInheritable Class Splash
         End If
 
         VerificaAggiornamentiSplash()
+        ' GalvaLin's classes that Talnevel uses (QueryGest, RoutForm, its screens) read GalvaLin's Generale:
+        ' it gets these folders and this connection.
+        GalvaLin.Generale.DatiPath = DatiPath : GalvaLin.Generale.AppPath = AppPath
+        GalvaLin.Generale.AppLocal = AppLocal : GalvaLin.Generale.DatiLocal = DatiLocal
+        GalvaLin.Generale.DBServer = DBServer : GalvaLin.Generale.DBNome = DBNome
+        GalvaLin.Generale.Dbase = Dbase
+        GalvaLin.Generale.AggiornaAllDtable()
         '*******PRIMO AVVIO
         '***PREPARAZIONE DATI AL PRIMO AVVIO******
         If SetConfig.Default.Attivato = False Then
