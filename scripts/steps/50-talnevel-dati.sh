@@ -1,11 +1,23 @@
-# Talnevel's data files (issue 15): lays out under <DatiPath> ($HOME/.config/Lanlara/Talnevel/Dati, as
-# 007's Generale.vb finds it under Mono) each file that ships in 007_Talnevel/src/Dati, when absent
-# (e.g. Lingua/MsgBox.csb, the messages ClsLanguage reads).
+# Talnevel's data files (issues 15, 18): lays out under <AppLocal> ($HOME/.config/Lanlara/Talnevel, as
+# 007's Generale.vb finds it under Mono) each file that ships in 007_Talnevel/src/Dati (into Dati: e.g.
+# Lingua/MsgBox.csb, the messages ClsLanguage reads; DbServer.csb, the SQL instance and database that Splash
+# reads), 007_Talnevel/src/Documenti (into Documenti: the payment types, terms and reasons the documents
+# read) and 007_Talnevel/src/Sfondi (the splash picture that Splash loads, SetApp's SplashScreen: a blank
+# placeholder), when absent; and the post-it font that the installer would lay down (orologio\FRHND591.TTF:
+# a plain DejaVu font from Debian). Mono's Image.FromFile hands the code's backslash path to libgdiplus as
+# written, so the splash picture is also linked under that very name in $HOME/.config.
+PACKAGES="$PACKAGES fonts-dejavu-core"
+
 setup_talnevel_dati() {
-    local dati="$HOME/.config/Lanlara/Talnevel/Dati" f rel
-    while IFS= read -r f; do
-        rel="${f#"$ROOT"/007_Talnevel/src/Dati/}"
-        if [ ! -e "$dati/$rel" ]; then mkdir -p "$(dirname "$dati/$rel")" && cp "$f" "$dati/$rel"; fi
-    done < <(find "$ROOT/007_Talnevel/src/Dati" -type f)
+    local app="$HOME/.config/Lanlara/Talnevel" f rel d
+    for d in Dati Documenti Sfondi; do
+        while IFS= read -r f; do
+            rel="${f#"$ROOT"/007_Talnevel/src/$d/}"
+            if [ ! -e "$app/$d/$rel" ]; then mkdir -p "$(dirname "$app/$d/$rel")" && cp "$f" "$app/$d/$rel"; fi
+        done < <(find "$ROOT/007_Talnevel/src/$d" -type f)
+    done
+    ln -sfn "$app/Sfondi/SplashScreen/Lanlarascreen.jpg" "$HOME/.config\\Lanlara\\Talnevel\\Sfondi\\SplashScreen\\Lanlarascreen.jpg"
+    mkdir -p "$app/orologio"
+    [ -e "$app/orologio/FRHND591.TTF" ] || cp /usr/share/fonts/truetype/dejavu/DejaVuSans.ttf "$app/orologio/FRHND591.TTF"
 }
 SETUP_STEPS+=(setup_talnevel_dati)
