@@ -7,12 +7,14 @@
 #                             that does not exist yet (default: 007_Talnevel/src/Dati/TalnevelArch.sql
 #                             when that file is there; set it beforehand to use another)
 # The realm lives in $HOME/.sqlserver-standin/krb5; the KDC listens on 127.0.0.1:$SQLSERVER_KDC_PORT,
-# the stand-in on UDP 127.0.0.1:1434 (browser) and a TCP port of its own. One stand-in serves the
-# machine: when one runs already (/tmp/talnevel-sqlserver.pids: the HOME it was started with, then the pids of the KDC and
-# of the stand-in), this run uses it, its realm and its catalog.
+# the stand-in on UDP port 1434 (browser) and a TCP port of its own, on loopback and on the machine's own
+# addresses (Mono takes the machine's name for those). One stand-in serves a network namespace (its ports are
+# the namespace's): when one runs there already for this HOME (/tmp/talnevel-sqlserver-<namespace>.pids: the
+# HOME it was started with, then the pids of the KDC and of the stand-in), this run uses it, its realm and its
+# catalog; one started for another HOME is stopped first. Runs side by side: each in a namespace (unshare -n).
 PACKAGES="$PACKAGES krb5-kdc krb5-admin-server krb5-user"
 SQLSERVER_KDC_PORT=${SQLSERVER_KDC_PORT:-18088}
-SQLSERVER_PIDS=${SQLSERVER_PIDS:-/tmp/talnevel-sqlserver.pids}
+SQLSERVER_PIDS=${SQLSERVER_PIDS:-/tmp/talnevel-sqlserver-$(readlink /proc/self/ns/net | tr -dc 0-9).pids}
 
 sqlserver_realm() {
     local d=$1 realm=TALNEVEL.TEST
@@ -47,37 +49,40 @@ EOF
     export KRB5_CONFIG=$d/krb5.conf KRB5_KDC_PROFILE=$d/kdc.conf
     if [ ! -f "$d/principal" ]; then
         kdb5_util create -s -r $realm -P "$(head -c 12 /dev/urandom | base64)" >/dev/null
-        kadmin.local -q "addprinc -randkey MSSQLSvc/localhost:sqlexpress" >/dev/null 2>&1
         kadmin.local -q "addprinc -randkey $(id -un)" >/dev/null 2>&1
         kadmin.local -q "ktadd -k $d/user.keytab $(id -un)" >/dev/null 2>&1
     fi
+    # the SPN that Mono's SqlClient asks for: MSSQLSvc/<server>:sqlexpress, the server as given (lower-cased:
+    # localhost for ".", the machine's name for My.Computer.Name) or as the machine resolves it
+    local h
+    for h in localhost "$(hostname)" "$(hostname -f 2>/dev/null)"; do
+        [ -n "$h" ] || continue
+        kadmin.local -q "addprinc -randkey MSSQLSvc/$h:sqlexpress" >/dev/null 2>&1
+        kadmin.local -q "addprinc -randkey MSSQLSvc/${h,,}:sqlexpress" >/dev/null 2>&1
+    done
 }
 
-# A stand-in that runs already (started by another run on this machine, pids and folder in
-# $SQLSERVER_PIDS) is used as it is when its realm gives this run a ticket; its catalog is then the one.
+# A stand-in that runs already for this HOME (started by an earlier run in this namespace, pids in
+# $SQLSERVER_PIDS) is used as it is when its realm gives this run a ticket.
 sqlserver_running() {
-    [ -f "$SQLSERVER_PIDS" ] || return 1
+    [ -f "$SQLSERVER_PIDS" ] && [ "$(head -n 1 "$SQLSERVER_PIDS")" = "$HOME" ] || return 1
     local pid
     for pid in $(tail -n +2 "$SQLSERVER_PIDS"); do kill -0 "$pid" 2>/dev/null || return 1; done
 }
 
 start_sqlserver() {
-    local d=
+    local d=$HOME/.sqlserver-standin pid
     export KRB5CCNAME=FILE:$HOME/.krb5cc_sqlserver
     if [ -z "${SQLSERVER_CREATE_SCRIPT:-}" ] && [ -f "$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql" ]; then
         export SQLSERVER_CREATE_SCRIPT=$ROOT/007_Talnevel/src/Dati/TalnevelArch.sql
     fi
-    if sqlserver_running; then
-        read -r d < "$SQLSERVER_PIDS"
-        d=$d/.sqlserver-standin
-        KRB5_CONFIG=$d/krb5/krb5.conf kinit -k -t "$d/krb5/user.keytab" "$(id -un)" 2>/dev/null || d=
-    fi
-    if [ -z "$d" ]; then
-        d=$HOME/.sqlserver-standin
-        [ -f "$ROOT/stubs/SqlServer/bin/SqlServer.dll" ] || dotnet build "$ROOT/stubs/SqlServer/SqlServer.csproj" -nologo -v:q -clp:ErrorsOnly
+    if ! sqlserver_running || ! KRB5_CONFIG=$d/krb5/krb5.conf kinit -k -t "$d/krb5/user.keytab" "$(id -un)" 2>/dev/null; then
+        local dll=$ROOT/stubs/SqlServer/bin/SqlServer.dll
+        [ -f "$dll" ] && [ -z "$(find "$ROOT/stubs/SqlServer" -maxdepth 1 -name '*.cs' -newer "$dll")" ] ||
+            dotnet build "$ROOT/stubs/SqlServer/SqlServer.csproj" -nologo -v:q -clp:ErrorsOnly
         if [ -f "$SQLSERVER_PIDS" ]; then
             for pid in $(tail -n +2 "$SQLSERVER_PIDS"); do
-                kill "$pid" 2>/dev/null
+                kill "$pid" 2>/dev/null || continue
                 for _ in $(seq 100); do kill -0 "$pid" 2>/dev/null || break; sleep 0.1; done
             done
         fi
@@ -85,7 +90,7 @@ start_sqlserver() {
         rm -f "$d/krb5/kdc.pid"
         krb5kdc -P "$d/krb5/kdc.pid"
         for _ in $(seq 50); do [ -s "$d/krb5/kdc.pid" ] && break; sleep 0.1; done
-        SQLSERVER_STANDIN_DIR=$d dotnet "$ROOT/stubs/SqlServer/bin/SqlServer.dll" > "$d/server.log" 2>&1 &
+        SQLSERVER_STANDIN_DIR=$d dotnet "$dll" > "$d/server.log" 2>&1 &
         printf '%s\n%s\n%s\n' "$HOME" "$(cat "$d/krb5/kdc.pid")" "$!" > "$SQLSERVER_PIDS"
         for _ in $(seq 100); do grep -q "instance SQLEXPRESS" "$d/server.log" && break; sleep 0.1; done
         grep -q "instance SQLEXPRESS" "$d/server.log" || { echo "SQL Server stand-in did not start:" >&2; cat "$d/server.log" >&2; }

@@ -1,8 +1,8 @@
 // SQL Server stand-in for the suite (stubs/SqlServer). It is not SQL Server: it lets the programs'
 // System.Data.SqlClient connections to .\SQLEXPRESS run on this machine. It answers the SQL Server
-// Browser query (UDP 1434, loopback), speaks the TDS protocol on a loopback TCP port (PRELOGIN without
-// encryption, LOGIN7 whose integrated-security token it accepts unchecked, SQL batches, RPC
-// sp_executesql, transactions) and runs the T-SQL that the suite writes on SQLite (Microsoft.Data.Sqlite),
+// Browser query (UDP 1434), speaks the TDS protocol on a TCP port, both on loopback and on the machine's
+// own addresses (PRELOGIN without encryption, LOGIN7 whose integrated-security token it accepts unchecked,
+// SQL batches, RPC sp_executesql, transactions) and runs the T-SQL that the suite writes on SQLite (Microsoft.Data.Sqlite),
 // one SQLite file per database (see Engine.cs and TSql.cs).
 //
 // Settings (environment variables):
@@ -12,6 +12,7 @@
 //                            that does not exist yet (the file is then created from it)
 //   SQLSERVER_PORT           TCP port of the instance (default 0: any free port, told by the browser)
 using System.Net;
+using System.Net.NetworkInformation;
 using System.Net.Sockets;
 using System.Text;
 
@@ -30,20 +31,36 @@ static class Program
         Directory.CreateDirectory(Dir);
         int port = int.Parse(Environment.GetEnvironmentVariable("SQLSERVER_PORT") ?? "0");
 
-        var tcp = new TcpListener(IPAddress.Loopback, port);
-        tcp.Start();
-        port = ((IPEndPoint)tcp.LocalEndpoint).Port;
-        var listeners = new List<TcpListener> { tcp };
-        try { var t6 = new TcpListener(IPAddress.IPv6Loopback, port); t6.Start(); listeners.Add(t6); } catch (SocketException) { }
-        foreach (var l in listeners) new Thread(() => Accept(l)) { IsBackground = true }.Start();
+        // loopback, and the machine's own addresses (its interfaces', and what its name resolves to here, such
+        // as 127.0.1.1): Mono's SqlClient connects to one of those for the machine's name
+        var addresses = NetworkInterface.GetAllNetworkInterfaces().Where(n => n.OperationalStatus != OperationalStatus.Down)
+            .SelectMany(n => n.GetIPProperties().UnicastAddresses).Select(a => a.Address).Concat(NameAddresses())
+            .Distinct().OrderBy(a => !IPAddress.IsLoopback(a)).ToList();
+        var browsing = new List<IPAddress>();
+        foreach (var a in addresses)
+        {
+            try
+            {
+                var l = new TcpListener(a, port);
+                l.Start();
+                port = ((IPEndPoint)l.LocalEndpoint).Port;
+                new Thread(() => Accept(l)) { IsBackground = true }.Start();
+                var b = new UdpClient(new IPEndPoint(a, 1434));
+                new Thread(() => Browse(b, port)) { IsBackground = true }.Start();
+                browsing.Add(a);
+            }
+            catch (SocketException e) { Console.Error.WriteLine($"{a}: {e.Message}"); }
+        }
 
-        var browsers = new List<UdpClient> { new UdpClient(new IPEndPoint(IPAddress.Loopback, 1434)) };
-        try { browsers.Add(new UdpClient(new IPEndPoint(IPAddress.IPv6Loopback, 1434))); } catch (SocketException) { }
-        foreach (var b in browsers) new Thread(() => Browse(b, port)) { IsBackground = true }.Start();
-
-        Console.WriteLine($"SQL Server stand-in: instance SQLEXPRESS on 127.0.0.1:{port}, catalog {Dir}");
+        Console.WriteLine($"SQL Server stand-in: instance SQLEXPRESS on port {port} of {string.Join(", ", browsing)}, catalog {Dir}");
         Thread.Sleep(Timeout.Infinite);
         return 0;
+    }
+
+    static IPAddress[] NameAddresses()
+    {
+        try { return Dns.GetHostAddresses(Dns.GetHostName()); }
+        catch (SocketException) { return new IPAddress[0]; }
     }
 
     static void Accept(TcpListener l)
