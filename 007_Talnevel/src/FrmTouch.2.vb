@@ -35,6 +35,8 @@ Partial Public Class FrmTouch
         PosPrec = valore
     End Sub
     Private Sub AbilitaScrollBarExt(ByVal Lview As PhotoListView, ByVal VScroll As VScrollBar)
+        ' The list view's scroll range is read through user32, which other systems (Mono) lack.
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then Exit Sub
         Dim m_SCI As SCROLLINFO
         m_SCI.cbSize = 200
         m_SCI.fMask = SIF_RANGE Or SIF_PAGE Or SIF_POS
