@@ -103,7 +103,7 @@ class Engine : IDisposable
         conn?.Dispose();
         conn = Connect(file);
         Database = file == null ? "master" : Catalog.All().Keys.First(k => k.Equals(name, StringComparison.OrdinalIgnoreCase));
-        textColumns = null;
+        columnTypes = null;
     }
 
     public static SqliteConnection Connect(string file)
@@ -291,7 +291,7 @@ class Engine : IDisposable
                 using var cmd = Command(sql);
                 cmd.ExecuteNonQuery();
             }
-            textColumns = null;
+            columnTypes = null;
             if (tx == null) Checkpoint();
             return new Outcome();
         }
@@ -309,14 +309,15 @@ class Engine : IDisposable
 
     public string ToSqlite(List<Tok> s) => TSql.ToSqlite(s, this);
 
-    HashSet<string> textColumns;
+    Dictionary<string, T?> columnTypes;
 
-    // Names of the text columns of the current database (for + on strings).
-    public HashSet<string> TextColumns()
+    // Whether a name is a column of this type in the current database (for + on strings, 'True' to bit).
+    public bool IsColumn(string name, T type) => ColumnTypes().TryGetValue(name, out var ct) && ct == type;
+
+    Dictionary<string, T?> ColumnTypes()
     {
-        if (textColumns != null) return textColumns;
-        var set = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
-        var other = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+        if (columnTypes != null) return columnTypes;
+        var d = new Dictionary<string, T?>(StringComparer.OrdinalIgnoreCase);
         var tables = new List<string>();
         using (var cmd = Command("SELECT name FROM sqlite_master WHERE type IN ('table','view')"))
         using (var r = cmd.ExecuteReader()) while (r.Read()) tables.Add(r.GetString(0));
@@ -327,12 +328,11 @@ class Engine : IDisposable
             while (r.Read())
             {
                 var c = MapType(r.IsDBNull(2) ? "" : r.GetString(2));
-                (c.Type == T.NVarChar ? set : other).Add(r.GetString(1));
+                // a name that has another type in some table has none
+                d[r.GetString(1)] = d.TryGetValue(r.GetString(1), out var was) && was != c.Type ? null : c.Type;
             }
         }
-        // a name that is not text in some table is left out
-        set.ExceptWith(other);
-        return textColumns = set;
+        return columnTypes = d;
     }
 
     public string CurrentDatabase => Database;
@@ -613,8 +613,11 @@ static class Values
         _ => Convert.ToString(v, Inv)
     };
 
+    // d/m/yyyy as a login whose language is Italian reads it (the suite's users and culture are Italian);
+    // m/d/yyyy only where a text cannot be day/month
     static readonly string[] formats = {
         "yyyy-MM-dd HH:mm:ss.fff", "yyyy-MM-dd HH:mm:ss", "yyyy-MM-dd HH:mm", "yyyy-MM-dd", "yyyyMMdd", "yyyy-MM-ddTHH:mm:ss", "yyyy-MM-ddTHH:mm:ss.fff",
+        "d/M/yyyy H:mm:ss", "d/M/yyyy H:mm", "d/M/yyyy", "d/M/yyyy H:mm:ss.fff",
         "M/d/yyyy H:mm:ss", "M/d/yyyy h:mm:ss tt", "M/d/yyyy H:mm", "M/d/yyyy", "M/d/yyyy H:mm:ss.fff", "HH:mm:ss", "HH:mm" };
 
     public static bool TryDate(string s, out DateTime d) =>

@@ -1,7 +1,8 @@
 // SQL Server stand-in: splits T-SQL batches into statements and turns what the suite writes into
 // SQLite's dialect: TOP n -> LIMIT n, GETDATE(), ISNULL, LEN, SUBSTRING, LEFT/RIGHT, CHARINDEX, CONVERT,
 // CAST, DATEADD/DATEDIFF/DATEPART, YEAR/MONTH/DAY, + on strings -> ||, dbo. and database prefixes,
-// master..sysdatabases, date literals (m/d/yyyy, as us_english reads them) -> yyyy-MM-dd HH:mm:ss.fff,
+// 'True'/'False' set to or compared with a bit column -> 1/0,
+// master..sysdatabases, date literals (d/m/yyyy, as an Italian login reads them) -> yyyy-MM-dd HH:mm:ss.fff,
 // and in CREATE/ALTER TABLE: IDENTITY -> INTEGER PRIMARY KEY AUTOINCREMENT, text columns
 // COLLATE NOCASE (SQL Server's case-insensitive default collation), (MAX), CLUSTERED, ON [PRIMARY].
 using System.Globalization;
@@ -176,7 +177,7 @@ static class TSql
                 if (!(i >= 2 && t[i - 1].Text == "." && IsName(t[i - 2], "master"))) { t.Insert(i, new Tok(K.Word, "master")); t.Insert(i + 1, new Tok(K.Sym, ".")); i += 2; }
                 continue;
             }
-            if (t[i].Kind == K.Str) { t[i] = DateLiteral(t[i]); continue; }
+            if (t[i].Kind == K.Str) { t[i] = BitLiteral(t, i, e) ?? DateLiteral(t[i]); continue; }
             if (t[i].Kind == K.Param && t[i].Text.Equals("@@IDENTITY", StringComparison.OrdinalIgnoreCase)) { t[i] = new Tok(K.Word, "last_insert_rowid()"); continue; }
             bool call = t[i].Kind == K.Word && i + 1 < t.Count && t[i + 1].Text == "(";
             if (!call) continue;
@@ -242,9 +243,19 @@ static class TSql
     {
         string v = Unquote(t.Text);
         if (!dateLike.IsMatch(v)) return t;
-        if (DateTime.TryParse(v, CultureInfo.InvariantCulture, DateTimeStyles.AllowWhiteSpaces, out var d) || Values.TryDate(v, out d))
+        if (Values.TryDate(v, out var d) || DateTime.TryParse(v, CultureInfo.InvariantCulture, DateTimeStyles.AllowWhiteSpaces, out d))
             return new Tok(K.Str, "'" + Values.Canon(d) + "'");
         return t;
+    }
+
+    // 'True'/'False' set to or compared with a bit column is 1/0, as SQL Server converts it.
+    static Tok BitLiteral(List<Tok> t, int i, Engine e)
+    {
+        string v = Unquote(t[i].Text).ToUpperInvariant();
+        if (v != "TRUE" && v != "FALSE") return null;
+        bool Bit(int op, int col) => op >= 0 && col >= 0 && col < t.Count && t[op].Text is "=" or "<>" or "!="
+            && t[col].Kind is K.Word or K.Quoted && e.IsColumn(Name(t[col]), T.Bit);
+        return Bit(i - 1, i - 2) || Bit(i + 1, i + 2) ? new Tok(K.Num, v == "TRUE" ? "1" : "0") : null;
     }
 
     // SELECT [DISTINCT] TOP n ... -> SELECT [DISTINCT] ... LIMIT n, at the end of that SELECT.
@@ -276,7 +287,6 @@ static class TSql
     static void Plus(List<Tok> t, Engine e)
     {
         if (!t.Any(x => x.Text == "+")) return;
-        HashSet<string> text = null;
         bool IsText(int i)
         {
             if (i < 0 || i >= t.Count) return false;
@@ -286,8 +296,7 @@ static class TSql
             if (x.Kind == K.Word || x.Kind == K.Quoted)
             {
                 if (i + 1 < t.Count && t[i + 1].Text == "(") return false;
-                text ??= e.TextColumns();
-                return text.Contains(Name(x));
+                return e.IsColumn(Name(x), T.NVarChar);
             }
             return false;
         }
