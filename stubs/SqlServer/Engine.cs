@@ -130,7 +130,9 @@ class Engine : IDisposable
 
     public void Begin()
     {
-        if (tx == null) tx = conn.BeginTransaction(deferred: false);
+        // deferred: the database is locked from the first write on, not for a transaction that writes
+        // nothing (as SQL Server locks only the rows written); so another session's work goes on meanwhile
+        if (tx == null) tx = conn.BeginTransaction(deferred: true);
     }
 
     public void Commit()
@@ -423,9 +425,10 @@ class Engine : IDisposable
         return c;
     }
 
-    static Outcome Translate(SqliteException e)
+    public static Outcome Translate(SqliteException e)
     {
         string m = e.Message;
+        if (m.Contains("database is locked")) return Outcome.Fail(1222, "Lock request time out period exceeded.");
         var x = System.Text.RegularExpressions.Regex.Match(m, @"no such table: (?:\w+\.)?([\w#$]+)");
         if (x.Success) return Outcome.Fail(208, $"Invalid object name '{x.Groups[1].Value}'.");
         x = System.Text.RegularExpressions.Regex.Match(m, @"no such column: ([\w#$.]+)");

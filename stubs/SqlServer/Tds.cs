@@ -4,6 +4,7 @@
 using System.Net.Sockets;
 using System.Numerics;
 using System.Text;
+using Microsoft.Data.Sqlite;
 
 namespace SqlServer;
 
@@ -180,6 +181,7 @@ class Session
             w.Done(0, 0, 0, 0xFD);
         }
         catch (SqlError e) { w.Error(e.Number, e.Message); w.Done(2, 0, 0, 0xFD); }
+        catch (SqliteException e) { var o = Engine.Translate(e); w.Error(o.Number, o.Error); w.Done(2, 0, 0, 0xFD); }
         Send(w);
     }
 
