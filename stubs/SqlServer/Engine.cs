@@ -132,8 +132,10 @@ class Engine : IDisposable
     {
         // deferred: the database is locked from the first write on, not for a transaction that writes
         // nothing (as SQL Server locks only the rows written); so another session's work goes on meanwhile
-        if (tx == null) tx = conn.BeginTransaction(deferred: true);
+        if (tx == null) { tx = conn.BeginTransaction(deferred: true); changesAtBegin = SQLitePCL.raw.sqlite3_total_changes(conn.Handle); }
     }
+
+    int changesAtBegin;
 
     public void Commit()
     {
@@ -169,6 +171,9 @@ class Engine : IDisposable
         catch (SqliteException e) { outs.Add(Translate(e)); }
         catch (Exception e) when (e is FormatException || e is InvalidCastException || e is OverflowException)
         { outs.Add(Outcome.Fail(245, "Conversion failed: " + e.Message)); }
+        // a failed statement leaves no lock in a transaction that has written nothing
+        if (tx != null && outs.LastOrDefault()?.Error != null && SQLitePCL.raw.sqlite3_total_changes(conn.Handle) == changesAtBegin)
+        { tx.Rollback(); tx.Dispose(); tx = conn.BeginTransaction(deferred: true); }
         return outs;
     }
 
