@@ -52,6 +52,11 @@ static class Program
             catch (SocketException e) { Console.Error.WriteLine($"{a}: {e.Message}"); }
         }
 
+        if (!browsing.Contains(IPAddress.Loopback))
+        {
+            Console.Error.WriteLine("SQL Server stand-in: 127.0.0.1 is not free (UDP 1434: another stand-in?)");
+            return 1;
+        }
         Console.WriteLine($"SQL Server stand-in: instance SQLEXPRESS on port {port} of {string.Join(", ", browsing)}, catalog {Dir}");
         Thread.Sleep(Timeout.Infinite);
         return 0;
