@@ -74,7 +74,7 @@ Public Class FrmTraspare
         v("Punto vendita", Sub() CreazioneForms(New FrmTouch, "Punto vendita", False))
         v("Clienti", Sub() CreazioneForms(New FrmClientiFornitori With {.ImpostaAgente = FrmClientiFornitori.EnumIntestatario.Cliente}, "Clienti", False))
         v("Fornitori", Sub() CreazioneForms(New FrmClientiFornitori With {.ImpostaAgente = FrmClientiFornitori.EnumIntestatario.Fornitore}, "Fornitori", False))
-        v("Prima nota: conti", Sub() CreazioneForms(New FrmContoPM, "Conti della prima nota", False))
+        v("Prima nota: conti", Sub() CreazioneForms(New FrmContoPM With {.primanota = New ClsPrimaNota}, "Conti della prima nota", False))
         v("Prima nota: beneficiari", Sub() CreazioneForms(New FrmBeneficiari(FrmBeneficiari.EnuTipoForm.Beneficiari, New ClsPrimaNota), "Beneficiari", False))
         v("Prima nota: categorie", Sub() CreazioneForms(New FrmBeneficiari(FrmBeneficiari.EnuTipoForm.Categorie, New ClsPrimaNota), "Categorie della prima nota", False))
         v("Prima nota: suddivisioni", Sub() CreazioneForms(New FrmSuddividi, "Suddivisioni", False))

@@ -5,7 +5,8 @@
 # read) and 007_Talnevel/src/Sfondi (the splash picture that Splash loads, SetApp's SplashScreen: a blank
 # placeholder), when absent; and the post-it font that the installer would lay down (orologio\FRHND591.TTF:
 # a plain DejaVu font from Debian). Mono's Image.FromFile hands the code's backslash path to libgdiplus as
-# written, so the splash picture is also linked under that very name in $HOME/.config.
+# written, so the splash picture is also linked under that very name in $HOME/.config; the code also
+# names the Documenti folder as documenti, which a link gives on a case-sensitive file system.
 PACKAGES="$PACKAGES fonts-dejavu-core"
 
 setup_talnevel_dati() {
@@ -17,6 +18,7 @@ setup_talnevel_dati() {
         done < <(find "$ROOT/007_Talnevel/src/$d" -type f)
     done
     ln -sfn "$app/Sfondi/SplashScreen/Lanlarascreen.jpg" "$HOME/.config\\Lanlara\\Talnevel\\Sfondi\\SplashScreen\\Lanlarascreen.jpg"
+    [ -e "$app/documenti" ] || ln -s Documenti "$app/documenti"
     mkdir -p "$app/orologio"
     [ -e "$app/orologio/FRHND591.TTF" ] || cp /usr/share/fonts/truetype/dejavu/DejaVuSans.ttf "$app/orologio/FRHND591.TTF"
 }
