@@ -9,23 +9,15 @@ Imports Xunit
 ' 002 Libreria's delivery notes (issues 12 and 13): FrmEdicola's note class ClsBolleEdicole (load, returns, save,
 ' reopen) and the screens FrmEdicola opens, on TalnevelArch through the SQL Server stand-in. Libreria's Generale is
 ' set as Inizio leaves it (folders under HOME, the connection, the caches), with a supplier, a "Libri" subcategory
-' (category 8) and two books of their own; every test removes what it wrote. The code writes numbers and dates in
-' the current culture (Italian: comma decimals); the dates here are written year first, which the stand-in reads
-' whatever its date order (see the README: it reads m/d/yyyy, as us_english does).
+' (category 8) and two books of their own; every test removes what it wrote.
 Public Class LibreriaTests
     Implements IDisposable
-
-    Private ReadOnly Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
 
     Private Shared ReadOnly Gen As Type = GetType(FrmEdicola).Assembly.GetType("Libreria.Generale")
     Private ReadOnly c As SqlConnection = QueryTests.Connessione()
     Private ReadOnly IDForn, IDSotto, IDArt1, IDArt2 As Integer
 
     Public Sub New()
-        Dim it As Globalization.CultureInfo = CType(Globalization.CultureInfo.GetCultureInfo("it-IT").Clone(), Globalization.CultureInfo)
-        it.DateTimeFormat.ShortDatePattern = "yyyy-MM-dd"
-        it.DateTimeFormat.LongTimePattern = "HH:mm:ss"
-        Threading.Thread.CurrentThread.CurrentCulture = it
         Try
             ' The table that 007's migrations add (Generale.VerificaAggiornamentiSplash), which ApriBolla reads.
             Esegui("Create Table Edicola_Difformita (ID INTEGER PRIMARY KEY IDENTITY NOT NULL, IDEdicArtBol INTEGER NOT NULL, QC SMALLINT NOT NULL)")
@@ -55,7 +47,6 @@ Public Class LibreriaTests
         Next
         Esegui("delete from Articolo where ID in (" & IDArt1 & "," & IDArt2 & "); delete from Sottocatego where ID = " & IDSotto & "; delete from Fornitori where ID = " & IDForn)
         c.Dispose()
-        Threading.Thread.CurrentThread.CurrentCulture = Cultura
     End Sub
 
     Private Function Id(ByVal sql As String) As Integer
