@@ -1,0 +1,62 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports Xunit
+
+' Talnevel.exe (007) started as a user starts it: under mono on the display, on the TalnevelArch that the setup
+' steps created (scripts/steps/30-database.sh) and the data files they laid out (50-talnevel-dati.sh). Its
+' Splash runs the migrations (Generale.VerificaAggiornamentiSplash) on that fresh database, then, as the
+' program is not activated, shows the activation (FrmPrimo): no message box may come up before it.
+' Talnevel connects to <machine name>\SQLEXPRESS (Splash, from Dati\DbServer.csb).
+Public Class TalnevelStartTests
+
+    Private Shared Function Xdotool(ByVal args As String) As String
+        Dim psi As New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        Using p As Process = Process.Start(psi)
+            Dim o As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return o
+        End Using
+    End Function
+
+    Private Shared Function Finestre(ByVal nome As String) As String()
+        Return Xdotool("search --onlyvisible --name """ & nome & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+    End Function
+
+    <Fact>
+    Public Sub Avvio_MigraIlDatabaseNuovo_PoiChiedeLAttivazione()
+        Dim dati As String = Path.Combine(QueryTests.AppLocal(), "Dati")
+        File.Delete(Path.Combine(dati, "logupdate.csb"))
+        Dim bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(TalnevelStartTests).Assembly.Location), "..", "..", "bin"))
+        Dim psi As New ProcessStartInfo("mono", "Talnevel.exe") With {.UseShellExecute = False, .WorkingDirectory = bin}
+        Dim attivazione As Boolean = False
+        Dim messaggi As New List(Of String)
+        Using p As Process = Process.Start(psi)
+            Dim limite As Date = Now.AddSeconds(120)
+            While Not attivazione AndAlso messaggi.Count = 0 AndAlso Not p.WaitForExit(1000) AndAlso Now < limite
+                ' DBNet's error boxes; the program's own (titled Talnevel, as the splash's label is) stop it before FrmPrimo
+                For Each w As String In Finestre("^(SQL Error|General Error)$")
+                    messaggi.Add(Xdotool("getwindowname " & w).Trim)
+                Next
+                attivazione = Finestre("^Attivazione di Talnevel$").Length > 0
+            End While
+            If Not p.HasExited Then p.Kill()
+        End Using
+        Assert.Empty(messaggi)
+        Assert.True(attivazione, "the activation (FrmPrimo) did not show")
+
+        ' every migration marked done, and what they make is there: the tables of cases 2, 6, 7 (Ristora_Formato
+        ' with the portion columns FrmFormati reads), the columns of cases 0 and 8, VAT 21% (case 10)
+        Dim log() As String = File.ReadAllLines(Path.Combine(dati, "logupdate.csb"))
+        Assert.Equal(13, log.Length)
+        Assert.All(log, Sub(r) Assert.EndsWith("<1>", r))
+        Using c As SqlConnection = QueryTests.Connessione()
+            For Each q As String In {"select ID, IDDoc, IDDocArts from Doc_Vendita_Convertiti", "select ID, IDEdicArtBol, QC from Edicola_Difformita",
+                                     "select ID, Descrizione, IDCatego, costosupp, Big, MezzaPorzio from Ristora_Formato",
+                                     "select ID, IDArticolo, IDFormato from Ristora_Formati", "select ID, PosSupp, PosEscl from Ristora_Supplementi",
+                                     "select etichetta from Bar_Dosi", "select Utili from Corrispettivi"}
+                Call New SqlCommand(q, c).ExecuteReader().Close()
+            Next
+            Assert.Equal(1, CInt(New SqlCommand("select count(*) from Iva where Iva = 21 and attivo = 1", c).ExecuteScalar()))
+        End Using
+    End Sub
+End Class
