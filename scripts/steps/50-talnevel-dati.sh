@@ -2,7 +2,7 @@
 # 007's Generale.vb finds it under Mono) each file that ships in 007_Talnevel/src/Dati (into Dati: e.g.
 # Lingua/MsgBox.csb, the messages ClsLanguage reads; DbServer.csb, the SQL instance and database that Splash
 # reads), 007_Talnevel/src/Documenti (into Documenti: the payment types, terms and reasons the documents
-# read) and 007_Talnevel/src/Sfondi (the splash picture that Splash loads, SetApp's SplashScreen: a blank
+# read), 007_Talnevel/src/PrimaNota (the cash book's payees, none yet) and 007_Talnevel/src/Sfondi (the splash picture that Splash loads, SetApp's SplashScreen: a blank
 # placeholder), when absent; and the post-it font that the installer would lay down (orologio\FRHND591.TTF:
 # a plain DejaVu font from Debian). Mono's Image.FromFile hands the code's backslash path to libgdiplus as
 # written, so the splash picture is also linked under that very name in $HOME/.config; the code also
@@ -11,7 +11,7 @@ PACKAGES="$PACKAGES fonts-dejavu-core"
 
 setup_talnevel_dati() {
     local app="$HOME/.config/Lanlara/Talnevel" f rel d
-    for d in Dati Documenti Sfondi; do
+    for d in Dati Documenti PrimaNota Sfondi; do
         while IFS= read -r f; do
             rel="${f#"$ROOT"/007_Talnevel/src/$d/}"
             if [ ! -e "$app/$d/$rel" ]; then mkdir -p "$(dirname "$app/$d/$rel")" && cp "$f" "$app/$d/$rel"; fi
