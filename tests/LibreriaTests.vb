@@ -68,7 +68,8 @@ Public Class LibreriaTests
         Return a
     End Function
 
-    ' A note of this test's supplier: the book found by its barcode, as TextBox2 finds it, on the load list.
+    ' A note of this test's supplier: the book found by its barcode, as TextBox2 finds it, on the load list as
+    ' Aggiungi (Button21) puts it there (on consignment).
     Private Function Nota(ByVal ParamArray codbar() As String) As FrmEdicola.ClsBolleEdicole
         Dim cl As New FrmEdicola.ClsBolleEdicole(FrmEdicola.ClsEdicola.EnuTipoBolla.Libreria)
         cl.IDFornitore = IDForn
@@ -82,6 +83,8 @@ Public Class LibreriaTests
             art.QBolla = 2
             art.QMagazzino = 2
             art.QConsegnata = 2
+            art.ContoDeposito = True
+            art.Cadenza = FrmEdicola.ClsEdicola.EnuTipoCadenza.Conto_Deposito
             cl.CaricoAdd = art
         Next
         Return cl
@@ -152,6 +155,16 @@ Public Class LibreriaTests
         t.Dispose()
         Assert.Equal({"TEST STORIA"}, Ctl(Of ListView)(frm, "ListView2").Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
         frm.Dispose()
+    End Sub
+
+    ' The "Conto Deposito" tab lists the consignment lines not yet returned that fall due within a week.
+    <Fact>
+    Public Sub ContoDeposito_SoloLeRigheInScadenza()
+        Dim cl As FrmEdicola.ClsBolleEdicole = Nota("9990000000011", "9990000000028")
+        cl.CaricoArticoliTmp(0).Scadenza = Date.Today.AddDays(3)
+        cl.CaricoSave()
+        Dim arts() As FrmEdicola.ClsEdicola.StrArticoloEdicola = cl.ReturnArticoliNoResiCDEposito()
+        Assert.Equal({"TEST ROSA"}, arts.Where(Function(a) a.Descrizione.StartsWith("TEST")).Select(Function(a) a.Descrizione).ToArray())
     End Sub
 
     ' Issue 13: FrmVediBolle lists the saved notes of the supplier and type it is given, and Apri hands back the
