@@ -9,7 +9,7 @@ start_display
 run_setup_steps
 cd "$ROOT/tests/bin"
 set +e
-mono runner/xunit.console.exe Tests.dll -noappdomain -parallel none -nologo -xml "$HOME/results.xml" | tee "$HOME/out.txt"
+timeout 2700 mono runner/xunit.console.exe Tests.dll -noappdomain -parallel none -nologo -xml "$HOME/results.xml" | tee "$HOME/out.txt"
 set -e
 python3 - "$HOME/results.xml" <<'PY'
 import sys, xml.etree.ElementTree as ET
