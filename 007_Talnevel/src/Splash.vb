@@ -124,14 +124,14 @@ Public NotInheritable Class Splash
             End
         End If
 
-        VerificaAggiornamentiSplash()
         ' GalvaLin's classes that Talnevel uses (QueryGest, RoutForm, its screens) read GalvaLin's Generale:
-        ' it gets these folders and this connection.
+        ' it gets these folders and this connection (DBNet's own connections, as the migrations', read its server and name).
         GalvaLin.Generale.DatiPath = DatiPath : GalvaLin.Generale.AppPath = AppPath
         GalvaLin.Generale.AppLocal = AppLocal : GalvaLin.Generale.DatiLocal = DatiLocal
         GalvaLin.Generale.DBServer = DBServer : GalvaLin.Generale.DBNome = DBNome
         GalvaLin.Generale.Dbase = Dbase
         GalvaLin.Generale.AggiornaAllDtable()
+        VerificaAggiornamentiSplash()
         '*******PRIMO AVVIO
         '***PREPARAZIONE DATI AL PRIMO AVVIO******
         If SetConfig.Default.Attivato = False Then

@@ -23,3 +23,21 @@ setup_talnevel_dati() {
     [ -e "$app/orologio/FRHND591.TTF" ] || cp /usr/share/fonts/truetype/dejavu/DejaVuSans.ttf "$app/orologio/FRHND591.TTF"
 }
 SETUP_STEPS+=(setup_talnevel_dati)
+
+# The first start's migrations (007 Generale.VerificaAggiornamentiSplash), so that the database holds the tables
+# and columns they add, which the screens and named queries read: when Dati\logupdate.csb does not exist yet,
+# Talnevel.exe runs once until its activation (FrmPrimo) shows, and is then stopped.
+migrate_talnevel() {
+    local pid
+    [ -f "$HOME/.config/Lanlara/Talnevel/Dati/logupdate.csb" ] && return 0
+    [ -f "$ROOT/bin/Talnevel.exe" ] || dotnet build "$ROOT/007_Talnevel/src/Talnevel.vbproj" -nologo -v:q -clp:ErrorsOnly
+    (cd "$ROOT/bin" && exec mono Talnevel.exe) >/dev/null 2>&1 & pid=$!
+    for _ in $(seq 240); do
+        kill -0 "$pid" 2>/dev/null || break
+        xdotool search --onlyvisible --name '^Attivazione di Talnevel$' >/dev/null 2>&1 && break
+        sleep 0.5
+    done
+    kill "$pid" 2>/dev/null || true
+    wait "$pid" 2>/dev/null || true
+}
+SETUP_STEPS+=(migrate_talnevel)
