@@ -68,7 +68,7 @@ Public Class FrmTraspare
     End Function
 
     Private Function Voci() As StrVoce()
-        Dim cartella As String = My.Application.Info.DirectoryPath & "\"
+        Dim cartella As String = My.Application.Info.DirectoryPath & IO.Path.DirectorySeparatorChar
         Dim l As New List(Of StrVoce)
         Dim v As Action(Of String, Action) = Sub(t, a) l.Add(New StrVoce With {.Titolo = t, .Apri = a})
         v("Punto vendita", Sub() CreazioneForms(New FrmTouch, "Punto vendita", False))
