@@ -22,15 +22,6 @@ Public Class BackupDBTests
         Directory.Delete(Home, True)
     End Sub
 
-    Private Shared Function Xdotool(ByVal args As String) As String
-        Dim psi As New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
-        Using p As Process = Process.Start(psi)
-            Dim o As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return o
-        End Using
-    End Function
-
     <Fact>
     Public Sub Backup_SavesTheDatabaseInTheFolderOfPathBackup()
         Dim db As New DBNet("TalnevelArch", "SQLEXPRESS")
@@ -52,14 +43,14 @@ Public Class BackupDBTests
             Dim limite As Date = Now.AddSeconds(60)
             While Not p.WaitForExit(500) AndAlso Now < limite
                 If Not premuto Then
-                    For Each w As String In Xdotool("search --onlyvisible --name ""^Avvia Backup Archivi$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
-                        Xdotool("key --window " & w & " Return")
+                    For Each w As String In VedoCreditiTests.Finestre("^Avvia Backup Archivi$")
+                        VedoCreditiTests.Xdotool("key --window " & w & " Return")
                         premuto = True
                     Next
                 End If
                 ' its own boxes only (titled BackupDB): an "SQL Error" box stays until the time limit
-                For Each w As String In Xdotool("search --onlyvisible --name ""^BackupDB$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
-                    Xdotool("key --window " & w & " Return")
+                For Each w As String In VedoCreditiTests.Finestre("^BackupDB$")
+                    VedoCreditiTests.Xdotool("key --window " & w & " Return")
                 Next
             End While
             If Not p.HasExited Then p.Kill()

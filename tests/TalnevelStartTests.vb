@@ -10,19 +10,6 @@ Imports Xunit
 ' Talnevel connects to <machine name>\SQLEXPRESS (Splash, from Dati\DbServer.csb).
 Public Class TalnevelStartTests
 
-    Private Shared Function Xdotool(ByVal args As String) As String
-        Dim psi As New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
-        Using p As Process = Process.Start(psi)
-            Dim o As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return o
-        End Using
-    End Function
-
-    Private Shared Function Finestre(ByVal nome As String) As String()
-        Return Xdotool("search --onlyvisible --name """ & nome & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
-    End Function
-
     <Fact>
     Public Sub Avvio_MigraIlDatabaseNuovo_PoiChiedeLAttivazione()
         Dim dati As String = Path.Combine(QueryTests.AppLocal(), "Dati")
@@ -42,10 +29,10 @@ Public Class TalnevelStartTests
             Dim limite As Date = Now.AddSeconds(120)
             While Not attivazione AndAlso messaggi.Count = 0 AndAlso Not p.WaitForExit(1000) AndAlso Now < limite
                 ' DBNet's error boxes; the program's own (titled Talnevel, as the splash's label is) stop it before FrmPrimo
-                For Each w As String In Finestre("^(SQL Error|General Error)$")
-                    messaggi.Add(Xdotool("getwindowname " & w).Trim)
+                For Each w As String In VedoCreditiTests.Finestre("^(SQL Error|General Error)$")
+                    messaggi.Add(VedoCreditiTests.Xdotool("getwindowname " & w).Trim)
                 Next
-                attivazione = Finestre("^Attivazione di Talnevel$").Length > 0
+                attivazione = VedoCreditiTests.Finestre("^Attivazione di Talnevel$").Length > 0
             End While
             If Not p.HasExited Then p.Kill()
         End Using

@@ -14,7 +14,7 @@ Public Class VedoCreditiTests
         Directory.Delete(Home, True)
     End Sub
 
-    Private Shared Function Xdotool(ByVal args As String) As String
+    Friend Shared Function Xdotool(ByVal args As String) As String
         Dim psi As New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         Using p As Process = Process.Start(psi)
             Dim o As String = p.StandardOutput.ReadToEnd()
@@ -23,7 +23,7 @@ Public Class VedoCreditiTests
         End Using
     End Function
 
-    Private Shared Function Finestre(ByVal nome As String) As String()
+    Friend Shared Function Finestre(ByVal nome As String) As String()
         Return Xdotool("search --onlyvisible --name """ & nome & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 
