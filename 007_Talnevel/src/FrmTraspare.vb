@@ -53,7 +53,8 @@ Public Class FrmTraspare
             MsgBox("Programma non trovato: " & Percorso, MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        ShellExe(Percorso, False)
+        ' with the system's separator (AppLocal's are backslashes): Mono finds a program's libraries in the folder that its path names
+        ShellExe(Percorso.Replace("\"c, IO.Path.DirectorySeparatorChar), False)
     End Sub
 
     ''' <summary>
@@ -105,7 +106,7 @@ Public Class FrmTraspare
         v("Gestione crediti", Sub() ApriProgrammiExe(cartella & "VedoCrediti.exe"))
         v("Backup del database", Sub() ApriProgrammiExe(cartella & "BackupDB.exe"))
         v("Etichette codici a barre", Sub() ApriProgrammiExe(cartella & "CodBar.exe"))
-        v("Registratore di cassa", Sub() ApriProgrammiExe(cartella & "ConfigReg.exe"))
+        v("Registratore di cassa", Sub() ApriProgrammiExe(AppLocal & "Cassa\ConfigReg.exe"))
         Return l.ToArray
     End Function
 
