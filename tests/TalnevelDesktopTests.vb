@@ -1,0 +1,79 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports Xunit
+
+' Talnevel's desktop behind the licence check. ApriMDIGo (tests/ApriMDIGo) runs Talnevel.exe's own Main, closes the
+' activation (FrmPrimo) that comes up, as nothing activates the program here, and opens MDIGo as an activated start
+' does; then it presses every entry of the desktop (FrmTraspare). Each screen opens, owned by the desktop, with no
+' message box; each program shows its window. Patentino wants a customer, CodBar a category with a subcategory, the till and the categories' screen its type and department, and
+' Aggiornamenti the notice that the software house's update leaves in Dati\UpServer.csb: the test adds them. Post-it is left out: libgdiplus fails on
+' the fonts of a PrivateFontCollection (Font.Height: FontFamilyNotFound).
+Public Class TalnevelDesktopTests
+
+    <Fact>
+    Public Sub Desktop_OgniVoceApreLaSuaSchermata()
+        Dim upServer As String = Path.Combine(QueryTests.AppLocal(), "Dati", "UpServer.csb")
+        ' date, hour, type 2 (a notice, nothing to install), no logout, file, text, version, release date, version
+        File.WriteAllLines(upServer, {"14122026", "1000", "2", "0", "avviso.txt", "Avviso", "1", "14122026", "1"})
+        Dim idCat As Integer
+        Using c As SqlConnection = QueryTests.Connessione()
+            Dim cmd As New SqlCommand("insert into Clienti (RagioneSoc) values (@nome); insert into Reparti (Reparto, Desc_Reparto, IvaVendita) values (1, @nome, 20); " &
+                                     "insert into Categorie (Categoria, IDReparto, IDTipologia) values (@nome, SCOPE_IDENTITY(), 1); select SCOPE_IDENTITY()", c)
+            cmd.Parameters.AddWithValue("@nome", "DESKTOP")
+            idCat = CInt(cmd.ExecuteScalar())
+            cmd = New SqlCommand("insert into Sottocatego (IDCatego, Sottocategoria) values (@id, 'DESKTOP')", c)
+            cmd.Parameters.AddWithValue("@id", idCat)
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim programmi As New Dictionary(Of String, String) From {{"Gestione crediti", "^Gestione dei Crediti$"},
+            {"Backup del database", "^Avvia Backup Archivi$"}, {"Etichette codici a barre", "^Gestione Codici A Barre$"},
+            {"Registratore di cassa", "^Configurazione Cassa$"}}
+        Dim bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(TalnevelDesktopTests).Assembly.Location), "..", "..", "bin"))
+        Dim psi As New ProcessStartInfo("mono", "ApriMDIGo.exe Post-it") With {.UseShellExecute = False, .WorkingDirectory = bin, .RedirectStandardOutput = True}
+        Dim righe As New List(Of String())
+        Try
+            Using p As Process = Process.Start(psi)
+                ' up to its last line: the programs that it started keep its output open
+                Dim lettura As Threading.Tasks.Task = Threading.Tasks.Task.Run(
+                    Sub()
+                        Dim r As String = p.StandardOutput.ReadLine()
+                        While r IsNot Nothing AndAlso r <> "Fine"
+                            If r.Contains(vbTab) Then righe.Add(r.Split(vbTab(0)))
+                            r = p.StandardOutput.ReadLine()
+                        End While
+                    End Sub)
+                lettura.Wait(300000)
+                If Not p.HasExited Then p.Kill()
+            End Using
+            Dim limite As Date = Now.AddSeconds(60)
+            While Now < limite AndAlso Not programmi.Values.All(Function(n) VedoCreditiTests.Finestre(n).Length > 0)
+                Threading.Thread.Sleep(1000)
+            End While
+            Dim finestre As New Dictionary(Of String, Integer)
+            For Each kv As KeyValuePair(Of String, String) In programmi
+                finestre(kv.Key) = VedoCreditiTests.Finestre(kv.Value).Length
+            Next
+
+            Assert.Equal({"Attivazione", "Attivazione di Talnevel"}, righe(0))
+            Assert.Equal({"Desktop", "MDIGo", "35"}, righe(1))
+            Assert.Equal(34, righe.Count - 2)
+            For Each r As String() In righe.Skip(2)
+                Assert.True(r(2) = "", r(0) & ": " & r(2))
+                If programmi.ContainsKey(r(0)) Then
+                    Assert.True(finestre(r(0)) > 0, r(0) & ": no window")
+                Else
+                    Assert.True(r(1) <> "", r(0) & ": no screen")
+                End If
+            Next
+        Finally
+            Process.Start("pkill", "-f ""/(VedoCrediti|BackupDB|CodBar|ConfigReg).exe$""").WaitForExit()
+            File.Delete(upServer)
+            Using c As SqlConnection = QueryTests.Connessione()
+                Dim cmd As New SqlCommand("delete from Clienti where RagioneSoc = 'DESKTOP'; delete from Reparti where Desc_Reparto = 'DESKTOP'; " &
+                                     "delete from Sottocatego where IDCatego = @id; delete from Categorie where ID = @id", c)
+                cmd.Parameters.AddWithValue("@id", idCat)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Try
+    End Sub
+End Class
