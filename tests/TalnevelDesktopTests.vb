@@ -4,10 +4,11 @@ Imports Xunit
 
 ' Talnevel's desktop behind the licence check. ApriMDIGo (tests/ApriMDIGo) runs Talnevel.exe's own Main, closes the
 ' activation (FrmPrimo) that comes up, as nothing activates the program here, and opens MDIGo as an activated start
-' does; then it presses every entry of the desktop (FrmTraspare). Each screen opens, owned by the desktop, with no
-' message box; each program shows its window. Patentino wants a customer, CodBar a category with a subcategory, the till and the categories' screen its type and department, and
-' Aggiornamenti the notice that the software house's update leaves in Dati\UpServer.csb: the test adds them. Post-it is left out: libgdiplus fails on
-' the fonts of a PrivateFontCollection (Font.Height: FontFamilyNotFound).
+' does; the desktop's daily licence check (CtrlAttivo) shows FrmAtti; then ApriMDIGo presses every entry of the
+' desktop. Each screen opens, owned by the desktop, with no message box; each program shows its window. Patentino
+' wants a customer, CodBar a category with a subcategory, the till and the categories' screen its type and
+' department, Aggiornamenti the notice that the software house's update leaves in Dati\UpServer.csb: the test adds
+' them. Post-it is left out: libgdiplus fails on the fonts of a PrivateFontCollection (Font.Height: FontFamilyNotFound).
 Public Class TalnevelDesktopTests
 
     <Fact>
@@ -15,6 +16,13 @@ Public Class TalnevelDesktopTests
         Dim upServer As String = Path.Combine(QueryTests.AppLocal(), "Dati", "UpServer.csb")
         ' date, hour, type 2 (a notice, nothing to install), no logout, file, text, version, release date, version
         File.WriteAllLines(upServer, {"14122026", "1000", "2", "0", "avviso.txt", "Avviso", "1", "14122026", "1"})
+        ' the helper's settings as on a first start: the desktop's daily licence check comes up
+        Dim impostazioni As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".local", "share", "Lanlara Software")
+        If Directory.Exists(impostazioni) Then
+            For Each d As String In Directory.GetDirectories(impostazioni, "ApriMDIGo.exe_*")
+                Directory.Delete(d, True)
+            Next
+        End If
         Dim idCat As Integer
         Using c As SqlConnection = QueryTests.Connessione()
             Dim cmd As New SqlCommand("insert into Clienti (RagioneSoc) values (@nome); insert into Reparti (Reparto, Desc_Reparto, IvaVendita) values (1, @nome, 20); " &
@@ -55,7 +63,8 @@ Public Class TalnevelDesktopTests
             Next
 
             Assert.Equal({"Attivazione", "Attivazione di Talnevel"}, righe(0))
-            Assert.Equal({"Desktop", "MDIGo", "35"}, righe(1))
+            ' the licence check stays in force: nothing activated the program, the stand-in refuses
+            Assert.Equal({"Desktop", "MDIGo", "35", "Periodo di valutazione"}, righe(1))
             Assert.Equal(34, righe.Count - 2)
             For Each r As String() In righe.Skip(2)
                 Assert.True(r(2) = "", r(0) & ": " & r(2))

@@ -1,7 +1,8 @@
 ''' <summary>
 ''' The desktop: MDIGo's first MDI child, under every screen. It opens the screens (CreazioneForms,
 ''' which makes itself their owner) and the suite's other programs (ApriProgrammiExe), one entry
-''' each; PictureBox1 shows that an update is ready and opens the update screen.
+''' each; PictureBox1 shows that an update is ready and opens the update screen. Once a day it has
+''' the licence checked (CtrlAttivo).
 ''' </summary>
 Public Class FrmTraspare
 
@@ -129,6 +130,18 @@ Public Class FrmTraspare
                                 End Sub
             FlowLayoutPanel1.Controls.Add(b)
         Next
+        ' the day's check with the software house (ctrldate: the day of the last one; FrmAssistenza's retry sets it a
+        ' day back): an unlicensed program shows FrmAtti, a licensed one whose assistance has lapsed FrmAssistenza
+        If SetDesktop.Default.ctrldate <> Today.Day Then
+            SetDesktop.Default.ctrldate = Today.Day
+            SetDesktop.Default.Save()
+            CtrlAttivo()
+            If Not SetUte.Default.legal Then
+                CreazioneForms(New FrmAtti, "Periodo di valutazione", False)
+            ElseIf Not SetUte.Default.ass Then
+                CreazioneForms(New FrmAssistenza, "Assistenza", False)
+            End If
+        End If
         ToolTip1.SetToolTip(PictureBox1, "Aggiornamenti")
         If SetUpdate.Default.DaAvviareSetupUpdateCambioPicture AndAlso IO.File.Exists(AppPath & "HomeImages\Accessori\VLC.png") Then
             PictureBox1.Image = Image.FromFile(AppPath & "HomeImages\Accessori\VLC.png")

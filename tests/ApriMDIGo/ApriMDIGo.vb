@@ -2,7 +2,8 @@ Imports System.Reflection
 
 ' TalnevelDesktopTests' helper, not a part of the suite. It starts Talnevel as its Main does (Splash: connection,
 ' migrations, lookups, then the licence check), closes the activation (FrmPrimo), which nothing activates here, and
-' opens MDIGo directly, as Controllo_Primo_Avvio_Versione does for an activated program. Then it presses each entry
+' opens MDIGo directly, as Controllo_Primo_Avvio_Versione does for an activated program; it prints the windows that
+' the desktop (FrmTraspare) opens by itself, the licence check's, and closes them. Then it presses each entry
 ' of the desktop (FrmTraspare) in turn and prints a line for it: the entry, the titles of the windows that it
 ' opened (the desktop owns them; they are closed before the next entry) and the message boxes that came up.
 ' The entries named on its command line are left out.
@@ -57,7 +58,12 @@ Module ApriMDIGo
                     For Each b As Button In Desktop.Controls("FlowLayoutPanel1").Controls
                         If Array.IndexOf(Environment.GetCommandLineArgs, b.Text) < 0 Then Voci.Add(b)
                     Next
-                    Console.WriteLine("Desktop" & vbTab & Desktop.MdiParent.Name & vbTab & Desktop.Controls("FlowLayoutPanel1").Controls.Count)
+                    Dim controllo As New List(Of String)
+                    For Each f As Form In Desktop.OwnedForms
+                        controllo.Add(f.Text)
+                        f.Close()
+                    Next
+                    Console.WriteLine("Desktop" & vbTab & Desktop.MdiParent.Name & vbTab & Desktop.Controls("FlowLayoutPanel1").Controls.Count & vbTab & String.Join("|", controllo))
                     Stato = 3
                 End If
             Case Else
