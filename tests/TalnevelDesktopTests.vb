@@ -29,8 +29,9 @@ Public Class TalnevelDesktopTests
                                      "insert into Categorie (Categoria, IDReparto, IDTipologia) values (@nome, SCOPE_IDENTITY(), 1); select SCOPE_IDENTITY()", c)
             cmd.Parameters.AddWithValue("@nome", "DESKTOP")
             idCat = CInt(cmd.ExecuteScalar())
-            cmd = New SqlCommand("insert into Sottocatego (IDCatego, Sottocategoria) values (@id, 'DESKTOP')", c)
+            cmd = New SqlCommand("insert into Sottocatego (IDCatego, Sottocategoria) values (@id, @nome)", c)
             cmd.Parameters.AddWithValue("@id", idCat)
+            cmd.Parameters.AddWithValue("@nome", "DESKTOP")
             cmd.ExecuteNonQuery()
         End Using
         Dim programmi As New Dictionary(Of String, String) From {{"Gestione crediti", "^Gestione dei Crediti$"},
@@ -78,9 +79,10 @@ Public Class TalnevelDesktopTests
             Process.Start("pkill", "-f ""/(VedoCrediti|BackupDB|CodBar|ConfigReg).exe$""").WaitForExit()
             File.Delete(upServer)
             Using c As SqlConnection = QueryTests.Connessione()
-                Dim cmd As New SqlCommand("delete from Clienti where RagioneSoc = 'DESKTOP'; delete from Reparti where Desc_Reparto = 'DESKTOP'; " &
+                Dim cmd As New SqlCommand("delete from Clienti where RagioneSoc = @nome; delete from Reparti where Desc_Reparto = @nome; " &
                                      "delete from Sottocatego where IDCatego = @id; delete from Categorie where ID = @id", c)
                 cmd.Parameters.AddWithValue("@id", idCat)
+                cmd.Parameters.AddWithValue("@nome", "DESKTOP")
                 cmd.ExecuteNonQuery()
             End Using
         End Try
