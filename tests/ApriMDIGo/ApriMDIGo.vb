@@ -4,7 +4,7 @@ Imports System.Reflection
 ' migrations, lookups, then the licence check), closes the activation (FrmPrimo), which nothing activates here, and
 ' opens MDIGo directly, as Controllo_Primo_Avvio_Versione does for an activated program; it prints the windows that
 ' the desktop (FrmTraspare) opens by itself, the licence check's, and closes them. Then it presses each entry
-' of the desktop (FrmTraspare) in turn and prints a line for it: the entry, the titles of the windows that it
+' of the desktop in turn and prints a line for it: the entry, the titles of the windows that it
 ' opened (the desktop owns them; they are closed before the next entry) and the message boxes that came up.
 ' The entries named on its command line are left out.
 Module ApriMDIGo
@@ -21,6 +21,16 @@ Module ApriMDIGo
         Return Nothing
     End Function
 
+    ' The titles of the windows that the desktop owns, which are closed.
+    Private Function ChiudiFinestre() As String
+        Dim titoli As New List(Of String)
+        For Each f As Form In Desktop.OwnedForms
+            titoli.Add(f.Text)
+            f.Close()
+        Next
+        Return String.Join("|", titoli)
+    End Function
+
     ' A message box, whoever opened it, is noted and closed: a timer of its own, as Mono fires a timer only
     ' once its Tick has returned, and an entry's message box waits inside Passo's Tick.
     Private Sub Messaggio(ByVal sender As Object, ByVal e As EventArgs)
@@ -35,7 +45,6 @@ Module ApriMDIGo
     End Sub
 
     Private Sub Passo(ByVal sender As Object, ByVal e As EventArgs)
-        Dim generale As Type = GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel.Generale")
         Select Case Stato
             Case 0
                 Dim primo As Form = Aperta(Of Talnevel.FrmPrimo)()
@@ -46,6 +55,7 @@ Module ApriMDIGo
                 End If
             Case 1
                 If Aperta(Of Talnevel.FrmPrimo)() Is Nothing Then
+                    Dim generale As Type = GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel.Generale")
                     Dim lingua As Type = generale.Assembly.GetType("Talnevel.ClsLanguage")
                     Dim sezione As Object = [Enum].Parse(lingua.GetNestedType("TxtFileSezione"), "MsgBox")
                     generale.GetField("msg").SetValue(Nothing, Activator.CreateInstance(lingua, sezione))
@@ -58,12 +68,7 @@ Module ApriMDIGo
                     For Each b As Button In Desktop.Controls("FlowLayoutPanel1").Controls
                         If Array.IndexOf(Environment.GetCommandLineArgs, b.Text) < 0 Then Voci.Add(b)
                     Next
-                    Dim controllo As New List(Of String)
-                    For Each f As Form In Desktop.OwnedForms
-                        controllo.Add(f.Text)
-                        f.Close()
-                    Next
-                    Console.WriteLine("Desktop" & vbTab & Desktop.MdiParent.Name & vbTab & Desktop.Controls("FlowLayoutPanel1").Controls.Count & vbTab & String.Join("|", controllo))
+                    Console.WriteLine("Desktop" & vbTab & Desktop.MdiParent.Name & vbTab & Desktop.Controls("FlowLayoutPanel1").Controls.Count & vbTab & ChiudiFinestre())
                     Stato = 3
                 End If
             Case Else
@@ -74,12 +79,7 @@ Module ApriMDIGo
                 Dim voce As Button = Voci(Stato - 3)
                 Messaggi.Clear()
                 voce.PerformClick()
-                Dim finestre As New List(Of String)
-                For Each f As Form In Desktop.OwnedForms
-                    finestre.Add(f.Text)
-                    f.Close()
-                Next
-                Console.WriteLine(voce.Text & vbTab & String.Join("|", finestre) & vbTab & String.Join("|", Messaggi))
+                Console.WriteLine(voce.Text & vbTab & ChiudiFinestre() & vbTab & String.Join("|", Messaggi))
                 Stato += 1
         End Select
     End Sub
