@@ -1,8 +1,8 @@
 ' Stand-in for System.Data.Sql.SqlDataSourceEnumerator, whose GetDataSources Mono's System.Data leaves unimplemented
 ' (NotImplementedException). Compiled into the program that calls it (Talnevel's FrmImpostaRete), it takes the place of
-' the framework's class, and the call stays as written. GetDataSources asks the SQL Server Browsers of the network and
-' of this machine (UDP 1434, SQL Server Resolution Protocol: CLNT_BCAST_EX) and lists each instance that answers
-' within a second (SVR_RESP), the default instance with an empty instance name.
+' the framework's class, and the call stays as written. GetDataSources asks the SQL Server Browser of this machine only
+' (loopback, UDP 1434, SQL Server Resolution Protocol: CLNT_BCAST_EX; the suite's runs send nothing out of the machine)
+' and lists each instance that answers within a second (SVR_RESP), the default instance with an empty instance name.
 Namespace Global.System.Data.Sql
     Public NotInheritable Class SqlDataSourceEnumerator
 
@@ -14,14 +14,11 @@ Namespace Global.System.Data.Sql
                 dt.Columns.Add(c)
             Next
             Using u As New Net.Sockets.UdpClient
-                u.EnableBroadcast = True
                 u.Client.ReceiveTimeout = 1000
-                For Each a As Net.IPAddress In {Net.IPAddress.Broadcast, Net.IPAddress.Loopback}
-                    Try
-                        u.Send({2}, 1, New Net.IPEndPoint(a, 1434))
-                    Catch ex As Net.Sockets.SocketException
-                    End Try
-                Next
+                Try
+                    u.Send({2}, 1, New Net.IPEndPoint(Net.IPAddress.Loopback, 1434))
+                Catch ex As Net.Sockets.SocketException
+                End Try
                 Dim trovate As New HashSet(Of String)
                 Try
                     Do
