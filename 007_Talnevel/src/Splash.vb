@@ -242,8 +242,9 @@ Public NotInheritable Class Splash
             ProgressBar1.Value = 100
             Timer1.Enabled = False
             Controllo_Primo_Avvio_Versione()
-            ' The form is hidden, not closed, so it and its fields stay alive.
-            Me.Hide()
+            ' The form is hidden, not closed, so it and its fields stay alive; a start that is not activated ends
+            ' here, with its activation window (the program ends when all its forms are closed).
+            If SetConfig.Default.Attivato Then Me.Hide() Else Me.Close()
 
         Else
             alfa = alfa + 1

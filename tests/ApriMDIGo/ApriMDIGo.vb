@@ -2,7 +2,7 @@ Imports System.Reflection
 
 ' TalnevelDesktopTests' helper, not a part of the suite. It starts Talnevel as its Main does (Splash: connection,
 ' migrations, lookups, then the licence check), closes the activation (FrmPrimo), which nothing activates here, and
-' opens MDIGo directly, as Controllo_Primo_Avvio_Versione does for an activated program; it prints the windows that
+' opens MDIGo directly (before the activation closes), as Controllo_Primo_Avvio_Versione does for an activated program; it prints the windows that
 ' the desktop (FrmTraspare) opens by itself, the licence check's, and closes them. Then it presses each entry
 ' of the desktop in turn and prints a line for it: the entry, the titles of the windows that it
 ' opened (the desktop owns them; they are closed before the next entry) and the message boxes that came up.
@@ -47,19 +47,16 @@ Module ApriMDIGo
     Private Sub Passo(ByVal sender As Object, ByVal e As EventArgs)
         Select Case Stato
             Case 0
+                ' MDIGo opens before the activation closes: a start that is not activated ends with it
                 Dim primo As Form = Aperta(Of Talnevel.FrmPrimo)()
                 If primo IsNot Nothing Then
                     Console.WriteLine("Attivazione" & vbTab & primo.Text)
-                    primo.Close()
-                    Stato = 1
-                End If
-            Case 1
-                If Aperta(Of Talnevel.FrmPrimo)() Is Nothing Then
                     Dim generale As Type = GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel.Generale")
                     Dim lingua As Type = generale.Assembly.GetType("Talnevel.ClsLanguage")
                     Dim sezione As Object = [Enum].Parse(lingua.GetNestedType("TxtFileSezione"), "MsgBox")
                     generale.GetField("msg").SetValue(Nothing, Activator.CreateInstance(lingua, sezione))
                     generale.GetMethod("AvviaFrmMidi").Invoke(Nothing, Nothing)
+                    primo.Close()
                     Stato = 2
                 End If
             Case 2
