@@ -39,8 +39,8 @@ Public Class Form1
                 Try
                     'installazione saltata perché già installato
                     'chiama direttamente TalnevelAddDB
-                    Shell("AddDB.exe", vbHide, True, 1000000)
-                    Shell("Talnevel.exe", vbMinimizedFocus)
+                    Shell(IO.Path.Combine(My.Application.Info.DirectoryPath, "AddDB.exe"), vbHide, True, 1000000)
+                    Shell(IO.Path.Combine(My.Application.Info.DirectoryPath, "Talnevel.exe"), vbMinimizedFocus)
                     End
                 Catch exAddDB As Exception
                     ' errore del db
@@ -75,9 +75,9 @@ Public Class Form1
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Try
             MsgBox("fine del BackgroundWorker, adesso dovrei agganciare il Database", MsgBoxStyle.Information)
-            Shell("AddDB.exe", vbHide, True, 1000000)
+            Shell(IO.Path.Combine(My.Application.Info.DirectoryPath, "AddDB.exe"), vbHide, True, 1000000)
             MsgBox("Adesso avvio Talnevel", MsgBoxStyle.Information)
-            Shell("Talnevel.exe", vbMinimizedFocus)
+            Shell(IO.Path.Combine(My.Application.Info.DirectoryPath, "Talnevel.exe"), vbMinimizedFocus)
             End
         Catch ex As Exception
         End Try
