@@ -48,17 +48,21 @@ Public Class GalvaLinTests
         Return frm
     End Function
 
-    ' Two delivered articles: each pair becomes an ArtsIn entry (raw columns kept) and a row of the detail list
-    ' (issue, description, quantity, prices as numbers); the summary line names the note; Button2 hands it on.
+    ' Delivered articles (FO, and FB on consignment, FU): each pair becomes an ArtsIn entry (raw columns kept) and a
+    ' row of the detail list (issue, description, quantity, prices as numbers); the summary line names the note;
+    ' Button2 hands it on.
     <Fact>
-    Public Sub FrmInforiv_ImportaDueArticoliConsegnati()
+    Public Sub FrmInforiv_ImportaGliArticoliConsegnati()
         Dim righe As New List(Of String)
         righe.AddRange(Articolo("FO", "GAZZETTA PROVA", "9771120498008", "GAZZ00001", "0000010"))
         righe.AddRange(Articolo("FO", "SETTIMANALE PROVA", "9771120498015", "SETT00002", "0000004"))
+        righe.AddRange(Articolo("FB", "MENSILE PROVA", "9771120498022", "MENS00003", "0000002"))
+        righe.AddRange(Articolo("FU", "QUINDICINALE PROVA", "9771120498039", "QUIN00004", "0000003"))
         righe.Add(Chiusura)
         Dim frm As GalvaLin.frmInforiv = Importa(righe)
         Try
-            Assert.Equal(2, frm.ArtsIn.Length)
+            Assert.Equal({"FO", "FO", "FB", "FU"}, frm.ArtsIn.Select(Function(a) a.Tipologia2).ToArray())
+            Assert.True(frm.ArtsIn(2).ContoDeposito)
             Assert.Null(frm.ArtsOut)
             Assert.Equal("SETTIMANALE PROVA", frm.ArtsIn(1).Descrizione)
             Assert.Equal("9771120498015", frm.ArtsIn(1).Codbar)
@@ -66,7 +70,7 @@ Public Class GalvaLinTests
             Assert.Equal(New Date(2026, 12, 21), frm.ArtsIn(1).Scadenza)
             Assert.Equal("0000004711", frm.ArtsIn(1).NumBolla)
             Dim dettaglio As ListView = CType(frm.Controls.Find("ListView2", True)(0), ListView)
-            Assert.Equal(2, dettaglio.Items.Count)
+            Assert.Equal(4, dettaglio.Items.Count)
             Assert.Equal({"00042", "GAZZETTA PROVA", "10", "1,50", "1,200000"}, Enumerable.Range(0, 5).Select(Function(i) dettaglio.Items(0).SubItems(i).Text).ToArray())
             Assert.Equal(4711, frm._Bolla.NumBolla)
             Assert.Equal(New Date(2026, 12, 14), frm._Bolla.DataBolla)

@@ -304,7 +304,7 @@ loopfine:
                 Exit For
             End If
 
-            If filelet(i).Substring(0, 2) = "AP" And filelet(i + 1).Substring(0, 2) = "FO" Then
+            If filelet(i).Substring(0, 2) = "AP" And (filelet(i + 1).Substring(0, 2) = "FO" Or filelet(i + 1).Substring(0, 2) = "FB" Or filelet(i + 1).Substring(0, 2) = "FU") Then
 
                 Dim ArticoliIn As New StrBollaIN
                 ArticoliIn.Tipologia = filelet(i).Substring(0, 2)
