@@ -211,4 +211,41 @@ Public Class LibreriaTests
             frm.Close()
         End Try
     End Sub
+
+    ' Issue 31: Nuovo Articolo (FrmEdicola's NewArticolo, its card filled and confirmed) links the new book to its
+    ' author and publisher, so that it reopens with them (ClsLibreria.Open, as ModificaArticolo reads it).
+    <Fact>
+    Public Sub NuovoArticolo_RiapreConAutoreEdEditore()
+        Dim frm As New FrmEdicola
+        Dim scheda As New Timer With {.Interval = 200}
+        AddHandler scheda.Tick, Sub()
+                                    Dim f As FrmSchedaArticoloEdicola = Application.OpenForms.OfType(Of FrmSchedaArticoloEdicola)().FirstOrDefault()
+                                    If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                                    scheda.Stop()
+                                    Ctl(Of TextBox)(f, "TextBox2").Text = "TEST GIALLO"
+                                    Ctl(Of TextBox)(f, "TextBox4").Text = "9990000000035"
+                                    Ctl(Of TextBox)(f, "TextBox6").Text = "12"
+                                    Ctl(Of ComboBox)(f, "ComboBox1").Text = "TEST NARRATIVA"
+                                    Ctl(Of ComboBox)(f, "ComboBox2").Text = "TEST AUTORE"
+                                    Ctl(Of ComboBox)(f, "ComboBox3").Text = "TEST EDITORE"
+                                    Ctl(Of Button)(f, "OK_Button").PerformClick()
+                                End Sub
+        Dim idArt As Integer = 0
+        Try
+            ' the note class that the form's Load makes (its Load also starts Generale, which the constructor has set)
+            frm._ClasseArticolo = New FrmEdicola.ClsBolleEdicole(FrmEdicola.ClsEdicola.EnuTipoBolla.Libreria)
+            scheda.Start()
+            frm.GetType().GetMethod("NewArticolo", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, Nothing)
+            idArt = CInt(New SqlCommand("select ID from Articolo where Descrizione = 'TEST GIALLO'", c).ExecuteScalar())
+            Dim libro As Libreria.ClsLibreria.StrLibreria = New Libreria.ClsLibreria().Open(idArt)
+            Assert.Equal({"TEST AUTORE", "TEST EDITORE"}, {libro.Autore, libro.Editore})
+        Finally
+            scheda.Dispose()
+            frm.Close()
+            For Each t As String In {"Lib_ArtAE", "CodBar", "PrzVendita", "Qu_Ordinario"}
+                Esegui("delete from " & t & " where IDArt = " & idArt)
+            Next
+            Esegui("delete from Articolo where ID = " & idArt & "; delete from Lib_Autore where Autore = 'TEST AUTORE'; delete from Lib_Editore where Editore = 'TEST EDITORE'")
+        End Try
+    End Sub
 End Class

@@ -156,7 +156,7 @@ Public Class ClsLibreria
     Function IFExistAutore(ByVal autore As String) As Integer
         Try
             For cx As Short = 0 To _autori.Length - 1
-                If _autori(cx).Nome.ToLower.Trim = autore Then Return _autori(cx).ID
+                If _autori(cx).Nome.ToLower.Trim = autore.ToLower.Trim Then Return _autori(cx).ID
             Next
             Return 0
         Catch : Return 0
@@ -166,7 +166,7 @@ Public Class ClsLibreria
     Function IFExistEditore(ByVal Editore As String) As Integer
         Try
             For cx As Short = 0 To _editori.Length - 1
-                If _editori(cx).Nome.ToLower.Trim = Editore Then Return _editori(cx).ID
+                If _editori(cx).Nome.ToLower.Trim = Editore.ToLower.Trim Then Return _editori(cx).ID
             Next
             Return 0
         Catch : Return 0

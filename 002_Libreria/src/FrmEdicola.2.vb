@@ -226,6 +226,10 @@ Partial Public Class FrmEdicola
                 LibreriaDescr.IDEditore = objLibreria.IFExistEditore(EditoreName)
 
                 _Articolo.Libreria = LibreriaDescr
+                strLibreria.IDAutore = LibreriaDescr.IDAutore
+                strLibreria.IDEditore = LibreriaDescr.IDEditore
+                objLibreria.Libreria = strLibreria
+                objLibreria.save(_Articolo.IDArt)
                 Label16.Text = AutoreName
                 Label21.Text = EditoreName
 
