@@ -331,7 +331,7 @@ Partial Public Class FrmEdicola
             End If
         Else
 
-            ComboBox2.Visible = True
+            If ComboBox1.Items.Count > 0 Then ComboBox1.SelectedIndex = 0
             CaricaCombobox2Fornitori()
             For i As Short = 0 To Fornitore.Count - 1
                 If Fornitore.Item(i).RagioneSociale = ComboBox2.SelectedItem Then
