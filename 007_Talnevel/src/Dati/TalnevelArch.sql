@@ -186,7 +186,14 @@ GO
 
 -- Reference rows that the code looks up by value: the VAT rates (the migrations turn ID 1, 20%, off
 -- and add 21%); the category types by ID (ClsArticolo.ReturnTipology) and name (BAR, FERRAMENTA, ...);
--- the first price list and warehouse; the administrators' group (ID 1, which skips permission checks) and
+-- the first price list (DETTAGLIO, ID 1: the till's default, which FrmListini does not delete) and warehouse;
+-- the register's ten departments (ECR\MicrelecRep.txt has a line for each; FrmReparti only renames them; ID N is
+-- department N, as the categories' screen selects it) at the VAT rates (the migrations turn 20% into 21%);
+-- the system categories (CategoSys.CategoSistema) at the IDs that the code names, in insertion order: 1 TABACCHI
+-- (FrmSchedaOrdineTabacchi, FrmUpdate), 6 LOTTERIE (FrmVincite pays on its first subcategory's articles),
+-- 8 EDICOLA (Libreria's articles and genres), 9 VARIE (the till's discount, surcharge and service lines), each with
+-- its type, a department and its name as the till's button label; abilita as SetConfig's sector flags are by default
+-- (an activated start copies it there); the administrators' group (ID 1, which skips permission checks) and
 -- an operator in it (Splash takes the first operator when operator management is off).
 INSERT INTO Iva (Iva, attivo) VALUES (20, 1)
 INSERT INTO Iva (Iva, attivo) VALUES (10, 1)
@@ -207,7 +214,31 @@ INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('AGGIO', 'AGGIO', 1)
 INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('POSTALI', 'POSTALI', 1)
 INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('COMPLESSO', 'COMPLESSO', 1)
 INSERT INTO Tipologia (tipologia, chiave, Attiva) VALUES ('ABBIGLIAMENTO', 'ABBIGLIAMENTO', 1)
-INSERT INTO PrzVendita_Listini (Listino) VALUES ('Listino 1')
+INSERT INTO PrzVendita_Listini (Listino) VALUES ('DETTAGLIO')
+INSERT INTO Reparti (Reparto, Desc_Reparto, IvaVendita) VALUES (1, 'REPARTO 1', 20)
+INSERT INTO Reparti (Reparto, Desc_Reparto, IvaVendita) VALUES (2, 'REPARTO 2', 10)
+INSERT INTO Reparti (Reparto, Desc_Reparto, IvaVendita) VALUES (3, 'REPARTO 3', 4)
+INSERT INTO Reparti (Reparto, Desc_Reparto, IvaVendita) VALUES (4, 'REPARTO 4', 0)
+INSERT INTO Reparti (Reparto, Desc_Reparto, IvaVendita) VALUES (5, 'REPARTO 5', 20)
+INSERT INTO Reparti (Reparto, Desc_Reparto, IvaVendita) VALUES (6, 'REPARTO 6', 20)
+INSERT INTO Reparti (Reparto, Desc_Reparto, IvaVendita) VALUES (7, 'REPARTO 7', 20)
+INSERT INTO Reparti (Reparto, Desc_Reparto, IvaVendita) VALUES (8, 'REPARTO 8', 20)
+INSERT INTO Reparti (Reparto, Desc_Reparto, IvaVendita) VALUES (9, 'REPARTO 9', 20)
+INSERT INTO Reparti (Reparto, Desc_Reparto, IvaVendita) VALUES (10, 'REPARTO 10', 20)
+INSERT INTO Categorie (Categoria, IDReparto, IDTipologia, abilita, etichetta) VALUES ('TABACCHI', 4, 2, 0, 'TABACCHI')
+INSERT INTO Categorie (Categoria, IDReparto, IDTipologia, abilita, etichetta) VALUES ('BAR', 2, 3, 0, 'BAR')
+INSERT INTO Categorie (Categoria, IDReparto, IDTipologia, abilita, etichetta) VALUES ('LIBRERIA', 3, 5, 0, 'LIBRERIA')
+INSERT INTO Categorie (Categoria, IDReparto, IDTipologia, abilita, etichetta) VALUES ('FERRAMENTA', 1, 10, 0, 'FERRAMENTA')
+INSERT INTO Categorie (Categoria, IDReparto, IDTipologia, abilita, etichetta) VALUES ('RISTORANTE', 2, 6, 0, 'RISTORANTE')
+INSERT INTO Categorie (Categoria, IDReparto, IDTipologia, abilita, etichetta) VALUES ('LOTTERIE', 4, 11, 0, 'LOTTERIE')
+INSERT INTO Categorie (Categoria, IDReparto, IDTipologia, abilita, etichetta) VALUES ('PIZZERIA', 2, 7, 0, 'PIZZERIA')
+INSERT INTO Categorie (Categoria, IDReparto, IDTipologia, abilita, etichetta) VALUES ('EDICOLA', 4, 4, 0, 'EDICOLA')
+INSERT INTO Categorie (Categoria, IDReparto, IDTipologia, abilita, etichetta) VALUES ('VARIE', 1, 1, 1, 'VARIE')
+INSERT INTO Categorie (Categoria, IDReparto, IDTipologia, abilita, etichetta) VALUES ('ABBIGLIAMENTO', 1, 15, 0, 'ABBIGLIAMENTO')
+INSERT INTO Categorie (Categoria, IDReparto, IDTipologia, abilita, etichetta) VALUES ('ALIMENTARI', 3, 8, 0, 'ALIMENTARI')
+INSERT INTO Sottocatego (IDCatego, Sottocategoria, IDReparto) VALUES (1, 'SIGARETTE', 0)
+INSERT INTO Sottocatego (IDCatego, Sottocategoria, IDReparto) VALUES (6, 'GRATTA E VINCI', 0)
+INSERT INTO Sottocatego (IDCatego, Sottocategoria, IDReparto) VALUES (8, 'QUOTIDIANI', 0)
 INSERT INTO Magazzini (Descrizione, PuntoVendita) VALUES ('Punto vendita', 1)
 INSERT INTO Operatori_Gruppi (Descrizione, abilita) VALUES ('Amministratori', 1)
 INSERT INTO Operatori (NomeOperatore, Password, IDGruppoOperatori, abilita) VALUES ('Amministratore', '', 1, 1)
