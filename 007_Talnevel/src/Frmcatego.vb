@@ -405,6 +405,8 @@ Public Class FrmCatego
         Dbase.SQLField("abilita") = CheckBox3.Checked
         Dbase.SQLField("ImgIndex") = Button5.ImageIndex
         If Label18.Text = "0" Then
+            ' a new category's till button shows its name until the till renames it (Rinomina Etichetta)
+            Dbase.SQLField("etichetta") = TextBox1.Text.ToUpper
             Dbase.SQLAddrecord("Categorie")
         Else
             Dbase.SQLUpdateRecord("Categorie", "ID = " & CInt(Label18.Text))
