@@ -108,6 +108,9 @@ Public Class FrmSupplementi
             End Select
         End If
 
+        ' last in each list, whose positions SpostaVoce numbers from 0
+        Dbase.SQLField("PosSupp") = ListView10.Items.Count
+        Dbase.SQLField("PosEscl") = ListView11.Items.Count
         Dbase.SQLAddrecord("Ristora_Supplementi")
 
         TextBox1.Text = ""
