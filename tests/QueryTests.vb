@@ -124,7 +124,7 @@ Public Class QueryTests
         "ALTER TABLE Lotterie_Vincite ADD IDOperatore INTEGER"}
 
     ' What GalvaLin's Generale.Inizio sets for QueryGest: <AppLocal> and the connection (Dbase).
-    Private Shared Sub ImpostaGenerale()
+    Friend Shared Sub ImpostaGenerale()
         Dim g As Type = GetType(GalvaLin.QueryGest).Assembly.GetType("GalvaLin.Generale")
         g.GetField("AppLocal").SetValue(Nothing, AppLocal() & "\")
         g.GetField("Dbase").SetValue(Nothing, New GalvaLin.DBNet("TalnevelArch", ".\SQLEXPRESS"))

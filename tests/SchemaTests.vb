@@ -52,4 +52,34 @@ Public Class SchemaTests
         Next
         Dbase.closeDB()
     End Sub
+
+    ' The reference rows at the IDs and names by which the code reads them, read through GalvaLin's CategoSys and
+    ' CLListini (Query\Categorie, Query\Listini) as Talnevel and Libreria read them.
+    <Fact>
+    Public Sub RigheDiRiferimento_AgliIDCheIlCodiceLegge()
+        QueryTests.ImpostaGenerale()
+        Dim cat As New GalvaLin.RoutForm.CategoSys
+        ' 1 the tobacco order's and FrmUpdate's, 6 FrmVincite's, 8 Libreria's, 9 the till's discount and surcharge line:
+        ' system categories of their type with a department (CaricaTransazione takes it as a Short, SalvaVincite by name)
+        Dim attesi As New Dictionary(Of Integer, GalvaLin.ClsArticolo.CatTipology) From {
+            {1, GalvaLin.ClsArticolo.CatTipology.Tabacchi}, {6, GalvaLin.ClsArticolo.CatTipology.Lotterie},
+            {8, GalvaLin.ClsArticolo.CatTipology.Edicola}, {9, GalvaLin.ClsArticolo.CatTipology.Ordinario}}
+        For Each kv As KeyValuePair(Of Integer, GalvaLin.ClsArticolo.CatTipology) In attesi
+            Assert.True(cat.CategoSistema(kv.Key), CStr(kv.Key))
+            Assert.Equal(kv.Value, cat.Tipologia(kv.Key))
+            Assert.True(CShort(cat.CategoField(kv.Key, GalvaLin.RoutForm.CategoSys.campo.Reparto)) > 0, CStr(kv.Key))
+            ' the till's button text
+            Assert.Equal(cat.CategoField(kv.Key, GalvaLin.RoutForm.CategoSys.campo.Categoria), cat.CategoField(kv.Key, GalvaLin.RoutForm.CategoSys.campo.Etichetta))
+        Next
+        Assert.Equal("LOTTERIE", cat.CategoField(6, GalvaLin.RoutForm.CategoSys.campo.Categoria))
+        ' FrmVincite pays on the first subcategory of 6; the tobacco order has a tab for each of 1's, Libreria a genre of 8's
+        For Each id As Integer In {1, 6, 8}
+            cat.CaricaSottoCatego(id)
+            Assert.True(cat.CountST > 0, CStr(id))
+        Next
+        ' VarVendita's list: ID 1, DETTAGLIO
+        Dim listino As GalvaLin.RoutForm.CLListini.Listini = New GalvaLin.RoutForm.CLListini().Item(0)
+        Assert.Equal(1, listino.IDListino)
+        Assert.Equal("DETTAGLIO", listino.Listino)
+    End Sub
 End Class
