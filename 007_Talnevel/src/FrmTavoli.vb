@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The tables of each room (rooms from clsDbaseRistora, Ristora_Tav_Sale) with their state in
 ''' Generale._Tavoli: a free table is green, an open one red with its waiting time; choosing one
-''' shows the lines of its sale.
+''' shows the lines of its sale, and hands sales between the tables and the till (Tavolo_Click).
 ''' </summary>
 Public Class FrmTavoli
 
@@ -53,6 +53,25 @@ Public Class FrmTavoli
 
     Private Sub Tavolo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim t As Integer = CInt(CType(sender, Button).Tag)
+        ' The till that opened the tables (Owner): its open sale is left on a free table and it starts a new one;
+        ' an open table's sale goes back to an empty till, where it goes on or closes as any sale.
+        Dim cassa As FrmTouch = TryCast(Owner, FrmTouch)
+        If cassa IsNot Nothing Then
+            With _Tavoli(ComboBox1.SelectedIndex, t)
+                If .Stato = 0 And cassa.TransazioneInCorso.count > 0 Then
+                    .Stato = 1
+                    .attesa = Now
+                    ._Transazione = cassa.TransazioneInCorso
+                    cassa.RiprendiTransazione(New Transazioni)
+                    CaricaTavoli()
+                ElseIf .Stato <> 0 And cassa.TransazioneInCorso.count = 0 Then
+                    cassa.RiprendiTransazione(._Transazione)
+                    .Stato = 0
+                    ._Transazione = Nothing
+                    CaricaTavoli()
+                End If
+            End With
+        End If
         ListBox1.Items.Clear()
         With _Tavoli(ComboBox1.SelectedIndex, t)
             If .Stato = 0 Or ._Transazione Is Nothing Then

@@ -386,25 +386,8 @@ Partial Public Class FrmTouch
                 TransazioneInCorso.Clear()
                 InizializzaVendita()
             ElseIf frm.OperazioneChiusura = FrmRistoComanda.EnuApplicaOperazione.Stampa Then
-                ' Printing a reloaded order replaces the current one, so the register and the list
-                ' are rebuilt from scratch to stay aligned with it.
-                TransazioneInCorso = frm.Transazioni
-                Me.ListView1.Items.Clear()
-                regcassa.Clear()
-                For index As Short = 0 To (TransazioneInCorso.count - 1)
-                    regcassa.add(TransazioneInCorso(index), CLSRegCassa.EnuOperazione.Vendita)
-                    Dim riga(4) As String
-                    With TransazioneInCorso(index)
-                        riga(0) = .Articolo.ID
-                        riga(1) = .Descrizione
-                        riga(2) = .Quantita
-                        riga(3) = .prezzo
-                        riga(4) = CDbl(.prezzo) * .Quantita
-                        Dim ListItem As New ListViewItem(riga)
-                        Me.ListView1.Items.Add(ListItem)
-                    End With
-                Next
-                Me.LabTot.Text = CtrlNUEuro(CStr(TransazioneInCorso.Totale))
+                ' Printing a reloaded order replaces the current one.
+                RiprendiTransazione(frm.Transazioni)
                 'bilanciamento pizze
                 _ContaPizza = frm.Contatore
                 frm.Close()
@@ -496,6 +479,30 @@ Partial Public Class FrmTouch
             Me._MezzaPizza = False
             Button29.BackColor = SystemColors.Control
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Makes a kept sale (an order reloaded by FrmRistoComanda, a table's sale from FrmTavoli) the current one:
+    ''' the register and the list are rebuilt from scratch to stay aligned with it.
+    ''' </summary>
+    Friend Sub RiprendiTransazione(ByVal Transazione As Transazioni)
+        TransazioneInCorso = Transazione
+        Me.ListView1.Items.Clear()
+        regcassa.Clear()
+        For index As Short = 0 To (TransazioneInCorso.count - 1)
+            regcassa.add(TransazioneInCorso(index), CLSRegCassa.EnuOperazione.Vendita)
+            Dim riga(4) As String
+            With TransazioneInCorso(index)
+                riga(0) = .Articolo.ID
+                riga(1) = .Descrizione
+                riga(2) = .Quantita
+                riga(3) = .prezzo
+                riga(4) = CDbl(.prezzo) * .Quantita
+                Dim ListItem As New ListViewItem(riga)
+                Me.ListView1.Items.Add(ListItem)
+            End With
+        Next
+        Me.LabTot.Text = CtrlNUEuro(CStr(TransazioneInCorso.Totale))
     End Sub
 
     Private Sub Button36_ClicK(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button36.Click
