@@ -86,7 +86,7 @@ Public Class QueryTests
         "MagazziniArts||ID,IDArt,IDMaga,Quantita,Predefinito",
         "MagazzinoUpdateQuArt|1.5;1;1|",
         "ORDINI_ArticoliNoMov|1|Annuale,BiSettimanale,Bimestrale,CSettimanale,CodiceArticolo,ConfDoc,Descrizione,Giorni,ID,IDCatego,IDIva,IDSottocatego,Iva,Mensile,PrzAcquistoNoDoc,PrzVendita,Quadrimestrale,Quantita,RiordConsSM,RiordConsumo,RiordNone,RiordScortaMax,RiordScortaMinima,Riordmax,ScortaMinima,Sottocategoria,Trimestrale,prezzodoc",
-        "ORDINI_TabacchiConsumi|12/07/2026;1|IDArt,Consumi",
+        "ORDINI_TabacchiConsumi|12/07/2026;1|ID,Consumi",
         "ORDINI_TabacchiNoMov|1|Annuale,BiSettimanale,Bimestrale,CSettimanale,CodiceArticolo,Confezione,Descrizione,Giorni,ID,IDSottocatego,Mensile,PrzVendita,Quadrimestrale,Quantita,Rapporto,RiordConsSM,RiordConsumo,RiordNone,RiordScortaMax,RiordScortaMinima,Riordmax,ScortaMinima,Sottocategoria,Trimestrale",
         "Opera_AssoPermessi||Descrizione,IDGruppoOperatore,IDPermesso,abilitato",
         "Opera_Gruppi||Descrizione,ID,abilita",
