@@ -808,7 +808,7 @@ Public Class FrmPatentino
                 ' Packs per carton is recovered from the saved totals: 40 packs over 4 cartons
                 ' gives 10. This is Double division, so zero cartons gives Infinity, or NaN when
                 ' packs are also zero.
-                .Confezione = CDbl(di.Item("pacchetti")) / CDbl(di.Item("stecche"))
+                .Confezione = Rpl(di.Item("pacchetti")) / Rpl(di.Item("stecche"))
                 .Descrizione = di.Item("Descrizione")
                 .ID = IDA
                 .IDTipoArticolo = 6
@@ -816,12 +816,12 @@ Public Class FrmPatentino
                 .IDTipologia = 2
                 ' Price per pack is the line amount over packs: 250 / 50 = 5. It is used as both
                 ' purchase and sale price.
-                i1 = CDbl(di.Item("Importo")) / CDbl(di.Item("pacchetti"))
+                i1 = Rpl(di.Item("Importo")) / Rpl(di.Item("pacchetti"))
                 .PrezzoAcquisto = CDec(i1)
                 .PrezzoVendita = CDec(i1)
                 .Quantita = di.Item("pacchetti")
                 ' Grams per pack come from kilos: 1.0 kg × 1000 / 50 packs = 20.
-                i2 = CDbl(di.Item("quantita")) * 1000 / CDbl(di.Item("pacchetti"))
+                i2 = Rpl(di.Item("quantita")) * 1000 / Rpl(di.Item("pacchetti"))
                 .rapporto = i2
             End With
 
@@ -842,7 +842,7 @@ Public Class FrmPatentino
         Next
         ' The order total is the gross TotImporto with zero tax; the receipt discount does not
         ' enter the order.
-        doc.Totale = dsDoc.Tables("DocPatentino").Rows(0).Item("TotImporto")
+        doc.Totale = Rpl(dsDoc.Tables("DocPatentino").Rows(0).Item("TotImporto"))
         doc.Imposta = 0
         doc.Imponibile = doc.Totale
         Dim Iesito As Boolean
