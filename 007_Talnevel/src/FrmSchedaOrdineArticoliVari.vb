@@ -8,6 +8,8 @@ Public Class FrmSchedaOrdineArticoliVari
     Inherits System.Windows.Forms.Form
 
     Public OrdArticoli As ClsDocumenti.ClsOrdArticoli
+    ''' <summary>A saved order to change (ClsOrdArticoli.CaricaArticoli): its quantities are shown to order.</summary>
+    Public OrdineTmpForModifica As ClsDocumenti.ClsOrdArticoli
     Public Confermato As Boolean
     Private TabPages As DataGridView()
     Private _IDCatego As Integer = 0
@@ -53,6 +55,7 @@ Public Class FrmSchedaOrdineArticoliVari
         ' TabPages(x) refer to the same subcategory. The lookups in CaricaDati, CaricaConsumi and
         ' OrdineAutomatico_Click rely on that.
         Tab1.Controls.RemoveAt(0) ' elimino la pagina fittizia creata con il designer
+        Tab1.SelectedIndex = -1 : Tab1.SelectedIndex = 0 ' the first page shown: Mono shows none after the selected one is removed
         ImpostaColonne()
         CaricaDati()
 
@@ -91,6 +94,17 @@ Public Class FrmSchedaOrdineArticoliVari
         OrdArticoli.CaricaConsumi()
         Dim i As Short
         Dim x As Short
+        If OrdineTmpForModifica IsNot Nothing Then
+            For i = 0 To OrdineTmpForModifica.Count - 1
+                For x = 0 To OrdArticoli.Count - 1
+                    If OrdArticoli(x).ID = OrdineTmpForModifica(i).ID Then
+                        Dim Articolo As ClsDocumenti.ClsOrdArticoli.StrOrdArticolo = OrdArticoli(x)
+                        Articolo.Ordine = OrdineTmpForModifica(i).Ordine
+                        OrdArticoli(x) = Articolo
+                    End If
+                Next
+            Next
+        End If
         Dim Iva As Double
         Dim Prezzo As Double
         Dim Quantita As String = ""
@@ -130,7 +144,7 @@ Public Class FrmSchedaOrdineArticoliVari
                 .Rows(Riga).Cells("Prezzo").Value = Funzioni.CtrlNUEuro(Prezzo)
                 .Rows(Riga).Cells("Prezzo").ReadOnly = True
 
-                .Rows(Riga).Cells("Ordina").Value = "0,000"
+                .Rows(Riga).Cells("Ordina").Value = Funzioni.CtrlNDec(OrdArticoli(i).Ordine, 3)
                 .Rows(Riga).Cells("Consumo").Value = Consumi
                 .Rows(Riga).Cells("Consumo").ReadOnly = True
             End With
@@ -234,11 +248,10 @@ Public Class FrmSchedaOrdineArticoliVari
         Dim colonna As System.Windows.Forms.DataGridViewColumn
         For i = 0 To Tab1.TabCount - 1
             With TabPages(i)
-                .Columns.Add("IVA", "Iva")
-                ' Width 0 keeps the column out of view. Lookups by "Iva" still find the column
-                ' added as "IVA" because DataGridView column names are matched without regard to
-                ' case.
-                .Columns("Iva").Width = 0
+                .Columns.Add("Iva", "Iva")
+                ' Out of view (a width under MinimumWidth is refused). Named as it is looked up:
+                ' Mono matches the names of a DataGridView's columns with regard to case.
+                .Columns("Iva").Visible = False
                 .Columns.Add("Codice", "Cod")
                 .Columns("Codice").Width = 60
                 .Columns.Add("Descrizione", "Descrizione")
@@ -289,16 +302,14 @@ Public Class FrmSchedaOrdineArticoliVari
 
     End Sub
     ''' <summary>
-    ''' This returns 0 for every grid, so callers use the row index itself as the offset into
-    ''' OrdArticoli.
+    ''' The OrdArticoli index of the grid's first row: the article rows of the tabs before it (each
+    ''' grid ends with its new-row placeholder), as in FrmSchedaOrdineTabacchi.
     ''' </summary>
     Private Function Containizioindice(ByVal sender As Object)
         Dim app As Integer = 0
-        Dim nome As Object
-        nome = sender.name
-        If nome = "OrdDataV01" Then
-            app = 0
-        End If
+        For x As Short = 0 To Array.IndexOf(TabPages, sender) - 1
+            app += TabPages(x).RowCount - 1
+        Next
         Return app
     End Function
     Private Sub OrdDataV_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles OrdDataVProva.CellEndEdit
@@ -380,14 +391,28 @@ Public Class FrmSchedaOrdineArticoliVari
 
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' The order read from OrdArticoli is what the grids show: row n of a tab is the nth article of its
+        ' subcategory, as in CaricaConsumi.
+        Dim Righe(Tab1.TabCount - 1) As Short
+        For i As Short = 0 To OrdArticoli.Count - 1
+            Dim Articolo As ClsDocumenti.ClsOrdArticoli.StrOrdArticolo = OrdArticoli(i)
+            For x As Short = 0 To Tab1.TabCount - 1
+                If Tab1.TabPages(x).Text = Articolo.SottoCatego Then
+                    Articolo.Ordine = TabPages(x).Rows(Righe(x)).Cells("Ordina").Value
+                    Righe(x) += 1
+                    Exit For
+                End If
+            Next
+            OrdArticoli(i) = Articolo
+        Next
         Confermato = True
-        ' Hiding rather than closing keeps OrdArticoli readable after the form is dismissed.
-        ' Confermato stays False when the user cancels.
-        Me.Hide()
+        ' Ending the dialog (not a Hide, which leaves its caller's windows disabled under Mono) keeps
+        ' OrdArticoli readable after the form is dismissed. Confermato stays False when the user cancels.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
 

@@ -72,6 +72,7 @@ Public Class FrmSchedaOrdineTabacchi
         ' TabPages(i), as Containizioindice and ricalcolaSubTotali expect. OrdDataV01 is still
         ' used as the size template above, so this removal must stay after the loop.
         Tab1.Controls.RemoveAt(0) '' sono le vecchie pagine create e mai usate
+        Tab1.SelectedIndex = -1 : Tab1.SelectedIndex = 0 ' the first page shown: Mono shows none after the selected one is removed
         ImpostaColonne() '' predispongo le colonne
         CaricaDati()
     End Sub
@@ -460,13 +461,27 @@ Public Class FrmSchedaOrdineTabacchi
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' The order read from OrdArticoli is what the grids show: row n of a tab is the nth article of its
+        ' subcategory, as in CaricaConsumi; Ordina is turned back into pieces as ricalcolaSubTotali does.
+        Dim Utili As New RoutForm.ClsGestTabacos
+        Dim Righe(DTSottocatego.Rows.Count - 1) As Short
+        For i As Short = 0 To OrdArticoli.Count - 1
+            Dim Articolo As ClsDocumenti.clsOrdArticoliTabacchi.StrOrdArticolo = OrdArticoli(i)
+            For j As Short = 0 To DTSottocatego.Rows.Count - 1 Step 1
+                If Articolo.IDSottoCatego = DTSottocatego.Rows(j).Item("ID") Then
+                    Articolo.Ordine = CInt(Utili.Return_Pezzi(TabPages(j).Rows(Righe(j)).Cells("Ordina").Value, Articolo.Rapporto))
+                    Righe(j) += 1
+                End If
+            Next j
+            OrdArticoli(i) = Articolo
+        Next i
         Confermato = True
-        ' Hide keeps the form and OrdArticoli available after confirming. StTabacchi is cleared
-        ' only when the form actually closes.
-        Hide()
+        ' The dialog ends (its caller's ShowDialog) and keeps OrdArticoli available after confirming; a
+        ' Hide would leave the caller's windows disabled under Mono. StTabacchi is cleared as it closes.
+        DialogResult = DialogResult.OK
     End Sub
     Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
-        Hide()
+        DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub TextBox1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.LostFocus
