@@ -39,6 +39,8 @@ Partial Class FrmSchedaDocumento
         Me.LabTotale = New System.Windows.Forms.Label
         Me.ButtonSalva = New System.Windows.Forms.Button
         Me.ButtonChiudi = New System.Windows.Forms.Button
+        Me.ComboBox2 = New System.Windows.Forms.ComboBox
+        Me.ButtonOrdine = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'LabTipo
@@ -197,6 +199,25 @@ Partial Class FrmSchedaDocumento
         Me.ButtonChiudi.Text = "Chiudi"
         Me.ButtonChiudi.UseVisualStyleBackColor = True
         '
+        'ComboBox2
+        '
+        Me.ComboBox2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox2.Location = New System.Drawing.Point(472, 446)
+        Me.ComboBox2.Name = "ComboBox2"
+        Me.ComboBox2.Size = New System.Drawing.Size(300, 21)
+        Me.ComboBox2.TabIndex = 20
+        '
+        'ButtonOrdine
+        '
+        Me.ButtonOrdine.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ButtonOrdine.Location = New System.Drawing.Point(472, 500)
+        Me.ButtonOrdine.Name = "ButtonOrdine"
+        Me.ButtonOrdine.Size = New System.Drawing.Size(110, 29)
+        Me.ButtonOrdine.TabIndex = 21
+        Me.ButtonOrdine.Text = "Scheda ordine"
+        Me.ButtonOrdine.UseVisualStyleBackColor = True
+        '
         'FrmSchedaDocumento
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -204,6 +225,8 @@ Partial Class FrmSchedaDocumento
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.ClientSize = New System.Drawing.Size(784, 541)
         Me.Text = "Documento"
+        Me.Controls.Add(Me.ButtonOrdine)
+        Me.Controls.Add(Me.ComboBox2)
         Me.Controls.Add(Me.ButtonChiudi)
         Me.Controls.Add(Me.ButtonSalva)
         Me.Controls.Add(Me.LabTotale)
@@ -243,4 +266,6 @@ Partial Class FrmSchedaDocumento
     Friend WithEvents LabTotale As System.Windows.Forms.Label
     Friend WithEvents ButtonSalva As System.Windows.Forms.Button
     Friend WithEvents ButtonChiudi As System.Windows.Forms.Button
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ButtonOrdine As System.Windows.Forms.Button
 End Class

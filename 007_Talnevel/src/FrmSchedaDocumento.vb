@@ -10,6 +10,12 @@ Public Class FrmSchedaDocumento
     Private _DocClass As ClsDocumenti
     Private _Intestatari As ClsIntestatario
 
+    ''' <summary>
+    ''' A supplier's order (Ordine, Acquisto) takes its lines from the order sheet of a category (Scheda ordine):
+    ''' the one chosen first; a saved order's is its first article's.
+    ''' </summary>
+    Public IDCategoriaOrdine As Integer
+
     Public Property TipoDoc() As ClsDocumenti.TypeDocumento
         Get
             Return _TipoDoc
@@ -54,7 +60,56 @@ Public Class FrmSchedaDocumento
         _Intestatari = New ClsIntestatario(If(_Modalita = ClsDocumenti.TypeDocModalita.Vendita, ClsIntestatario.EnuTipology.Clienti, ClsIntestatario.EnuTipology.Fornitori))
         _Intestatari.Load()
         _Intestatari.CaricaCombo(ComboBox1)
+        ComboBox2.Visible = _TipoDoc = ClsDocumenti.TypeDocumento.Ordine And _Modalita = ClsDocumenti.TypeDocModalita.Acquisto
+        ButtonOrdine.Visible = ComboBox2.Visible
+        If _DocClass.CountArts > 0 AndAlso _DocClass.ArticoloDoc(0).Articolo IsNot Nothing Then IDCategoriaOrdine = _DocClass.ArticoloDoc(0).Articolo.IDCatego
+        For i As Short = 0 To CShort(Generale.ListCatego.count - 1)
+            ComboBox2.Items.Add(Generale.ListCatego.CategoField(i, RoutForm.CategoSys.campo.Categoria))
+            If Generale.ListCatego(i) = IDCategoriaOrdine Then ComboBox2.SelectedIndex = i
+        Next
         MostraDocumento()
+    End Sub
+
+    ''' <summary>
+    ''' The order sheet of the category chosen: the tobacco one (category 1) or the various articles' one, showing
+    ''' a saved order's quantities to change them (ClsOrdArticoli.CaricaArticoli, Query\Ordini_Open). The articles
+    ''' ordered in the sheet confirmed become the document's lines.
+    ''' </summary>
+    Private Sub ButtonOrdine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOrdine.Click
+        If ComboBox2.SelectedIndex = -1 Then
+            MsgBox("Scegliere la categoria dell'ordine", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        Dim IDCatego As Integer = Generale.ListCatego(CShort(ComboBox2.SelectedIndex))
+        Dim scheda As Object
+        If IDCatego = 1 Then
+            scheda = New FrmSchedaOrdineTabacchi With {.InModifica = _DocClass.ID <> 0, .OrdineTmpForModifica = New ClsDocumenti.clsOrdArticoliTabacchi}
+        Else
+            scheda = New FrmSchedaOrdineArticoliVari With {.IDCategoria = IDCatego, .OrdineTmpForModifica = New ClsDocumenti.ClsOrdArticoli}
+        End If
+        If _DocClass.ID <> 0 Then scheda.OrdineTmpForModifica.CaricaArticoli(_DocClass.ID)
+        scheda.ShowDialog(Me)
+        If scheda.Confermato Then
+            _DocClass.clear()
+            ListView1.Items.Clear()
+            For i As Integer = 0 To scheda.OrdArticoli.Count - 1
+                Dim ordinato As Object = scheda.OrdArticoli(i)
+                If ordinato.Ordine > 0 Then
+                    Dim riga As New ClsDocumenti.StructArtDocumento
+                    riga.Articolo = New ClsArticolo(ordinato.ID)
+                    riga.Codice = ordinato.Codice
+                    riga.Descrizione = ordinato.Descrizione
+                    riga.Quantita = ordinato.Ordine
+                    riga.Prezzo = ordinato.Prezzo
+                    riga.Confezione = ordinato.Confezione
+                    riga.IvaAcquisto = New ClsDocumenti.StrIva With {.ID = riga.Articolo.IDIva, .Iva = riga.Articolo.IvaAcquisto}
+                    _DocClass.addArticolo(riga)
+                    ListviewAddArticolo(_DocClass.ArticoloDoc(CShort(_DocClass.CountArts - 1)))
+                End If
+            Next
+            MostraTotali()
+        End If
+        scheda.Close()
     End Sub
 
     Private Sub MostraDocumento()
@@ -68,6 +123,10 @@ Public Class FrmSchedaDocumento
                 If _Intestatari.Item(i).ID = _DocClass.Fornitore.ID And _DocClass.Fornitore.ID <> 0 Then ComboBox1.SelectedIndex = i
             Next
         End If
+        MostraTotali()
+    End Sub
+
+    Private Sub MostraTotali()
         Dim tot As ClsDocumenti.StrTotValori = _DocClass.ReturnTotaliDoc()
         LabImponibile.Text = "Imponibile: " & Format(tot.Imponibile, "0.00")
         LabImposta.Text = "Imposta: " & Format(tot.Imposta, "0.00")
@@ -89,6 +148,10 @@ Public Class FrmSchedaDocumento
         num.Lettera = TextBox2.Text.Trim
         _DocClass.Num = num
         _DocClass.data = DateTimePicker1.Value.Date
+        Dim tot As ClsDocumenti.StrTotValori = _DocClass.ReturnTotaliDoc()
+        _DocClass.Imponibile = tot.Imponibile
+        _DocClass.Imposta = tot.Imposta
+        _DocClass.Totale = tot.Totale
         _DocClass.save()
         If _DocClass.SaveEsito Then
             MsgBox("Documento salvato", MsgBoxStyle.Information)
