@@ -6,7 +6,8 @@ Imports System.Reflection
 ' the desktop (FrmTraspare) opens by itself, the licence check's, and closes them. Then it presses each entry
 ' of the desktop in turn and prints a line for it: the entry, the titles of the windows that it
 ' opened (the desktop owns them; they are closed before the next entry) and the message boxes that came up.
-' The entries named on its command line are left out.
+' The entries named on its command line are left out. With Ordine or EsportaPatentino first on it, it does that job of
+' OrdiniTests instead.
 Module ApriMDIGo
 
     Private Stato As Integer = 0
@@ -44,6 +45,41 @@ Module ApriMDIGo
         Next
     End Sub
 
+    ' Ordine article supplier: a supplier's order of 40 of the article at 5,50, saved as FrmSchedaDocumento saves one
+    ' (ClsDocumenti.save) and read back as the order sheets reopen one (ClsOrdArticoli.CaricaArticoli, Query\Ordini_Open):
+    ' a line per article read.
+    Private Sub Ordine(ByVal args() As String)
+        Dim doc As New Talnevel.ClsDocumenti(Talnevel.ClsDocumenti.TypeDocumento.Ordine, Talnevel.ClsDocumenti.TypeDocModalita.Acquisto)
+        Dim riga As New Talnevel.ClsDocumenti.StructArtDocumento
+        riga.Articolo = New Talnevel.ClsArticolo(CInt(args(2)))
+        riga.Descrizione = riga.Articolo.Descrizione
+        riga.Quantita = 40
+        riga.Prezzo = 5.5
+        doc.addArticolo(riga)
+        doc.Fornitore = doc.Fornitore_Return(CInt(args(3)))
+        doc.data = Today
+        doc.save()
+        Dim ordine As New Talnevel.ClsDocumenti.ClsOrdArticoli
+        ordine.CaricaArticoli(doc.ID)
+        For i As Integer = 0 To ordine.Count - 1
+            Console.WriteLine("Ordine" & vbTab & ordine(i).ID & vbTab & ordine(i).Ordine & vbTab & ordine(i).Prezzo)
+        Next
+    End Sub
+
+    ' EsportaPatentino supplier: Patentino's first receipt exported as an order to the supplier (Esporta in Ordine).
+    Private Sub EsportaPatentino(ByVal args() As String)
+        For Each b As Button In Desktop.Controls("FlowLayoutPanel1").Controls
+            If b.Text = "Patentino" Then b.PerformClick()
+        Next
+        Dim patentino As Form = Aperta(Of Talnevel.FrmPatentino)()
+        CType(patentino.Controls.Find("TabControl1", True)(0), TabControl).SelectedIndex = 1
+        CType(patentino.Controls.Find("ListView2", True)(0), ListView).Items(0).Selected = True
+        Dim fornitori As ComboBox = patentino.Controls.Find("ComboBox3", True)(0)
+        fornitori.SelectedIndex = fornitori.FindStringExact(args(2))
+        CType(patentino.Controls.Find("Button12", True)(0), Button).PerformClick()
+        Console.WriteLine("Patentino" & vbTab & ChiudiFinestre() & vbTab & String.Join("|", Messaggi))
+    End Sub
+
     Private Sub Passo(ByVal sender As Object, ByVal e As EventArgs)
         Select Case Stato
             Case 0
@@ -72,6 +108,9 @@ Module ApriMDIGo
                     Stato = 3
                 End If
             Case Else
+                Dim args() As String = Environment.GetCommandLineArgs
+                If args.Length > 2 AndAlso args(1) = "Ordine" Then Ordine(args) : Voci.Clear()
+                If args.Length > 2 AndAlso args(1) = "EsportaPatentino" Then EsportaPatentino(args) : Voci.Clear()
                 If Stato - 3 = Voci.Count Then
                     Console.WriteLine("Fine")
                     Environment.Exit(0)

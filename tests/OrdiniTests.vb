@@ -1,0 +1,90 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports Xunit
+
+' Supplier orders (issue 28), in Talnevel behind the licence check: ApriMDIGo (tests/ApriMDIGo) with Ordine saves a
+' supplier's order through ClsDocumenti and reads it back as the order sheets reopen one (Query\Ordini_Open); with
+' EsportaPatentino it has Patentino export a receipt, whose XML values ("12.5") the form reads under the Italian
+' culture, as an order. Each test adds a customer (Patentino wants one), a supplier and an article.
+Public Class OrdiniTests
+
+    Private Shared Function Aggiungi() As Integer()
+        Using c As SqlConnection = QueryTests.Connessione()
+            Dim cmd As New SqlCommand("insert into Clienti (RagioneSoc) values (@nome); insert into Fornitori (RagioneSoc) values (@nome); select SCOPE_IDENTITY()", c)
+            cmd.Parameters.AddWithValue("@nome", "ORDINI")
+            Dim idForn As Integer = CInt(cmd.ExecuteScalar())
+            cmd = New SqlCommand("insert into Articolo (CodiceArticolo, Descrizione, IDCatego, IDSottoCatego, IDIva, UM, codDir, NumSerie) " &
+                                 "values ('9001', @nome, 0, 0, 4, '', '', ''); select SCOPE_IDENTITY()", c)
+            cmd.Parameters.AddWithValue("@nome", "ORDINI")
+            Return {CInt(cmd.ExecuteScalar()), idForn}
+        End Using
+    End Function
+
+    Private Shared Sub Elimina(ByVal id() As Integer)
+        Using c As SqlConnection = QueryTests.Connessione()
+            Dim cmd As New SqlCommand("delete from Doc_Acquisti_Articoli where IDArt = @art; delete from Doc_Acquisti where IDFornitore = @forn; " &
+                                      "delete from Articolo where ID = @art; delete from Fornitori where ID = @forn; delete from Clienti where RagioneSoc = @nome", c)
+            cmd.Parameters.AddWithValue("@art", id(0))
+            cmd.Parameters.AddWithValue("@forn", id(1))
+            cmd.Parameters.AddWithValue("@nome", "ORDINI")
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ' ApriMDIGo's lines (tab-separated) up to Fine.
+    Private Shared Function ApriMDIGo(ByVal argomenti As String) As List(Of String())
+        Dim bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(OrdiniTests).Assembly.Location), "..", "..", "bin"))
+        Dim psi As New ProcessStartInfo("mono", "ApriMDIGo.exe " & argomenti) With {.UseShellExecute = False, .WorkingDirectory = bin, .RedirectStandardOutput = True}
+        Dim righe As New List(Of String())
+        Using p As Process = Process.Start(psi)
+            Dim r As String = p.StandardOutput.ReadLine()
+            While r IsNot Nothing AndAlso r <> "Fine"
+                If r.Contains(vbTab) Then righe.Add(r.Split(vbTab(0)))
+                r = p.StandardOutput.ReadLine()
+            End While
+            If Not p.WaitForExit(10000) Then p.Kill()
+        End Using
+        Return righe
+    End Function
+
+    <Fact>
+    Public Sub Ordine_SalvatoERilettoDaOrdiniOpen()
+        Dim id() As Integer = Aggiungi()
+        Try
+            ' the line's article, the quantity ordered, the price
+            Assert.Equal({"Ordine", CStr(id(0)), "40", CStr(5.5)}, ApriMDIGo("Ordine " & id(0) & " " & id(1)).Single(Function(l) l(0) = "Ordine"))
+        Finally
+            Elimina(id)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Patentino_EsportaInOrdine_TieneIPrezzi()
+        Dim id() As Integer = Aggiungi()
+        Dim oggi As Date = Today
+        Dim ricevuta As String = Path.Combine(QueryTests.AppLocal(), "Dati", "Patentini", "999" & oggi.ToString("yyMMdd") & ".xml")
+        ' a receipt of 2 packs (a carton) at 6,25, as FrmPatentino's Salva writes it
+        Directory.CreateDirectory(Path.GetDirectoryName(ricevuta))
+        File.WriteAllText(ricevuta, "<NewDataSet><DocPatentino><Numero>999</Numero><data>" & oggi.ToString("yyyy-MM-dd") & "T10:00:00</data>" &
+            "<NumEsercente>0</NumEsercente><TotImporto>12.5</TotImporto><TotKg>0.04</TotKg><TotStecche>1</TotStecche><sconto>0</sconto>" &
+            "<Netto>12.5</Netto><TotSconto>0</TotSconto><Ditta>ORDINI</Ditta><IDDitta>1</IDDitta><scaricato>false</scaricato></DocPatentino>" &
+            "<DocElements><ID>" & id(0) & "</ID><CodiceArticolo>9001</CodiceArticolo><Descrizione>ORDINI</Descrizione><Quantita>0.04</Quantita>" &
+            "<pacchetti>2</pacchetti><stecche>1</stecche><PrzVenditaKilo>312.5</PrzVenditaKilo><Importo>12.5</Importo></DocElements></NewDataSet>")
+        Try
+            Assert.Equal("Ordine salvato correttamente.", ApriMDIGo("EsportaPatentino ORDINI").Single(Function(l) l(0) = "Patentino")(2))
+            Using c As SqlConnection = QueryTests.Connessione()
+                Dim cmd As New SqlCommand("select d.Totale, a.Prezzo, a.Quantita, a.Confezione from Doc_Acquisti d inner join Doc_Acquisti_Articoli a on a.IDDoc = d.ID " &
+                                          "where d.IDFornitore = @forn and d.LettDoc = 'Pat' and d.NumDoc = 999", c)
+                cmd.Parameters.AddWithValue("@forn", id(1))
+                Using rd As SqlDataReader = cmd.ExecuteReader()
+                    Assert.True(rd.Read())
+                    ' the order's total, the price of a pack, the packs, the packs of a carton
+                    Assert.Equal({12.5, 6.25, 2.0, 2.0}, {rd.GetDouble(0), rd.GetDouble(1), rd.GetDouble(2), rd.GetDouble(3)})
+                End Using
+            End Using
+        Finally
+            File.Delete(ricevuta)
+            Elimina(id)
+        End Try
+    End Sub
+End Class
