@@ -31,11 +31,9 @@ Public Class FrmImpostazioniEdicola
             .user = TextBox5.Text
             .password = TextBox6.Text
             .DeleteEmailAfterLoad = CheckBox1.Checked
+            .formatoHTML = CheckBox2.Checked
             .Save()
         End With
-
-        SetAgenda.Default.formatoHTML = CheckBox2.Checked
-
 
         DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
@@ -47,7 +45,7 @@ Public Class FrmImpostazioniEdicola
     End Sub
 
     Private Sub FrmImpostazioniEdicola_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        TextBox1.Text = SetUte.Default.Ditta
+        TextBox1.Text = SetAgenda.Default.NomeVisualizzato
         TextBox2.Text = SetAgenda.Default.email
         TextBox3.Text = SetAgenda.Default.POP3
         TextBox4.Text = SetAgenda.Default.SMTP
