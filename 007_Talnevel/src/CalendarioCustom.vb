@@ -121,6 +121,7 @@ Public Class CalendarioCustom
                 IO.Directory.CreateDirectory(AppLocal & "Planner")
                 IO.Directory.CreateDirectory(AppLocal & "Planner\Appuntamenti")
                 IO.Directory.CreateDirectory(AppLocal & "Planner\Email")
+                IO.Directory.CreateDirectory(AppLocal & "Planner\Email\OutBox")
                 IO.Directory.CreateDirectory(AppLocal & "Planner\Note")
                 If SetApp.Default.PostazionediRete Then
                     If Not IO.Directory.Exists(AppPath & "Planner") Then
