@@ -6,13 +6,18 @@ Imports System.Reflection
 ' the desktop (FrmTraspare) opens by itself, the licence check's, and closes them. Then it presses each entry
 ' of the desktop in turn and prints a line for it: the entry, the titles of the windows that it
 ' opened (the desktop owns them; they are closed before the next entry) and the message boxes that came up.
-' The entries named on its command line are left out.
+' The entries named on its command line are left out. With -comandi it presses none by itself: each line of its
+' standard input is a command, tab-separated, done in turn and answered with a line (the command, its result, the
+' message boxes that came up since the last answer): "Voce", entry: presses it (the titles of the desktop's windows);
+' "Chiudi": closes them; "Fine": ends; control, member[, value]: on that control of the newest window, sets or reads
+' that property, or calls that method with the value, as the user's typing and clicks would.
 Module ApriMDIGo
 
     Private Stato As Integer = 0
     Private Desktop As Form
     Private Voci As New List(Of Button)
     Private Messaggi As New List(Of String)
+    Private Comandi As Concurrent.BlockingCollection(Of String)
 
     Private Function Aperta(Of T As Form)() As Form
         For Each f As Form In Application.OpenForms
@@ -72,6 +77,15 @@ Module ApriMDIGo
                     Stato = 3
                 End If
             Case Else
+                If Comandi IsNot Nothing Then
+                    Dim riga As String = Nothing
+                    If Comandi.TryTake(riga) Then
+                        Dim esito As String = Comando(riga.Split(vbTab(0)))
+                        Console.WriteLine(riga & vbTab & esito & vbTab & String.Join("|", Messaggi))
+                        Messaggi.Clear()
+                    End If
+                    Exit Sub
+                End If
                 If Stato - 3 = Voci.Count Then
                     Console.WriteLine("Fine")
                     Environment.Exit(0)
@@ -84,8 +98,37 @@ Module ApriMDIGo
         End Select
     End Sub
 
+    Private Function Comando(ByVal c() As String) As String
+        Select Case c(0)
+            Case "Voce"
+                For Each b As Button In Desktop.Controls("FlowLayoutPanel1").Controls
+                    If b.Text = c(1) Then b.PerformClick()
+                Next
+                Return String.Join("|", Desktop.OwnedForms.Select(Function(f) f.Text))
+            Case "Chiudi"
+                Return ChiudiFinestre()
+            Case "Fine"
+                Environment.Exit(0)
+        End Select
+        Dim ctl As Control = Desktop.OwnedForms.Last.Controls.Find(c(0), True)(0)
+        If ctl.GetType.GetProperty(c(1)) Is Nothing Then Return CStr(CallByName(ctl, c(1), CallType.Method, c.Skip(2).ToArray))
+        If c.Length > 2 Then CallByName(ctl, c(1), CallType.Let, c(2))
+        Return CStr(CallByName(ctl, c(1), CallType.Get))
+    End Function
+
     <STAThread()>
     Sub Main()
+        If Array.IndexOf(Environment.GetCommandLineArgs, "-comandi") > 0 Then
+            Comandi = New Concurrent.BlockingCollection(Of String)
+            Dim lettura As New Threading.Thread(Sub()
+                                                     Dim r As String = Console.ReadLine()
+                                                     While r IsNot Nothing
+                                                         Comandi.Add(r)
+                                                         r = Console.ReadLine()
+                                                     End While
+                                                 End Sub) With {.IsBackground = True}
+            lettura.Start()
+        End If
         Dim passi As New Timer With {.Interval = 300, .Enabled = True}
         AddHandler passi.Tick, AddressOf Passo
         Dim messaggi As New Timer With {.Interval = 500, .Enabled = True}
