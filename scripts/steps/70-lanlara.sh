@@ -1,18 +1,26 @@
 # The software house's licence/activation server (issue 18): stubs/Lanlara/lanlara.py, which refuses
 # every activation (HTTP 403, FTP 530). The code's host names (007 Generale: URLServerWeb
 # utenti.software-house.example, URLServerFTP ftp.software-house.example) are pointed at 127.0.0.1 in
-# /etc/hosts. One stand-in serves the machine (pid in /tmp/talnevel-lanlara.pid); its log is
-# $HOME/lanlara.log of the run that started it.
+# /etc/hosts. It is also FrmUpdate's update server (issue 29: download.example, pointed at 127.0.0.1 too): it hands
+# out the files of $HOME/download.example/public (a notice's file, the price list listino.csb) as they are.
+# One stand-in serves the machine (pid in /tmp/talnevel-lanlara.pid); its log is $HOME/lanlara.log of the run that
+# started it; one started for another HOME or in another network namespace is stopped first.
 PACKAGES="$PACKAGES python3"
 LANLARA_PID=${LANLARA_PID:-/tmp/talnevel-lanlara.pid}
 
 start_lanlara() {
-    local h
-    for h in utenti.software-house.example ftp.software-house.example; do
+    local h pid
+    for h in utenti.software-house.example ftp.software-house.example download.example; do
         grep -q "[[:space:]]$h\([[:space:]]\|$\)" /etc/hosts || echo "127.0.0.1 $h" >> /etc/hosts
     done
-    if [ -f "$LANLARA_PID" ] && kill -0 "$(cat "$LANLARA_PID")" 2>/dev/null; then return 0; fi
-    python3 "$ROOT/stubs/Lanlara/lanlara.py" > "$HOME/lanlara.log" 2>&1 &
+    mkdir -p "$HOME/download.example/public"
+    if [ -f "$LANLARA_PID" ] && pid=$(cat "$LANLARA_PID") && kill -0 "$pid" 2>/dev/null; then
+        [ "$(readlink "/proc/$pid/ns/net")" = "$(readlink /proc/self/ns/net)" ] &&
+            tr '\0' ' ' < "/proc/$pid/cmdline" | grep -qF " $HOME/download.example/public " && return 0
+        kill "$pid"
+        sleep 0.5
+    fi
+    python3 "$ROOT/stubs/Lanlara/lanlara.py" "$HOME/download.example/public" > "$HOME/lanlara.log" 2>&1 &
     echo $! > "$LANLARA_PID"
     for _ in $(seq 50); do grep -q "refusing" "$HOME/lanlara.log" && return 0; sleep 0.1; done
     echo "Lanlara stand-in did not start:" >&2; cat "$HOME/lanlara.log" >&2

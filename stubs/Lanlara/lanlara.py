@@ -3,19 +3,31 @@
 # of 007_Talnevel): the web server of preattiva.php, modifica.php, control.php, append.php, urlmsg.txt
 # and the FTP server where InviaPrimaAttivazione uploads the firm's data. It always refuses: every web
 # request gets 403, every FTP login 530. It gives no key and activates nothing.
+# It is also the update server of FrmUpdate, http://download.example/public/<file>: a GET or HEAD for that host
+# gets the file of that name from the folder given as the first argument, as it is, or 404.
 # Listens on 127.0.0.1 (HTTP port LANLARA_HTTP_PORT, default 80; FTP port LANLARA_FTP_PORT, default 21);
 # scripts/steps/70-lanlara.sh starts it and points the code's host names at 127.0.0.1 in /etc/hosts.
 import os
 import socketserver
+import sys
 import threading
 from http.server import BaseHTTPRequestHandler, ThreadingHTTPServer
+from urllib.parse import unquote
 
 
 class Refuse(BaseHTTPRequestHandler):
     def answer(self):
-        body = "Attivazione rifiutata\r\n".encode()
-        self.send_response(403)
-        self.send_header("Content-Type", "text/plain")
+        body, code, kind = "Attivazione rifiutata\r\n".encode(), 403, "text/plain"
+        if self.headers.get("Host", "").split(":")[0].lower() == "download.example" and self.command in ("GET", "HEAD"):
+            body, code, kind = b"Not found\r\n", 404, "text/plain"
+            name = unquote(self.path.split("?")[0][len("/public/"):])
+            if self.path.startswith("/public/") and name and "/" not in name and name not in (".", ".."):
+                f = os.path.join(sys.argv[1], name)
+                if os.path.isfile(f):
+                    with open(f, "rb") as h:
+                        body, code, kind = h.read(), 200, "application/octet-stream"
+        self.send_response(code)
+        self.send_header("Content-Type", kind)
         self.send_header("Content-Length", str(len(body)))
         self.end_headers()
         if self.command != "HEAD":
@@ -49,5 +61,6 @@ if __name__ == "__main__":
     ftp = Ftp(("127.0.0.1", int(os.environ.get("LANLARA_FTP_PORT", "21"))), FtpRefuse)
     threading.Thread(target=ftp.serve_forever, daemon=True).start()
     http = ThreadingHTTPServer(("127.0.0.1", int(os.environ.get("LANLARA_HTTP_PORT", "80"))), Refuse)
-    print("Lanlara stand-in: refusing on HTTP", http.server_address[1], "and FTP", ftp.server_address[1], flush=True)
+    print("Lanlara stand-in: refusing on HTTP", http.server_address[1], "and FTP", ftp.server_address[1],
+          "; update files from", sys.argv[1], flush=True)
     http.serve_forever()
