@@ -53,7 +53,7 @@ Friend NotInheritable Class SetAgenda
     
     <Global.System.Configuration.UserScopedSettingAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+     Global.System.Configuration.DefaultSettingValueAttribute("localhost")>  _
     Public Property SMTP() As String
         Get
             Return CType(Me("SMTP"),String)
