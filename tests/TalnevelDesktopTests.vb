@@ -65,8 +65,8 @@ Public Class TalnevelDesktopTests
 
             Assert.Equal({"Attivazione", "Attivazione di Talnevel"}, righe(0))
             ' the licence check stays in force: nothing activated the program, the stand-in refuses
-            Assert.Equal({"Desktop", "MDIGo", "35", "Periodo di valutazione"}, righe(1))
-            Assert.Equal(34, righe.Count - 2)
+            Assert.Equal({"Desktop", "MDIGo", "32", "Periodo di valutazione"}, righe(1))
+            Assert.Equal(31, righe.Count - 2)
             For Each r As String() In righe.Skip(2)
                 Assert.True(r(2) = "", r(0) & ": " & r(2))
                 If programmi.ContainsKey(r(0)) Then

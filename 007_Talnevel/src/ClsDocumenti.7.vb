@@ -675,7 +675,6 @@ Partial Public Class ClsDocumenti
                     End If
                 Next
 
-                Dbase.SQLField("ID") = m.ID
                 Dbase.SQLField("IDArt") = IDArt
                 Dbase.SQLField("IDMaga") = IDMaga
                 Dbase.SQLField("Predefinito") = m.Predefinito
@@ -728,6 +727,7 @@ Partial Public Class ClsDocumenti
 
                 m.ID = CInt(r("ID"))
                 m.IDMagazzino = CInt(r("IDMaga"))
+                m.IDArt = CInt(r("IDArt"))
                 m.DescMagazzino = r(Somma).ToString.Trim
                 m.PuntoVendita = CBool(r("PuntoVendita"))
                 m.Quantita = CDbl(r("Quantita"))

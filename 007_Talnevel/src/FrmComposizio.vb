@@ -41,6 +41,12 @@ Public Class FrmComposizio
 
         CaricaComboDosi(ComboArtComposti)
 
+        ' the composition that the caller hands in, in the layout of the rows added here (ID in column 4)
+        If _Composizio Is Nothing Then Exit Sub
+        For Each c As ClsComposti In _Composizio
+            ListView7.Items.Add(New ListViewItem(New String() {c.IDArtIntero, c.IDDose, c.Descrizione, c.QuDose, c.ID}))
+        Next
+
     End Sub
 
     Private Sub ComboArtComposti_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboArtComposti.SelectedIndexChanged
@@ -308,8 +314,8 @@ Public Class FrmComposizio
 
         End If
 
-        ' Hide keeps the form and its Composizio available to the caller after confirming.
-        Me.Hide()
+        ' OK ends the caller's ShowDialog (which reads Composizio) and, unlike Hide under Mono, enables the caller again.
+        Me.DialogResult = DialogResult.OK
 
     End Sub
 End Class

@@ -27,6 +27,8 @@ Partial Class FrmMagazzino
         Me.ListView1 = New System.Windows.Forms.ListView
         Me.LabTotale = New System.Windows.Forms.Label
         Me.ButtonChiudi = New System.Windows.Forms.Button
+        Me.ButtonNuovo = New System.Windows.Forms.Button
+        Me.ButtonScheda = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'Label1
@@ -93,6 +95,22 @@ Partial Class FrmMagazzino
         Me.ButtonChiudi.Text = "Chiudi"
         Me.ButtonChiudi.UseVisualStyleBackColor = True
         '
+        'ButtonNuovo
+        '
+        Me.ButtonNuovo.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ButtonNuovo.Location = New System.Drawing.Point(281, 442)
+        Me.ButtonNuovo.Name = "ButtonNuovo"
+        Me.ButtonNuovo.Size = New System.Drawing.Size(100, 29)
+        Me.ButtonNuovo.Text = "Nuovo articolo"
+        '
+        'ButtonScheda
+        '
+        Me.ButtonScheda.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ButtonScheda.Location = New System.Drawing.Point(387, 442)
+        Me.ButtonScheda.Name = "ButtonScheda"
+        Me.ButtonScheda.Size = New System.Drawing.Size(104, 29)
+        Me.ButtonScheda.Text = "Scheda articolo"
+        '
         'FrmMagazzino
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -101,6 +119,8 @@ Partial Class FrmMagazzino
         Me.ClientSize = New System.Drawing.Size(584, 481)
         Me.Text = "Gestione Magazzino"
         Me.Controls.Add(Me.ButtonChiudi)
+        Me.Controls.Add(Me.ButtonNuovo)
+        Me.Controls.Add(Me.ButtonScheda)
         Me.Controls.Add(Me.LabTotale)
         Me.Controls.Add(Me.ListView1)
         Me.Controls.Add(Me.ComboBox1)
@@ -118,4 +138,6 @@ Partial Class FrmMagazzino
     Friend WithEvents ListView1 As System.Windows.Forms.ListView
     Friend WithEvents LabTotale As System.Windows.Forms.Label
     Friend WithEvents ButtonChiudi As System.Windows.Forms.Button
+    Friend WithEvents ButtonNuovo As System.Windows.Forms.Button
+    Friend WithEvents ButtonScheda As System.Windows.Forms.Button
 End Class

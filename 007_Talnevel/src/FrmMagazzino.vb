@@ -31,6 +31,25 @@ Public Class FrmMagazzino
         LabTotale.Text = "Articoli: " & righe.Length
     End Sub
 
+    ' The article card: Nuovo articolo for a new one, Scheda articolo (or a double click) for the chosen one; the
+    ' article saved is in the chosen warehouse with the card's stock.
+    Private Sub ApriScheda(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonNuovo.Click, ButtonScheda.Click, ListView1.DoubleClick
+        If ComboBox1.SelectedIndex = -1 Then Exit Sub
+        Dim maga As Integer = _Magazzini(CShort(ComboBox1.SelectedIndex)).ID
+        Dim riga As New ClsDocumenti.Magazzini.MagazzinoQuantita With {.Predefinito = True}
+        If sender IsNot ButtonNuovo Then
+            If ListView1.SelectedIndices.Count = 0 Then Exit Sub
+            riga = _Magazzini.ReturnMagazzinoQu(maga, ClsDocumenti.Magazzini.TipoRicerca.IDMagazzino)(ListView1.SelectedIndices(0))
+        End If
+        Using f As New FrmSchedaArticolo(riga.IDArt)
+            If f.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            riga.Quantita = f.Articolo.Quantita
+            _Magazzini.SaveMagaQu(f.Articolo.ID, maga, {riga})
+        End Using
+        _Magazzini = New ClsDocumenti.Magazzini
+        ComboBox1_SelectedIndexChanged(ComboBox1, EventArgs.Empty)
+    End Sub
+
     Private Sub ButtonChiudi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonChiudi.Click
         Me.Close()
     End Sub
