@@ -39,6 +39,11 @@ Public Class FrmSchedaArticolo
     End Function
 
     Private Sub FrmSchedaArticolo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If ListCatego.count = 0 Then
+            MsgBox("Creare prima le categorie e le sottocategorie!", MsgBoxStyle.Exclamation)
+            Close()
+            Exit Sub
+        End If
         ListCatego.comboCatego(ComboCategoria)
         With Articolo
             If .ID = 0 Then Exit Sub
@@ -64,13 +69,19 @@ Public Class FrmSchedaArticolo
         End With
     End Sub
 
-    ' The category gives the subcategories, the department and its VAT; formats, extras and composition are a bar's.
+    ' The category gives the subcategories, the department and its VAT; formats, extras and composition are a bar's
+    ' (the till offers formats and extras for a restaurant's and a pizzeria's categories).
     Private Sub ComboCategoria_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboCategoria.SelectedIndexChanged
         Dim id As Integer = IDCatego()
         ListCatego.comboSottoCatego(ComboSottocategoria, id)
         LabelReparto.Text = ListCatego.CategoField(id, RoutForm.CategoSys.campo.Reparto) & " " & ListCatego.CategoField(id, RoutForm.CategoSys.campo.Desc_Reparto) &
             ", IVA " & FIvaVendita(id) & "%"
-        ButtonBar.Enabled = ListCatego.Tipologia(id) = ClsArticolo.CatTipology.Bar
+        Select Case ListCatego.Tipologia(id)
+            Case ClsArticolo.CatTipology.Bar, ClsArticolo.CatTipology.Ristorante, ClsArticolo.CatTipology.Pizzeria
+                ButtonBar.Enabled = True
+            Case Else
+                ButtonBar.Enabled = False
+        End Select
     End Sub
 
     Private Sub ButtonBar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonBar.Click
@@ -95,8 +106,8 @@ Public Class FrmSchedaArticolo
     End Sub
 
     Private Sub ButtonSalva_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonSalva.Click
-        If TextDescrizione.Text.Trim = "" Or ComboSottocategoria.SelectedIndex = -1 Then
-            MsgBox("Inserire descrizione, categoria e sottocategoria!", MsgBoxStyle.Exclamation)
+        If TextDescrizione.Text.Trim = "" Or ComboSottocategoria.SelectedIndex = -1 Or _Prezzi.Exists(Function(t) Not IsNumeric(t.Text)) Then
+            MsgBox("Inserire descrizione, categoria, sottocategoria e i prezzi!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
         Dim id As Integer = IDCatego()
@@ -117,7 +128,7 @@ Public Class FrmSchedaArticolo
         Dim prz As New Prezzi(Articolo.ID)
         For i As Short = 0 To Listini.count - 1
             prz.Add_PrzV(New Prezzi._PrzV With {.IDListino = Listini.Item(i).IDListino, .Listino = Listini.Item(i).Listino,
-                         .PrezzoVendita = If(IsNumeric(_Prezzi(i).Text), CDec(_Prezzi(i).Text), 0)})
+                         .PrezzoVendita = CDec(_Prezzi(i).Text)})
         Next
         prz.Save_PrzV()
         Dim cb As New CodBar(Articolo.ID)

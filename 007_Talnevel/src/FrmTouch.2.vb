@@ -147,6 +147,8 @@ Partial Public Class FrmTouch
             Case 6
                 Dim FrmMag As New FrmMagazzino
                 FrmMag.Text = "Gestione Magazzino"
+                ' the articles changed on its card are sold as they are now: reloaded as after a sale
+                AddHandler FrmMag.FormClosed, Sub() Timer1.Enabled = True
                 Trasp.CreazioneForms(FrmMag, FrmMag.Text, False)
             Case 7
                 ' Without operator permission 15 the click is ignored with no message.
