@@ -114,7 +114,8 @@ Public Class FrmSchedaArticolo
         With Articolo
             .Descrizione = TextDescrizione.Text.Trim
             .CodiceArticolo = TextCodice.Text.Trim
-            .codDir = If(IsNumeric(TextCodDir.Text), TextCodDir.Text.Trim, "000")
+            ' no direct code: 0, as the other articles store it (the till's direct codes leave 0 out)
+            .codDir = If(IsNumeric(TextCodDir.Text), TextCodDir.Text.Trim, "0")
             .IDCatego = id
             .IDSottocatego = ListCatego.SottoCategoIDAll(ComboSottocategoria.SelectedIndex)
             .IDTipologia = ListCatego.IDTipologia(id)

@@ -1,0 +1,71 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Reflection
+Imports Xunit
+
+' Talnevel's article card (FrmSchedaArticolo), filled and saved as a user does, and the till's own lookup
+' (ArtVendita.OpenArticolo, which the till's entry box hands a barcode): it reads back the article saved, with its
+' category, department's VAT, price, stock and label. Talnevel's Generale is set up as its Splash does (the
+' database, then AggiornaAllDtable's lookups) on TalnevelArch through the SQL Server stand-in.
+Public Class SchedaArticoloTests
+
+    Private Shared Function Campo(ByVal f As Form, ByVal nome As String) As Object
+        Dim t As Type = f.GetType
+        Dim p As PropertyInfo = t.GetProperty(nome, BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(p IsNot Nothing, p.GetValue(f), t.GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+    End Function
+
+    <Fact>
+    Public Sub Scheda_LaCassaLeggeLArticoloSalvato()
+        Dim xdg As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        Dim idCat, idArt As Integer
+        Using c As SqlConnection = QueryTests.Connessione()
+            Dim cmd As New SqlCommand("insert into Reparti (Reparto, Desc_Reparto, IvaVendita) values (9, @nome, 10); " &
+                                     "insert into Categorie (Categoria, IDReparto, IDTipologia) values (@nome, SCOPE_IDENTITY(), 1); select SCOPE_IDENTITY()", c)
+            cmd.Parameters.AddWithValue("@nome", "SCHEDA")
+            idCat = CInt(cmd.ExecuteScalar())
+            cmd = New SqlCommand("insert into Sottocatego (IDCatego, Sottocategoria) values (@id, @nome)", c)
+            cmd.Parameters.AddWithValue("@id", idCat)
+            cmd.Parameters.AddWithValue("@nome", "SCHEDA")
+            cmd.ExecuteNonQuery()
+            Try
+                ' Talnevel's Generale finds its folder by "Lanlara Software" in the application-data path, as CodBarTests
+                Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".config", "Lanlara Software"))
+                GalvaLin.Generale.AppLocal = QueryTests.AppLocal() & "\"
+                GalvaLin.Generale.Dbase = New GalvaLin.DBNet("TalnevelArch", ".\SQLEXPRESS")
+                Dim generale As Type = GetType(Talnevel.FrmSchedaArticolo).Assembly.GetType("Talnevel.Generale")
+                generale.GetField("Dbase").SetValue(Nothing, GalvaLin.Generale.Dbase)
+                generale.GetMethod("AggiornaAllDtable").Invoke(Nothing, Nothing)
+                Using f As New Talnevel.FrmSchedaArticolo(0)
+                    f.Show()
+                    Dim categorie As ComboBox = Campo(f, "ComboCategoria")
+                    categorie.SelectedIndex = categorie.Items.IndexOf("SCHEDA")
+                    CType(Campo(f, "TextDescrizione"), TextBox).Text = "PROVA SCHEDA"
+                    CType(Campo(f, "TextCodBar"), TextBox).Text = "8001234000017"
+                    CType(Campo(f, "TextQuantita"), TextBox).Text = "7"
+                    CType(Campo(f, "TextEtichetta"), TextBox).Text = "Prova"
+                    CType(Campo(f, "_Prezzi"), List(Of TextBox))(0).Text = (2.35).ToString
+                    CType(Campo(f, "ButtonSalva"), Button).PerformClick()
+                    idArt = f.Articolo.ID
+                End Using
+                Dim art As Talnevel.ClsArticolo = New Talnevel.ArtVendita().OpenArticolo("8001234000017")
+                Assert.Equal(idArt, art.ID)
+                Assert.Equal("PROVA SCHEDA", art.Descrizione)
+                Assert.Equal(idCat, art.IDCatego)
+                Assert.Equal(10.0, art.IvaAcquisto)
+                Assert.Equal(7.0, art.Quantita)
+                Assert.Equal("Prova", art.etichetta)
+                Assert.Equal(2.35D, art.PrezziVendita.Single().PrezzoVendita)
+            Finally
+                Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", xdg)
+                cmd = New SqlCommand("delete from CodBar where IDArt = @art; delete from PrzVendita where IDArt = @art; delete from Touch_Img where IDArt = @art; " &
+                                     "delete from Qu_Ordinario where IDArt = @art; delete from Art_Confezioni where IDArt = @art; delete from Articolo where ID = @art; " &
+                                     "delete from Sottocatego where IDCatego = @id; delete from Categorie where ID = @id; delete from Reparti where Desc_Reparto = @nome", c)
+                cmd.Parameters.AddWithValue("@art", idArt)
+                cmd.Parameters.AddWithValue("@id", idCat)
+                cmd.Parameters.AddWithValue("@nome", "SCHEDA")
+                cmd.ExecuteNonQuery()
+            End Try
+        End Using
+    End Sub
+End Class
