@@ -20,7 +20,7 @@ Public Class SchedaArticoloTests
         Dim xdg As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
         Dim idCat, idArt As Integer
         Using c As SqlConnection = QueryTests.Connessione()
-            Dim cmd As New SqlCommand("insert into Reparti (Reparto, Desc_Reparto, IvaVendita) values (9, @nome, 10); " &
+            Dim cmd As New SqlCommand("insert into Reparti (Reparto, Desc_Reparto, IvaVendita) values (99, @nome, 10); " &
                                      "insert into Categorie (Categoria, IDReparto, IDTipologia) values (@nome, SCOPE_IDENTITY(), 1); select SCOPE_IDENTITY()", c)
             cmd.Parameters.AddWithValue("@nome", "SCHEDA")
             idCat = CInt(cmd.ExecuteScalar())
