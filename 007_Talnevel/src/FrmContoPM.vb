@@ -225,7 +225,8 @@ Public Class FrmContoPM
         ' Only a new bank gets its own account of type Banca. Editing a bank leaves that account
         ' alone.
         If _modifica = False Then
-            curConto.IDbanca = NewBanca.ID
+            ' Banche_Add sets the ID on its own copy: the new bank is the table's last row.
+            curConto.IDbanca = Dbase.LastID("PrimaNota_Banche")
             curConto.principale = False
             curConto.Descrizione = NewBanca.Banca
             ' The initial balance only goes to the account created with a new bank, which is why
@@ -273,9 +274,9 @@ Public Class FrmContoPM
 
 
         Me.primanota.carte_Add = newCarta
-        ' The new card's ID is read back from the last card after the add, so the account below
+        ' The new card's ID is read back from the table's last row after the add, so the account below
         ' links to it.
-        newCarta.ID = primanota.carte_Item(primanota.carte_Count - 1).ID
+        newCarta.ID = Dbase.LastID("PrimaNota_carte")
         Dim newConto As New ClsPrimaNota.StrConti
 
         newConto.IDCarta = newCarta.ID
