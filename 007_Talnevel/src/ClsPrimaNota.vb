@@ -255,7 +255,8 @@ Public Class ClsPrimaNota
                 Dbase.SQLField("Iva") = value.Iva
                 Dbase.SQLField("Suddivisione") = value.Suddivisione
                 If value.IDCategoria <> 0 Then Dbase.SQLField("IDcategoria") = value.IDCategoria
-                If value.IDSottoCategoria <> 0 Then Dbase.SQLField("IDSottoCategoria") = value.IDSottoCategoria
+                ' Always written: a movement moved to another category (FrmVediNote) drops its subcategory (0).
+                Dbase.SQLField("IDSottoCategoria") = value.IDSottoCategoria
                 If value.IDTitolo <> 0 Then Dbase.SQLField("IDTitolo") = value.IDTitolo
                 Dbase.SQLField("DataOperazione") = value.DataOperazione
                 ' DataRegistrazione is set to today on every save, including updates.
