@@ -92,7 +92,7 @@ Partial Class FrmSuddividi
         'CategorieBindingSource1
         '
         Me.CategorieBindingSource1.DataMember = "Categorie"
-        Me.CategorieBindingSource1.DataSource = Me.DsetPrimaNotaBindingSource
+        Me.CategorieBindingSource1.DataSource = Me.DsetPrimaNota
         '
         'DsetPrimaNotaBindingSource
         '

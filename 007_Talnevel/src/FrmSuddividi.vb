@@ -33,10 +33,10 @@ Public Class FrmSuddividi
             DataGridView1.Rows.Add()
             Try
                 DataGridView1.Rows(i).Cells(0).Value = suddivisioni(t).Categoria
-                ' The cell is replaced by a combo whose Items hold only this category's
-                ' subcategories. Items must exist before the value is set at the next line, or the
-                ' value cannot be displayed.
-                DataGridView1.Rows(i).Cells(1) = ReturnSottoCategorie(suddivisioni(t).IDCatego)
+                ' The cell's Items get only this category's subcategories (filled in place: Mono's
+                ' Cells(1) = ... inserts a cell). Items must exist before the value is set at the
+                ' next line, or the value cannot be displayed.
+                CType(DataGridView1.Rows(i).Cells(1), DataGridViewComboBoxCell).Items.AddRange(ReturnSottoCategorie(suddivisioni(t).IDCatego).Items.Cast(Of Object).ToArray)
                 DataGridView1.Rows(i).Cells(1).Value = suddivisioni(t).SottoCategoria
             Catch ex As Exception
                 MsgBox(ex.Message)
@@ -96,7 +96,9 @@ Public Class FrmSuddividi
 
     Private Sub CaricaSottoCategorie(ByVal IDCatego As Integer)
         Dim nrow As Int16 = DataGridView1.CurrentRow.Index
-        Dim comboboxsottocatego As New DataGridViewComboBoxCell
+        ' the row's own cell, filled in place (Mono's Cells(1) = ... inserts a cell)
+        Dim comboboxsottocatego As DataGridViewComboBoxCell = DataGridView1.CurrentRow.Cells(1)
+        comboboxsottocatego.Items.Clear()
 
         Dim j As Int16 = 0
         For i As Int16 = 0 To primanota.SottoCategorie_Count - 1
@@ -105,8 +107,6 @@ Public Class FrmSuddividi
                 j += 1
             End If
         Next
-
-        DataGridView1.CurrentRow.Cells(1) = comboboxsottocatego
     End Sub
 
     ''' <summary>
@@ -229,10 +229,11 @@ Public Class FrmSuddividi
     End Sub
 
     ''' <summary>
-    ''' Hide rather than Close, so the caller can still read suddivisioni.
+    ''' DialogResult hides the dialog without closing it, so the caller can still read suddivisioni (Mono leaves
+    ''' the other windows disabled when a modal form ends by Hide).
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -276,7 +277,7 @@ Public Class FrmSuddividi
         ReDim Preserve suddivisioni(0 To j - 1)
         Label1.Text = CtrlNUEuro(CStr(saldo))
 
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
