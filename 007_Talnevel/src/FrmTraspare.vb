@@ -79,7 +79,7 @@ Public Class FrmTraspare
         v("Prima nota: conti", Sub() CreazioneForms(New FrmContoPM With {.primanota = New ClsPrimaNota}, "Conti della prima nota", False))
         v("Prima nota: beneficiari", Sub() CreazioneForms(New FrmBeneficiari(FrmBeneficiari.EnuTipoForm.Beneficiari, New ClsPrimaNota), "Beneficiari", False))
         v("Prima nota: categorie", Sub() CreazioneForms(New FrmBeneficiari(FrmBeneficiari.EnuTipoForm.Categorie, New ClsPrimaNota), "Categorie della prima nota", False))
-        v("Prima nota: suddivisioni", Sub() CreazioneForms(New FrmSuddividi With {.primanota = New ClsPrimaNota}, "Suddivisioni", False))
+        v("Prima nota: movimenti", Sub() CreazioneForms(New FrmPrimaNota With {.primanota = New ClsPrimaNota}, "Prima nota", False))
         v("Ordine tabacchi", Sub() CreazioneForms(New FrmSchedaOrdineTabacchi, "Ordine tabacchi", False))
         v("Ordine articoli vari", Sub() CreazioneForms(New FrmSchedaOrdineArticoliVari, "Ordine articoli vari", False))
         v("Patentino", Sub() CreazioneForms(New FrmPatentino, "Patentino", False))
