@@ -859,8 +859,9 @@ Public Class ClsPrimaNota
             Item.ID = row("ID")
             Item.Categoria = row("categoria").ToString.Trim
             Item.SottoCategoria = row("SottoCategoria").ToString.Trim
-            Item.IDCatego = row("IDCatego")
-            Item.IDSottoCatego = row("IDSottoCatego")
+            ' Add leaves a 0 ID unwritten (null): a split line with no subcategory has neither.
+            If Not row("IDCatego") Is DBNull.Value Then Item.IDCatego = row("IDCatego")
+            If Not row("IDSottoCatego") Is DBNull.Value Then Item.IDSottoCatego = row("IDSottoCatego")
             Item.Descrizione = row("Descrizione").ToString.Trim
             Item.Importo = row("Importo")
             If Not row("IVA") Is DBNull.Value Then Item.Iva = row("IVA")
