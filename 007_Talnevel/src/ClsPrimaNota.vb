@@ -805,7 +805,8 @@ Public Class ClsPrimaNota
     End Sub
     '---------------------------PRIVATE
     Private Sub VerificaSeOperazioniGestisconoElemento(ByVal TipoCerca As EnuRiCarica, ByVal ID As Integer)
-        For I As Int16 = 0 To _Operazioni.Length - 1
+        ' Count: _Operazioni is Nothing while the prima nota has no movement
+        For I As Int16 = 0 To Count - 1
             If TipoCerca = EnuRiCarica.Banche And _Operazioni(I).Item.IDBanca = ID Then
 
             End If
