@@ -121,7 +121,10 @@ Public Class FrmPrimaNota
         CaricaCategorie()
     End Sub
 
-    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
+    ''' <summary>
+    ''' Chosen or typed: the subcategories are always the category's that the box names.
+    ''' </summary>
+    Private Sub ComboBox3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.TextChanged
         CaricaSottoCategorie()
     End Sub
 
