@@ -1,12 +1,21 @@
 # Talnevel's data files (issues 15, 18): lays out under <AppLocal> ($HOME/.config/Lanlara/Talnevel, as
 # 007's Generale.vb finds it under Mono) each file that ships in 007_Talnevel/src/Dati (into Dati: e.g.
 # Lingua/MsgBox.csb, the messages ClsLanguage reads; DbServer.csb, the SQL instance and database that Splash
-# reads), 007_Talnevel/src/Documenti (into Documenti: the payment types, terms and reasons the documents
+# reads; update.csb, when the last update was taken (day, hour), its date on the server and its logout flag, which
+# the update notice rewrites; PuntLibero.csb, PLU's six categories, and PrzLib.csb, the free-price menu's six: a 0
+# each, none chosen yet),
+# 007_Talnevel/src/Documenti (into Documenti: the payment types, terms and reasons the documents
 # read), 007_Talnevel/src/PrimaNota (the cash book's payees, none yet) and 007_Talnevel/src/Sfondi (the splash picture that Splash loads, SetApp's SplashScreen: a blank
 # placeholder), when absent; and the post-it font that the installer would lay down (orologio\FRHND591.TTF:
 # a plain DejaVu font from Debian). Mono's Image.FromFile hands the code's backslash path to libgdiplus as
 # written, so the splash picture is also linked under that very name in $HOME/.config; the code also
-# names the Documenti folder as documenti, which a link gives on a case-sensitive file system.
+# names the Documenti folder as documenti, which a link gives on a case-sensitive file system; so too movimenti
+# (the till's day files, TOTALE's and the credit sales' XMLDebiti.xml, which VedoCrediti reads) and dati (PLU's
+# files) for Movimenti and Dati (issue 22). It also lays out the folders that the code writes into and nothing
+# makes: Movimenti with conto, ConsInt, Lotterie and subtotale, Dati\Temp (the update's downloads), Note (the
+# post-its), Planner with Appuntamenti, Email\OutBox and Note; and, as blank placeholders (placeholders/), the
+# till's sounds suoni\boop.wav (an unknown code) and suoni\Windows Information Bar.wav and the picture that the
+# desktop shows after a program update, HomeImages\Accessori\VLC.png.
 PACKAGES="$PACKAGES fonts-dejavu-core"
 
 setup_talnevel_dati() {
@@ -19,6 +28,13 @@ setup_talnevel_dati() {
     done
     ln -sfn "$app/Sfondi/SplashScreen/Lanlarascreen.jpg" "$HOME/.config\\Lanlara\\Talnevel\\Sfondi\\SplashScreen\\Lanlarascreen.jpg"
     [ -e "$app/documenti" ] || ln -s Documenti "$app/documenti"
+    mkdir -p "$app"/Movimenti/{conto,ConsInt,Lotterie,subtotale} "$app/Dati/Temp" "$app/Note" "$app"/Planner/{Appuntamenti,Email/OutBox,Note} \
+        "$app/suoni" "$app/HomeImages/Accessori"
+    [ -e "$app/movimenti" ] || ln -s Movimenti "$app/movimenti"
+    [ -e "$app/dati" ] || ln -s Dati "$app/dati"
+    for f in "suoni/boop.wav" "suoni/Windows Information Bar.wav" "HomeImages/Accessori/VLC.png"; do
+        [ -e "$app/$f" ] || cp "$ROOT/placeholders/blank.${f##*.}" "$app/$f"
+    done
     mkdir -p "$app/orologio"
     [ -e "$app/orologio/FRHND591.TTF" ] || cp /usr/share/fonts/truetype/dejavu/DejaVuSans.ttf "$app/orologio/FRHND591.TTF"
 }
