@@ -308,7 +308,7 @@ Partial Public Class FrmClientiFornitori
 
         End If
         If CaricaTipoSezione = PagamentiCaricaSezioneChecklist.Tutti Or CaricaTipoSezione = PagamentiCaricaSezioneChecklist.Cadenza Then
-            _Cadenza = New FileText(Generale.AppPath & "\documenti\cadenza.csb")
+            _Cadenza = New FileText(Generale.AppPath & "\documenti\Cadenza.csb")
             With _Cadenza
                 .CharOpen = "<"
                 .CharClose = ">"
