@@ -97,6 +97,7 @@ Module ApriCassa
                 End If
             Case Else
                 Dim crediti As Form = Aperta(Of VedoCrediti.FrmVedoCrediti)()
+                If crediti Is Nothing Then Exit Sub
                 For Each r As DataGridViewRow In CType(Controllo(crediti, "DataGridView1"), DataGridView).Rows
                     Console.WriteLine("Credito" & vbTab & r.Cells("Debitore").Value.ToString & vbTab & r.Cells("Importo").Value.ToString)
                 Next
