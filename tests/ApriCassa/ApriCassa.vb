@@ -49,15 +49,15 @@ Module ApriCassa
     Private Sub Passo(ByVal sender As Object, ByVal e As EventArgs)
         Select Case Stato
             Case 0
+                ' MDIGo opens before the activation closes: a start that is not activated ends with it
                 Dim primo As Form = Aperta(Of Talnevel.FrmPrimo)()
-                If primo IsNot Nothing Then primo.Close() : Stato = 1
-            Case 1
-                If Aperta(Of Talnevel.FrmPrimo)() Is Nothing Then
+                If primo IsNot Nothing Then
                     Dim generale As Type = GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel.Generale")
                     Dim lingua As Type = generale.Assembly.GetType("Talnevel.ClsLanguage")
                     Dim sezione As Object = [Enum].Parse(lingua.GetNestedType("TxtFileSezione"), "MsgBox")
                     generale.GetField("msg").SetValue(Nothing, Activator.CreateInstance(lingua, sezione))
                     generale.GetMethod("AvviaFrmMidi").Invoke(Nothing, Nothing)
+                    primo.Close()
                     Stato = 2
                 End If
             Case 2
