@@ -305,9 +305,10 @@ Partial Public Class FrmTouch
             Generale.Stato.ImportoTransazioniOperatore = Generale.Stato.ImportoTransazioniOperatore - TransazioneInCorso.Totale
 
 
-            ' A negative quantity makes ChiudiTransazione record the line as a reversal.
+            ' A negative quantity makes ChiudiTransazione record the line as a reversal; the stock
+            ' shown gets back the quantity the sale took and the quantity returned.
             .Quantita = .Quantita * (-1)
-            .Articolo.Quantita = .Articolo.Quantita + 2
+            .Articolo.Quantita = .Articolo.Quantita - 2 * .Quantita
             TransazioneInCorso.ChiudiTransazione()
             TransazioneInCorso.Clear()
             InizializzaVendita()
@@ -388,7 +389,9 @@ Partial Public Class FrmTouch
         nomecategoria = CatName
         ' The image is kept under both AppLocal and AppPath in a folder named after the category.
         filepath = Generale.AppLocal + TouchForm.Default.PathImg + "\" + CatName
-        pathInstall = Generale.AppPath + TouchForm.Default.PathImg + "\" + CatName
+        ' with the system's separator: the thumbnail is made from this folder's copy, and
+        ' Image.FromFile under Mono (libgdiplus) takes no backslash path
+        pathInstall = (Generale.AppPath + TouchForm.Default.PathImg + "\" + CatName).Replace("\"c, Path.DirectorySeparatorChar)
 
         '   Se la directory non esiste la crea
         If My.Computer.FileSystem.DirectoryExists(filepath) = False Then

@@ -259,12 +259,11 @@ Public Class Transazioni
                 If _transazioni(0) Is Nothing Then Return 0
 
                 For Each Transazione As Transazione In _transazioni
+                    ' A discount line already carries its amount as a negative price; its sconto, the
+                    ' percentage, is for the register.
                     TmpVal = Transazione.prezzo * Transazione.Quantita
-                    ' Discount is a percentage of the line: price 2.50, quantity 4, sconto 10
-                    ' gives 10.00 - 1.00 = 9.00.
-                    ScVal = TmpVal / 100 * Transazione.sconto
 
-                    Tot = Tot + TmpVal - ScVal
+                    Tot = Tot + TmpVal
                 Next
 
                 Return Tot
@@ -322,8 +321,9 @@ Fine:
             '--recupera il dato dalla Transazione
             Quantita = trans.Quantita * -1
 
-            ' Quantita above is negated because the update statements take a signed change. Lines
-            ' with ID 0 skip stock, newsstand and movements.
+            ' Quantita above is negated because the update statements add a signed change: a sale
+            ' lowers the stock, a return (negative quantity) raises it. Lines with ID 0 skip stock,
+            ' newsstand and movements.
             If Not trans.Articolo.ID = 0 Then
                 '--scrive le quantità attuali in magazzino da quelle vendite
                 Select Case trans.Articolo.TipoArticolo
@@ -572,7 +572,6 @@ Fine:
 
         If Not IO.File.Exists(DirSaldo & "saldo.csb") Then
             Dim rightw(0) As String
-            ' The balance adds price times quantity with no discount deducted, unlike Totale.
             rightw(0) = CDbl(Trans.prezzo) * Trans.Quantita
             IO.File.WriteAllLines(DirSaldo & "saldo.csb", rightw)
 
