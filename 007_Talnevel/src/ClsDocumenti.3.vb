@@ -199,7 +199,7 @@ Partial Public Class ClsDocumenti
                 Next
             End If
 
-            ' Lines go through addArticolo, so two loaded rows with the same article and the same
+            ' Lines go through addArticolo, so two loaded rows with the same article, price and
             ' Integrativo flag end up as one entry holding the later row's values.
             Me.addArticolo(ArtDoc)
         Next
@@ -217,10 +217,11 @@ Partial Public Class ClsDocumenti
         If Not Artidocs Is Nothing Then
             For t = 0 To Artidocs.Length - 1
                 If ((Not Artidocs(t).Articolo Is Nothing And Not ArtDoc.Articolo Is Nothing)) Then
-                    ' A line merges only with one of the same nonzero article ID and the same
-                    ' Integrativo flag. It is replaced, not summed: its row ID is kept and every
-                    ' other field, quantity included, comes from the new line.
-                    If (Artidocs(t).Articolo.ID = ArtDoc.Articolo.ID And Artidocs(t).Integrativo = ArtDoc.Integrativo) And Not Artidocs(t).Articolo.ID = 0 Then
+                    ' A line merges only with one of the same nonzero article ID, the same price and
+                    ' the same Integrativo flag (the same article at another price is a line of its
+                    ' own). It is replaced, not summed: its row ID is kept and every other field,
+                    ' quantity included, comes from the new line.
+                    If (Artidocs(t).Articolo.ID = ArtDoc.Articolo.ID And Artidocs(t).Prezzo = ArtDoc.Prezzo And Artidocs(t).Integrativo = ArtDoc.Integrativo) And Not Artidocs(t).Articolo.ID = 0 Then
                         ArtDocx.ID = Artidocs(t).ID
                         ArtDocx.Articolo = ArtDoc.Articolo
                         ArtDocx.Codice = ArtDoc.Codice
