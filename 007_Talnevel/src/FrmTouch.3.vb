@@ -6,10 +6,12 @@ Partial Public Class FrmTouch
     Inherits System.Windows.Forms.Form
 
     Private Sub RiorganizzaSottoCategorie()
-        ' The dialog is modal, so the list is reloaded from the first page only after it closes.
+        ' The dialog is modal, so the list is reloaded from the first page only after it closes,
+        ' with the categories read again from the database, as after a category drop.
         Dim frmR As New FrmRiorganizzaST With {.Owner = Me, .IDCatego = Catego.ID}
         frmR.ShowDialog(Me)
         frmR = Nothing
+        ListCatego = New RoutForm.CategoSys
         IndexSt = 0
         CaricaSottoCatego()
 
