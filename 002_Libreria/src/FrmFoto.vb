@@ -91,7 +91,7 @@ Public Class FrmFoto
             dPic.Save(Generale.DatiLocal & "temp\imgtmp\image.jpg", System.Drawing.Imaging.ImageFormat.Bmp)
             _Filename = Generale.DatiLocal & "temp\imgtmp\image.jpg"
         End If
-        Me.Hide() 'passaggio Foto
+        Me.DialogResult = DialogResult.OK 'passaggio Foto
     End Sub
     Private Sub ClosePreviewWindow()
         SendMessage(hHwnd, WM_CAP_DRIVER_DISCONNECT, iDevice, 0)
@@ -118,7 +118,7 @@ Public Class FrmFoto
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
 

@@ -112,12 +112,12 @@ Public Class FrmCercaArt
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         _Edicola = True
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         _Libreria = True
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
@@ -165,7 +165,7 @@ Public Class FrmCercaArt
         End If
         _IDArticolo = ListView1.Items.Item(ListView1.SelectedIndices(0)).SubItems(0).Text
         _codbar = ListView1.Items.Item(ListView1.SelectedIndices(0)).SubItems(5).Text
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button25.Click

@@ -95,14 +95,14 @@ Public Class FrmPlu
         ElseIf sName = "Rep6" Then
             LabIDCatego.Text = MIDCatego(5)
         End If
-        ' Hide keeps the form alive, so the chosen category and the typed price can still be read
-        ' after it is hidden.
-        Me.Hide()
+        ' The dialog's result ends it without disposing it (under Mono, Hide left the till disabled), so
+        ' the chosen category and the typed price can still be read.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub ButAnnull_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButAnnull.Click
         LabIDCatego.Text = "0"
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, Button2.Click, Button3.Click, Button4.Click, Button5.Click, Button6.Click, Button7.Click, Button8.Click, Button9.Click, Button11.Click, Button12.Click

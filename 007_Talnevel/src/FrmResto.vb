@@ -14,32 +14,32 @@ Public Class FrmResto
     End Sub
     Private Sub Pk05_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pk05.Click
         Importo = 5
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Pk10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pk10.Click
         Importo = 10
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Pk20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pk20.Click
         Importo = 20
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Pk50_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pk50.Click
         Importo = 50
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Pk100_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pk100.Click
         Importo = 100
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Pk200_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pk200.Click
         Importo = 200
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -114,7 +114,7 @@ Public Class FrmResto
             ' The amount is read from the displayed text, not ImpoTastNum, so it already has its
             ' two decimal places.
             Importo = CDbl(Label2.Text)
-            Me.Hide()
+            Me.DialogResult = DialogResult.OK
         End If
     End Sub
 

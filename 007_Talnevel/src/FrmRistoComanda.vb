@@ -625,7 +625,7 @@ Public Class FrmRistoComanda
             End If
         Next
         _OperazioneChiusura = EnuApplicaOperazione.SalvaTransazione
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>
@@ -767,15 +767,15 @@ Public Class FrmRistoComanda
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         _OperazioneChiusura = EnuApplicaOperazione.Chiusura
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     ''' <summary>
-    ''' The form hides only after a print job ends. The caller then sees Stampa.
+    ''' The dialog ends only after a print job ends. The caller then sees Stampa.
     ''' </summary>
     Private Sub PrintDocument1_EndPrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.EndPrint
         _OperazioneChiusura = EnuApplicaOperazione.Stampa
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>

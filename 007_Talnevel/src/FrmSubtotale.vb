@@ -354,7 +354,7 @@ Public Class FrmSubtotale
             Case EnuTipoPagamento.Niente
                 'Cancella File di Appoggio
                 IO.File.Delete(FILE_NAME_TMP)
-                Me.Hide()
+                Me.DialogResult = DialogResult.OK
             Case Else
                 '
                 'Trasferisce dal File di Appoggio al File Analitico 
@@ -387,7 +387,7 @@ Public Class FrmSubtotale
                 'Importa Pagamento
                 'Cancella File di Appoggio
                 IO.File.Delete(FILE_NAME_TMP)
-                Me.Hide()
+                Me.DialogResult = DialogResult.OK
         End Select
     End Sub
 

@@ -71,6 +71,6 @@ Public Class Edicola_Magazzino
             IDArtReturn = .SubItems(6).Text
             Uscita = CInt(.SubItems(1).Text)
         End With
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 End Class

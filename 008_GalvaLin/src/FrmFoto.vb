@@ -173,7 +173,7 @@ Public Class FrmFoto
 
       _Filename = DatiLocal + "temp\imgtmp\image.jpg"
     End If
-    Me.Hide()
+    Me.DialogResult = DialogResult.OK
 
 
   End Sub
@@ -207,6 +207,6 @@ Public Class FrmFoto
   End Sub
 
   Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-    Me.Hide()
+    Me.DialogResult = DialogResult.Cancel
   End Sub
 End Class

@@ -676,8 +676,8 @@ loopfine:
     End Sub
 
     ''' <summary>
-    ''' Esporta is true only when the detail list has rows. The form is hidden rather than closed,
-    ''' so ArtsIn, ArtsOut and _Bolla stay readable on the instance.
+    ''' Esporta is true only when the detail list has rows. The dialog ends through its result, which
+    ''' disposes nothing, so ArtsIn, ArtsOut and _Bolla stay readable on the instance.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If ListView2.Items.Count = 0 Then
@@ -685,7 +685,7 @@ loopfine:
         Else
             _Esporta = True
         End If
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
 
 
     End Sub
