@@ -538,7 +538,9 @@ Public Class CLSRegCassa
         ' The array is trimmed to the filled lines so PrintPage draws nothing past the footer.
         ReDim Preserve str(y - 1)
 
-        pDoc.PrinterSettings.PrinterName = Impostazioni.Stampante
+        ' No screen chooses the pre-bill's printer (Preconto_StampanteSel): without one, the default printer
+        ' that the document starts with.
+        If Impostazioni.Stampante <> "" Then pDoc.PrinterSettings.PrinterName = Impostazioni.Stampante
         ' PrintPage never sets HasMorePages, so everything goes on one page.
         pDoc.Print()
         pDoc.Dispose()

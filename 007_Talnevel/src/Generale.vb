@@ -43,7 +43,9 @@ Module Generale
 
     Public Sub ShellExe(ByVal Percorso As String, ByVal wait As Boolean)
 
-        Dim proSi As New ProcessStartInfo(Percorso)
+        ' with the system's separator: under Mono a program named by a backslash path does not start
+        ' (regfattura, reg_nofiscale from <AppLocal>\Cassa)
+        Dim proSi As New ProcessStartInfo(Percorso.Replace("\"c, IO.Path.DirectorySeparatorChar))
         proSi.WindowStyle = ProcessWindowStyle.Hidden
         proSi.UseShellExecute = False
 

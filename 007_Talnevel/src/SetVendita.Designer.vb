@@ -65,7 +65,7 @@ Friend NotInheritable Class SetVendita
     
     <Global.System.Configuration.UserScopedSettingAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+     Global.System.Configuration.DefaultSettingValueAttribute("True")>  _
     Public Property StampaFatturaMFDitron() As Boolean
         Get
             Return CType(Me("StampaFatturaMFDitron"),Boolean)
@@ -149,7 +149,7 @@ Friend NotInheritable Class SetVendita
     
     <Global.System.Configuration.UserScopedSettingAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+     Global.System.Configuration.DefaultSettingValueAttribute("1")>  _
     Public Property CostoServizio() As Double
         Get
             Return CType(Me("CostoServizio"),Double)
@@ -329,7 +329,7 @@ Friend NotInheritable Class SetVendita
     
     <Global.System.Configuration.UserScopedSettingAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-     Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+     Global.System.Configuration.DefaultSettingValueAttribute("True")>  _
     Public Property Preconto_AbilitaStampa() As Boolean
         Get
             Return CType(Me("Preconto_AbilitaStampa"),Boolean)
