@@ -7,11 +7,13 @@ Partial Public Class FrmTouch
 
     Private Sub RiorganizzaSottoCategorie()
         ' The dialog is modal, so the list is reloaded from the first page only after it closes,
-        ' with the categories read again from the database, as after a category drop.
+        ' with the subcategories read again from the database (the table that the category
+        ' panel's CategoSys shares; a new CategoSys, as after a category drop, would want the
+        ' panel made again and the first category shown).
         Dim frmR As New FrmRiorganizzaST With {.Owner = Me, .IDCatego = Catego.ID}
         frmR.ShowDialog(Me)
         frmR = Nothing
-        ListCatego = New RoutForm.CategoSys
+        ListCatego.RicaricaDatatableST()
         IndexSt = 0
         CaricaSottoCatego()
 

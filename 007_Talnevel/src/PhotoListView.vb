@@ -112,7 +112,9 @@ Public Class PhotoListView
                 p.IDDose = f.IDDose
                 p.IndexArt = f.IndexArt
                 p.PhotoPosition = f.Posizione
-                p.PhotoPath = If(f.Path = "", "", Path.Combine(Path.Combine(Path.Combine(PathImg, Categoria), ThumbnailFolder), f.Path))
+                ' with the system's separator (PathImg is AppPath's, with backslashes): Image.FromFile under
+                ' Mono (libgdiplus) takes no backslash path
+                p.PhotoPath = If(f.Path = "", "", Path.Combine(Path.Combine(Path.Combine(PathImg, Categoria), ThumbnailFolder), f.Path).Replace("\"c, Path.DirectorySeparatorChar))
                 Dim item As New ListViewItem(p.Title)
                 item.Tag = p
                 item.ToolTipText = p.Description
