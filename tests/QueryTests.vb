@@ -83,7 +83,7 @@ Public Class QueryTests
         "Lotterie_Vendite_03|12/14/2026;Mario|Descrizione,IDArt,Impo",
         "Lotterie_Vincite_02|12/14/2026|Descrizione,IDArt,Impo",
         "Lotterie_Vincite_03|12/14/2026;1|Descrizione,IDArt,Impo",
-        "MagazziniArts||ID,IDArt,IDMaga,Quantita,Predefinito",
+        "MagazziniArts||ID,IDArt,IDMaga,Quantita,Predefinito,DescMaga,DescArt,PuntoVendita,CodiceArticolo,IDCatego,IDSottoCatego,categoria",
         "MagazzinoUpdateQuArt|1.5;1;1|",
         "ORDINI_ArticoliNoMov|1|Annuale,BiSettimanale,Bimestrale,CSettimanale,CodiceArticolo,ConfDoc,Descrizione,Giorni,ID,IDCatego,IDIva,IDSottocatego,Iva,Mensile,PrzAcquistoNoDoc,PrzVendita,Quadrimestrale,Quantita,RiordConsSM,RiordConsumo,RiordNone,RiordScortaMax,RiordScortaMinima,Riordmax,ScortaMinima,Sottocategoria,Trimestrale,prezzodoc",
         "ORDINI_TabacchiConsumi|12/07/2026;1|IDArt,Consumi",

@@ -6,7 +6,7 @@ Imports System.Reflection
 ' the desktop (FrmTraspare) opens by itself, the licence check's, and closes them. Then it presses each entry
 ' of the desktop in turn and prints a line for it: the entry, the titles of the windows that it
 ' opened (the desktop owns them; they are closed before the next entry) and the message boxes that came up.
-' The entries named on its command line are left out.
+' The entries named on its command line are left out. With "Cassa" first, it rings up CassaTests' sale instead (Cassa.vb).
 Module ApriMDIGo
 
     Private Stato As Integer = 0
@@ -70,7 +70,18 @@ Module ApriMDIGo
                     Next
                     Console.WriteLine("Desktop" & vbTab & Desktop.MdiParent.Name & vbTab & Desktop.Controls("FlowLayoutPanel1").Controls.Count & vbTab & ChiudiFinestre())
                     Stato = 3
+                    If Environment.GetCommandLineArgs.Length > 1 AndAlso Environment.GetCommandLineArgs(1) = "Cassa" Then
+                        Cassa.Prepara(Desktop, Environment.GetCommandLineArgs)
+                        Stato = -1
+                    End If
                 End If
+            Case -1
+                If Not Cassa.Passo() Then
+                    Console.WriteLine("Fine")
+                    Environment.Exit(0)
+                End If
+                Console.WriteLine("Messaggi" & vbTab & String.Join("|", Messaggi))
+                Messaggi.Clear()
             Case Else
                 If Stato - 3 = Voci.Count Then
                     Console.WriteLine("Fine")
