@@ -91,7 +91,7 @@ Public Class CassaFixture
                     End While
                 End Sub)
             lettura.Wait(300000)
-            If Not p.HasExited Then p.Kill()
+            If Not p.WaitForExit(30000) Then p.Kill()
         End Using
     End Sub
 
@@ -126,6 +126,7 @@ Public Class CassaFixture
             d.Parameters.AddWithValue("@rep", IDRep)
             d.ExecuteNonQuery()
         End Using
+        SqlConnection.ClearAllPools()
     End Sub
 End Class
 
