@@ -61,7 +61,7 @@ Public Class CassaFixture
     End Sub
 
     Public Sub New()
-        IDRep = Id("insert into Reparti (Reparto, Desc_Reparto, IvaVendita) values (7, @p0, 20)", "TEST CASSA")
+        IDRep = Id("insert into Reparti (Reparto, Desc_Reparto, IvaVendita) values (98, @p0, 20)", "TEST CASSA")
         IDCat = Id("insert into Categorie (Categoria, IDReparto, IDTipologia, etichetta) values (@p0, @p1, 1, @p0)", "TEST CASSA", IDRep)
         IDSt = Id("insert into Sottocatego (IDCatego, Sottocategoria, IDReparto) values (@p0, @p1, @p2)", IDCat, "TEST CASSA", IDRep)
         Cat9 = CInt(Valore("select count(*) from Categorie where ID = 9")) = 0
@@ -117,7 +117,7 @@ Public Class CassaFixture
                 cmd.ExecuteNonQuery()
             Next
             Dim d As New SqlCommand("delete from Doc_Vendita_Articoli where IDDoc in (select ID from Doc_Vendita where IDFornitore = @cli); delete from Doc_Vendita where IDFornitore = @cli; " &
-                                    "delete from Clienti where ID = @cli; delete from PrzVendita_Listini where ID = @list; delete from Corrispettivi where Reparto = 7; " &
+                                    "delete from Clienti where ID = @cli; delete from PrzVendita_Listini where ID = @list; delete from Corrispettivi where Reparto = 98; " &
                                     "delete from Sottocatego where ID = @st; delete from Categorie where ID = @cat" & If(Cat9, " or ID = 9", "") & "; delete from Reparti where ID = @rep", c)
             d.Parameters.AddWithValue("@cli", IDCli)
             d.Parameters.AddWithValue("@list", IDList)

@@ -255,7 +255,8 @@ Public Class ClsPrimaNota
                 Dbase.SQLField("Iva") = value.Iva
                 Dbase.SQLField("Suddivisione") = value.Suddivisione
                 If value.IDCategoria <> 0 Then Dbase.SQLField("IDcategoria") = value.IDCategoria
-                If value.IDSottoCategoria <> 0 Then Dbase.SQLField("IDSottoCategoria") = value.IDSottoCategoria
+                ' Always written: a movement moved to another category (FrmVediNote) drops its subcategory (0).
+                Dbase.SQLField("IDSottoCategoria") = value.IDSottoCategoria
                 If value.IDTitolo <> 0 Then Dbase.SQLField("IDTitolo") = value.IDTitolo
                 Dbase.SQLField("DataOperazione") = value.DataOperazione
                 ' DataRegistrazione is set to today on every save, including updates.
@@ -804,7 +805,8 @@ Public Class ClsPrimaNota
     End Sub
     '---------------------------PRIVATE
     Private Sub VerificaSeOperazioniGestisconoElemento(ByVal TipoCerca As EnuRiCarica, ByVal ID As Integer)
-        For I As Int16 = 0 To _Operazioni.Length - 1
+        ' Count: _Operazioni is Nothing while the prima nota has no movement
+        For I As Int16 = 0 To Count - 1
             If TipoCerca = EnuRiCarica.Banche And _Operazioni(I).Item.IDBanca = ID Then
 
             End If
@@ -858,8 +860,9 @@ Public Class ClsPrimaNota
             Item.ID = row("ID")
             Item.Categoria = row("categoria").ToString.Trim
             Item.SottoCategoria = row("SottoCategoria").ToString.Trim
-            Item.IDCatego = row("IDCatego")
-            Item.IDSottoCatego = row("IDSottoCatego")
+            ' Add leaves a 0 ID unwritten (null): a split line with no subcategory has neither.
+            If Not row("IDCatego") Is DBNull.Value Then Item.IDCatego = row("IDCatego")
+            If Not row("IDSottoCatego") Is DBNull.Value Then Item.IDSottoCatego = row("IDSottoCatego")
             Item.Descrizione = row("Descrizione").ToString.Trim
             Item.Importo = row("Importo")
             If Not row("IVA") Is DBNull.Value Then Item.Iva = row("IVA")

@@ -2,17 +2,23 @@ Imports System.Reflection
 
 ' TalnevelDesktopTests' helper, not a part of the suite. It starts Talnevel as its Main does (Splash: connection,
 ' migrations, lookups, then the licence check), closes the activation (FrmPrimo), which nothing activates here, and
-' opens MDIGo directly, as Controllo_Primo_Avvio_Versione does for an activated program; it prints the windows that
+' opens MDIGo directly (before the activation closes), as Controllo_Primo_Avvio_Versione does for an activated program; it prints the windows that
 ' the desktop (FrmTraspare) opens by itself, the licence check's, and closes them. Then it presses each entry
 ' of the desktop in turn and prints a line for it: the entry, the titles of the windows that it
 ' opened (the desktop owns them; they are closed before the next entry) and the message boxes that came up.
-' The entries named on its command line are left out. With "Cassa" first, it rings up CassaTests' sale instead (Cassa.vb).
+' The entries named on its command line are left out. With Ordine or EsportaPatentino first on it, it does that job of
+' OrdiniTests instead; with Cassa first, it rings up CassaTests' sale (Cassa.vb). With -comandi it presses none by itself: each line of its
+' standard input is a command, tab-separated, done in turn and answered with a line (the command, its result, the
+' message boxes that came up since the last answer): "Voce", entry: presses it (the titles of the desktop's windows);
+' "Chiudi": closes them; "Fine": ends; control, member[, value]: on that control of the newest window, sets or reads
+' that property, or calls that method with the value, as the user's typing and clicks would.
 Module ApriMDIGo
 
     Private Stato As Integer = 0
     Private Desktop As Form
     Private Voci As New List(Of Button)
     Private Messaggi As New List(Of String)
+    Private Comandi As Concurrent.BlockingCollection(Of String)
 
     Private Function Aperta(Of T As Form)() As Form
         For Each f As Form In Application.OpenForms
@@ -44,22 +50,54 @@ Module ApriMDIGo
         Next
     End Sub
 
+    ' Ordine article supplier: a supplier's order of 40 of the article at 5,50, saved as FrmSchedaDocumento saves one
+    ' (ClsDocumenti.save) and read back as the order sheets reopen one (ClsOrdArticoli.CaricaArticoli, Query\Ordini_Open):
+    ' a line per article read.
+    Private Sub Ordine(ByVal args() As String)
+        Dim doc As New Talnevel.ClsDocumenti(Talnevel.ClsDocumenti.TypeDocumento.Ordine, Talnevel.ClsDocumenti.TypeDocModalita.Acquisto)
+        Dim riga As New Talnevel.ClsDocumenti.StructArtDocumento
+        riga.Articolo = New Talnevel.ClsArticolo(CInt(args(2)))
+        riga.Descrizione = riga.Articolo.Descrizione
+        riga.Quantita = 40
+        riga.Prezzo = 5.5
+        doc.addArticolo(riga)
+        doc.Fornitore = doc.Fornitore_Return(CInt(args(3)))
+        doc.data = Today
+        doc.save()
+        Dim ordine As New Talnevel.ClsDocumenti.ClsOrdArticoli
+        ordine.CaricaArticoli(doc.ID)
+        For i As Integer = 0 To ordine.Count - 1
+            Console.WriteLine("Ordine" & vbTab & ordine(i).ID & vbTab & ordine(i).Ordine & vbTab & ordine(i).Prezzo)
+        Next
+    End Sub
+
+    ' EsportaPatentino supplier: Patentino's first receipt exported as an order to the supplier (Esporta in Ordine).
+    Private Sub EsportaPatentino(ByVal args() As String)
+        For Each b As Button In Desktop.Controls("FlowLayoutPanel1").Controls
+            If b.Text = "Patentino" Then b.PerformClick()
+        Next
+        Dim patentino As Form = Aperta(Of Talnevel.FrmPatentino)()
+        CType(patentino.Controls.Find("TabControl1", True)(0), TabControl).SelectedIndex = 1
+        CType(patentino.Controls.Find("ListView2", True)(0), ListView).Items(0).Selected = True
+        Dim fornitori As ComboBox = patentino.Controls.Find("ComboBox3", True)(0)
+        fornitori.SelectedIndex = fornitori.FindStringExact(args(2))
+        CType(patentino.Controls.Find("Button12", True)(0), Button).PerformClick()
+        Console.WriteLine("Patentino" & vbTab & ChiudiFinestre() & vbTab & String.Join("|", Messaggi))
+    End Sub
+
     Private Sub Passo(ByVal sender As Object, ByVal e As EventArgs)
         Select Case Stato
             Case 0
+                ' MDIGo opens before the activation closes: a start that is not activated ends with it
                 Dim primo As Form = Aperta(Of Talnevel.FrmPrimo)()
                 If primo IsNot Nothing Then
                     Console.WriteLine("Attivazione" & vbTab & primo.Text)
-                    primo.Close()
-                    Stato = 1
-                End If
-            Case 1
-                If Aperta(Of Talnevel.FrmPrimo)() Is Nothing Then
                     Dim generale As Type = GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel.Generale")
                     Dim lingua As Type = generale.Assembly.GetType("Talnevel.ClsLanguage")
                     Dim sezione As Object = [Enum].Parse(lingua.GetNestedType("TxtFileSezione"), "MsgBox")
                     generale.GetField("msg").SetValue(Nothing, Activator.CreateInstance(lingua, sezione))
                     generale.GetMethod("AvviaFrmMidi").Invoke(Nothing, Nothing)
+                    primo.Close()
                     Stato = 2
                 End If
             Case 2
@@ -83,6 +121,18 @@ Module ApriMDIGo
                 Console.WriteLine("Messaggi" & vbTab & String.Join("|", Messaggi))
                 Messaggi.Clear()
             Case Else
+                If Comandi IsNot Nothing Then
+                    Dim riga As String = Nothing
+                    If Comandi.TryTake(riga) Then
+                        Dim esito As String = Comando(riga.Split(vbTab(0)))
+                        Console.WriteLine(riga & vbTab & esito & vbTab & String.Join("|", Messaggi))
+                        Messaggi.Clear()
+                    End If
+                    Exit Sub
+                End If
+                Dim args() As String = Environment.GetCommandLineArgs
+                If args.Length > 2 AndAlso args(1) = "Ordine" Then Ordine(args) : Voci.Clear()
+                If args.Length > 2 AndAlso args(1) = "EsportaPatentino" Then EsportaPatentino(args) : Voci.Clear()
                 If Stato - 3 = Voci.Count Then
                     Console.WriteLine("Fine")
                     Environment.Exit(0)
@@ -95,8 +145,37 @@ Module ApriMDIGo
         End Select
     End Sub
 
+    Private Function Comando(ByVal c() As String) As String
+        Select Case c(0)
+            Case "Voce"
+                For Each b As Button In Desktop.Controls("FlowLayoutPanel1").Controls
+                    If b.Text = c(1) Then b.PerformClick()
+                Next
+                Return String.Join("|", Desktop.OwnedForms.Select(Function(f) f.Text))
+            Case "Chiudi"
+                Return ChiudiFinestre()
+            Case "Fine"
+                Environment.Exit(0)
+        End Select
+        Dim ctl As Control = Desktop.OwnedForms.Last.Controls.Find(c(0), True)(0)
+        If ctl.GetType.GetProperty(c(1)) Is Nothing Then Return CStr(CallByName(ctl, c(1), CallType.Method, c.Skip(2).ToArray))
+        If c.Length > 2 Then CallByName(ctl, c(1), CallType.Let, c(2))
+        Return CStr(CallByName(ctl, c(1), CallType.Get))
+    End Function
+
     <STAThread()>
     Sub Main()
+        If Array.IndexOf(Environment.GetCommandLineArgs, "-comandi") > 0 Then
+            Comandi = New Concurrent.BlockingCollection(Of String)
+            Dim lettura As New Threading.Thread(Sub()
+                                                     Dim r As String = Console.ReadLine()
+                                                     While r IsNot Nothing
+                                                         Comandi.Add(r)
+                                                         r = Console.ReadLine()
+                                                     End While
+                                                 End Sub) With {.IsBackground = True}
+            lettura.Start()
+        End If
         Dim passi As New Timer With {.Interval = 300, .Enabled = True}
         AddHandler passi.Tick, AddressOf Passo
         Dim messaggi As New Timer With {.Interval = 500, .Enabled = True}
