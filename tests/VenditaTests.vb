@@ -79,7 +79,7 @@ Public Class VenditaFixture
         If NuoviMovimenti Then Directory.CreateDirectory(Movimenti)
         ImpostazioniDelHelper()
 
-        Dim bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(CassaFixture).Assembly.Location), "..", "..", "bin"))
+        Dim bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(VenditaFixture).Assembly.Location), "..", "..", "bin"))
         Dim psi As New ProcessStartInfo("mono", "ApriMDIGo.exe Cassa " & String.Join(" ", Art.Keys) & " ""TEST BANCO"" ""TEST CASSA""") With {.UseShellExecute = False, .WorkingDirectory = bin, .RedirectStandardOutput = True}
         Using p As Process = Process.Start(psi)
             Dim lettura As Threading.Tasks.Task = Threading.Tasks.Task.Run(
