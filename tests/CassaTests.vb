@@ -45,7 +45,7 @@ Public Class CassaTests
                 Next
             End Using
             Dim bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(CassaTests).Assembly.Location), "..", "..", "bin"))
-            Dim psi As New ProcessStartInfo("mono", "ApriCassa.exe 22000000,22000001,22000002 22000003 """ & Cliente & """") With {
+            Dim psi As New ProcessStartInfo("mono", "ApriCassa.exe 22000000,22000001,22000002 22000003 """ & Cliente & """ 22000003") With {
                 .UseShellExecute = False, .WorkingDirectory = bin, .RedirectStandardOutput = True}
             Using p As Process = Process.Start(psi)
                 Dim lettura As Threading.Tasks.Task = Threading.Tasks.Task.Run(
@@ -113,5 +113,14 @@ Public Class CassaTests
         Dim elencato As String() = V.Righe.SingleOrDefault(Function(r) r(0) = "Credito" AndAlso r(1) = Vendite.Cliente)
         Assert.True(elencato IsNot Nothing, "VedoCrediti does not list the credit; messages: " & V.Messaggi())
         Assert.Equal(2.5, CDbl(elencato(2)), 6)
+    End Sub
+
+    ' Issue 33: the till's open sale left on free table 1, the next on table 3 (red, the till emptied, the table's line
+    ' listed), table 3's sale taken back into the empty till (the table free again), a line added, closed with TOTALE.
+    <Fact>
+    Public Sub Tavoli_LaVenditaLasciataSulTavoloTornaAllaCassa()
+        Dim riga As String = "1 x CASSA22 ARTICOLO 3"
+        Assert.Equal({"Tavolo 1/LightCoral/0/" & riga, "Tavolo 3/LightCoral/0/" & riga, "Tavolo 3/PaleGreen/1/", "Tavoli/0/LightCoral/PaleGreen"},
+                     V.Righe.Where(Function(r) r(0).StartsWith("Tavol")).Select(Function(r) String.Join("/", r)).ToArray())
     End Sub
 End Class

@@ -4,7 +4,7 @@
 ' typed into the till's entry box and entered, then Enter on the empty box (TOTALE); the codes of its second argument,
 ' then SubTotale, where the payment CREDITO is chosen for the customer of its third argument and the sale closed with
 ' Scontrino. Then it opens VedoCrediti's window. It prints a line for each message box (closed), the debtors that
-' VedoCrediti lists with their amounts, and whether the till is still open.
+' VedoCrediti lists with their amounts, and whether the till is still open; then the tables' hand-off (Tavoli).
 Module ApriCassa
 
     Private Stato As Integer = 0
@@ -102,8 +102,29 @@ Module ApriCassa
                     Console.WriteLine("Credito" & vbTab & r.Cells("Debitore").Value.ToString & vbTab & r.Cells("Importo").Value.ToString)
                 Next
                 Console.WriteLine("Cassa" & vbTab & If(Cassa.Visible, "aperta", "chiusa"))
+                Tavoli()
                 Environment.Exit(0)
         End Select
+    End Sub
+
+    ' Then the tables (FrmTavoli, the till's Tavoli): a sale of the codes of its fourth argument left on table 1, another
+    ' on table 3, table 3's taken back into the till, the codes added again and closed with TOTALE. A line for each
+    ' table chosen (its text, its colour, the till's lines, the table's lines) and, at the end, the till's lines and
+    ' tables 1 and 3.
+    Private Sub Tavoli()
+        Codici(Args(4))
+        CType(Controllo(Cassa, "Button36"), Button).PerformClick()
+        Dim tavoli As Form = Aperta(Of Talnevel.FrmTavoli)()
+        Dim tavolo As Func(Of Integer, Control) = Function(n) Controllo(tavoli, "FlowLayoutPanel1").Controls(n - 1)
+        Dim righe As ListView = Controllo(Cassa, "ListView1")
+        For Each n As Integer In {1, 3, 3}
+            CType(tavolo(n), Button).PerformClick()
+            Console.WriteLine("Tavolo " & n & vbTab & tavolo(n).BackColor.Name & vbTab & righe.Items.Count & vbTab &
+                              String.Join("|", CType(Controllo(tavoli, "ListBox1"), ListBox).Items.Cast(Of String)))
+            If n = 1 OrElse righe.Items.Count > 0 Then Codici(Args(4))
+        Next
+        Tasto(ChrW(Keys.Enter))
+        Console.WriteLine("Tavoli" & vbTab & righe.Items.Count & vbTab & tavolo(1).BackColor.Name & vbTab & tavolo(3).BackColor.Name)
     End Sub
 
     <STAThread()>
