@@ -37,7 +37,36 @@ Partial Public Class FrmClientiFornitori
         CaricaVettori()
         CaricaSchedaPagamenti(PagamentiCaricaSezioneChecklist.Tutti)
         FrmNewComune.CaricaProvince(ComboBox2)
+        _ClsDestinazioni = New ClsDocumenti.Destinazioni(0)
         Carica_Intestatari()
+    End Sub
+
+    Private Sub ToolBar3_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar3.ButtonClick
+        ' The cases are positions in ToolBar3.Buttons, separators (1 and 7) included.
+        Select Case ToolBar3.Buttons.IndexOf(e.Button)
+            Case 0
+                Me.Close()
+            Case 2
+                AddFornitore()
+            Case 3
+                If ListView2.Items.Count = 0 Then Exit Sub
+                deleteFornitore()
+            Case 4
+                UpdateFornitore()
+            Case 5
+                PanelSearch.Visible = True
+                TxtSearch.Focus()
+            Case 6
+                SvuotaCampi()
+            Case 8
+                StampaElenco()
+            Case 9
+                Dim Frm As New FrmNewComune
+                Frm.Text = "Nuovo Comune"
+                Frm.Icon = Me.Icon
+                Frm.ShowDialog()
+                FrmNewComune.CaricaProvince(ComboBox2)
+        End Select
     End Sub
 
     ''' <summary>
