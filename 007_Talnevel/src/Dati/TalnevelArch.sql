@@ -63,13 +63,13 @@ CREATE TABLE Fornitori (ID int IDENTITY(1,1) PRIMARY KEY, RagioneSoc nvarchar(10
   Commerciale nvarchar(50) NULL, IDComune int NULL, indirizzo nvarchar(100) NULL, url nvarchar(100) NULL, email nvarchar(100) NULL,
   telComm nvarchar(30) NULL, TelAmm nvarchar(30) NULL, Telefono nvarchar(30) NULL, fax nvarchar(30) NULL, cell nvarchar(30) NULL,
   p_iva nvarchar(20) NULL, CodFisc nvarchar(20) NULL, note nvarchar(500) NULL)
-CREATE TABLE Clienti_SchedaPagamenti (ID int IDENTITY(1,1) PRIMARY KEY, IDPadre int NULL, IDZona int NULL, IDListino int NULL, IDAgente int NULL,
+CREATE TABLE Clienti_SchedaPagamenti (ID int IDENTITY(1,1) PRIMARY KEY, IDPadre int NULL, IDZona int NULL DEFAULT 0, IDListino int NULL, IDAgente int NULL,
   ProvvAgente float NULL DEFAULT 0, maxFido float NULL DEFAULT 0, IDVettore int NULL, TrasportoaCura int NULL DEFAULT 0, IDTipoPagamento int NULL,
   IDTempoPagamento int NULL, IDPeriodicita int NULL, Accompagnatoria bit NULL DEFAULT 0, DataFattura bit NULL DEFAULT 0, Finemese bit NULL DEFAULT 0,
   GiornoFisso bit NULL DEFAULT 0, GiorniScadenza int NULL DEFAULT 0, NRate int NULL DEFAULT 0,
   scart01 float NULL DEFAULT 0, scart02 float NULL DEFAULT 0, scart03 float NULL DEFAULT 0, scart04 float NULL DEFAULT 0, scart05 float NULL DEFAULT 0,
   sconto1 float NULL DEFAULT 0, sconto2 float NULL DEFAULT 0, sconto3 float NULL DEFAULT 0, sconto4 float NULL DEFAULT 0, sconto5 float NULL DEFAULT 0)
-CREATE TABLE Fornitori_SchedaPagamenti (ID int IDENTITY(1,1) PRIMARY KEY, IDPadre int NULL, IDZona int NULL, IDListino int NULL, IDAgente int NULL,
+CREATE TABLE Fornitori_SchedaPagamenti (ID int IDENTITY(1,1) PRIMARY KEY, IDPadre int NULL, IDZona int NULL DEFAULT 0, IDListino int NULL, IDAgente int NULL,
   ProvvAgente float NULL DEFAULT 0, maxFido float NULL DEFAULT 0, IDVettore int NULL, TrasportoaCura int NULL DEFAULT 0, IDTipoPagamento int NULL,
   IDTempoPagamento int NULL, IDPeriodicita int NULL, Accompagnatoria bit NULL DEFAULT 0, DataFattura bit NULL DEFAULT 0, Finemese bit NULL DEFAULT 0,
   GiornoFisso bit NULL DEFAULT 0, GiorniScadenza int NULL DEFAULT 0, NRate int NULL DEFAULT 0,
