@@ -434,6 +434,7 @@ Partial Public Class FrmClientiFornitori
             .Text = "Scheda Vettore"
             .ShowDialog()
         End With
+        CaricaVettori()
 
     End Sub
     Private Sub CaricaDestinazioni()

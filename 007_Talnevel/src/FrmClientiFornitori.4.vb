@@ -62,6 +62,8 @@ Partial Public Class FrmClientiFornitori
         Else
             ComboBox1.Enabled = False
         End If
+        ' the new carrier's card (PictureBox5) beside the carriers it adds to
+        PictureBox5.Enabled = ComboBox1.Enabled
 
     End Sub
     Enum PagamentiCaricaSezioneChecklist

@@ -130,7 +130,8 @@ Partial Public Class FrmClientiFornitori
         RadioButton4.Checked = False
         RadioButton5.Checked = False
 
-        ComboBox1.Items.Clear()
+        ' the carriers listed again: a party's card (OpenSchedaIntestatario) selects its own
+        CaricaVettori()
 
         ComboBox5.Items.Clear()
 
