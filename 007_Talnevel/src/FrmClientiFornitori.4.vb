@@ -1,4 +1,3 @@
-Imports Libreria
 Imports Talnevel.ClsDocumenti
 
 Partial Public Class FrmClientiFornitori
