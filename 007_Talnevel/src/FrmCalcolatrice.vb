@@ -37,10 +37,11 @@ Public Class FrmCalcolatrice
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b1.Click, b2.Click, b3.Click, b4.Click, b5.Click, b6.Click, b7.Click, b8.Click, b9.Click, b0.Click, bcomma.Click, bdiviso.Click, bper.Click, bpiumeno.Click, bpiu.Click, bmeno.Click, bC.Click, bBack.Click, buguale.Click
         ' With no pending operation the display is the working number, so a result left by "=" can
-        ' be carried into the next calculation.
+        ' be carried into the next calculation; the blank display (0,00, at the start and after C) is
+        ' typed over.
         If Operazione = EnuOperazione.Nessuna Then
             _num = Label1.Text
-            If Not IsNumeric(_num) Then
+            If Not IsNumeric(_num) OrElse _num = "0,00" Then
                 _num = ""
             End If
         Else

@@ -98,11 +98,20 @@ Public Class FrmTraspare
         v("Impostazioni browser", Sub() CreazioneForms(New frmImpostazioniBrowser, "Impostazioni browser", False))
         v("Nuova e-mail", Sub() CreazioneForms(New FrmNewEmail, "Nuova e-mail", False))
         v("Aggiornamenti", Sub() CreazioneForms(New FrmUpdate, "Aggiornamenti", False))
-        v("Agenda", Sub() CreazioneForms(Contenitore(New CalendarioCustom), "Agenda", False))
+        v("Agenda", Sub() CreazioneForms(Contenitore(New CalendarioCustom With {.Visualizzazione = CalendarioCustom.EnuTipoVisione.Settimanale}), "Agenda", False))
         v("Post-it", Sub() CreazioneForms(Contenitore(New PostIt), "Post-it", False))
         v("Orologio", Sub() CreazioneForms(Contenitore(New Orologio), "Orologio", False))
         v("Calendario", Sub() CreazioneForms(Contenitore(New Calenda), "Calendario", False))
-        v("Calcolatrice", Sub() CreazioneForms(New FrmCalcolatrice, "Calcolatrice", False))
+        ' the calculator hides on "=" with the result in Label1, which its caller reads
+        v("Calcolatrice", Sub()
+                              Dim calcolatrice As New FrmCalcolatrice
+                              AddHandler calcolatrice.VisibleChanged, Sub()
+                                                                          If calcolatrice.Visible OrElse calcolatrice.Disposing Then Exit Sub
+                                                                          MsgBox(calcolatrice.Label1.Text, MsgBoxStyle.Information, "Calcolatrice")
+                                                                          calcolatrice.Close()
+                                                                      End Sub
+                              CreazioneForms(calcolatrice, "Calcolatrice", False)
+                          End Sub)
         v("Edicola", Sub() CreazioneForms(New Libreria.FrmEdicola, "Edicola", False))
         v("Gestione crediti", Sub() ApriProgrammiExe(cartella & "VedoCrediti.exe"))
         v("Backup del database", Sub() ApriProgrammiExe(cartella & "BackupDB.exe"))
