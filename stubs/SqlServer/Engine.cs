@@ -132,10 +132,11 @@ class Engine : IDisposable
     {
         // deferred: the database is locked from the first write on, not for a transaction that writes
         // nothing (as SQL Server locks only the rows written); so another session's work goes on meanwhile
-        if (tx == null) { tx = conn.BeginTransaction(deferred: true); changesAtBegin = SQLitePCL.raw.sqlite3_total_changes(conn.Handle); }
+        if (tx == null) { tx = conn.BeginTransaction(deferred: true); changesAtBegin = SQLitePCL.raw.sqlite3_total_changes(conn.Handle); ddlInTx = false; }
     }
 
     int changesAtBegin;
+    bool ddlInTx;
 
     public void Commit()
     {
@@ -171,8 +172,10 @@ class Engine : IDisposable
         catch (SqliteException e) { outs.Add(Translate(e)); }
         catch (Exception e) when (e is FormatException || e is InvalidCastException || e is OverflowException)
         { outs.Add(Outcome.Fail(245, "Conversion failed: " + e.Message)); }
-        // a failed statement leaves no lock in a transaction that has written nothing
-        if (tx != null && outs.LastOrDefault()?.Error != null && SQLitePCL.raw.sqlite3_total_changes(conn.Handle) == changesAtBegin)
+        // a transaction that has written nothing keeps no lock and no snapshot between batches, as SQL Server's read
+        // committed (a failed statement's, or one left open by its client, would hold back the checkpoint, and a copy
+        // of the data file would miss the other sessions' later writes)
+        if (tx != null && !ddlInTx && SQLitePCL.raw.sqlite3_total_changes(conn.Handle) == changesAtBegin)
         { tx.Rollback(); tx.Dispose(); tx = conn.BeginTransaction(deferred: true); }
         return outs;
     }
@@ -299,7 +302,7 @@ class Engine : IDisposable
                 cmd.ExecuteNonQuery();
             }
             columnTypes = null;
-            if (tx == null) Checkpoint();
+            if (tx == null) Checkpoint(); else ddlInTx = true;
             return new Outcome();
         }
         throw new SqlError(102, $"Incorrect syntax near '{(s.Count > 0 ? s[0].Text : "")}'.");
