@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.IO
 Imports Xunit
 
-' Talnevel's till (FrmTouch) as the program joins it, behind the licence check: ApriCassa (tests/ApriCassa) opens it
+' Talnevel's till (FrmTouch) as the program joins it, behind the licence check: ApriMDIGo (its Crediti, tests/ApriMDIGo/Cassa.vb) opens it
 ' from the desktop and makes two sales through its own controls, on the folders that the setup lays out (issue 22).
 ' The first: three articles by their codes, closed with TOTALE (Enter on the empty entry box). The second: one
 ' article, SubTotale, payment CREDITO for a customer, closed with Scontrino; then VedoCrediti's window lists the
@@ -45,7 +45,7 @@ Public Class CassaTests
                 Next
             End Using
             Dim bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(CassaTests).Assembly.Location), "..", "..", "bin"))
-            Dim psi As New ProcessStartInfo("mono", "ApriCassa.exe 22000000,22000001,22000002 22000003 """ & Cliente & """ 22000003") With {
+            Dim psi As New ProcessStartInfo("mono", "ApriMDIGo.exe Crediti 22000000,22000001,22000002 22000003 """ & Cliente & """ 22000003") With {
                 .UseShellExecute = False, .WorkingDirectory = bin, .RedirectStandardOutput = True}
             Using p As Process = Process.Start(psi)
                 Dim lettura As Threading.Tasks.Task = Threading.Tasks.Task.Run(
@@ -69,7 +69,7 @@ Public Class CassaTests
         End Sub
 
         Public Function Messaggi() As String
-            Return String.Join(" | ", Righe.Where(Function(r) r(0) = "Messaggio").Select(Function(r) r(1)))
+            Return String.Join(" | ", Righe.Where(Function(r) r(0) = "Messaggi" AndAlso r(1) <> "").Select(Function(r) r(1)))
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
