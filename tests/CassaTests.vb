@@ -44,20 +44,7 @@ Public Class CassaTests
                                "insert into Qu_Ordinario (IDArt, Quantita) values (@p0, 10)", ID(i), "2200000" & i, prezzi(i))
                 Next
             End Using
-            Dim bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(CassaTests).Assembly.Location), "..", "..", "bin"))
-            Dim psi As New ProcessStartInfo("mono", "ApriMDIGo.exe Crediti 22000000,22000001,22000002 22000003 """ & Cliente & """ 22000003") With {
-                .UseShellExecute = False, .WorkingDirectory = bin, .RedirectStandardOutput = True}
-            Using p As Process = Process.Start(psi)
-                Dim lettura As Threading.Tasks.Task = Threading.Tasks.Task.Run(
-                    Sub()
-                        Dim r As String = p.StandardOutput.ReadLine()
-                        While r IsNot Nothing
-                            Righe.Add(r.Split(vbTab(0)))
-                            r = p.StandardOutput.ReadLine()
-                        End While
-                    End Sub)
-                If Not lettura.Wait(180000) Then p.Kill()
-            End Using
+            Righe.AddRange(TalnevelDesktopTests.ApriMDIGo("Crediti 22000000,22000001,22000002 22000003 """ & Cliente & """ 22000003", 180))
         End Sub
 
         Private Sub Pulisci(ByVal c As SqlConnection)

@@ -31,28 +31,12 @@ Public Class OrdiniTests
         End Using
     End Sub
 
-    ' ApriMDIGo's lines (tab-separated) up to Fine.
-    Private Shared Function ApriMDIGo(ByVal argomenti As String) As List(Of String())
-        Dim bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(OrdiniTests).Assembly.Location), "..", "..", "bin"))
-        Dim psi As New ProcessStartInfo("mono", "ApriMDIGo.exe " & argomenti) With {.UseShellExecute = False, .WorkingDirectory = bin, .RedirectStandardOutput = True}
-        Dim righe As New List(Of String())
-        Using p As Process = Process.Start(psi)
-            Dim r As String = p.StandardOutput.ReadLine()
-            While r IsNot Nothing AndAlso r <> "Fine"
-                If r.Contains(vbTab) Then righe.Add(r.Split(vbTab(0)))
-                r = p.StandardOutput.ReadLine()
-            End While
-            If Not p.WaitForExit(10000) Then p.Kill()
-        End Using
-        Return righe
-    End Function
-
     <Fact>
     Public Sub Ordine_SalvatoERilettoDaOrdiniOpen()
         Dim id() As Integer = Aggiungi()
         Try
             ' the line's article, the quantity ordered, the price
-            Assert.Equal({"Ordine", CStr(id(0)), "40", CStr(5.5)}, ApriMDIGo("Ordine " & id(0) & " " & id(1)).Single(Function(l) l(0) = "Ordine"))
+            Assert.Equal({"Ordine", CStr(id(0)), "40", CStr(5.5)}, TalnevelDesktopTests.ApriMDIGo("Ordine " & id(0) & " " & id(1), 120).Single(Function(l) l(0) = "Ordine"))
         Finally
             Elimina(id)
         End Try
@@ -71,7 +55,7 @@ Public Class OrdiniTests
             "<DocElements><ID>" & id(0) & "</ID><CodiceArticolo>9001</CodiceArticolo><Descrizione>ORDINI</Descrizione><Quantita>0.04</Quantita>" &
             "<pacchetti>2</pacchetti><stecche>1</stecche><PrzVenditaKilo>312.5</PrzVenditaKilo><Importo>12.5</Importo></DocElements></NewDataSet>")
         Try
-            Assert.Equal("Ordine salvato correttamente.", ApriMDIGo("EsportaPatentino ORDINI").Single(Function(l) l(0) = "Patentino")(2))
+            Assert.Equal("Ordine salvato correttamente.", TalnevelDesktopTests.ApriMDIGo("EsportaPatentino ORDINI", 120).Single(Function(l) l(0) = "Patentino")(2))
             Using c As SqlConnection = QueryTests.Connessione()
                 Dim cmd As New SqlCommand("select d.Totale, a.Prezzo, a.Quantita, a.Confezione from Doc_Acquisti d inner join Doc_Acquisti_Articoli a on a.IDDoc = d.ID " &
                                           "where d.IDFornitore = @forn and d.LettDoc = 'Pat' and d.NumDoc = 999", c)

@@ -11,18 +11,43 @@ Imports Xunit
 ' them. Post-it is left out: libgdiplus fails on the fonts of a PrivateFontCollection (Font.Height: FontFamilyNotFound).
 Public Class TalnevelDesktopTests
 
+    ' ApriMDIGo run with these arguments: its lines (tab-separated) up to Fine, read for some seconds at most (the
+    ' programs that it starts keep its output open); then it is ended if it has not ended by itself.
+    Friend Shared Function ApriMDIGo(ByVal argomenti As String, ByVal secondi As Integer) As List(Of String())
+        Dim bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(TalnevelDesktopTests).Assembly.Location), "..", "..", "bin"))
+        Dim psi As New ProcessStartInfo("mono", "ApriMDIGo.exe " & argomenti) With {.UseShellExecute = False, .WorkingDirectory = bin, .RedirectStandardOutput = True}
+        Dim righe As New List(Of String())
+        Using p As Process = Process.Start(psi)
+            Dim lettura As Threading.Tasks.Task = Threading.Tasks.Task.Run(
+                Sub()
+                    Dim r As String = p.StandardOutput.ReadLine()
+                    While r IsNot Nothing AndAlso r <> "Fine"
+                        If r.Contains(vbTab) Then righe.Add(r.Split(vbTab(0)))
+                        r = p.StandardOutput.ReadLine()
+                    End While
+                End Sub)
+            lettura.Wait(secondi * 1000)
+            If Not p.WaitForExit(10000) Then p.Kill()
+        End Using
+        Return righe
+    End Function
+
+    ' The helper's settings (Mono keeps a program's own) as on a first start.
+    Friend Shared Sub ImpostazioniDelHelper()
+        Dim impostazioni As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".local", "share", "Lanlara Software")
+        If Not Directory.Exists(impostazioni) Then Return
+        For Each d As String In Directory.GetDirectories(impostazioni, "ApriMDIGo.exe_*")
+            Directory.Delete(d, True)
+        Next
+    End Sub
+
     <Fact>
     Public Sub Desktop_OgniVoceApreLaSuaSchermata()
         Dim upServer As String = Path.Combine(QueryTests.AppLocal(), "Dati", "UpServer.csb")
         ' date, hour, type 2 (a notice, nothing to install), no logout, file, text, version, release date, version
         File.WriteAllLines(upServer, {"14122026", "1000", "2", "0", "avviso.txt", "Avviso", "1", "14122026", "1"})
         ' the helper's settings as on a first start: the desktop's daily licence check comes up
-        Dim impostazioni As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".local", "share", "Lanlara Software")
-        If Directory.Exists(impostazioni) Then
-            For Each d As String In Directory.GetDirectories(impostazioni, "ApriMDIGo.exe_*")
-                Directory.Delete(d, True)
-            Next
-        End If
+        ImpostazioniDelHelper()
         Dim idCat As Integer
         Using c As SqlConnection = QueryTests.Connessione()
             Dim cmd As New SqlCommand("insert into Clienti (RagioneSoc) values (@nome); insert into Reparti (Reparto, Desc_Reparto, IvaVendita) values (1, @nome, 20); " &
@@ -37,23 +62,8 @@ Public Class TalnevelDesktopTests
         Dim programmi As New Dictionary(Of String, String) From {{"Gestione crediti", "^Gestione dei Crediti$"},
             {"Backup del database", "^Avvia Backup Archivi$"}, {"Etichette codici a barre", "^Gestione Codici A Barre$"},
             {"Registratore di cassa", "^Configurazione Cassa$"}}
-        Dim bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(TalnevelDesktopTests).Assembly.Location), "..", "..", "bin"))
-        Dim psi As New ProcessStartInfo("mono", "ApriMDIGo.exe Post-it") With {.UseShellExecute = False, .WorkingDirectory = bin, .RedirectStandardOutput = True}
-        Dim righe As New List(Of String())
         Try
-            Using p As Process = Process.Start(psi)
-                ' up to its last line: the programs that it started keep its output open
-                Dim lettura As Threading.Tasks.Task = Threading.Tasks.Task.Run(
-                    Sub()
-                        Dim r As String = p.StandardOutput.ReadLine()
-                        While r IsNot Nothing AndAlso r <> "Fine"
-                            If r.Contains(vbTab) Then righe.Add(r.Split(vbTab(0)))
-                            r = p.StandardOutput.ReadLine()
-                        End While
-                    End Sub)
-                lettura.Wait(300000)
-                If Not p.HasExited Then p.Kill()
-            End Using
+            Dim righe As List(Of String()) = ApriMDIGo("Post-it", 300)
             Dim limite As Date = Now.AddSeconds(60)
             While Now < limite AndAlso Not programmi.Values.All(Function(n) VedoCreditiTests.Finestre(n).Length > 0)
                 Threading.Thread.Sleep(1000)

@@ -52,14 +52,6 @@ Public Class VenditaFixture
         Art(codbar) = a
     End Sub
 
-    Private Shared Sub ImpostazioniDelHelper()
-        Dim impostazioni As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".local", "share", "Lanlara Software")
-        If Not Directory.Exists(impostazioni) Then Return
-        For Each d As String In Directory.GetDirectories(impostazioni, "ApriMDIGo.exe_*")
-            Directory.Delete(d, True)
-        Next
-    End Sub
-
     Public Sub New()
         IDRep = Id("insert into Reparti (Reparto, Desc_Reparto, IvaVendita) values (98, @p0, 20)", "TEST CASSA")
         IDCat = Id("insert into Categorie (Categoria, IDReparto, IDTipologia, etichetta) values (@p0, @p1, 1, @p0)", "TEST CASSA", IDRep)
@@ -77,22 +69,9 @@ Public Class VenditaFixture
         ' the journal's folder (until the data files lay it out)
         NuoviMovimenti = Not Directory.Exists(Movimenti) AndAlso Not Directory.Exists(Path.Combine(QueryTests.AppLocal(), "Movimenti"))
         If NuoviMovimenti Then Directory.CreateDirectory(Movimenti)
-        ImpostazioniDelHelper()
+        TalnevelDesktopTests.ImpostazioniDelHelper()
 
-        Dim bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(VenditaFixture).Assembly.Location), "..", "..", "bin"))
-        Dim psi As New ProcessStartInfo("mono", "ApriMDIGo.exe Cassa " & String.Join(" ", Art.Keys) & " ""TEST BANCO"" ""TEST CASSA""") With {.UseShellExecute = False, .WorkingDirectory = bin, .RedirectStandardOutput = True}
-        Using p As Process = Process.Start(psi)
-            Dim lettura As Threading.Tasks.Task = Threading.Tasks.Task.Run(
-                Sub()
-                    Dim r As String = p.StandardOutput.ReadLine()
-                    While r IsNot Nothing AndAlso r <> "Fine"
-                        If r.Contains(vbTab) Then Righe.Add(r.Split(vbTab(0)))
-                        r = p.StandardOutput.ReadLine()
-                    End While
-                End Sub)
-            lettura.Wait(300000)
-            If Not p.WaitForExit(30000) Then p.Kill()
-        End Using
+        Righe.AddRange(TalnevelDesktopTests.ApriMDIGo("Cassa " & String.Join(" ", Art.Keys) & " ""TEST BANCO"" ""TEST CASSA""", 300))
     End Sub
 
     ' The day's takings after each step of the sale.
@@ -108,7 +87,7 @@ Public Class VenditaFixture
     Public Sub Dispose() Implements IDisposable.Dispose
         File.WriteAllText(CassaTxt, Registro)
         If NuoviMovimenti Then Directory.Delete(Movimenti, True)
-        ImpostazioniDelHelper()
+        TalnevelDesktopTests.ImpostazioniDelHelper()
         Using c As SqlConnection = QueryTests.Connessione()
             For Each a As Integer In Art.Values
                 Dim cmd As New SqlCommand("delete from CodBar where IDArt = @a; delete from Qu_Ordinario where IDArt = @a; delete from Magazzini_Qu where IDArt = @a; " &
