@@ -11,7 +11,7 @@ Public Class EmailAggiornamentiTests
     Private Shared ReadOnly Home As String = Environment.GetEnvironmentVariable("HOME")
 
     ' ApriMDIGo -comandi, up to its desktop.
-    Private Shared Function Talnevel() As Process
+    Friend Shared Function Talnevel() As Process
         Dim bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(EmailAggiornamentiTests).Assembly.Location), "..", "..", "bin"))
         Dim p As Process = Process.Start(New ProcessStartInfo("mono", "ApriMDIGo.exe -comandi") With {
             .UseShellExecute = False, .WorkingDirectory = bin, .RedirectStandardInput = True, .RedirectStandardOutput = True})
@@ -29,7 +29,7 @@ Public Class EmailAggiornamentiTests
     End Function
 
     ' Each command (its fields separated by "|") and its answer: the result, then the message boxes that came up.
-    Private Shared Function Comandi(ByVal p As Process, ByVal ParamArray c() As String) As List(Of String())
+    Friend Shared Function Comandi(ByVal p As Process, ByVal ParamArray c() As String) As List(Of String())
         Dim risposte As New List(Of String())
         For Each x As String In c
             p.StandardInput.WriteLine(x.Replace("|", vbTab))
@@ -38,7 +38,7 @@ Public Class EmailAggiornamentiTests
         Return risposte
     End Function
 
-    Private Shared Sub Fine(ByVal p As Process)
+    Friend Shared Sub Fine(ByVal p As Process)
         If Not p.HasExited Then p.StandardInput.WriteLine("Fine")
         If Not p.WaitForExit(30000) Then p.Kill()
         p.Dispose()

@@ -4,7 +4,7 @@ Option Explicit On
 
 <System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0")>  _
 Friend NotInheritable Class SetBrowser
-    Inherits System.Configuration.ApplicationSettingsBase
+    Inherits Global.GalvaLin.Impostazioni
     
     Private Shared defaultInstance As SetBrowser = CType(System.Configuration.ApplicationSettingsBase.Synchronized(New SetBrowser),SetBrowser)
     

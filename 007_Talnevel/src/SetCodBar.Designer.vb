@@ -4,7 +4,7 @@ Option Explicit On
 
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0")> _
 Friend NotInheritable Class SetCodBar
-    Inherits Global.System.Configuration.ApplicationSettingsBase
+    Inherits Global.GalvaLin.Impostazioni
 
     Private Shared defaultInstance As SetCodBar = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New SetCodBar), SetCodBar)
 

@@ -1,6 +1,6 @@
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0")>  _
 Friend NotInheritable Class SetDistributore
-    Inherits Global.System.Configuration.ApplicationSettingsBase
+    Inherits Global.GalvaLin.Impostazioni
     
     Private Shared defaultInstance As SetDistributore = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New SetDistributore()),SetDistributore)
     

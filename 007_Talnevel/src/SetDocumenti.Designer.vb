@@ -1,7 +1,7 @@
 <Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(), _
  Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0")> _
 Partial Friend NotInheritable Class SetDocumenti
-    Inherits Global.System.Configuration.ApplicationSettingsBase
+    Inherits Global.GalvaLin.Impostazioni
 
     Private Shared defaultInstance As SetDocumenti = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New SetDocumenti), SetDocumenti)
 

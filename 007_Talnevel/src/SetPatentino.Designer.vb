@@ -5,7 +5,7 @@ Option Explicit On
 <Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(),  _
  Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0")>  _
 Friend NotInheritable Class SetPatentino
-    Inherits Global.System.Configuration.ApplicationSettingsBase
+    Inherits Global.GalvaLin.Impostazioni
     
     Private Shared defaultInstance As SetPatentino = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New SetPatentino), SetPatentino)
     

@@ -1,6 +1,6 @@
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0")>  _
 Friend NotInheritable Class SetUte
-    Inherits Global.System.Configuration.ApplicationSettingsBase
+    Inherits Global.GalvaLin.Impostazioni
     
     Private Shared defaultInstance As SetUte = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New SetUte()),SetUte)
     

@@ -1,6 +1,6 @@
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0")>  _
 Public NotInheritable Class SetEdicola
-    Inherits Global.System.Configuration.ApplicationSettingsBase
+    Inherits Global.GalvaLin.Impostazioni
     
     Private Shared defaultInstance As SetEdicola = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New SetEdicola()),SetEdicola)
     

@@ -2,7 +2,7 @@
 ' because the parts that hold them (007) reference GalvaLin. Libreria reads SetApp and SetCodBar here; CodBar reads SetCodBar's label layout.
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0")> _
 Public NotInheritable Class SetApp
-    Inherits Global.System.Configuration.ApplicationSettingsBase
+    Inherits Global.GalvaLin.Impostazioni
 
     Private Shared defaultInstance As SetApp = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New SetApp), SetApp)
 
@@ -63,7 +63,7 @@ End Class
 
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0")> _
 Public NotInheritable Class SetCodBar
-    Inherits Global.System.Configuration.ApplicationSettingsBase
+    Inherits Global.GalvaLin.Impostazioni
 
     Private Shared defaultInstance As SetCodBar = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New SetCodBar), SetCodBar)
 
@@ -280,7 +280,7 @@ End Class
 
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "8.0.0.0")> _
 Friend NotInheritable Class SetStyle
-    Inherits Global.System.Configuration.ApplicationSettingsBase
+    Inherits Global.GalvaLin.Impostazioni
 
     Private Shared defaultInstance As SetStyle = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New SetStyle), SetStyle)
 

@@ -10,7 +10,7 @@ Imports System.Reflection
 ' OrdiniTests instead; with Cassa first, it rings up VenditaTests' sale, with Crediti CassaTests' (Cassa.vb). With -comandi it presses none by itself: each line of its
 ' standard input is a command, tab-separated, done in turn and answered with a line (the command, its result, the
 ' message boxes that came up since the last answer): "Voce", entry: presses it (the titles of the desktop's windows);
-' "Chiudi": closes them; "Fine": ends; control, member[, value]: on that control of the newest window, sets or reads
+' "Chiudi": closes them; "Fine": ends; "Impostazione", settings class, name: that setting's value; control, member[, value]: on that control of the newest window, sets or reads
 ' that property, or calls that method with the value, as the user's typing and clicks would.
 Module ApriMDIGo
 
@@ -160,6 +160,8 @@ Module ApriMDIGo
                 Return ChiudiFinestre()
             Case "Fine"
                 Environment.Exit(0)
+            Case "Impostazione"
+                Return CStr(GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel." & c(1)).GetProperty("Default").GetValue(Nothing)(c(2)))
         End Select
         Dim ctl As Control = Desktop.OwnedForms.Last.Controls.Find(c(0), True)(0)
         If ctl.GetType.GetProperty(c(1)) Is Nothing Then Return CStr(CallByName(ctl, c(1), CallType.Method, c.Skip(2).ToArray))

@@ -1,0 +1,26 @@
+Imports Xunit
+
+' Settings saved by the program and read by its next start (issue 36): under Mono a save wrote each setting that the
+' process had not set as an empty value, and the next start read "" instead of the default.
+Public Class ImpostazioniTests
+
+    ' Impostazioni di rete's OK saves SetApp, which it sets two of; the next start reads the others at their defaults.
+    <Fact>
+    Public Sub SetApp_SalvatoDaImpostazioniDiRete_TieneIDefault()
+        TalnevelDesktopTests.ImpostazioniDelHelper()
+        Dim p As Process = EmailAggiornamentiTests.Talnevel()
+        Try
+            EmailAggiornamentiTests.Comandi(p, "Voce|Impostazioni di rete", "CheckBox1|Checked|False", "OK_Button|PerformClick")
+        Finally
+            EmailAggiornamentiTests.Fine(p)
+        End Try
+        Dim r As List(Of String())
+        p = EmailAggiornamentiTests.Talnevel()
+        Try
+            r = EmailAggiornamentiTests.Comandi(p, "Impostazione|SetApp|NomeApplicazione", "Impostazione|SetApp|SplashScreen", "Impostazione|SetApp|PostazionediRete")
+        Finally
+            EmailAggiornamentiTests.Fine(p)
+        End Try
+        Assert.Equal({"Talnevel", "Lanlarascreen.jpg", "False"}, r.Select(Function(x) x(0)).ToArray)
+    End Sub
+End Class
