@@ -295,7 +295,7 @@ Partial Public Class FrmTouch
                                 'aggiungo il prezzo del prodotto alla registrazione cassa.
                                 'è il primo prodotto in ordine di tempo che intercetto
                                 For rg As Short = 0 To (CShort(regcassa.Count - 1))
-                                    If regcassa(rg).IDArt = TransazioneInCorso(index).Articolo.ID And regcassa(rg).Descrizione.Trim = TransazioneInCorso(index).Articolo.Descrizione.Trim _
+                                    If regcassa(rg).IDArt = TransazioneInCorso(index).Articolo.ID And regcassa(rg).Descrizione.Trim = TransazioneInCorso(index).Descrizione.Trim _
                                         And regcassa(rg).RistoSupple = False Then
                                         Dim Operazione As CLSRegCassa.StrOperazione = regcassa(rg)
                                         Operazione.Prezzo = TransazioneInCorso(index).prezzo
@@ -336,7 +336,7 @@ Partial Public Class FrmTouch
                                 ' entry and the new one added below together keep the same number
                                 ' of pieces.
                                 For rg As Short = 0 To (CShort(regcassa.Count - 1))
-                                    If regcassa(rg).IDArt = TransazioneInCorso(index).Articolo.ID And regcassa(rg).Descrizione.Trim = TransazioneInCorso(index).Articolo.Descrizione.Trim _
+                                    If regcassa(rg).IDArt = TransazioneInCorso(index).Articolo.ID And regcassa(rg).Descrizione.Trim = TransazioneInCorso(index).Descrizione.Trim _
                                         And regcassa(rg).Quantita > 1 And regcassa(rg).RistoSupple = False Then
                                         Dim Operazione As CLSRegCassa.StrOperazione = regcassa(rg)
                                         Operazione.Quantita = Operazione.Quantita - _TransazioneUltima.Quantita

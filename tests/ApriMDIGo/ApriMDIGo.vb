@@ -7,7 +7,7 @@ Imports System.Reflection
 ' of the desktop in turn and prints a line for it: the entry, the titles of the windows that it
 ' opened (the desktop owns them; they are closed before the next entry) and the message boxes that came up.
 ' The entries named on its command line are left out. With Ordine or EsportaPatentino first on it, it does that job of
-' OrdiniTests instead; with Cassa first, it rings up VenditaTests' sale, with Crediti CassaTests' (Cassa.vb). With -comandi it presses none by itself: each line of its
+' OrdiniTests instead; with Cassa first, it rings up VenditaTests' sale, with Crediti CassaTests', with Pizza PizzaTests' (Cassa.vb). With -comandi it presses none by itself: each line of its
 ' standard input is a command, tab-separated, done in turn and answered with a line (the command, its result, the
 ' message boxes that came up since the last answer): "Voce", entry: presses it (the titles of the desktop's windows);
 ' "Chiudi": closes them; "Fine": ends; "Impostazione", settings class, name: that setting's value; control, member[, value]: on that control of the newest window, sets or reads
@@ -110,6 +110,10 @@ Module ApriMDIGo
                     Stato = 3
                     If Environment.GetCommandLineArgs.Length > 1 AndAlso Environment.GetCommandLineArgs(1) = "Cassa" Then
                         Cassa.Prepara(Desktop, Environment.GetCommandLineArgs)
+                        Stato = -1
+                    End If
+                    If Environment.GetCommandLineArgs.Length > 1 AndAlso Environment.GetCommandLineArgs(1) = "Pizza" Then
+                        Cassa.PreparaPizza(Desktop, Environment.GetCommandLineArgs)
                         Stato = -1
                     End If
                     If Environment.GetCommandLineArgs.Length > 1 AndAlso Environment.GetCommandLineArgs(1) = "Crediti" Then

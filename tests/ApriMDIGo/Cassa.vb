@@ -153,6 +153,45 @@ Module Cassa
                End Sub)
     End Sub
 
+    ' Issue 39's sale (ApriMDIGo.exe Pizza category), in a shop with a pizzeria (SetConfig's flag, as Cat.Sistema sets it):
+    ' the category a(2) chosen, Formato -> its second format, its first article, Supplem. -> its first extra; the article
+    ' again with the first format; TOTALE. Prints the till's total after the extra.
+    Public Sub PreparaPizza(ByVal desktop As Form, ByVal a() As String)
+        GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel.SetConfig").GetProperty("Default").GetValue(Nothing)("Pizzeria") = True
+        ApriCassa(desktop)
+        Dim foto As Action = Sub()
+                                 CType(Controllo(Touch, "PhotoListView1"), ListView).Items(0).Selected = True
+                                 Gestore(Touch, "PhotoListView1_Click", Touch, EventArgs.Empty)
+                             End Sub
+        Accoda(Sub()
+                   Dim categoria As Button = Nothing
+                   For pagina As Integer = 0 To 5
+                       categoria = {"CsButt01", "CsButt02", "CsButt03", "CsButt04", "CsButt05", "CsButt06"}.Select(Function(n) CType(Controllo(Touch, n), Button)).FirstOrDefault(Function(b) b.Text = a(2))
+                       If categoria IsNot Nothing Then Exit For
+                       CType(Controllo(Touch, "Button17"), Button).PerformClick()
+                   Next
+                   categoria.PerformClick()
+                   CType(Controllo(Touch, "Button28"), Button).PerformClick()
+                   CType(Controllo(Touch, "ListBox1"), ListBox).SelectedIndex = 1
+                   Gestore(Touch, "ListBox1_Click", Touch, EventArgs.Empty)
+                   foto()
+                   ' Supplem. waits in its dialog: pressed once this tick has returned
+                   Touch.BeginInvoke(New Action(AddressOf CType(Controllo(Touch, "Button27"), Button).PerformClick))
+               End Sub)
+        Passi.Enqueue(Function()
+                          Dim supplementi As Form = Aperta("FrmVedoSupplementi")
+                          If supplementi Is Nothing Then Return False
+                          CType(Controllo(supplementi, "ListView1"), ListView).Items(0).Checked = True
+                          CType(Controllo(supplementi, "ButtonOk"), Button).PerformClick()
+                          Return True
+                      End Function)
+        Accoda(Sub()
+                   Console.WriteLine("Pizza" & vbTab & CType(Controllo(Touch, "LabTot"), Label).Text)
+                   foto()
+                   Totale()
+               End Sub)
+    End Sub
+
     ' One step, then the day's takings as the till has recorded them; False when no step is left.
     Public Function Passo() As Boolean
         If Passi.Count = 0 Then Return False
