@@ -41,6 +41,19 @@ Public Class TalnevelDesktopTests
         Next
     End Sub
 
+    ' The ids of the suite's programs that run (mono VedoCrediti.exe, ...), read from /proc.
+    Private Shared Function ProgrammiInCorso() As Integer()
+        Dim ids As New List(Of Integer)
+        For Each d As String In Directory.GetDirectories("/proc")
+            Dim id As Integer
+            Try
+                If Integer.TryParse(Path.GetFileName(d), id) AndAlso System.Text.RegularExpressions.Regex.IsMatch(File.ReadAllText(Path.Combine(d, "cmdline")).TrimEnd(ChrW(0)), "/(VedoCrediti|BackupDB|CodBar|ConfigReg)\.exe$") Then ids.Add(id)
+            Catch ex As IOException
+            End Try
+        Next
+        Return ids.ToArray
+    End Function
+
     <Fact>
     Public Sub Desktop_OgniVoceApreLaSuaSchermata()
         Dim upServer As String = Path.Combine(QueryTests.AppLocal(), "Dati", "UpServer.csb")
@@ -62,6 +75,7 @@ Public Class TalnevelDesktopTests
         Dim programmi As New Dictionary(Of String, String) From {{"Gestione crediti", "^Gestione dei Crediti$"},
             {"Backup del database", "^Avvia Backup Archivi$"}, {"Etichette codici a barre", "^Gestione Codici A Barre$"},
             {"Registratore di cassa", "^Configurazione Cassa$"}}
+        Dim prima As Integer() = ProgrammiInCorso()
         Try
             Dim righe As List(Of String()) = ApriMDIGo("Post-it", 300)
             Dim limite As Date = Now.AddSeconds(60)
@@ -86,7 +100,10 @@ Public Class TalnevelDesktopTests
                 End If
             Next
         Finally
-            Process.Start("pkill", "-f ""/(VedoCrediti|BackupDB|CodBar|ConfigReg).exe$""").WaitForExit()
+            ' the programs that this run's desktop started, each ended by its id
+            For Each id As Integer In ProgrammiInCorso().Except(prima)
+                Process.GetProcessById(id).Kill()
+            Next
             File.Delete(upServer)
             Using c As SqlConnection = QueryTests.Connessione()
                 Dim cmd As New SqlCommand("delete from Clienti where RagioneSoc = @nome; delete from Reparti where Desc_Reparto = @nome; " &
