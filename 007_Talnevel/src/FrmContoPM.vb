@@ -92,16 +92,16 @@ Public Class FrmContoPM
 
         If Me.RadioButton2.Checked = True Then
             newConto.Tipo = ClsPrimaNota.EnuTipo.Banca
-            ' The combo is filled in Banche_Item order, so its index is also the bank's index. The
-            ' same holds for cards below.
-            curBanca = primanota.Banche_Item(ComboBox1.SelectedIndex)
+            ' The combo is filled in Banche_Item order, so its index is also the bank's position, which
+            ' the Short overload reads (an Integer is taken as an ID). The same holds for cards below.
+            curBanca = primanota.Banche_Item(CShort(ComboBox1.SelectedIndex))
             newConto.IDbanca = curBanca.ID
             newConto.IDCarta = 0
         End If
 
         If Me.RadioButton3.Checked = True Then
             newConto.Tipo = ClsPrimaNota.EnuTipo.CartaDiCredito
-            curCarta = primanota.carte_Item(ComboBox1.SelectedIndex)
+            curCarta = primanota.carte_Item(CShort(ComboBox1.SelectedIndex))
             newConto.IDCarta = curCarta.ID
             newConto.IDbanca = 0
         End If

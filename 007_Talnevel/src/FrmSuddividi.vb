@@ -257,6 +257,8 @@ Public Class FrmSuddividi
 
             ids = New StrCategoandSotto
             ids = ReturnIDSottoCatego(DataGridView1.Rows(i).Cells(1).Value)
+            ' with no subcategory, the category is the one of the row's own cell
+            If ids.IDSottoCatego = 0 Then ids.IDCatego = (From r As DsetPrimaNota.CategorieRow In DsetPrimaNota.Categorie Where r.Descrizione = CStr(DataGridView1.Rows(i).Cells(0).Value) Select r.ID).FirstOrDefault
 
             suddivisione.IDCatego = ids.IDCatego
             suddivisione.IDSottoCatego = ids.IDSottoCatego
