@@ -702,7 +702,6 @@ Partial Class FrmContoPM
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(598, 435)
-        Me.ControlBox = False
         Me.Controls.Add(Me.Button9)
         Me.Controls.Add(Me.Button5)
         Me.Controls.Add(Me.Button3)
@@ -714,6 +713,9 @@ Partial Class FrmContoPM
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Scheda Impostazioni Prima Nota"
+        ' after Text: with ControlBox off and no Text yet, Mono sizes the form from ClientSize without a caption
+        ' (FormBorderStyle above), and once Text brings the caption back the client area is short of its height
+        Me.ControlBox = False
         Me.TabControl1.ResumeLayout(False)
         Me.TabPage1.ResumeLayout(False)
         Me.GroupBox1.ResumeLayout(False)
