@@ -445,12 +445,12 @@ Partial Public Class FrmEdicola
 
         Button12.Enabled = False
 
-        'Verifico se l'articolo è in collezione
-        qcollezione = VerificaCollezione(_Articolo.IDArt, CInt(TextBox4.Text))
-        'Assegno valori a campi
-        _Articolo.CopieCollezione = qcollezione
-
         Try
+            'Verifico se l'articolo è in collezione
+            qcollezione = VerificaCollezione(_Articolo.IDArt, CInt(TextBox4.Text))
+            'Assegno valori a campi
+            _Articolo.CopieCollezione = qcollezione
+
             _Articolo.Uscita = 0
             _Articolo.Descrizione = TextBox2.Text
 
