@@ -572,7 +572,7 @@ Public Class FrmCodBar
                 CodBar = EAN13(cRiga, 0, 0, BataCod, XbataCod, CodText, Prezzo, Desc, True, larghriga, altrryga)
 
                 ' Slot origin: left margin plus column steps, top margin plus row steps.
-                e.Graphics.DrawImage(CodBar, x + xPos * incrX, n + yPos * incrY)
+                If CodBar IsNot Nothing Then e.Graphics.DrawImage(CodBar, x + xPos * incrX, n + yPos * incrY)
 
                 If xPos = numcolonnepag - 1 Then
                     xPos = 0
@@ -691,7 +691,7 @@ prossimarecord:
 
             CodBar = EAN13(CodNum, 10, 0, larghbar, altezzaBar, CodText, Prezzo, "", False, larghbar + 150, altezzaBar + 50)
 
-            e.Graphics.DrawImage(CodBar, 0, 0)
+            If CodBar IsNot Nothing Then e.Graphics.DrawImage(CodBar, 0, 0)
 
             pagina += 1
             If quXrow > -1 Then
