@@ -72,6 +72,7 @@ Public Class FrmVedoCrediti
             DSCrediti1.DTCreditiAll.AddDTCreditiAllRow(i + 1, ordine(i), totali(ordine(i)))
         Next
         LabTotale.Text = "Totale crediti: " & Format(totale, "0.00")
+        If ordine.Count > 0 Then DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(0)
         If ordine.Count > 0 Then CaricaDebitore(ordine(0))
     End Sub
 
