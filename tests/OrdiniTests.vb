@@ -5,7 +5,8 @@ Imports Xunit
 ' Supplier orders (issue 28), in Talnevel behind the licence check: ApriMDIGo (tests/ApriMDIGo) with Ordine saves a
 ' supplier's order through ClsDocumenti and reads it back as the order sheets reopen one (Query\Ordini_Open); with
 ' EsportaPatentino it has Patentino export a receipt, whose XML values ("12.5") the form reads under the Italian
-' culture, as an order. Each test adds a customer (Patentino wants one), a supplier and an article.
+' culture, as an order. Each test adds a customer (Patentino wants one), a supplier and an article. The various articles'
+' order sheet (issue 38) opens in this process, on Talnevel's Generale as Splash leaves it (SchedaArticoloTests).
 Public Class OrdiniTests
 
     Private Shared Function Aggiungi() As Integer()
@@ -69,6 +70,34 @@ Public Class OrdiniTests
         Finally
             File.Delete(ricevuta)
             Elimina(id)
+        End Try
+    End Sub
+
+    ' The various articles' order sheet (from Scheda ordine) of a category whose subcategories' names sort otherwise
+    ' than their IDs: 10 SPAGHETTI (PASTA) at 0,60 and 4 OLIO (CONDIMENTI) at 6,00, VAT 21%, typed in their tabs (issue 38).
+    <Fact>
+    Public Sub SchedaOrdine_SottocategorieNonInOrdineDiNome_ITotaliDelleRigheOrdinate()
+        SchedaArticoloTests.ImpostaGenerale()
+        Dim cat As Integer = VenditaFixture.Id("insert into Categorie (Categoria, IDReparto, IDTipologia) values (@p0, 1, 1)", "TEST ORDINE")
+        Dim righe As New List(Of Integer)
+        Try
+            For Each a As Object() In {New Object() {"PASTA", "SPAGHETTI", 0.6, 10}, New Object() {"CONDIMENTI", "OLIO", 6.0, 4}}
+                Dim st As Integer = VenditaFixture.Id("insert into Sottocatego (IDCatego, Sottocategoria) values (@p0, @p1)", cat, a(0))
+                VenditaFixture.Id("insert into Articolo (CodiceArticolo, Descrizione, IDCatego, IDSottoCatego, IDIva, PrzAcquistoNoDoc) values ('9038', @p0, @p1, @p2, 5, @p3)", a(1), cat, st, a(2))
+                righe.Add(a(3))
+            Next
+            Using f As New Talnevel.FrmSchedaOrdineArticoliVari With {.IDCategoria = cat}
+                f.Show()
+                For i As Integer = 0 To 1
+                    Dim g As DataGridView = f.Controls.Find("OrdDataV" & i, True)(0)
+                    g.CurrentCell = g.Rows(0).Cells("Ordina")
+                    g.CurrentCell.Value = righe(i)
+                    f.GetType.GetMethod("OrdDataV_CellEndEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {g, New DataGridViewCellEventArgs(g.CurrentCell.ColumnIndex, 0)})
+                Next
+                Assert.Equal({"30,00", "6,30", "36,30"}, {"Label13", "Label11", "Label5"}.Select(Function(n) f.Controls.Find(n, True)(0).Text))
+            End Using
+        Finally
+            VenditaFixture.Valore("delete from Articolo where IDCatego = @p0; delete from Sottocatego where IDCatego = @p0; delete from Categorie where ID = @p0", cat)
         End Try
     End Sub
 End Class

@@ -15,9 +15,21 @@ Public Class SchedaArticoloTests
         Return If(p IsNot Nothing, p.GetValue(f), t.GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
     End Function
 
+    ' Talnevel's Generale as Splash leaves it: its folder found by "Lanlara Software" in the application-data path, as
+    ' CodBarTests, the database, then AggiornaAllDtable's lookups.
+    Friend Shared Sub ImpostaGenerale()
+        Dim xdg As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".config", "Lanlara Software"))
+        GalvaLin.Generale.AppLocal = QueryTests.AppLocal() & "\"
+        GalvaLin.Generale.Dbase = New GalvaLin.DBNet("TalnevelArch", ".\SQLEXPRESS")
+        Dim generale As Type = GetType(Talnevel.FrmSchedaArticolo).Assembly.GetType("Talnevel.Generale")
+        generale.GetField("Dbase").SetValue(Nothing, GalvaLin.Generale.Dbase)
+        generale.GetMethod("AggiornaAllDtable").Invoke(Nothing, Nothing)
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", xdg)
+    End Sub
+
     <Fact>
     Public Sub Scheda_LaCassaLeggeLArticoloSalvato()
-        Dim xdg As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
         Dim idCat, idArt As Integer
         Using c As SqlConnection = QueryTests.Connessione()
             Dim cmd As New SqlCommand("insert into Reparti (Reparto, Desc_Reparto, IvaVendita) values (99, @nome, 10); " &
@@ -29,13 +41,7 @@ Public Class SchedaArticoloTests
             cmd.Parameters.AddWithValue("@nome", "SCHEDA")
             cmd.ExecuteNonQuery()
             Try
-                ' Talnevel's Generale finds its folder by "Lanlara Software" in the application-data path, as CodBarTests
-                Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".config", "Lanlara Software"))
-                GalvaLin.Generale.AppLocal = QueryTests.AppLocal() & "\"
-                GalvaLin.Generale.Dbase = New GalvaLin.DBNet("TalnevelArch", ".\SQLEXPRESS")
-                Dim generale As Type = GetType(Talnevel.FrmSchedaArticolo).Assembly.GetType("Talnevel.Generale")
-                generale.GetField("Dbase").SetValue(Nothing, GalvaLin.Generale.Dbase)
-                generale.GetMethod("AggiornaAllDtable").Invoke(Nothing, Nothing)
+                ImpostaGenerale()
                 Using f As New Talnevel.FrmSchedaArticolo(0)
                     f.Show()
                     Dim categorie As ComboBox = Campo(f, "ComboCategoria")
@@ -57,7 +63,6 @@ Public Class SchedaArticoloTests
                 Assert.Equal("Prova", art.etichetta)
                 Assert.Equal(2.35D, art.PrezziVendita.Single().PrezzoVendita)
             Finally
-                Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", xdg)
                 cmd = New SqlCommand("delete from CodBar where IDArt = @art; delete from PrzVendita where IDArt = @art; delete from Touch_Img where IDArt = @art; " &
                                      "delete from Qu_Ordinario where IDArt = @art; delete from Art_Confezioni where IDArt = @art; delete from Articolo where ID = @art; " &
                                      "delete from Sottocatego where IDCatego = @id; delete from Categorie where ID = @id; delete from Reparti where Desc_Reparto = @nome", c)

@@ -21,7 +21,7 @@ Public Class VenditaFixture
     Private ReadOnly Movimenti As String = Path.Combine(QueryTests.AppLocal(), "movimenti")
     Private ReadOnly NuoviMovimenti As Boolean
 
-    Public Function Id(ByVal sql As String, ByVal ParamArray p() As Object) As Integer
+    Public Shared Function Id(ByVal sql As String, ByVal ParamArray p() As Object) As Integer
         Using c As SqlConnection = QueryTests.Connessione()
             Dim cmd As New SqlCommand(sql & "; select SCOPE_IDENTITY()", c)
             For i As Integer = 0 To p.Length - 1
@@ -32,7 +32,7 @@ Public Class VenditaFixture
         End Using
     End Function
 
-    Public Function Valore(ByVal sql As String, ByVal ParamArray p() As Object) As Object
+    Public Shared Function Valore(ByVal sql As String, ByVal ParamArray p() As Object) As Object
         Using c As SqlConnection = QueryTests.Connessione()
             Dim cmd As New SqlCommand(sql, c)
             For i As Integer = 0 To p.Length - 1
