@@ -6,7 +6,8 @@ Imports Xunit
 ' Talnevel's article card (FrmSchedaArticolo), filled and saved as a user does, and the till's own lookup
 ' (ArtVendita.OpenArticolo, which the till's entry box hands a barcode): it reads back the article saved, with its
 ' category, department's VAT, price, stock and label. Talnevel's Generale is set up as its Splash does (the
-' database, then AggiornaAllDtable's lookups) on TalnevelArch through the SQL Server stand-in.
+' database, then AggiornaAllDtable's lookups) on TalnevelArch through the SQL Server stand-in. Also the till's PLU
+' (FrmPlu) (issue 38).
 Public Class SchedaArticoloTests
 
     Private Shared Function Campo(ByVal f As Form, ByVal nome As String) As Object
@@ -72,5 +73,23 @@ Public Class SchedaArticoloTests
                 cmd.ExecuteNonQuery()
             End Try
         End Using
+    End Sub
+
+    ' Six enabled categories: PLU fills Dati\PuntLibero.csb with the first six IDs and labels its buttons with them.
+    <Fact>
+    Public Sub Plu_SeiCategorieAbilitate_IBottoniHannoLeLoroEtichette()
+        Dim file As String = Path.Combine(QueryTests.AppLocal(), "Dati", "PuntLibero.csb")
+        Dim vuoto As String = IO.File.ReadAllText(file)
+        VenditaFixture.Valore("update Categorie set abilita = 1 where ID between 1 and 6")
+        Try
+            ImpostaGenerale()
+            Using f As New Talnevel.FrmPlu
+                f.Show()
+                Assert.Equal({"BAR", "FERRAMENTA", "LIBRERIA", "LOTTERIE", "RISTORANTE", "TABACCHI"}, Enumerable.Range(1, 6).Select(Function(i) f.Controls.Find("Rep" & i, True)(0).Text))
+            End Using
+        Finally
+            VenditaFixture.Valore("update Categorie set abilita = 0 where ID between 1 and 6")
+            IO.File.WriteAllText(file, vuoto)
+        End Try
     End Sub
 End Class

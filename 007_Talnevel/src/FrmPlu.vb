@@ -63,18 +63,18 @@ Public Class FrmPlu
                 Next
             End If
             ' carica 
-            Rep1.Text = ListCatego.CategoField(.Riga(0, 0), RoutForm.CategoSys.campo.Etichetta)
+            Rep1.Text = ListCatego.CategoField(CInt(.Riga(0, 0)), RoutForm.CategoSys.campo.Etichetta)
             ' MIDCatego slots 0 to 5 pair with Rep1 to Rep6, and Rep_Click relies on that order.
             MIDCatego(0) = .Riga(0, 0)
-            Rep2.Text = ListCatego.CategoField(.Riga(1, 0), RoutForm.CategoSys.campo.Etichetta)
+            Rep2.Text = ListCatego.CategoField(CInt(.Riga(1, 0)), RoutForm.CategoSys.campo.Etichetta)
             MIDCatego(1) = .Riga(1, 0)
-            Rep3.Text = ListCatego.CategoField(.Riga(2, 0), RoutForm.CategoSys.campo.Etichetta)
+            Rep3.Text = ListCatego.CategoField(CInt(.Riga(2, 0)), RoutForm.CategoSys.campo.Etichetta)
             MIDCatego(2) = .Riga(2, 0)
-            Rep4.Text = ListCatego.CategoField(.Riga(3, 0), RoutForm.CategoSys.campo.Etichetta)
+            Rep4.Text = ListCatego.CategoField(CInt(.Riga(3, 0)), RoutForm.CategoSys.campo.Etichetta)
             MIDCatego(3) = .Riga(3, 0)
-            Rep5.Text = ListCatego.CategoField(.Riga(4, 0), RoutForm.CategoSys.campo.Etichetta)
+            Rep5.Text = ListCatego.CategoField(CInt(.Riga(4, 0)), RoutForm.CategoSys.campo.Etichetta)
             MIDCatego(4) = .Riga(4, 0)
-            Rep6.Text = ListCatego.CategoField(.Riga(5, 0), RoutForm.CategoSys.campo.Etichetta)
+            Rep6.Text = ListCatego.CategoField(CInt(.Riga(5, 0)), RoutForm.CategoSys.campo.Etichetta)
             MIDCatego(5) = .Riga(5, 0)
         End With
     End Sub
