@@ -7,7 +7,7 @@ Imports Xunit
 ' (ArtVendita.OpenArticolo, which the till's entry box hands a barcode): it reads back the article saved, with its
 ' category, department's VAT, price, stock and label. Talnevel's Generale is set up as its Splash does (the
 ' database, then AggiornaAllDtable's lookups) on TalnevelArch through the SQL Server stand-in. Also the till's PLU
-' (FrmPlu) (issue 38).
+' (FrmPlu) and a price list added in Listini (FrmListini), offered by the card in the same run (issue 38).
 Public Class SchedaArticoloTests
 
     Private Shared Function Campo(ByVal f As Form, ByVal nome As String) As Object
@@ -91,5 +91,29 @@ Public Class SchedaArticoloTests
             VenditaFixture.Valore("update Categorie set abilita = 0 where ID between 1 and 6")
             IO.File.WriteAllText(file, vuoto)
         End Try
+    End Sub
+
+    ' A price list added in Listini is offered by the article card in the same run, and no more once deleted.
+    <Fact>
+    Public Sub Listini_AggiuntoEdEliminato_LaSchedaLoOffreSubito()
+        ImpostaGenerale()
+        Dim offerto As Func(Of Boolean) = Function()
+                                             Using f As New Talnevel.FrmSchedaArticolo(0)
+                                                 Return f.Controls.Cast(Of Control).Any(Function(c) c.Text = "Prezzo TEST INGROSSO")
+                                             End Using
+                                         End Function
+        Using l As New Talnevel.FrmListini
+            l.Show()
+            l.Controls.Find("TextBox2", True)(0).Text = "TEST INGROSSO"
+            CType(l.Controls.Find("Button4", True)(0), Button).PerformClick()
+            Try
+                Assert.True(offerto())
+                CType(l.Controls.Find("ListBox1", True)(0), ListBox).SelectedItem = "TEST INGROSSO"
+                CType(l.Controls.Find("Button1", True)(0), Button).PerformClick()
+                Assert.False(offerto())
+            Finally
+                VenditaFixture.Valore("delete from PrzVendita_Listini where Listino = @p0", "TEST INGROSSO")
+            End Try
+        End Using
     End Sub
 End Class

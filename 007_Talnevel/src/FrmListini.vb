@@ -50,6 +50,7 @@ Public Class FrmListini
         Dbase.SQLAddrecord("PrzVendita_Listini")
         TextBox2.Text = ""
         carica_Listini()
+        Listini = New RoutForm.CLListini
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -66,6 +67,7 @@ Public Class FrmListini
         ' Apostrophes are doubled so a name containing one stays a single SQL string literal.
         Dbase.SQLDelRecord("PrzVendita_Listini", "listino = '" & Replace(ListBox1.Text, "'", "''") & "'")
         carica_Listini()
+        Listini = New RoutForm.CLListini
 
 
     End Sub
