@@ -8,11 +8,16 @@ Public Class ImpostazioniTests
     <Fact>
     Public Sub SetApp_SalvatoDaImpostazioniDiRete_TieneIDefault()
         TalnevelDesktopTests.ImpostazioniDelHelper()
+        Dim prima As Integer() = TalnevelDesktopTests.ProgrammiInCorso("ApriMDIGo")
         Dim p As Process = EmailAggiornamentiTests.Talnevel()
         Try
             EmailAggiornamentiTests.Comandi(p, "Voce|Impostazioni di rete", "CheckBox1|Checked|False", "OK_Button|PerformClick")
         Finally
             EmailAggiornamentiTests.Fine(p)
+            ' OK restarts the program (Application.Restart): the new process is ended by its id
+            For Each id As Integer In TalnevelDesktopTests.ProgrammiInCorso("ApriMDIGo").Except(prima)
+                Process.GetProcessById(id).Kill()
+            Next
         End Try
         Dim r As List(Of String())
         p = EmailAggiornamentiTests.Talnevel()

@@ -42,12 +42,12 @@ Public Class TalnevelDesktopTests
     End Sub
 
     ' The ids of the suite's programs that run (mono VedoCrediti.exe, ...), read from /proc.
-    Private Shared Function ProgrammiInCorso() As Integer()
+    Friend Shared Function ProgrammiInCorso(Optional ByVal programmi As String = "VedoCrediti|BackupDB|CodBar|ConfigReg") As Integer()
         Dim ids As New List(Of Integer)
         For Each d As String In Directory.GetDirectories("/proc")
             Dim id As Integer
             Try
-                If Integer.TryParse(Path.GetFileName(d), id) AndAlso System.Text.RegularExpressions.Regex.IsMatch(File.ReadAllText(Path.Combine(d, "cmdline")).TrimEnd(ChrW(0)), "/(VedoCrediti|BackupDB|CodBar|ConfigReg)\.exe$") Then ids.Add(id)
+                If Integer.TryParse(Path.GetFileName(d), id) AndAlso System.Text.RegularExpressions.Regex.IsMatch(File.ReadAllText(Path.Combine(d, "cmdline")).TrimEnd(ChrW(0)), "/(" & programmi & ")\.exe") Then ids.Add(id)
             Catch ex As IOException
             End Try
         Next
