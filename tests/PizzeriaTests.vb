@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.IO
 Imports Xunit
 
@@ -7,43 +6,28 @@ Imports Xunit
 ' The category (type Pizzeria), its formats and extra and the pizza are the test's own.
 Public Class PizzeriaTests
 
-    Private Shared Function Id(ByVal c As SqlConnection, ByVal sql As String, ByVal ParamArray p() As Object) As Integer
-        Dim cmd As New SqlCommand(sql & "; select SCOPE_IDENTITY()", c)
-        For i As Integer = 0 To p.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, p(i))
-        Next
-        Return CInt(cmd.ExecuteScalar())
-    End Function
-
     <Fact>
     Public Sub FormatoESupplemento_LaRigaDelRegistratoreHaIlPrezzoDellaVendita()
-        Dim cat As Integer
         Dim righe As List(Of String())
         Dim giornale As String = Path.Combine(QueryTests.AppLocal(), "Cassa", "GiornaleFiscale.txt")
         Dim prima As Integer = If(File.Exists(giornale), File.ReadAllLines(giornale).Length, 0)
-        Using c As SqlConnection = QueryTests.Connessione()
-            cat = Id(c, "insert into Categorie (Categoria, IDReparto, IDTipologia, etichetta, abilita) values (@p0, 1, 7, @p0, 1)", "PIZZE39")
-            Dim st As Integer = Id(c, "insert into Sottocatego (IDCatego, Sottocategoria, IDReparto) values (@p0, @p1, 1)", cat, "PIZZA39")
-            Dim art As Integer = Id(c, "insert into Articolo (CodiceArticolo, Descrizione, IDCatego, IDSottoCatego, IDTipologia, IDIva) values (@p0, @p0, @p1, @p2, 7, 1)", "PIZZA39", cat, st)
-            Id(c, "insert into PrzVendita (IDArt, IDListino, PrzVendita) values (@p0, 1, 6); insert into Qu_Ordinario (IDArt, Quantita) values (@p0, 10)", art)
-            For Each f As String() In {New String() {"NORMALE", "1", "0"}, New String() {"MAXI", "2", "1"}}
-                Dim idF As Integer = Id(c, "insert into Ristora_Formato (Descrizione, IDCatego, costosupp, Big, MezzaPorzio) values (@p0, @p1, @p2, @p3, 0)", f(0), cat, CInt(f(1)), CInt(f(2)))
-                Id(c, "insert into Ristora_Formati (IDArticolo, IDFormato) values (@p0, @p1)", art, idF)
-            Next
-            Id(c, "insert into Ristora_Supplementi (Descrizione, Supplemento, Esclusione, PrzSupp, IDCatego, PosSupp, PosEscl) values (@p0, 1, 0, 1.5, @p1, 1, 0)", "Bufala", cat)
-        End Using
+        Dim cat As Integer = VenditaFixture.Id("insert into Categorie (Categoria, IDReparto, IDTipologia, etichetta, abilita) values (@p0, 1, 7, @p0, 1)", "PIZZE39")
+        Dim st As Integer = VenditaFixture.Id("insert into Sottocatego (IDCatego, Sottocategoria, IDReparto) values (@p0, @p1, 1)", cat, "PIZZA39")
+        Dim art As Integer = VenditaFixture.Id("insert into Articolo (CodiceArticolo, Descrizione, IDCatego, IDSottoCatego, IDTipologia, IDIva) values (@p0, @p0, @p1, @p2, 7, 1)", "PIZZA39", cat, st)
+        VenditaFixture.Id("insert into PrzVendita (IDArt, IDListino, PrzVendita) values (@p0, 1, 6); insert into Qu_Ordinario (IDArt, Quantita) values (@p0, 10)", art)
+        For Each f As String() In {New String() {"NORMALE", "1", "0"}, New String() {"MAXI", "2", "1"}}
+            Dim idF As Integer = VenditaFixture.Id("insert into Ristora_Formato (Descrizione, IDCatego, costosupp, Big, MezzaPorzio) values (@p0, @p1, @p2, @p3, 0)", f(0), cat, CInt(f(1)), CInt(f(2)))
+            VenditaFixture.Id("insert into Ristora_Formati (IDArticolo, IDFormato) values (@p0, @p1)", art, idF)
+        Next
+        VenditaFixture.Id("insert into Ristora_Supplementi (Descrizione, Supplemento, Esclusione, PrzSupp, IDCatego, PosSupp, PosEscl) values (@p0, 1, 0, 1.5, @p1, 1, 0)", "Bufala", cat)
         Try
             righe = TalnevelDesktopTests.ApriMDIGo("Pizza PIZZE39", 120)
         Finally
-            Using c As SqlConnection = QueryTests.Connessione()
-                Dim cmd As New SqlCommand("delete from Ristora_Formati where IDArticolo in (select ID from Articolo where IDCatego = @c); delete from Ristora_Formato where IDCatego = @c; " &
-                                          "delete from Ristora_Supplementi where IDCatego = @c; delete from PrzVendita where IDArt in (select ID from Articolo where IDCatego = @c); " &
-                                          "delete from Qu_Ordinario where IDArt in (select ID from Articolo where IDCatego = @c); delete from Movimenti where IDArt in (select ID from Articolo where IDCatego = @c); " &
-                                          "delete from Articolo where IDCatego = @c; " &
-                                          "delete from Sottocatego where IDCatego = @c; delete from Categorie where ID = @c", c)
-                cmd.Parameters.AddWithValue("@c", cat)
-                cmd.ExecuteNonQuery()
-            End Using
+            VenditaFixture.Valore("delete from Ristora_Formati where IDArticolo in (select ID from Articolo where IDCatego = @p0); delete from Ristora_Formato where IDCatego = @p0; " &
+                                  "delete from Ristora_Supplementi where IDCatego = @p0; delete from PrzVendita where IDArt in (select ID from Articolo where IDCatego = @p0); " &
+                                  "delete from Qu_Ordinario where IDArt in (select ID from Articolo where IDCatego = @p0); delete from Movimenti where IDArt in (select ID from Articolo where IDCatego = @p0); " &
+                                  "delete from Articolo where IDCatego = @p0; " &
+                                  "delete from Sottocatego where IDCatego = @p0; delete from Categorie where ID = @p0", cat)
         End Try
 
         Assert.Equal(Format(9, "0.00"), righe.Find(Function(r) r(0) = "Pizza")(1))
