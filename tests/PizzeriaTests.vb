@@ -1,8 +1,9 @@
 Imports System.IO
 Imports Xunit
 
-' A pizzeria's sale (issue 39), rung up by ApriMDIGo (its Pizza, tests/ApriMDIGo/Cassa.vb) on the till behind the licence
-' check: a pizza of 6,00 in its second format (×2), with an extra of 1,50 (×2 in that format), then the same pizza plainly.
+' A pizzeria's sale (issues 39 and 42), rung up by ApriMDIGo (its Pizza, tests/ApriMDIGo/Cassa.vb) on the till behind the
+' licence check: a pizza of 6,00 in its second format (×2), with an extra of 1,50 (×2 in that format); two more in that
+' format, one line of two, the extra on one of them, which splits the line; then the same pizza plainly.
 ' The category (type Pizzeria), its formats and extra and the pizza are the test's own.
 Public Class PizzeriaTests
 
@@ -31,7 +32,8 @@ Public Class PizzeriaTests
         End Try
 
         Assert.Equal(Format(9, "0.00"), righe.Find(Function(r) r(0) = "Pizza")(1))
+        Assert.Equal(Format(9 + 6 + 9, "0.00"), righe.Find(Function(r) r(0) = "Pizze")(1))
         Dim scontrino() As String = File.ReadAllLines(giornale).Skip(prima).Where(Function(l) l.StartsWith("[")).ToArray
-        Assert.Equal({"[1][PIZZA39 MAX][9][1][VENDITA]", "[1][PIZZA39][6][1][VENDITA]"}, scontrino)
+        Assert.Equal({"[1][PIZZA39 MAX][9][1][VENDITA]", "[1][PIZZA39 MAX][6][1][VENDITA]", "[1][PIZZA39 MAX][9][1][VENDITA]", "[1][PIZZA39][6][1][VENDITA]"}, scontrino)
     End Sub
 End Class

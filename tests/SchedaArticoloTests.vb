@@ -75,7 +75,8 @@ Public Class SchedaArticoloTests
         End Using
     End Sub
 
-    ' Six enabled categories: PLU fills Dati\PuntLibero.csb with the first six IDs and labels its buttons with them.
+    ' Six enabled categories: PLU fills Dati\PuntLibero.csb with the first six IDs and labels its buttons with them. With
+    ' nothing typed at the till its keypad lies inside the window, as the form is scaled; with a price typed, only the buttons.
     <Fact>
     Public Sub Plu_SeiCategorieAbilitate_IBottoniHannoLeLoroEtichette()
         Dim file As String = Path.Combine(QueryTests.AppLocal(), "Dati", "PuntLibero.csb")
@@ -83,10 +84,14 @@ Public Class SchedaArticoloTests
         VenditaFixture.Valore("update Categorie set abilita = 1 where ID between 1 and 6")
         Try
             ImpostaGenerale()
-            Using f As New Talnevel.FrmPlu
-                f.Show()
-                Assert.Equal({"BAR", "FERRAMENTA", "LIBRERIA", "LOTTERIE", "RISTORANTE", "TABACCHI"}, Enumerable.Range(1, 6).Select(Function(i) f.Controls.Find("Rep" & i, True)(0).Text))
-            End Using
+            For Each numeri As Boolean In {True, False}
+                Using f As New Talnevel.FrmPlu With {.VisualizzaNumeri = numeri}
+                    f.Show()
+                    Assert.Equal({"BAR", "FERRAMENTA", "LIBRERIA", "LOTTERIE", "RISTORANTE", "TABACCHI"}, Enumerable.Range(1, 6).Select(Function(i) f.Controls.Find("Rep" & i, True)(0).Text))
+                    Assert.Equal(numeri, f.Controls.Find("Panel2", True)(0).Right <= f.ClientSize.Width)
+                    Assert.True(f.Controls.Find("Rep1", True)(0).Right <= f.ClientSize.Width)
+                End Using
+            Next
         Finally
             VenditaFixture.Valore("update Categorie set abilita = 0 where ID between 1 and 6")
             IO.File.WriteAllText(file, vuoto)

@@ -95,4 +95,26 @@ Public Class VedoCreditiTests
             Assert.Equal(r("Nome").ToString = "Rossi", CBool(r("Pagato")))
         Next
     End Sub
+
+    ' Two credits of one debtor, 1,20 and 2,40: the debtors' grid shows their total in cents (issue 42), not the Double's sum.
+    <Fact>
+    Public Sub Debitori_IlTotaleDiPiuCreditiInCentesimi()
+        Dim config As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(Home, ".config"))
+        Try
+            Dim file As String = VedoCrediti.FrmVedoCrediti.FileDebiti.Replace("\"c, "/"c)
+            Directory.CreateDirectory(Path.GetDirectoryName(file))
+            Dim dt As DataTable = Debiti()
+            dt.Rows.Add(1, "Rossi", Now, 1.2, "1.2", 0, False)
+            dt.Rows.Add(2, "Rossi", Now, 2.4, "2.4", 0, False)
+            dt.WriteXml(file)
+            Using f As New VedoCrediti.FrmVedoCrediti
+                f.Show()
+                Dim debitori As DataGridView = f.Controls.Find("DataGridView1", True)(0)
+                Assert.Equal(Format(3.6), debitori.Rows(0).Cells("Importo").FormattedValue)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", config)
+        End Try
+    End Sub
 End Class

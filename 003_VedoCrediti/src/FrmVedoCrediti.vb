@@ -69,7 +69,8 @@ Public Class FrmVedoCrediti
             End If
         Next
         For i As Integer = 0 To ordine.Count - 1
-            DSCrediti1.DTCreditiAll.AddDTCreditiAllRow(i + 1, ordine(i), totali(ordine(i)))
+            ' the sum rounded to cents: 1,20 + 2,40 adds up to 3,5999999999999996 in a Double
+            DSCrediti1.DTCreditiAll.AddDTCreditiAllRow(i + 1, ordine(i), Math.Round(totali(ordine(i)), 2))
         Next
         LabTotale.Text = "Totale crediti: " & Format(totale, "0.00")
         If ordine.Count > 0 Then DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(0)

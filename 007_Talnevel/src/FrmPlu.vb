@@ -27,11 +27,12 @@ Public Class FrmPlu
         LabTot.BackColor = TouchForm.Default.ColorDisplaySfondo
         LabTot.ForeColor = TouchForm.Default.ColorDisplayFore
         If _VisualizzaNumeri Then
-            ' At 584 the keypad panel, which starts at x 269, is visible. At 263 only the
-            ' department buttons fit.
-            Me.Width = 584
+            ' Up to the keypad panel's right edge (584 as designed) it is visible; up to the
+            ' department buttons' (263 as designed) only they fit. Both edges are read as the
+            ' form's scaling (AutoScaleMode.Font) has laid them out.
+            Me.Width = Panel2.Right + 8
         Else
-            Me.Width = 263
+            Me.Width = Rep1.Right + 8
         End If
         ' setta colori e font
         RoutForm.ColorStyle(sender)

@@ -324,6 +324,7 @@ Partial Public Class FrmTouch
                                 Precede.Articolo.PrezzoVendita = Precede.prezzo
                                 Precede.IfRistora = TRistoraSupplementocorrente
                                 TransazioneInCorso.Add(Precede)
+                                LabTot.Text = CtrlNUEuro(CStr(TransazioneInCorso.Totale))
                                 Dim RigaAgg(4) As String
                                 RigaAgg(0) = Precede.Articolo.ID
                                 RigaAgg(1) = LabDescrizione.Text
@@ -344,7 +345,12 @@ Partial Public Class FrmTouch
                                         Exit For
                                     End If
                                 Next
+                                ' The register line takes the sale line's description, with the format's short
+                                ' name, for this add only: the shared article keeps its plain description.
+                                Dim strDesc As String = Precede.Articolo.Descrizione
+                                Precede.Articolo.Descrizione = Precede.Descrizione
                                 regcassa.add(Precede, CLSRegCassa.EnuOperazione.Vendita)
+                                Precede.Articolo.Descrizione = strDesc
                                 Exit For
                             End If
                         End If

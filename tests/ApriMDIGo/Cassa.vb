@@ -154,8 +154,9 @@ Module Cassa
     End Sub
 
     ' Issue 39's sale (ApriMDIGo.exe Pizza category), in a shop with a pizzeria (SetConfig's flag, as Cat.Sistema sets it):
-    ' the category a(2) chosen, Formato -> its second format, its first article, Supplem. -> its first extra; the article
-    ' again with the first format; TOTALE. Prints the till's total after the extra.
+    ' the category a(2) chosen, Formato -> its second format, its first article, Supplem. -> its first extra; then (issue 42)
+    ' the article twice in that format, one line of two, and Supplem. -> the extra, which splits that line; the article with
+    ' the first format; TOTALE. Prints the till's total after each extra.
     Public Sub PreparaPizza(ByVal desktop As Form, ByVal a() As String)
         GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel.SetConfig").GetProperty("Default").GetValue(Nothing)("Pizzeria") = True
         ApriCassa(desktop)
@@ -163,6 +164,21 @@ Module Cassa
                                  CType(Controllo(Touch, "PhotoListView1"), ListView).Items(0).Selected = True
                                  Gestore(Touch, "PhotoListView1_Click", Touch, EventArgs.Empty)
                              End Sub
+        Dim maxi As Action = Sub()
+                                 CType(Controllo(Touch, "Button28"), Button).PerformClick()
+                                 CType(Controllo(Touch, "ListBox1"), ListBox).SelectedIndex = 1
+                                 Gestore(Touch, "ListBox1_Click", Touch, EventArgs.Empty)
+                                 foto()
+                             End Sub
+        ' Supplem. waits in its dialog: pressed once this tick has returned
+        Dim supplem As Action = Sub() Touch.BeginInvoke(New Action(AddressOf CType(Controllo(Touch, "Button27"), Button).PerformClick))
+        Dim bufala As Func(Of Boolean) = Function()
+                                             Dim supplementi As Form = Aperta("FrmVedoSupplementi")
+                                             If supplementi Is Nothing Then Return False
+                                             CType(Controllo(supplementi, "ListView1"), ListView).Items(0).Checked = True
+                                             CType(Controllo(supplementi, "ButtonOk"), Button).PerformClick()
+                                             Return True
+                                         End Function
         Accoda(Sub()
                    Dim categoria As Button = Nothing
                    For pagina As Integer = 0 To 5
@@ -171,22 +187,19 @@ Module Cassa
                        CType(Controllo(Touch, "Button17"), Button).PerformClick()
                    Next
                    categoria.PerformClick()
-                   CType(Controllo(Touch, "Button28"), Button).PerformClick()
-                   CType(Controllo(Touch, "ListBox1"), ListBox).SelectedIndex = 1
-                   Gestore(Touch, "ListBox1_Click", Touch, EventArgs.Empty)
-                   foto()
-                   ' Supplem. waits in its dialog: pressed once this tick has returned
-                   Touch.BeginInvoke(New Action(AddressOf CType(Controllo(Touch, "Button27"), Button).PerformClick))
+                   maxi()
+                   supplem()
                End Sub)
-        Passi.Enqueue(Function()
-                          Dim supplementi As Form = Aperta("FrmVedoSupplementi")
-                          If supplementi Is Nothing Then Return False
-                          CType(Controllo(supplementi, "ListView1"), ListView).Items(0).Checked = True
-                          CType(Controllo(supplementi, "ButtonOk"), Button).PerformClick()
-                          Return True
-                      End Function)
+        Passi.Enqueue(bufala)
         Accoda(Sub()
                    Console.WriteLine("Pizza" & vbTab & CType(Controllo(Touch, "LabTot"), Label).Text)
+                   maxi()
+                   maxi()
+                   supplem()
+               End Sub)
+        Passi.Enqueue(bufala)
+        Accoda(Sub()
+                   Console.WriteLine("Pizze" & vbTab & CType(Controllo(Touch, "LabTot"), Label).Text)
                    foto()
                    Totale()
                End Sub)
