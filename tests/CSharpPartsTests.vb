@@ -84,6 +84,30 @@ Public Class CSharpPartsTests
     End Sub
 
     <Fact>
+    Public Sub ConfigReg_KeepsTheSavedComNumberOfXonSweda()
+        Dim d As String = Cartella("ConfigReg.exe", "VedoCrediti.*")
+        Dim sweda As String = Path.Combine(d, "ECR", "CommXonSweda.txt")
+        File.WriteAllLines(Path.Combine(d, "ECR", "cassa.txt"), {"[SWEDA][1]", "[DITRON][0]"})
+        File.WriteAllLines(sweda, {"3", "9600", "N", "8", "1"})
+        File.SetLastWriteTimeUtc(sweda, New Date(2000, 1, 1))
+        File.WriteAllText(Path.Combine(d, "COM1"), "")
+        File.WriteAllText(Path.Combine(d, "COM3"), "")
+        Dim p As Process = Avvia("mono", "ConfigReg.exe", d)
+        Try
+            ' SWEDA is the active register; Salva is three tabs on from the register list.
+            Dim x As Process = Avvia("sh", "-c ""w=$(timeout 20 xdotool search --sync --onlyvisible --limit 1 --name '^Configurazione Cassa$') && sleep 1 && xdotool key --delay 100 --window $w Tab Tab Tab space 2>/dev/null""", d)
+            Assert.True(x.WaitForExit(30000))
+            For i As Integer = 1 To 100
+                If File.GetLastWriteTimeUtc(sweda).Year > 2000 Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+        Finally
+            Ferma(p)
+        End Try
+        Assert.Equal(New String() {"3", "9600", "N", "8", "1"}, File.ReadAllLines(sweda))
+    End Sub
+
+    <Fact>
     Public Sub LinkToDesk_ReplacesTheDesktopShortcutWithOneToTalnevel()
         Dim home As String = Cartella()
         Dim lnk As String = Path.Combine(home, "Desktop", "Talnevel.lnk")

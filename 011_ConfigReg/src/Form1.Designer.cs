@@ -652,6 +652,16 @@ namespace ConfigReg
             TextBox2.Text = DatiPorta[2];
             TextBox3.Text = DatiPorta[3];
             TextBox4.Text = DatiPorta[4];
+            for (int k = 0; k < ComboBox2.Items.Count; k++)
+            {
+                string porta = ComboBox2.Items[k].ToString();
+                if (porta.Substring(3) == DatiPorta[0])
+                {
+                    ComboBox2.SelectedIndex = k;
+                    break;
+                }
+            }
+
             GroupBox2.Visible = true;
         }
 
