@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Text
 Imports Xunit
 
-' The C# parts (issue 8), run as a user runs them: mono, on the display, each in a folder of its
+' The C# parts, run as a user runs them: mono, on the display, each in a folder of its
 ' own that holds its ECR files (their AppPath is the folder of the program).
 Public Class CSharpPartsTests
 

@@ -3,7 +3,7 @@ Imports System.IO
 Imports Xunit
 
 ' Talnevel's till (FrmTouch) as the program joins it, behind the licence check: ApriMDIGo (its Crediti, tests/ApriMDIGo/Cassa.vb) opens it
-' from the desktop and makes two sales through its own controls, on the folders that the setup lays out (issue 22).
+' from the desktop and makes two sales through its own controls, on the folders that the setup lays out.
 ' The first: three articles by their codes, closed with TOTALE (Enter on the empty entry box). The second: one
 ' article, SubTotale, payment CREDITO for a customer, closed with Scontrino; then VedoCrediti's window lists the
 ' debtors. The articles (two categories, each with its type and department, so that each sale's takings stand in
@@ -102,7 +102,7 @@ Public Class CassaTests
         Assert.Equal(2.5, CDbl(elencato(2)), 6)
     End Sub
 
-    ' Issue 33: the till's open sale left on free table 1, the next on table 3 (red, the till emptied, the table's line
+    ' The till's open sale left on free table 1, the next on table 3 (red, the till emptied, the table's line
     ' listed), table 3's sale taken back into the empty till (the table free again), a line added, closed with TOTALE.
     <Fact>
     Public Sub Tavoli_LaVenditaLasciataSulTavoloTornaAllaCassa()

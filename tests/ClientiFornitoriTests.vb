@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Reflection
 Imports Xunit
 
-' Talnevel's customers' screen (issue 26), FrmClientiFornitori from Talnevel.exe with Talnevel's and GalvaLin's Generale
+' Talnevel's customers' screen, FrmClientiFornitori from Talnevel.exe with Talnevel's and GalvaLin's Generale
 ' set as Splash leaves them (folders under HOME, the connection, the lookups): a customer is added, changed and deleted
 ' through ToolBar3's own ButtonClick, the buttons pressed as the toolbar raises them; each message box is answered with
 ' its first button (OK, Yes), as a user confirming.

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.IO
 Imports Xunit
 
-' Nuova e-mail and Aggiornamenti with their servers (issue 29), behind the licence check: ApriMDIGo -comandi runs
+' Nuova e-mail and Aggiornamenti with their servers, behind the licence check: ApriMDIGo -comandi runs
 ' Talnevel and drives its desktop's screens (tests/ApriMDIGo). The mail server is Debian's aiosmtpd, which stores each
 ' message in the Maildir $HOME/mail (scripts/steps/65-mail.sh); the update server is the Lanlara stand-in, which hands
 ' out the files of $HOME/download.example/public (scripts/steps/70-lanlara.sh).

@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Linq
 Imports Xunit
 
-' 008 GalvaLin's newsagent jobs (issue 11): frmInforiv reads a distributor's delivery-note file (*.dat under
+' 008 GalvaLin's newsagent jobs: frmInforiv reads a distributor's delivery-note file (*.dat under
 ' SetEdicola.PathInforiv, the distributor chosen from <DatiPath>agenzie.csb) and RecuperaBolla parses its
 ' fixed-width lines into ArtsIn (delivered) and ArtsOut (returned); FrmDifformita accepts a discrepancy.
 Public Class GalvaLinTests

@@ -1,6 +1,6 @@
 Imports Xunit
 
-' Settings saved by the program and read by its next start (issue 36): under Mono a save wrote each setting that the
+' Settings saved by the program and read by its next start: under Mono a save wrote each setting that the
 ' process had not set as an empty value, and the next start read "" instead of the default.
 Public Class ImpostazioniTests
 

@@ -6,7 +6,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports Libreria
 Imports Xunit
 
-' 002 Libreria's delivery notes (issues 12 and 13): FrmEdicola's note class ClsBolleEdicole (load, returns, save,
+' 002 Libreria's delivery notes: FrmEdicola's note class ClsBolleEdicole (load, returns, save,
 ' reopen) and the screens FrmEdicola opens, on TalnevelArch through the SQL Server stand-in. Libreria's Generale is
 ' set as Inizio leaves it (folders under HOME, the connection, the caches), with a supplier, a "Libri" subcategory
 ' (category 8) and two books of their own; every test removes what it wrote.
@@ -90,7 +90,7 @@ Public Class LibreriaTests
         Return cl
     End Function
 
-    ' Issue 12's job: a barcode finds the book and its price, Save writes Edicola_Bolle and Edicola_ArtBol, and the
+    ' A barcode finds the book and its price, Save writes Edicola_Bolle and Edicola_ArtBol, and the
     ' note reopens (ApriBolla, as FrmVediBolle and Print reopen it) with its rows, number and supplier.
     <Fact>
     Public Sub Carico_CodiceABarre_SalvaERiapreLaBolla()
@@ -130,7 +130,7 @@ Public Class LibreriaTests
         Assert.Equal({1, 2}, cl.ResoArticoliTmp.Select(Function(a) CInt(a.QResa)).ToArray())
     End Sub
 
-    ' Issue 13: what the returns search by title offers (Edicola_ArtNoResiTxt) is the delivered lines not yet
+    ' What the returns search by title offers (Edicola_ArtNoResiTxt) is the delivered lines not yet
     ' returned; the row checked in FrmSelezionaArtEdicola reaches the return list (ListView2), the other does not.
     <Fact>
     Public Sub Resi_RigaSpuntataInSeleziona_VaNellaListaResi()
@@ -167,7 +167,7 @@ Public Class LibreriaTests
         Assert.Equal({"TEST ROSA"}, arts.Where(Function(a) a.Descrizione.StartsWith("TEST")).Select(Function(a) a.Descrizione).ToArray())
     End Sub
 
-    ' Issue 13: FrmVediBolle lists the saved notes of the supplier and type it is given, and Apri hands back the
+    ' FrmVediBolle lists the saved notes of the supplier and type it is given, and Apri hands back the
     ' chosen note's ID.
     <Fact>
     Public Sub FrmVediBolle_ElencaLeBolleDelFornitore()
@@ -190,7 +190,7 @@ Public Class LibreriaTests
         End Try
     End Sub
 
-    ' Issue 13: the stock screen lists the delivered lines not yet returned, and prints them as the inventory.
+    ' The stock screen lists the delivered lines not yet returned, and prints them as the inventory.
     <Fact>
     Public Sub Magazzino_ElencaINonResiEStampaLInventario()
         Dim cl As FrmEdicola.ClsBolleEdicole = Nota("9990000000011", "9990000000028")
@@ -212,7 +212,7 @@ Public Class LibreriaTests
         End Try
     End Sub
 
-    ' Issue 31: Nuovo Articolo (FrmEdicola's NewArticolo, its card filled and confirmed) links the new book to its
+    ' Nuovo Articolo (FrmEdicola's NewArticolo, its card filled and confirmed) links the new book to its
     ' author and publisher, so that it reopens with them (ClsLibreria.Open, as ModificaArticolo reads it).
     <Fact>
     Public Sub NuovoArticolo_RiapreConAutoreEdEditore()

@@ -2,11 +2,11 @@ Imports System.Data.SqlClient
 Imports System.IO
 Imports Xunit
 
-' Supplier orders (issue 28), in Talnevel behind the licence check: ApriMDIGo (tests/ApriMDIGo) with Ordine saves a
+' Supplier orders, in Talnevel behind the licence check: ApriMDIGo (tests/ApriMDIGo) with Ordine saves a
 ' supplier's order through ClsDocumenti and reads it back as the order sheets reopen one (Query\Ordini_Open); with
 ' EsportaPatentino it has Patentino export a receipt, whose XML values ("12.5") the form reads under the Italian
 ' culture, as an order. Each test adds a customer (Patentino wants one), a supplier and an article. The various articles'
-' order sheet (issue 38) opens in this process, on Talnevel's Generale as Splash leaves it (SchedaArticoloTests).
+' order sheet opens in this process, on Talnevel's Generale as Splash leaves it (SchedaArticoloTests).
 Public Class OrdiniTests
 
     Private Shared Function Aggiungi() As Integer()
@@ -74,7 +74,7 @@ Public Class OrdiniTests
     End Sub
 
     ' The various articles' order sheet (from Scheda ordine) of a category whose subcategories' names sort otherwise
-    ' than their IDs: 10 SPAGHETTI (PASTA) at 0,60 and 4 OLIO (CONDIMENTI) at 6,00, VAT 21%, typed in their tabs (issue 38).
+    ' than their IDs: 10 SPAGHETTI (PASTA) at 0,60 and 4 OLIO (CONDIMENTI) at 6,00, VAT 21%, typed in their tabs.
     <Fact>
     Public Sub SchedaOrdine_SottocategorieNonInOrdineDiNome_ITotaliDelleRigheOrdinate()
         SchedaArticoloTests.ImpostaGenerale()

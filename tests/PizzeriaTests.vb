@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-' A pizzeria's sale (issues 39 and 42), rung up by ApriMDIGo (its Pizza, tests/ApriMDIGo/Cassa.vb) on the till behind the
+' A pizzeria's sale, rung up by ApriMDIGo (its Pizza, tests/ApriMDIGo/Cassa.vb) on the till behind the
 ' licence check: a pizza of 6,00 in its second format (×2), with an extra of 1,50 (×2 in that format); two more in that
 ' format, one line of two, the extra on one of them, which splits the line; then the same pizza plainly.
 ' The category (type Pizzeria), its formats and extra and the pizza are the test's own.

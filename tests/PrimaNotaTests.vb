@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Linq
 Imports Xunit
 
-' The prima nota (issue 27), through tests/PrimaNotaProva: Talnevel's screens in a program with Talnevel's name, on
+' The prima nota, through tests/PrimaNotaProva: Talnevel's screens in a program with Talnevel's name, on
 ' TalnevelArch. FrmPrimaNota saves an expense split through FrmSuddividi and a new ClsPrimaNota reads it back;
 ' FrmContoPM links a new bank's and a new card's account to them. Every test removes what it wrote.
 Public Class PrimaNotaTests
@@ -34,7 +34,7 @@ Public Class PrimaNotaTests
 
     ' The expense's splits (category, subcategory, amount) as FrmSuddividi's Immetti hands them back: saved by Add
     ' under the movement, read back by openConto with the account's movements; a split with no subcategory keeps
-    ' its row's category (issue 37).
+    ' its row's category.
     <Theory>
     <InlineData("PROVA SCAFFALE")>
     <InlineData("")>
@@ -73,7 +73,7 @@ Public Class PrimaNotaTests
         End Using
     End Sub
 
-    ' Through the desktop's "Prima nota: conti" (issue 37): two banks and two cards, then an account of type Banca with
+    ' Through the desktop's "Prima nota: conti": two banks and two cards, then an account of type Banca with
     ' the second bank picked in the list and one of type Carta with the first card: each is linked to the one picked.
     <Fact>
     Public Sub ContoPM_BancaECartaScelteNellaLista_ContiCollegati()

@@ -3,8 +3,8 @@ Imports System.IO
 Imports System.Threading
 Imports Xunit
 
-' The named queries (issue 5): every Query\<name>.txt that the setup step lays out under <AppLocal>\Query runs once
-' through GalvaLin's QueryGest against TalnevelArch (made by AddDB from the schema, issue 4), with the values its
+' The named queries: every Query\<name>.txt that the setup step lays out under <AppLocal>\Query runs once
+' through GalvaLin's QueryGest against TalnevelArch (made by AddDB from the schema), with the values its
 ' callers put in item(0), item(1), ...: selects through Dtable, commands through commandbool. QueryGest reports a
 ' SQL error in a message box, so each query is first run here without it, with the same substitution (each
 ' {placeholder}, in order of first appearance, replaced as text), and the QueryGest run has a time limit.

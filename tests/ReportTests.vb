@@ -3,7 +3,7 @@ Imports System.Linq
 Imports CrystalDecisions.CrystalReports.Engine
 Imports Xunit
 
-' The prints (issue 6): a form fills a typed DataTable from its list, hands it to the report (SetDataSource) and
+' The prints: a form fills a typed DataTable from its list, hands it to the report (SetDataSource) and
 ' opens FormReport on it; the Crystal Reports stand-in keeps that data, which its viewer shows.
 Public Class ReportTests
 

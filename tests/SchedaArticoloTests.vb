@@ -7,7 +7,7 @@ Imports Xunit
 ' (ArtVendita.OpenArticolo, which the till's entry box hands a barcode): it reads back the article saved, with its
 ' category, department's VAT, price, stock and label. Talnevel's Generale is set up as its Splash does (the
 ' database, then AggiornaAllDtable's lookups) on TalnevelArch through the SQL Server stand-in. Also the till's PLU
-' (FrmPlu) and a price list added in Listini (FrmListini), offered by the card in the same run (issue 38).
+' (FrmPlu) and a price list added in Listini (FrmListini), offered by the card in the same run.
 Public Class SchedaArticoloTests
 
     Private Shared Function Campo(ByVal f As Form, ByVal nome As String) As Object

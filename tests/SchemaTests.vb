@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.IO
 Imports Xunit
 
-' The TalnevelArch database (issue 4). scripts/steps/30-database.sh runs AddDB.exe, which attaches it through
+' The TalnevelArch database. scripts/steps/30-database.sh runs AddDB.exe, which attaches it through
 ' DBNet.AgganciaDatabase with its data file under <AppLocal>\Dati\TalnevelDB; the SQL Server stand-in makes that
 ' file from 007_Talnevel/src/Dati/TalnevelArch.sql. Every table that the code names is read back through
 ' DBNet.EseguiQuery, as the code reads it (each is first probed without DBNet, whose errors are message boxes).

@@ -96,7 +96,7 @@ Public Class VedoCreditiTests
         Next
     End Sub
 
-    ' Two credits of one debtor, 1,20 and 2,40: the debtors' grid shows their total in cents (issue 42), not the Double's sum.
+    ' Two credits of one debtor, 1,20 and 2,40: the debtors' grid shows their total in cents, not the Double's sum.
     <Fact>
     Public Sub Debitori_IlTotaleDiPiuCreditiInCentesimi()
         Dim config As String = Environment.GetEnvironmentVariable("XDG_CONFIG_HOME")

@@ -1,4 +1,4 @@
-# The TalnevelArch database and its named queries (issues 4 and 5). Lays out the Query\<name>.txt files that
+# The TalnevelArch database and its named queries. Lays out the Query\<name>.txt files that
 # QueryGest reads (shipped in 007_Talnevel/src/Query, 008_GalvaLin/src/Query, 002_Libreria/src/Query) under
 # <AppLocal>\Query, i.e. $HOME/.config/Lanlara/Talnevel/Query under Mono, each when absent; and the first time,
 # when <AppLocal>\Dati\TalnevelDB\TalnevelArch_dat.mdf does not exist, creates the database as the installer

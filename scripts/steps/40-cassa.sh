@@ -1,4 +1,4 @@
-# Cash registers (issue 7): lays out under <AppLocal>\Cassa (AppLocal = $HOME/.config/Lanlara/Talnevel,
+# Cash registers: lays out under <AppLocal>\Cassa (AppLocal = $HOME/.config/Lanlara/Talnevel,
 # as 007's Generale.vb finds it under Mono) the helpers that Talnevel runs from there
 # (reg_nofiscale.exe, regfattura.exe, Galdara.exe, ConfigReg.exe and the stand-in regcassa.exe), the ECR configuration files
 # that ship in 007_Talnevel/src/Cassa/ECR (when absent; %CASSA% stands for the Cassa folder),

@@ -1,4 +1,4 @@
-# Devices (issue 8): the serial-port stand-in of stubs/SerialPort. A pty from socat is reachable
+# Devices: the serial-port stand-in of stubs/SerialPort. A pty from socat is reachable
 # as COM1 in bin/ (Mono opens "COM1" relative to the working folder, bin/ for start.sh and the
 # programs Talnevel starts); what arrives is appended to $HOME/devices/COM1.txt. ptyserial.so,
 # preloaded into the programs, lets Mono's SerialPort open the pty. Also the desktop folder that

@@ -1,4 +1,4 @@
-# Talnevel's data files (issues 15, 18): lays out under <AppLocal> ($HOME/.config/Lanlara/Talnevel, as
+# Talnevel's data files: lays out under <AppLocal> ($HOME/.config/Lanlara/Talnevel, as
 # 007's Generale.vb finds it under Mono) each file that ships in 007_Talnevel/src/Dati (into Dati: e.g.
 # Lingua/MsgBox.csb, the messages ClsLanguage reads; DbServer.csb, the SQL instance and database that Splash
 # reads; update.csb, when the last update was taken (day, hour), its date on the server and its logout flag, which
@@ -11,7 +11,7 @@
 # written, so the splash picture is also linked under that very name in $HOME/.config; the code also
 # names the Documenti folder as documenti, which a link gives on a case-sensitive file system; so too movimenti
 # (the till's day files, TOTALE's and the credit sales' XMLDebiti.xml, which VedoCrediti reads) and dati (PLU's
-# files) for Movimenti and Dati (issue 22). It also lays out the folders that the code writes into and nothing
+# files) for Movimenti and Dati. It also lays out the folders that the code writes into and nothing
 # makes: Movimenti with conto, ConsInt, Lotterie and subtotale, Dati\Temp (the update's downloads), Note (the
 # post-its), Planner with Appuntamenti, Email\OutBox and Note; and, as blank placeholders (placeholders/), the
 # till's sounds suoni\boop.wav (an unknown code) and suoni\Windows Information Bar.wav and the picture that the

@@ -1,4 +1,4 @@
-# The mail server (issue 29): FrmNewEmail sends through SmtpClient to SetAgenda's SMTP (set in Impostazioni
+# The mail server: FrmNewEmail sends through SmtpClient to SetAgenda's SMTP (set in Impostazioni
 # edicola), port 25, no login, no TLS. Debian's aiosmtpd (python3-aiosmtpd, run by Debian's own python3) listens on
 # localhost:25 and stores each message it gets, as received, in the Maildir $HOME/mail (a file in mail/new, with
 # the envelope's sender and recipients added as X-MailFrom and X-RcptTo). One receiver serves a network namespace

@@ -1,7 +1,7 @@
-# The software house's licence/activation server (issue 18): stubs/Lanlara/lanlara.py, which refuses
+# The software house's licence/activation server: stubs/Lanlara/lanlara.py, which refuses
 # every activation (HTTP 403, FTP 530). The code's host names (007 Generale: URLServerWeb
 # utenti.software-house.example, URLServerFTP ftp.software-house.example) are pointed at 127.0.0.1 in
-# /etc/hosts. It is also FrmUpdate's update server (issue 29: download.example, pointed at 127.0.0.1 too): it hands
+# /etc/hosts. It is also FrmUpdate's update server (download.example, pointed at 127.0.0.1 too): it hands
 # out the files of $HOME/download.example/public (a notice's file, the price list listino.csb) as they are.
 # One stand-in serves the machine (pid in /tmp/talnevel-lanlara.pid); its log is $HOME/lanlara.log of the run that
 # started it; one started for another HOME or in another network namespace is stopped first.

@@ -153,8 +153,8 @@ Module Cassa
                End Sub)
     End Sub
 
-    ' Issue 39's sale (ApriMDIGo.exe Pizza category), in a shop with a pizzeria (SetConfig's flag, as Cat.Sistema sets it):
-    ' the category a(2) chosen, Formato -> its second format, its first article, Supplem. -> its first extra; then (issue 42)
+    ' The sale (ApriMDIGo.exe Pizza category), in a shop with a pizzeria (SetConfig's flag, as Cat.Sistema sets it):
+    ' the category a(2) chosen, Formato -> its second format, its first article, Supplem. -> its first extra; then
     ' the article twice in that format, one line of two, and Supplem. -> the extra, which splits that line; the article with
     ' the first format; TOTALE. Prints the till's total after each extra.
     Public Sub PreparaPizza(ByVal desktop As Form, ByVal a() As String)

@@ -1,4 +1,4 @@
--- TalnevelArch: the database of the suite, as a T-SQL creation script (issue 4).
+-- TalnevelArch: the database of the suite, as a T-SQL creation script.
 -- The tables and columns are those that the code of 002, 005, 007 and 008 reads and writes.
 -- Columns and tables that 007's migrations (Generale.VerificaAggiornamentiSplash) add later are left
 -- out: Bar_Dosi.etichetta, Doc_*_Articoli.movimentato, Doc_*_Convertiti, Edicola_Difformita,
