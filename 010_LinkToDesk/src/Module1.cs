@@ -1,5 +1,4 @@
 using System;
-using System.Runtime.CompilerServices;
 using IWshRuntimeLibrary;
 using Microsoft.VisualBasic.CompilerServices;
 using Microsoft.VisualBasic;
@@ -18,17 +17,15 @@ namespace LinkToDesk
             object fso = null;
             IWshRuntimeLibrary.WshShellClass shell = default(IWshRuntimeLibrary.WshShellClass);
             desktopFolder = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory);
-            fso = RuntimeHelpers.GetObjectValue(Interaction.CreateObject("Scripting.FileSystemObject", ""));
+            fso = Interaction.CreateObject("Scripting.FileSystemObject", "");
             shell = new WshShellClass();
-            object fso_ObjectValue = RuntimeHelpers.GetObjectValue(fso);
 
             // An existing shortcut of this name is removed first so the one saved below replaces
             // it entirely, rather than keeping any properties the old one had.
-            if (Conversions.ToBoolean(NewLateBinding.LateGet(fso_ObjectValue, null, "FileExists", new object[] {
+            if (Conversions.ToBoolean(NewLateBinding.LateGet(fso, null, "FileExists", new object[] {
             desktopFolder + "\\Talnevel.lnk" }, null, null, null)))
             {
-                object fso_ObjectValue1 = RuntimeHelpers.GetObjectValue(fso);
-                NewLateBinding.LateCall(fso_ObjectValue1, null, "DeleteFile", new object[] { desktopFolder + "\\Talnevel.lnk" }, null, null, null, true);
+                NewLateBinding.LateCall(fso, null, "DeleteFile", new object[] { desktopFolder + "\\Talnevel.lnk" }, null, null, null, true);
             }
             IWshRuntimeLibrary.IWshShortcut myShortcut = (IWshRuntimeLibrary.IWshShortcut)shell.CreateShortcut(desktopFolder + "\\Talnevel.lnk");
             // The target is resolved from the running executable's folder, so the companion
