@@ -686,7 +686,7 @@ namespace ConfigReg
             var loopTo = checked((short)(ComboBox3.Items.Count - 1));
             for (i = 0; i <= loopTo; i++)
             {
-                if (Operators.ConditionalCompareObjectEqual(NewLateBinding.LateGet(ComboBox3.Items[i], null, "Substring", new object[] { 3, Operators.SubtractObject(NewLateBinding.LateGet(ComboBox3.Items[i], null, "Length", new object[] { }, null, null, null), 3) }, null, null, null), DatiPorta[3], false))
+                if (ComboBox3.Items[i].ToString().Substring(3) == DatiPorta[3])
                 {
                     ComboBox3.SelectedIndex = i;
                     break;
@@ -698,7 +698,7 @@ namespace ConfigReg
 
         private void ComboBox1_SelectedIndexChanged(object sender, EventArgs e)
         {
-            index = Conversions.ToShort(NewLateBinding.LateGet(sender, null, "selectedindex", new object[] { }, null, null, null));
+            index = checked((short)ComboBox1.SelectedIndex);
             impostaElementi();
         }
 
@@ -719,14 +719,12 @@ namespace ConfigReg
 
         private void Button3_Click(object sender, EventArgs e)
         {
-            short i;
-            i = checked((short)Interaction.MsgBox("Installazione Driver Stampante Fiscale Epson", MsgBoxStyle.Information));
+            Interaction.MsgBox("Installazione Driver Stampante Fiscale Epson", MsgBoxStyle.Information);
             Interaction.Shell(AppPath + @"Setup Epson\Setup.exe", AppWinStyle.MinimizedFocus, false);
         }
 
         private void Button2_Salva_Click(object sender, EventArgs e)
         {
-            short i;
             switch (index)
             {
                 case 0:
@@ -775,7 +773,7 @@ namespace ConfigReg
             }
 
             SalvaRegistratore();
-            i = checked((short)Interaction.MsgBox("Dati Salvati!", MsgBoxStyle.Information));
+            Interaction.MsgBox("Dati Salvati!", MsgBoxStyle.Information);
         }
 
         // Salvo Dati XON / SWEDA
