@@ -567,19 +567,15 @@ namespace ConfigReg
             short j;
             RegCassa = new FileText(DatiPath + "cassa.txt");
             j = 0;
+            RegCassa.CharOpen = '[';
+            RegCassa.CharClose = ']';
+            RegCassa.Open();
+            ComboBox1.Items.Clear();
+            for (i = 0; i < RegCassa.numeroRighe; i++)
             {
-                var withBlock = RegCassa;
-                withBlock.CharOpen = '[';
-                withBlock.CharClose = ']';
-                withBlock.Open();
-                ComboBox1.Items.Clear();
-                var loopTo = checked((short)(withBlock.numeroRighe - 1));
-                for (i = 0; i <= loopTo; i++)
-                {
-                    ComboBox1.Items.Add(withBlock[i, 0]);
-                    if (Conversions.ToDouble(withBlock[i, 1]) == 1d)
-                        j = i;
-                }
+                ComboBox1.Items.Add(RegCassa[i, 0]);
+                if (Conversions.ToDouble(RegCassa[i, 1]) == 1d)
+                    j = i;
             }
 
             ComboBox1.SelectedIndex = j;
@@ -683,8 +679,7 @@ namespace ConfigReg
             TextBox6.Text = DatiPorta[1];
             TextBox7.Text = DatiPorta[2];
             TextBox8.Text = DatiPorta[4];
-            var loopTo = checked((short)(ComboBox3.Items.Count - 1));
-            for (i = 0; i <= loopTo; i++)
+            for (i = 0; i < ComboBox3.Items.Count; i++)
             {
                 if (ComboBox3.Items[i].ToString().Substring(3) == DatiPorta[3])
                 {
