@@ -648,23 +648,13 @@ namespace ConfigReg
             TextBox2.Text = DatiPorta[2];
             TextBox3.Text = DatiPorta[3];
             TextBox4.Text = DatiPorta[4];
-            for (int k = 0; k < ComboBox2.Items.Count; k++)
-            {
-                string porta = ComboBox2.Items[k].ToString();
-                if (porta.Substring(3) == DatiPorta[0])
-                {
-                    ComboBox2.SelectedIndex = k;
-                    break;
-                }
-            }
-
+            SelezionaPorta(ComboBox2, DatiPorta[0]);
             GroupBox2.Visible = true;
         }
 
         // Carico i settaggi RCHprintf
         private void CaricaRCH()
         {
-            short i;
             ComboBox3.Items.Clear();
             foreach (string str in My.MyProject.Computer.Ports.SerialPortNames)
                 ComboBox3.Items.Add(str);
@@ -679,16 +669,21 @@ namespace ConfigReg
             TextBox6.Text = DatiPorta[1];
             TextBox7.Text = DatiPorta[2];
             TextBox8.Text = DatiPorta[4];
-            for (i = 0; i < ComboBox3.Items.Count; i++)
+            SelezionaPorta(ComboBox3, DatiPorta[3]);
+            GroupBox3.Visible = true;
+        }
+
+        // Seleziono la porta salvata: quella il cui nome, dopo "COM", è il numero letto
+        private static void SelezionaPorta(ComboBox porte, string numero)
+        {
+            for (int k = 0; k < porte.Items.Count; k++)
             {
-                if (ComboBox3.Items[i].ToString().Substring(3) == DatiPorta[3])
+                if (porte.Items[k].ToString().Substring(3) == numero)
                 {
-                    ComboBox3.SelectedIndex = i;
+                    porte.SelectedIndex = k;
                     break;
                 }
             }
-
-            GroupBox3.Visible = true;
         }
 
         private void ComboBox1_SelectedIndexChanged(object sender, EventArgs e)
