@@ -59,6 +59,22 @@ Public Class CSharpPartsTests
         Assert.Equal("1T3/1,50/PANE4", File.ReadAllText(ricevuto))
     End Sub
 
+    ' Runs ConfigReg in folder d and types the keys on its window (under Xvfb the register list has the
+    ' focus), then waits until salvato says that Salva has written.
+    Private Shared Sub SalvaConConfigReg(ByVal d As String, ByVal tasti As String, ByVal salvato As Func(Of Boolean))
+        Dim p As Process = Avvia("mono", "ConfigReg.exe", d)
+        Try
+            Dim x As Process = Avvia("sh", "-c ""w=$(timeout 20 xdotool search --sync --onlyvisible --limit 1 --name '^Configurazione Cassa$') && sleep 1 && xdotool key --delay 100 --window $w " & tasti & " 2>/dev/null""", d)
+            Assert.True(x.WaitForExit(30000))
+            For i As Integer = 1 To 100
+                If salvato() Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+        Finally
+            Ferma(p) ' it stays on its "Dati Salvati!" message
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ConfigReg_SavesTheChosenRegisterAndItsComNumber()
         Dim d As String = Cartella("ConfigReg.exe", "VedoCrediti.*")
@@ -67,18 +83,8 @@ Public Class CSharpPartsTests
         File.WriteAllLines(cassa, {"[SWEDA][0]", "[GALDARA][0]", "[DITRON][1]", "[DATAPROCESS][0]", "[RCH][0]", "[FASY][0]"})
         File.WriteAllLines(rch, {"scontrino.txt", "driver.exe", "9600", "1", "0"})
         File.WriteAllText(Path.Combine(d, "COM3"), "") ' the port reachable as COM3 from this folder
-        Dim p As Process = Avvia("mono", "ConfigReg.exe", d)
-        Try
-            ' Under Xvfb: the register list has the focus; RCH is two below DITRON, Salva three tabs on.
-            Dim x As Process = Avvia("sh", "-c ""w=$(timeout 20 xdotool search --sync --onlyvisible --limit 1 --name '^Configurazione Cassa$') && sleep 1 && xdotool key --delay 100 --window $w Down Down Tab Tab Tab space 2>/dev/null""", d)
-            Assert.True(x.WaitForExit(30000))
-            For i As Integer = 1 To 100
-                If File.ReadAllText(cassa).Contains("[RCH][1]") Then Exit For
-                Threading.Thread.Sleep(100)
-            Next
-        Finally
-            Ferma(p) ' it stays on its "Dati Salvati!" message
-        End Try
+        ' RCH is two below DITRON, Salva three tabs on.
+        SalvaConConfigReg(d, "Down Down Tab Tab Tab space", Function() File.ReadAllText(cassa).Contains("[RCH][1]"))
         Assert.Equal(New String() {"[SWEDA][0]", "[GALDARA][0]", "[DITRON][0]", "[DATAPROCESS][0]", "[RCH][1]", "[FASY][0]"}, File.ReadAllLines(cassa))
         Assert.Equal(New String() {"scontrino.txt", "driver.exe", "9600", "3", "0"}, File.ReadAllLines(rch))
     End Sub
@@ -92,18 +98,8 @@ Public Class CSharpPartsTests
         File.SetLastWriteTimeUtc(sweda, New Date(2000, 1, 1))
         File.WriteAllText(Path.Combine(d, "COM1"), "")
         File.WriteAllText(Path.Combine(d, "COM3"), "")
-        Dim p As Process = Avvia("mono", "ConfigReg.exe", d)
-        Try
-            ' SWEDA is the active register; Salva is three tabs on from the register list.
-            Dim x As Process = Avvia("sh", "-c ""w=$(timeout 20 xdotool search --sync --onlyvisible --limit 1 --name '^Configurazione Cassa$') && sleep 1 && xdotool key --delay 100 --window $w Tab Tab Tab space 2>/dev/null""", d)
-            Assert.True(x.WaitForExit(30000))
-            For i As Integer = 1 To 100
-                If File.GetLastWriteTimeUtc(sweda).Year > 2000 Then Exit For
-                Threading.Thread.Sleep(100)
-            Next
-        Finally
-            Ferma(p)
-        End Try
+        ' SWEDA is the active register; Salva is three tabs on from the register list.
+        SalvaConConfigReg(d, "Tab Tab Tab space", Function() File.GetLastWriteTimeUtc(sweda).Year > 2000)
         Assert.Equal(New String() {"3", "9600", "N", "8", "1"}, File.ReadAllLines(sweda))
     End Sub
 
