@@ -281,7 +281,7 @@ Public Class ArtVendita
         If _Count = 0 And strID = 0 Then Return Nothing
 
         Dim j As Short
-        For j = 0 To CShort(Articoli.Length - 1)
+        For j = 0 To CShort(If(Articoli Is Nothing, 0, Articoli.Length) - 1)
             ' The stored instance in Articoli is returned and changed, so its NumSerie keeps this
             ' barcode for later calls.
             If Articoli(j).ID = strID Then
