@@ -30,10 +30,9 @@ Public Class ClsLibreria
         Try
             Dim myruc As SqlDataReader = Dbase.EseguiQuery(scx)
 
-            ' With no rows the array is left as it was: Nothing on the first load, or the previous
-            ' list on a reload.
+            ' With no rows the array is set to Nothing, as on a first load.
             If myruc.HasRows = False Then
-                myruc.Close() : Exit Sub
+                _autori = Nothing : myruc.Close() : Exit Sub
             Else
                 ' Filled into a fixed buffer, then resized to what was read.
                 ReDim _autori(10000)
@@ -49,9 +48,8 @@ Public Class ClsLibreria
                     End While
                 Catch ex As Exception
                 End Try
-                ' Keeps cx + 1 slots, so after reading 3 authors the array has 4 entries and the
-                ' last one is empty, with ID 0 and Nome Nothing.
-                ReDim Preserve _autori(cx)
+                ' Keeps the cx slots that were read.
+                ReDim Preserve _autori(cx - 1)
             End If
             myruc.Close()
         Catch ex As Exception
@@ -79,7 +77,7 @@ Public Class ClsLibreria
                     End While
                 Catch ex As Exception
                 End Try
-                ReDim Preserve _editori(cx)
+                ReDim Preserve _editori(cx - 1)
             End If
             myruc.Close()
         Catch ex As Exception
@@ -135,7 +133,7 @@ Public Class ClsLibreria
             myruc.Close()
             Return _Libreria
         Catch ex As Exception
-            myruc.Close()
+            If myruc IsNot Nothing Then myruc.Close()
         End Try
     End Function
     Sub SalvaAutore(ByVal Autore As String)
@@ -150,8 +148,8 @@ Public Class ClsLibreria
 
     ''' <summary>
     ''' The stored name is lowercased and trimmed, but the argument is compared as given, so callers
-    ''' must pass it lowercased and trimmed. The empty trailing slot, or a list that was never
-    ''' loaded, throws; the Catch turns that into 0, which is also the not-found result.
+    ''' must pass it lowercased and trimmed. A list that was never
+    ''' loaded throws; the Catch turns that into 0, which is also the not-found result.
     ''' </summary>
     Function IFExistAutore(ByVal autore As String) As Integer
         Try
