@@ -187,11 +187,11 @@ Public Class CodBar
     End Sub
 
     ''' <summary>
-    ''' The result has one slot less than the current array, so exactly one entry is expected to
-    ''' match. Removing the only entry leaves an empty array, not Nothing, so Count returns 0.
+    ''' The result keeps only the entries that do not match, so a code not in the list leaves
+    ''' every entry. Removing the only entry leaves an empty array, not Nothing, so Count returns 0.
     ''' </summary>
     Public Sub remove(ByVal CodBarSingle As _CBarSingle)
-        Dim ArrCod(Me._CodBar.Length - 2) As _CBarSingle
+        Dim ArrCod(Me._CodBar.Length - 1) As _CBarSingle
         Dim Primo, Secondo As Short
         Secondo = 0
         For Primo = 0 To Me._CodBar.Length - 1
@@ -202,11 +202,12 @@ Public Class CodBar
             End If
         Next
 
+        ReDim Preserve ArrCod(Secondo - 1)
         Me._CodBar = ArrCod
     End Sub
 
     Public Sub remove(ByVal CodBar As String)
-        Dim ArrCod(Me._CodBar.Length - 2) As _CBarSingle
+        Dim ArrCod(Me._CodBar.Length - 1) As _CBarSingle
         Dim Primo, Secondo As Short
         Secondo = 0
         For Primo = 0 To Me._CodBar.Length - 1
@@ -217,6 +218,7 @@ Public Class CodBar
             End If
         Next
 
+        ReDim Preserve ArrCod(Secondo - 1)
         Me._CodBar = ArrCod
     End Sub
 
@@ -262,8 +264,10 @@ Public Class CodBar
             End If
         Next
 
+        If Index > Secondo - 1 Then Index = Secondo - 1
+        If Index < 0 Then Return Nothing
 
-        Return Me._CodBar(Index)
+        Return CbarConf(Index)
 
     End Function
 
@@ -402,7 +406,7 @@ Public Class CodBar
                 Trovato = False
 
                 Dim Primo As Short
-                For Primo = 0 To Me._CodBar.Length - 1
+                For Primo = 0 To Me.Count - 1
                     If Me._CodBar(Primo).ID = IDc Then
                         Trovato = True
                         Exit For
