@@ -54,8 +54,10 @@ Public Class DBNet
             End If
             Return Result
         Catch x As SqlException
+            closeDB()
             Return Result
         Catch ex As Exception
+            closeDB()
             Return Result
         End Try
     End Function
@@ -64,7 +66,7 @@ Public Class DBNet
         Return _SQLUpdateResult
     End Function
     Sub EseguiComando(ByVal stringSql As String)
-        If DBase.State = ConnectionState.Closed Then openDB()
+        If DBase Is Nothing OrElse DBase.State = ConnectionState.Closed Then openDB()
         Try
             Dim rowsEffected As Integer
             Dim trans As SqlTransaction
@@ -137,6 +139,7 @@ Public Class DBNet
                 sqlcmd = Nothing
                 Return PrimoID
             End If
+            reader.Close()
         Catch x As SqlException
             MsgBox(x.Message, MsgBoxStyle.Critical, "SQL Error")
         Catch ex As Exception
@@ -151,6 +154,7 @@ Public Class DBNet
             Dim reader As SqlDataReader = localcommand.ExecuteReader()
             Return reader
         Catch x As SqlException
+            MsgBox(x.Message, MsgBoxStyle.Critical, "SQL Error")
             Return DBNull.Value
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "General Error")
@@ -259,7 +263,7 @@ Public Class DBNet
         If Not DBase Is Nothing Then
             If DBase.State = ConnectionState.Open Then Exit Sub
         End If
-        StringaConn = "data source=" + Generale.DBServer + ";integrated security=true;persist security info=true;database=" + Generale.DBNome
+        If StringaConn = "" Then StringaConn = "data source=" + Generale.DBServer + ";integrated security=true;persist security info=true;database=" + Generale.DBNome
         DBase = New SqlConnection(StringaConn)
         Try
             DBase.Open()
@@ -288,9 +292,12 @@ Public Class DBNet
         Dim stringa As String = "IF EXISTS (SELECT * FROM master..sysdatabases WHERE Name = '" & NomeDatab & "')" & vbCrLf & "DROP DATABASE " & NomeDatab & ""
         Dim cnCREATE_DATABASE As New SqlConnection(StringConnNoDB)
         Dim cmCREATE_DATABASE As New SqlCommand(stringa, cnCREATE_DATABASE)
-        cnCREATE_DATABASE.Open()
-        cmCREATE_DATABASE.ExecuteNonQuery()
-        cnCREATE_DATABASE.Close()
+        Try
+            cnCREATE_DATABASE.Open()
+            cmCREATE_DATABASE.ExecuteNonQuery()
+        Finally
+            cnCREATE_DATABASE.Close()
+        End Try
         MsgBox("Database " & NomeDatab & " Distrutto!", MsgBoxStyle.Information)
     End Sub
 
@@ -301,7 +308,7 @@ Public Class DBNet
     Public Sub AgganciaDatabase(ByVal PathDBMdf As String)
         Dim PathLDf As String = Path.GetDirectoryName(PathDBMdf) & "\TalnevelArch_dat_log.LDF"
         StringConnNoDB = "Data Source=" & Generale.DBServer & ";Integrated Security=True"
-        Dim stringa As String = "IF EXISTS (SELECT * FROM master..sysdatabases WHERE Name = '" & NomeDatab & "')" & vbCrLf & "DROP DATABASE " & NomeDatab & vbCrLf & _
+        Dim stringa As String = "IF NOT EXISTS (SELECT * FROM master..sysdatabases WHERE Name = '" & NomeDatab & "')" & vbCrLf & _
                                 "EXECUTE sp_attach_db @dbname = N'" & NomeDatab & "' " & vbCrLf & _
                                 ",@filename1 = N'" & PathDBMdf & "' " & vbCrLf & _
                                 ",@filename2 = N'" & PathLDf & "'"
@@ -317,6 +324,8 @@ Public Class DBNet
             MsgBox(ex.Message, MsgBoxStyle.Critical, "SQL Error")
         Catch x As Exception
             MsgBox(x.Message, MsgBoxStyle.Critical, "General Error")
+        Finally
+            cnCREATE_DATABASE.Close()
         End Try
     End Sub
     Private Sub AgganciaDatabaseTmp()
@@ -351,6 +360,8 @@ Public Class DBNet
             MsgBox(ex.Message, MsgBoxStyle.Critical, "SQL Error")
         Catch x As Exception
             MsgBox(x.Message, MsgBoxStyle.Critical, "General Error")
+        Finally
+            cnCREATE_DATABASE.Close()
         End Try
     End Sub
     Public Sub CompattaDB()
@@ -368,6 +379,8 @@ Public Class DBNet
             MsgBox(ex.Message, MsgBoxStyle.Critical, "SQL Error")
         Catch x As Exception
             MsgBox(x.Message, MsgBoxStyle.Critical, "General Error")
+        Finally
+            cnCREATE_DATABASE.Close()
         End Try
     End Sub
 
@@ -399,6 +412,8 @@ Public Class DBNet
                 TypoSql = SqlDbType.Int
             Case typeField.Stringa
                 TypoSql = SqlDbType.Text
+            Case typeField.Data
+                TypoSql = SqlDbType.DateTime
         End Select
         CMDsearch = New SqlCommand(NomeProcedura, DBase)
         CMDsearch.CommandType = CommandType.StoredProcedure
@@ -440,6 +455,7 @@ Public Class DBNet
         openDB()
         Try
             Dim Tabella As String = "Tabella"
+            If Not myDataSet.Tables(Tabella) Is Nothing Then myDataSet.Tables(Tabella).Clear()
             Using cmd As New SqlCommand(sql, DBase)
                 mySqlDataAdapter = New SqlDataAdapter
                 mySqlDataAdapter.SelectCommand = cmd
@@ -485,7 +501,7 @@ Public Class DBNet
                 Else
                     Dim type As Type = DE.Value.GetType()
                     If type Is GetType(DateTime) Then
-                        Info = "'" & CStr(Convert.ToDateTime(DE.Value)) & "'"
+                        Info = "'" & Convert.ToDateTime(DE.Value).ToString("yyyy-MM-ddTHH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
                     ElseIf type Is GetType(Boolean) Then
                         Dim Valore As Boolean = Convert.ToBoolean(DE.Value)
                         If Valore Then
@@ -605,7 +621,11 @@ Public Class DBNet
                         Info = DE.Value.ToString
                     End If
                 End If
-                queryInsert += DE.Key.ToString & "='" & Info & "', "
+                If DE.Value Is Nothing Then
+                    queryInsert += DE.Key.ToString & "=" & Info & ", "
+                Else
+                    queryInsert += DE.Key.ToString & "='" & Info & "', "
+                End If
             Next
             queryInsert = queryInsert.Substring(0, queryInsert.Length - 2)
             queryInsert += " where " & Query
