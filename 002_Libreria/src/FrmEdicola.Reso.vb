@@ -94,7 +94,7 @@ Partial Public Class FrmEdicola
                         If V_ArtImp.Length = 1 Then
                             ' Both sides are padded to five digits, so "42" and "00042" count as
                             ' the same issue.
-                            If Not Format(CInt(Uscita), "00000") = Format(V_ArtImp(0).Uscita, "00000") Then
+                            If Uscita <> "" AndAlso Not Format(CInt(Uscita), "00000") = Format(V_ArtImp(0).Uscita, "00000") Then
                                 visualizzaArticolidaRendere(V_ArtImp, Uscita)
                             Else
                                 visualizzaArticolidaRendere(V_ArtImp, V_ArtImp(0).Uscita)
@@ -259,6 +259,7 @@ Partial Public Class FrmEdicola
             End If
 
             .Close()
+            .Dispose()
         End With
     End Sub
 
