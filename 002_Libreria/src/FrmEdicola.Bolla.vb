@@ -203,10 +203,10 @@ Partial Public Class FrmEdicola
                     newriga(13) = Apribolla.ArtsReso(i).QResa
                     newriga(14) = Apribolla.ArtsReso(i).PrzVendita
                     newriga(15) = Format(Apribolla.ArtsReso(i).PrzAcquisto, "####0.00000")
-                    newriga(16) = Format(Apribolla.ArtsReso(i).PrzAcquisto * Apribolla.ArtsReso(i).QBolla, "####0.00000")
+                    newriga(16) = Format(Apribolla.ArtsReso(i).PrzAcquisto * Apribolla.ArtsReso(i).QResa, "####0.00000")
                     ' Reso items count toward the total only when ContoDeposito is True. Their
-                    ' value uses QBolla, while column 13 shows QResa.
-                    If Apribolla.ArtsReso(i).ContoDeposito = True Then TotaleMerce += Apribolla.ArtsReso(i).PrzAcquisto * Apribolla.ArtsReso(i).QBolla
+                    ' value uses QResa, as shown in column 13.
+                    If Apribolla.ArtsReso(i).ContoDeposito = True Then TotaleMerce += Apribolla.ArtsReso(i).PrzAcquisto * Apribolla.ArtsReso(i).QResa
                 End If
             End If
 
@@ -232,7 +232,7 @@ Partial Public Class FrmEdicola
 
         ' Formula text must be a Crystal string literal, hence the surrounding single quotes. The
         ' date is converted with the current culture.
-        rpt.DataDefinition.FormulaFields("UnboundString2").Text = "'Bolla " & tipobolla & " N." & Apribolla.Bolla.Num & " del " & Apribolla.Bolla.DataBolla & " - " & Fornitore.RagioneSociale & "'"
+        rpt.DataDefinition.FormulaFields("UnboundString2").Text = "'Bolla " & tipobolla & " N." & Apribolla.Bolla.Num & " del " & Apribolla.Bolla.DataBolla & " - " & Replace(Fornitore.RagioneSociale, "'", "''") & "'"
         ' The total is written unformatted, in the current culture's number format.
         rpt.DataDefinition.FormulaFields("UnboundString3").Text = "'" & TotaleMerce & "'"
 
@@ -271,11 +271,12 @@ Partial Public Class FrmEdicola
     End Sub
 
     ''' <summary>
-    ''' Unchecks every item except the one in the event. Each of those changes raises ItemChecked
-    ''' again for that item.
+    ''' When an item is checked, unchecks every other item. Each of those changes raises
+    ''' ItemChecked again for that item, which then exits.
     ''' </summary>
     Private Sub ListView2_ItemChecked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles ListView2.ItemChecked
         If ListView2.Items.Count = 0 Then Exit Sub
+        If Not e.Item.Checked Then Exit Sub
         Dim i As Short
         For i = 0 To ListView2.Items.Count - 1
             If ListView2.Items(i) IsNot e.Item Then
@@ -325,10 +326,11 @@ Partial Public Class FrmEdicola
         Label16.Text = _Articolo.Libreria.Autore
         Label21.Text = _Articolo.Libreria.Editore
 
-        ' When the subcategory lookup throws, ComboBox3 keeps its previous text.
+        ' When the subcategory lookup throws, ComboBox3 is emptied.
         Try
             ComboBox3.Text = ListCatego.SottoCategoriaByID(_Articolo.IDSottoCategoria)
         Catch ex As Exception
+            ComboBox3.Text = ""
         End Try
 
         TextBox12.Text = _Articolo.SottoTitolo
@@ -346,6 +348,9 @@ Partial Public Class FrmEdicola
 
         'tolgo dal file
         TempRemoveTXTCarico(i)
+
+        Label12.Text = CInt(Label12.Text) - TempArt(i).QBolla
+        If TempArt(i).ContoDeposito = False Then Label13.Text = CDbl(Label13.Text) - CDbl(Format(TempArt(i).PrzAcquisto * TempArt(i).QBolla, "###0.00000"))
 
         ' File row, class entry and ListView row are removed at the same index, keeping all three
         ' aligned.
@@ -407,9 +412,13 @@ Partial Public Class FrmEdicola
                 ImgFileCopertina = .FileName
             End If
             ' The captured image is shown even when no file name was returned.
-            PictureBox1.Image = .PicCapture.Image
+            If .PicCapture.Image Is Nothing Then
+                PictureBox1.Image = Nothing
+            Else
+                PictureBox1.Image = New Bitmap(.PicCapture.Image)
+            End If
             PictureBox1.SizeMode = PictureBoxSizeMode.StretchImage
-            .Close()
+            .Dispose()
         End With
     End Sub
 
@@ -496,9 +505,9 @@ Partial Public Class FrmEdicola
             .CharOpen = "{"
             .CharClose = "}"
             .Open()
-            ' Index stays 0 when no row matches by IDArt (field 1) and Uscita (field 3), which
+            ' Index stays -1 when no row matches by IDArt (field 1) and Uscita (field 3), which
             ' leads to Append. With several matches the last one wins.
-            Dim Index As Short = 0
+            Dim Index As Short = -1
             Dim r As Short
             If FileT.numeroRighe > 0 Then
                 For r = 0 To FileT.numeroRighe - 1
@@ -536,7 +545,7 @@ Partial Public Class FrmEdicola
             NuovaRiga(23) = ArtTmp.IDBolla
             NuovaRiga(24) = ArtTmp.QConsegnata
 
-            If Index > 0 Then
+            If Index >= 0 Then
                 FileT(Index) = NuovaRiga
             Else
                 .Append(NuovaRiga)
@@ -564,7 +573,7 @@ Partial Public Class FrmEdicola
             .CharOpen = "{"
             .CharClose = "}"
             .Open()
-            Dim Index As Short = 0
+            Dim Index As Short = -1
             Dim r As Short
             If FileT.numeroRighe > 0 Then
                 For r = 0 To FileT.numeroRighe - 1
@@ -600,7 +609,7 @@ Partial Public Class FrmEdicola
             NuovaRiga(22) = ArtTmp.BollaNum
             NuovaRiga(23) = ArtTmp.IDBolla
 
-            If Index > 0 Then
+            If Index >= 0 Then
                 FileT(Index) = NuovaRiga
             Else
                 .Append(NuovaRiga)
