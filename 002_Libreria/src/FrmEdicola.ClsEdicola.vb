@@ -78,6 +78,7 @@ Partial Public Class FrmEdicola
         Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
             tegutseb = False
             EndedAt = "Ended   : " & Format(Now, "h:mm:ss") & "." & Now.Millisecond
+            If e.Error IsNot Nothing Then MsgBox(e.Error.Message, MsgBoxStyle.Critical, "Protsess Done")
             If Notifieonend Then MsgBox(Timestamp, , "Protsess Done")
         End Sub
 
