@@ -121,7 +121,7 @@ Partial Public Class FrmEdicola
                 Case ClsEdicola.EnuTipoCadenza.ConsegSimultanee
                     RCadenza = DateAdd(DateInterval.Day, 35, DataBase)
                 Case ClsEdicola.EnuTipoCadenza.Quinquennale
-                    RCadenza = DateAdd(DateInterval.Year, 4, DataBase)
+                    RCadenza = DateAdd(DateInterval.Year, 5, DataBase)
                 Case ClsEdicola.EnuTipoCadenza.Libreria
                     RCadenza = DateAdd(DateInterval.Day, 14, DataBase)
                 Case ClsEdicola.EnuTipoCadenza.Triennale
@@ -261,6 +261,7 @@ Partial Public Class FrmEdicola
                                 Next
                             End If
                             .Close()
+                            .Dispose()
 
                         End With
                     End If
@@ -311,6 +312,7 @@ Partial Public Class FrmEdicola
                                 Next
                             End If
                             .Close()
+                            .Dispose()
                         End With
                     End If
                     ' A single delivery-line match is taken directly without showing the list.
@@ -464,13 +466,13 @@ Partial Public Class FrmEdicola
             Dbase.SQLField("IDFornitore") = _IDFornitore
             Dbase.SQLField("Rapporto") = Rapporto
             ' The first save for a supplier inserts a row and later saves update it; the in-memory
-            ' table is not refreshed here, so RapportoPrezzi keeps the old value until
-            ' CaricaArticoli reloads it.
+            ' table is reloaded afterwards, so RapportoPrezzi and later saves see the stored value.
             If dr.Length = 0 Then
                 Dbase.SQLAddrecord("Edicola_Rapporto")
             Else
                 Dbase.SQLUpdateRecord("Edicola_Rapporto", "IDFornitore = " & _IDFornitore)
             End If
+            DTFornitoriRapporto = Dbase.DatasetOpen("select * from Edicola_Rapporto", "RapportoFornitori")
         End Sub
 
     End Class
