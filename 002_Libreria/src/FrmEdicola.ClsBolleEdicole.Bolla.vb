@@ -290,6 +290,7 @@ Partial Public Class FrmEdicola
 
             If Not Dbase.myDataSet.Tables("DTAllCollezioni") Is Nothing Then Dbase.myDataSet.Tables("DTAllCollezioni").Clear()
             Dim DtAllCollezioni As DataTable = Dbase.DatasetOpen("SELECT * from Edicola_Collezione", "DTAllCollezioni")
+            Dim DtStatoCollezioni As DataTable = Dbase.DatasetOpen("SELECT IDCollect, Uscita from Edicola_StatoCollezioni", "DTStatoCollezioni")
 
             ' Always stored as 1, which ApriBolla reads back as Libreria.
             Dbase.SQLField("TipoBolla") = 1
@@ -408,18 +409,21 @@ Partial Public Class FrmEdicola
                     ' Keeps the delivered quantity aligned with the note quantity when they
                     ' already match.
                     BollaCaricoTmp(i).QConsegnata = BollaCaricoTmp(i).QBolla
+                    If NewArt Then Dbase.SQLDelRecord("Edicola_Difformita", "IDEdicArtBol = " & BollaCaricoTmp(i).ID)
                 End If
 
-                ' One status row with Evaso 0 is added for this issue in every collection that
-                ' includes the article.
+                ' One status row with Evaso 0 is added, when missing, for this issue in every
+                ' collection that includes the article.
                 If BollaCaricoTmp(i).CopieCollezione > 0 Then
                     Dim rw() As DataRow = DtAllCollezioni.Select("IDArt = " & BollaCaricoTmp(i).IDArt)
 
                     For ArtCollez As Short = 0 To rw.Length - 1
-                        Dbase.SQLField("IDCollect") = rw(ArtCollez)("ID")
-                        Dbase.SQLField("Uscita") = BollaCaricoTmp(i).Uscita
-                        Dbase.SQLField("Evaso") = 0
-                        Dbase.SQLAddrecord("Edicola_StatoCollezioni")
+                        If DtStatoCollezioni.Select("IDCollect = " & rw(ArtCollez)("ID") & " and Uscita = " & BollaCaricoTmp(i).Uscita).Length = 0 Then
+                            Dbase.SQLField("IDCollect") = rw(ArtCollez)("ID")
+                            Dbase.SQLField("Uscita") = BollaCaricoTmp(i).Uscita
+                            Dbase.SQLField("Evaso") = 0
+                            Dbase.SQLAddrecord("Edicola_StatoCollezioni")
+                        End If
                     Next
                 End If
 
