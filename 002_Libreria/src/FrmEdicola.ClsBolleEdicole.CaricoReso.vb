@@ -268,6 +268,8 @@ Partial Public Class FrmEdicola
                 Generale.Dbase.SQLField("IDBolla") = _Bolla.ID
                 If BollaResoTmp(k).IDReso = 0 Then
                     Generale.Dbase.SQLAddrecord("Edicola_Resi")
+                    BollaResoTmp(k).IDReso = Generale.Dbase.LastID("Edicola_Resi")
+                    BollaResoTmp(k).QMagazzino = BollaResoTmp(k).QMagazzino - BollaResoTmp(k).QResa
                 Else
                     Generale.Dbase.SQLUpdateRecord("Edicola_Resi", "ID = " & BollaResoTmp(k).IDReso)
                 End If
