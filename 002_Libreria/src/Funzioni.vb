@@ -38,7 +38,7 @@ Module Funzioni
     ''' <remarks></remarks>
     Public Sub CtrlUrl(ByVal controllo As TextBox)
         Try
-            If controllo.Text.Substring(0, 7).ToLower = "http://" Then
+            If controllo.Text = "" OrElse controllo.Text.ToLower.StartsWith("http://") Then
                 'Non aggiungere
             Else
                 'Aggiungere
@@ -132,7 +132,7 @@ Module Funzioni
     ''' <remarks></remarks>
     Public Function UltimoGiornoMese()
         Dim Dt As DateTime = DateTime.Today
-        Return Date.Parse(DateTime.DaysInMonth(Dt.Year, Dt.Month) & "/" & Dt.Month & "/" & Dt.Year)
+        Return New Date(Dt.Year, Dt.Month, DateTime.DaysInMonth(Dt.Year, Dt.Month))
     End Function
     ''' <summary>
     ''' Ritorna l'ultimo giorno del mese in base alla nuova DataRiferimento
