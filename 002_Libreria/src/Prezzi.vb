@@ -116,13 +116,13 @@ Public Class Prezzi
     End Function
 
     ''' <summary>
-    ''' When no sale prices exist, this creates a one-slot array whose only element is Nothing. It
-    ''' then returns Nothing and Count_PrzV reports 1. An index past the end returns the last entry.
+    ''' When no sale prices exist, this returns Nothing and leaves the array unset. An index past
+    ''' the end returns the last entry.
     ''' </summary>
     Public Function Item_PrzV(ByVal index As Short) As _PrzV
 
-        'Se il prezzo di vendita è nothing lo dimensiona.
-        If Me._PrzVendita Is Nothing Then ReDim Me._PrzVendita(0)
+        'Se il prezzo di vendita è nothing restituisce nothing.
+        If Me._PrzVendita Is Nothing Then Return Nothing
 
 
         If index > Me._PrzVendita.Length - 1 Then index = Me._PrzVendita.Length - 1
@@ -186,7 +186,7 @@ Public Class Prezzi
 
         End If
 
-        If Me._PrzVendita Is Nothing Then
+        If Me._PrzVendita Is Nothing OrElse Me._PrzVendita.Length = 0 Then
 
             ReDim Me._PrzVendita(0)
         Else
@@ -258,7 +258,7 @@ Public Class Prezzi
                 Trovato = False
 
                 Dim Primo As Short
-                For Primo = 0 To Me._PrzVendita.Length - 1
+                For Primo = 0 To CInt(Count_PrzV()) - 1
                     If Me._PrzVendita(Primo).IDListino = L Then
                         Trovato = True
                         Exit For
@@ -276,7 +276,7 @@ Public Class Prezzi
 
             'Aggiornamento dati 
             Dim j As Short
-            For j = 0 To Me._PrzVendita.Length - 1
+            For j = 0 To CInt(Count_PrzV()) - 1
                 Trovato = False
                 Dim Primo As Short
                 For Primo = 0 To Idx - 1
@@ -305,6 +305,10 @@ Public Class Prezzi
                     Generale.Dbase.SQLAddrecord("PrzVendita")
                 End If
             Next
+
+            Dim PvAgg As New QueryGest("PrezziVendita")
+            PvAgg(0).Valore = Me._IDArt
+            DtPrzV = PvAgg.Dtable
 
         Else
             'Inserimento di tutto
