@@ -83,10 +83,11 @@ Public Class QueryGest
         For i = 0 To CType(appoggio.Length - 1, Short)
             _Campi(i).NomeCampo = appoggio(i)
         Next
+        Dim sql As String = _Query
         For i = 0 To CType(_Campi.Length - 1, Short)
-            _Query = _Query.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
+            sql = sql.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
         Next
-        Return Dbase.DatasetOpen(_Query, tabella)
+        Return Dbase.DatasetOpen(sql, tabella)
     End Function
 
 
@@ -105,10 +106,11 @@ Public Class QueryGest
         For i = 0 To CType(Appoggio.Length - 1, Short)
             _Campi(i).NomeCampo = Appoggio(i)
         Next
+        Dim sql As String = _Query
         For i = 0 To CType(_Campi.Length - 1, Short)
-            _Query = _Query.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
+            sql = sql.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
         Next
-        Return Dbase.EseguiQuery(_Query)
+        Return Dbase.EseguiQuery(sql)
     End Function
 
     Public Function commandbool() As Boolean
@@ -120,10 +122,11 @@ Public Class QueryGest
         For i = 0 To CType(Appoggio.Length - 1, Short)
             _Campi(i).NomeCampo = Appoggio(i)
         Next
+        Dim sql As String = _Query
         For i = 0 To CType(_Campi.Length - 1, Short)
-            _Query = _Query.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
+            sql = sql.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
         Next
-        Return Dbase.CommandBool(_Query)
+        Return Dbase.CommandBool(sql)
     End Function
 #Region " FUNCTION "
     Private Function FieldReturn() As Campo()
