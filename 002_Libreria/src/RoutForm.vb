@@ -572,6 +572,10 @@ Module RoutForm
 
             ' IDCategos holds the category ID as a String, or "" when the name is not found.
             Combo.Items.Clear()
+            If IDCategos = "" Then
+                _MSCat = New SottocategoSingle() {}
+                Exit Sub
+            End If
 
             Dim _NSottoCatego As Int16 = 0
 
