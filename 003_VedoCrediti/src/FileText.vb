@@ -66,8 +66,8 @@ Public Class FileText
         Get
             Dim x As Short
 
-            ' The index is clamped against the field count.
-            If index > _NumCampi - 1 Then index = _NumCampi - 1
+            ' The index is clamped against the row count.
+            If index > _NumRows - 1 Then index = _NumRows - 1
             If index < 0 Then index = 0
 
             If _NumCampi = 0 Then Return Nothing
@@ -146,7 +146,7 @@ Public Class FileText
         ' An empty file gives Nothing and leaves Matrice, _NumCampi and _NumRows unchanged.
         If MatriceRigaFile.Length = 0 Then Return Nothing
 
-        ' The first parsed line can hold up to 101 fields.
+        ' Each parsed line can hold up to 101 fields.
         ReDim MatriceString(0 To ConstNumCampi)
 
         Count = 0
@@ -183,8 +183,8 @@ Public Class FileText
                         ' The row count is the lines minus those skipped before the first parsed
                         ' line, and it is trimmed at the end.
                         ReDim Matrice(0 To MatriceRigaFile.Length - 1 - Count, 0 To PrimaCella - 1)
-                    ElseIf RigaAppoggio > Matrice.Length Then
-                        ReDim MatriceAppoggio(0 To RigaAppoggio - 1, 0 To PrimaCella - 1)
+                    ElseIf RigaAppoggio > UBound(Matrice, 1) OrElse PrimaCella > UBound(Matrice, 2) + 1 Then
+                        MatriceAppoggio = Ridimensiona(Matrice, System.Math.Max(RigaAppoggio + 1, UBound(Matrice, 1) + 1), System.Math.Max(CInt(PrimaCella), UBound(Matrice, 2) + 1))
                         Matrice = MatriceAppoggio
                     End If
 
@@ -194,7 +194,7 @@ Public Class FileText
 
                     ' The ReDim without Preserve clears the buffer, so no value from the previous
                     ' row carries over.
-                    ReDim MatriceString(0 To PrimaCella - 1)
+                    ReDim MatriceString(0 To ConstNumCampi)
                     RigaAppoggio = RigaAppoggio + 1
                 Else
                     Count = Count + 1
@@ -205,14 +205,26 @@ Public Class FileText
             End If
         Next
 
-        ' The field count comes from the last parsed row.
+        ' The field count comes from the width of the table.
+        If Matrice IsNot Nothing Then PrimaCella = UBound(Matrice, 2) + 1
         _NumCampi = PrimaCella
         _NumRows = RigaAppoggio
 
-        ReDim Preserve Matrice(0 To RigaAppoggio - 1, 0 To PrimaCella - 1)
+        Matrice = Ridimensiona(Matrice, RigaAppoggio, PrimaCella)
 
         Return Matrice
 
+    End Function
+
+    Private Shared Function Ridimensiona(ByVal Sorgente As String(,), ByVal Righe As Integer, ByVal Colonne As Integer) As String(,)
+        Dim Nuova As String(,) = New String(Righe - 1, Colonne - 1) {}
+        If Sorgente Is Nothing Then Return Nuova
+        For r As Integer = 0 To System.Math.Min(Righe, UBound(Sorgente, 1) + 1) - 1
+            For c As Integer = 0 To System.Math.Min(Colonne, UBound(Sorgente, 2) + 1) - 1
+                Nuova(r, c) = Sorgente(r, c)
+            Next
+        Next
+        Return Nuova
     End Function
 
     Public Sub Append(ByVal Campi As String())
@@ -250,6 +262,8 @@ Public Class FileText
     '- Cancella la matrice interna temporanea e svuota il file --'
     Public Sub EraseMatrice()
         Matrice = Nothing
+        _NumRows = 0
+        _NumCampi = 0
         File.Delete(_PathFile)
         File.Create(_PathFile).Close()
 
