@@ -103,6 +103,7 @@ Public Class ArtVendita
                 I = carica_Dosato(TmpArt, I)
             Else
                 TmpArt = New ClsArticolo(DTBase.Select("ID = " & rig.Item("ID")), rig.Item("ID"))
+                If I > UBound(Articoli) Then ReDim Preserve Articoli(I)
                 Articoli(I) = TmpArt
                 I = I + 1
             End If
@@ -189,6 +190,7 @@ Public Class ArtVendita
                         .IDTipoArticolo = ItemTmp.IDTipoArticolo
                     End With
                     TmpArt.PrezzoAcquisto = ItemTmp.PrezzoAcquisto
+                    If i > UBound(Articoli) Then ReDim Preserve Articoli(i)
                     Articoli(i) = TmpArt
                     i = i + 1
                 Else
