@@ -92,6 +92,11 @@ Public Class CLSRegCassa
                 x += 1
             End If
         Next
+        If x = 0 Then
+            _operazioni = Nothing
+            Exit Sub
+        End If
+        ReDim Preserve ra(x - 1)
         _operazioni = ra
     End Sub
 
@@ -146,9 +151,9 @@ Public Class CLSRegCassa
             Exit Sub
         End If
         For r As Short = 0 To _operazioni.Length - 1
-            ' Matching uses the untrimmed description and the quantity, and only the first match
+            ' Matching uses the trimmed description and the quantity, and only the first match
             ' is changed.
-            If _operazioni(r).Descrizione = Value.Articolo.Descrizione And
+            If _operazioni(r).Descrizione.Trim = Value.Articolo.Descrizione.Trim And
                 _operazioni(r).Quantita = Value.Quantita Then
                 _operazioni(r).Prezzo = CDbl(Value.prezzo)
                 Exit Sub
@@ -207,7 +212,7 @@ Public Class CLSRegCassa
             For r As Short = 0 To _operazioni.Length - 1
                 ' The matched line stays. A separate Storno line with quantity 1 is added, and its
                 ' IDArt 0 keeps it from ever merging.
-                If _operazioni(r).Descrizione = value.Articolo.Descrizione And _
+                If _operazioni(r).Descrizione.Trim = value.Articolo.Descrizione.Trim And _
                     _operazioni(r).Prezzo = CDbl(value.prezzo) Then
                     temp.Descrizione = _operazioni(r).Descrizione
                     temp.Operazione = EnuOperazione.Storno
@@ -489,8 +494,8 @@ Public Class CLSRegCassa
     Public Sub StampaPreconto(ByVal Impostazioni As StrImpostazioniPreconto, ByVal _Transazione As Transazioni)
         _Impostazioni = Impostazioni
 
-        ' The 101 slots hold up to 12 header and footer lines, so at most 89 items fit.
-        ReDim str(100)
+        ' The 101 slots hold the header and footer lines, and one more slot is added per item.
+        ReDim str(100 + _Transazione.count)
         Dim y As Short = 0
         str(y) = ReturnNumCharString(SetDocumenti.Default.NomeRagioneRiga1, _Impostazioni.CharRow)
         y += 1
@@ -513,7 +518,7 @@ Public Class CLSRegCassa
             Descrizione = _Transazione.Item(r).Articolo.Descrizione
             str(y) = _Transazione(r).Quantita & " " & _
                 ReturnNumCharString(Descrizione, _Impostazioni.CharRow - 8, Enuallinea.Left) & _
-                " " & ReturnNumCharString(Format(CDbl(_Transazione.Item(r).prezzo) * _Transazione.Item(r).Quantita, "###0.00"), 4, Enuallinea.Right)
+                " " & Format(CDbl(_Transazione.Item(r).prezzo) * _Transazione.Item(r).Quantita, "###0.00")
             y += 1
         Next
         str(y) = ReturnNumCharString("--------------------------------", _Impostazioni.CharRow)
