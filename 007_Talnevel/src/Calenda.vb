@@ -36,13 +36,21 @@ Public Class Calenda
 
         e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
         ' The grey shadow is drawn first, 3 pixels right and down, so the black number covers it.
-        e.Graphics.DrawString(TestoGiorno, FontGiorno, New System.Drawing.SolidBrush(ForeColorGiornoShadow), CSng(posXD + 3), CSng(PosYD + 3), StringFormat.GenericDefault)
-        e.Graphics.DrawString(TestoGiorno, FontGiorno, New System.Drawing.SolidBrush(ForeColorGiorno), CSng(posXD), CSng(PosYD), StringFormat.GenericDefault)
+        Using brushShadow As New System.Drawing.SolidBrush(ForeColorGiornoShadow)
+            e.Graphics.DrawString(TestoGiorno, FontGiorno, brushShadow, CSng(posXD + 3), CSng(PosYD + 3), StringFormat.GenericDefault)
+        End Using
+        Using brushGiorno As New System.Drawing.SolidBrush(ForeColorGiorno)
+            e.Graphics.DrawString(TestoGiorno, FontGiorno, brushGiorno, CSng(posXD), CSng(PosYD), StringFormat.GenericDefault)
+        End Using
 
 
-        e.Graphics.DrawString(TestoMese, FontMese, New System.Drawing.SolidBrush(ForeColorMese), CSng(posXM), CSng(PosYM), StringFormat.GenericDefault)
+        Using brushMese As New System.Drawing.SolidBrush(ForeColorMese)
+            e.Graphics.DrawString(TestoMese, FontMese, brushMese, CSng(posXM), CSng(PosYM), StringFormat.GenericDefault)
+        End Using
 
-        e.Graphics.DrawString(TestoGSetti, FontGSetti, New System.Drawing.SolidBrush(ForeColorGsetti), CSng(posXGS), CSng(PosYGS), StringFormat.GenericDefault)
+        Using brushGSetti As New System.Drawing.SolidBrush(ForeColorGsetti)
+            e.Graphics.DrawString(TestoGSetti, FontGSetti, brushGSetti, CSng(posXGS), CSng(PosYGS), StringFormat.GenericDefault)
+        End Using
 
     End Sub
 
