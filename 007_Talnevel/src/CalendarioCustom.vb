@@ -221,9 +221,19 @@ Public Class CalendarioCustom
                 Dim Fil As String = AA.ToString.Substring(2, 2) & Format(dDay.Month, "00") & Format(dDay.Day, "00") & sufCop
                 If IO.File.Exists(AppLocal & "Planner\Appuntamenti\" & Fil & ".xml") Then
                     Dim DS As New DataSet
-                    DS.ReadXml(AppLocal & "Planner\Appuntamenti\" & Fil & ".xml")
+                    Try
+                        DS.ReadXml(AppLocal & "Planner\Appuntamenti\" & Fil & ".xml")
+                    Catch ex As Exception
+                        MsgBox(ex.Message)
+                    End Try
                     Dim dt As New DataTable
                     dt = DS.Tables("Scheda")
+                    If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                        str1.TestoGr = "" : str1.TestoNor = "" : str1.Icona = CtrlSingleDay.EnuIcona.Nessuna
+                        str1.Testata = Format(str1.dataRiferimento, "dd MMMM")
+                        Me._GiorniSettimana(I) = str1
+                        Continue For
+                    End If
                     str1.Testata = Format(str1.dataRiferimento, "dd MMMM") & "     (" & dt.Rows.Count & ")"
                     Dim idx As Short = 0
                     For J As Short = 0 To dt.Rows.Count - 1
@@ -250,6 +260,7 @@ Public Class CalendarioCustom
             Next
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub CaricaGiorniInStruttura()
@@ -351,6 +362,12 @@ Public Class CalendarioCustom
                     DS.ReadXml(AppLocal & "Planner\Appuntamenti\" & Fil & ".xml")
                     Dim dt As New DataTable
                     dt = DS.Tables("Scheda")
+                    If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                        str1.TestoGr = "" : str1.TestoNor = "" : str1.Icona = CtrlSingleDay.EnuIcona.Nessuna
+                        str1.Testata = Format(str1.dataRiferimento, "dd MMMM")
+                        Me._GiorniMese(I) = str1
+                        Continue For
+                    End If
                     str1.Testata = Format(str1.dataRiferimento, "dd MMMM") & "     (" & dt.Rows.Count & ")"
                     Dim idx As Short = 0
                     For J As Short = 0 To dt.Rows.Count - 1
@@ -358,8 +375,8 @@ Public Class CalendarioCustom
                         ' done, idx stays 0 and the first row is shown.
                         If dt.Rows(J).Item("Fatto") = False Then idx = J : Exit For
                     Next
-                    ' An empty or missing "Scheda" table makes this throw. The outer Try then ends
-                    ' the whole loop, and later cells keep their earlier values.
+                    ' An empty or missing "Scheda" table was handled above as an empty day, so
+                    ' at least one row exists here.
                     str1.Icona = dt.Rows(idx).Item("IDIcona")
                     str1.TestoGr = dt.Rows(idx).Item("TxtGr")
                     str1.TestoNor = dt.Rows(idx).Item("TxtNr")
@@ -502,10 +519,15 @@ Public Class CalendarioCustom
             ' The previous selection gets its normal header colours back from _GiorniMese.
             ' Clicking the same cell again keeps it highlighted.
             If IndexSelected <> idx And IndexSelected <> -1 Then
-                Dim ctrls As CtrlSingleDay = Me.Controls("day" & Format(IndexSelected, "00"))
+                Dim ctrls As Object = Me.Controls("day" & Format(IndexSelected, "00"))
                 Dim TD As CtrlSingleDay.StrColor
-                TD.ColorLeft = Me._GiorniMese(IndexSelected).TestatacolorL
-                TD.ColorRight = Me._GiorniMese(IndexSelected).TestatacolorR
+                If TypeOf sender Is CtrlSingleDaySettimana Then
+                    TD.ColorLeft = Me._GiorniSettimana(IndexSelected).TestatacolorL
+                    TD.ColorRight = Me._GiorniSettimana(IndexSelected).TestatacolorR
+                Else
+                    TD.ColorLeft = Me._GiorniMese(IndexSelected).TestatacolorL
+                    TD.ColorRight = Me._GiorniMese(IndexSelected).TestatacolorR
+                End If
                 ctrls.TestataColor = TD
             End If
             IndexSelected = idx
