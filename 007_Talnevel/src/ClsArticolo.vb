@@ -639,7 +639,7 @@ Public Class ClsArticolo
     Public Property Confezione() As Double
         Get
             ' With no packaging loaded the size reads as 1, matching Confezioni_Items.
-            If _Conf Is Nothing Then
+            If _Conf Is Nothing OrElse _Conf.Length = 0 Then
                 Return 1
             Else
                 Return _Conf(0).Confezione
@@ -773,6 +773,8 @@ Public Class ClsArticolo
             Case CatTipology.Alimentari
                 IDTipo = 8
             Case CatTipology.TColor
+                IDTipo = 15
+            Case CatTipology.Peso
                 IDTipo = 9
             Case CatTipology.Ferramenta
                 IDTipo = 10
@@ -1004,7 +1006,7 @@ Public Class ClsArticolo
         With Generale.Dbase
             If Not (.myDataSet.Tables("Art_Composti") Is Nothing) Then
 
-                If _Composti.Length = 0 Then
+                If _Composti Is Nothing OrElse _Composti.Length = 0 Then
                     Generale.Dbase.SQLDelRecord("Bar_Composti", "IDArt = " & _ID)
                     Exit Sub
                 End If
@@ -1029,6 +1031,7 @@ Public Class ClsArticolo
                 End With
             End If
 
+            If _Composti Is Nothing Then Exit Sub
             For Each cmp As ClsComposti In _Composti
                 If cmp.ID = 0 Then
                     .SQLField("IDArt") = _ID
@@ -1270,7 +1273,7 @@ Public Class ClsArticolo
             For Each DrDose As DataRow In .Dtable.Rows
                 iddd = DrDose(0)
                 qtaDose = DrDose(1)
-                AbbinaDosi = DrDose(2)
+                AbbinaDosi = NullNum(DrDose(2), 0)
             Next
             .Kill()
             Return ReturnDosi(iddd, qtaDose, AbbinaDosi)
@@ -1611,10 +1614,11 @@ Public Class ClsArticolo
         Return _Conf(Index)
     End Function
     ''' <summary>
-    ''' Requires at least one entry in _Conf. Deletes stored sizes that are no longer in the list,
+    ''' Does nothing when _Conf is Nothing. Deletes stored sizes that are no longer in the list,
     ''' then inserts or updates each entry; barcodes are not written here.
     ''' </summary>
     Private Sub Save_Confezioni()
+        If _Conf Is Nothing Then Exit Sub
 
         If Not (Generale.Dbase.myDataSet.Tables("Art_Confezioni") Is Nothing) Then Generale.Dbase.myDataSet.Tables("Art_Confezioni").Clear()
         With New QueryGest("Art_Confezioni")
@@ -1724,7 +1728,7 @@ Public Class ClsArticolo
         Dim i As Short
         Dim ConfTemp(_Conf.Length - 2) As Confezioni
         Dim y As Short
-        If Index > _Conf.Length Then Exit Sub
+        If Index >= _Conf.Length Then Exit Sub
         y = 0
         i = 0
         For Each conf As Confezioni In _Conf
