@@ -135,6 +135,8 @@ Partial Public Class ClsDocumenti
             ' with this ID is updated.
             If _Trasporto.ID = 0 Then
                 Generale.Dbase.SQLAddrecord("Doc_Trasporto_" & _tabella)
+                ' Read back the ID of the row just added so a later save updates it.
+                _Trasporto.ID = Generale.Dbase.LastID("Doc_Trasporto_" & _tabella)
             Else
                 Generale.Dbase.SQLUpdateRecord("Doc_Trasporto_" & _tabella, "ID =" & _Trasporto.ID)
             End If
