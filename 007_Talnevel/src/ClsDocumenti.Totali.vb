@@ -49,8 +49,8 @@ Partial Public Class ClsDocumenti
 
             For i As Short = 0 To (_RiportoTotaliArts.Aliquote.Length - 1)
                 If _RiportoTotaliArts.Aliquote(i).Aliquota = aliquota Then
-                    _RiportoTotaliArts.Aliquote(i).Imponibile = CalcolaScontoDocReturnScontato(_RiportoTotaliArts.Aliquote(i).Imponibile + importoimponibile)
-                    _RiportoTotaliArts.Aliquote(i).Imposta = CalcolaScontoDocReturnScontato(_RiportoTotaliArts.Aliquote(i).Imposta + importoimposta)
+                    _RiportoTotaliArts.Aliquote(i).Imponibile += CalcolaScontoDocReturnScontato(importoimponibile)
+                    _RiportoTotaliArts.Aliquote(i).Imposta += CalcolaScontoDocReturnScontato(importoimposta)
                     aliquota = 0
                     importoimponibile = 0
                     importoimposta = 0
@@ -78,8 +78,13 @@ Partial Public Class ClsDocumenti
                     soloImportoIvaSpese += (Spese.Item(i).Importo / 100) * Spese.Item(i).IVA
                     For e As Short = 0 To (_RiportoTotaliArts.Aliquote.Length - 1)
                         If _RiportoTotaliArts.Aliquote(e).Aliquota = Spese.Item(i).IVA Then
-                            _RiportoTotaliArts.Aliquote(e).Imponibile += CalcolaScontoDocReturnScontato(Spese.Item(i).Importo)
-                            _RiportoTotaliArts.Aliquote(e).Imposta += CalcolaScontoDocReturnScontato(((Spese.Item(i).Importo / 100) * Spese.Item(i).IVA))
+                            If SetDocumenti.Default.ScontaAncheSpese = True Then
+                                _RiportoTotaliArts.Aliquote(e).Imponibile += CalcolaScontoDocReturnScontato(Spese.Item(i).Importo)
+                                _RiportoTotaliArts.Aliquote(e).Imposta += CalcolaScontoDocReturnScontato(((Spese.Item(i).Importo / 100) * Spese.Item(i).IVA))
+                            Else
+                                _RiportoTotaliArts.Aliquote(e).Imponibile += Spese.Item(i).Importo
+                                _RiportoTotaliArts.Aliquote(e).Imposta += (Spese.Item(i).Importo / 100) * Spese.Item(i).IVA
+                            End If
                             Exit For
                         End If
                     Next
@@ -289,11 +294,11 @@ Partial Public Class ClsDocumenti
             Dim I As Short = 0
             Dim t As Short = 0
             Dim Appoggio As New StrRichiamiDoc
-            ' Holds up to 101 line ids per source document, indices 0 to 100.
-            ReDim IDArrs(100)
+            ' Sized to the row count, an upper bound on the line ids of one source document.
+            ReDim IDArrs(q.Dtable.Rows.Count)
             For Each r As DataRow In q.Dtable.Rows
                 If Appoggio.ID <> r.Item("ID") Then
-                    If I <> 0 Then
+                    If Appoggio.ID <> 0 Then
                         ReDim Preserve IDArrs(0 To I - 1)
                         Appoggio.IDArts = IDArrs
                         conv(t) = Appoggio
@@ -302,7 +307,7 @@ Partial Public Class ClsDocumenti
                         ' over.
                         Appoggio = Nothing
                         I = 0
-                        ReDim IDArrs(100)
+                        ReDim IDArrs(q.Dtable.Rows.Count)
                     End If
                     Appoggio.ID = r.Item("ID")
                     Appoggio.Num = r("NumDoc")
