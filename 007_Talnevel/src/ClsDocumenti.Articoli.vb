@@ -66,10 +66,10 @@ Partial Public Class ClsDocumenti
             If IsDate(dtbRow("pagato")) Then Doc.pagato = dtbRow("pagato")
 
             '===================================CARICO SPEDITO=======================================
-            If IsDate(dtbRow("spedito")) Then Doc.pagato = dtbRow("spedito")
+            If IsDate(dtbRow("spedito")) Then Doc.spedito = dtbRow("spedito")
 
             '===================================CARICO CARICATO=======================================
-            If IsDate(dtbRow("caricato")) Then Doc.pagato = dtbRow("caricato")
+            If IsDate(dtbRow("caricato")) Then Doc.caricato = dtbRow("caricato")
 
             '===================================CARICO CONVERTITO=======================================
             Doc.Convertito = NullNum(dtbRow("convertito"))
