@@ -73,7 +73,7 @@ Partial Public Class ClsDocumenti
                   .Quantita = CDbl(row("Quantita"))
                End If
                If Not row("prezzodoc") Is DBNull.Value Then
-                  .Prezzo = CDbl(row("PrzAcquistoNoDoc"))
+                  .Prezzo = CDbl(row("prezzodoc"))
                Else
                   .Prezzo = CDbl(row("PrzAcquistoNoDoc"))
                End If
@@ -292,8 +292,8 @@ Partial Public Class ClsDocumenti
       End Sub
 
       ''' <summary>
-      ''' Lines are matched by ID only, ignoring Integrativo. The new array is sized for one
-      ''' removal, so the ID must be present.
+      ''' Lines are matched by ID only, ignoring Integrativo, so every line of the article goes. The
+      ''' new array is trimmed to the lines kept; the ID must be present.
       ''' </summary>
       Public Sub Del(ByVal OrdArt As StrOrdArticolo)
          Dim tmpOrd(_OrdArticoli.Length - 2) As StrOrdArticolo
@@ -308,6 +308,7 @@ Partial Public Class ClsDocumenti
 
          Next
 
+         ReDim Preserve tmpOrd(j - 1)
          _OrdArticoli = tmpOrd
       End Sub
       Public Sub Clear()
