@@ -562,7 +562,7 @@ Partial Public Class ClsDocumenti
             Q(1).Valore = IDDocumento
             ' No instalments gives Nothing, and the public SchedaPagamentiGiornoFisso field is
             ' left as it was.
-            If Q.Dtable.Rows.Count = 0 Then Return Nothing
+            If Q.Dtable.Rows.Count = 0 Then Q.Kill() : Return Nothing
             ' Fills the public field and returns that same array, so the schedule and
             ' SchedaPagamentiGiornoFisso share one array instance.
             ReDim SchedaPagamentiGiornoFisso(Q.Dtable.Rows.Count - 1)
