@@ -231,12 +231,11 @@ Partial Public Class ClsDocumenti
                         ii += 1
                     End If
                 Next
+                ReDim Preserve t(ii - 1)
                 _Spese = t
-            End If
-
-            ' Set to Nothing rather than left as a one-slot array, so Count returns 0 and Add
-            ' starts a fresh array.
-            If _Spese.Length = 1 Then
+            ElseIf _Spese.Length = 1 Then
+                ' Set to Nothing rather than left as a one-slot array, so Count returns 0 and Add
+                ' starts a fresh array.
                 _Spese = Nothing
             End If
 
@@ -319,6 +318,8 @@ Partial Public Class ClsDocumenti
 
                 i += 1
             Next
+
+            q.Kill()
 
 
         End Sub
@@ -443,7 +444,7 @@ Partial Public Class ClsDocumenti
 
                     ' When the destination has no postal code of its own, the one from the joined
                     ' municipality row is used.
-                    If row("cap") = "" Then
+                    If row("cap").ToString = "" Then
                         .cap = row("comucap").ToString.Trim
 
                     Else
@@ -461,6 +462,8 @@ Partial Public Class ClsDocumenti
                 _Destinazioni(i) = singDest
                 i += 1
             Next
+
+            q.Kill()
 
         End Sub
 
