@@ -155,6 +155,7 @@ Public Class ClsIntestatario
         ' The cached array is searched first. On a miss the registry is reloaded from the database
         ' and searched once more. If the ID is still absent, the function ends without a Return,
         ' so it yields a default structure with ID 0 and empty fields.
+        If MFornitori Is Nothing Then ReDim MFornitori(-1)
         For X As Short = 0 To MFornitori.Length - 1
             If MFornitori(X).ID = IDIntestatario Then Return MFornitori(X)
         Next
