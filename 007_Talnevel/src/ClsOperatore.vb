@@ -73,9 +73,9 @@ Public Class ClsOperatore
     End Sub
     Private Function RitornaValorePermesso(ByVal IDSezione As Integer) As Boolean
         If _IDGruppoOperatore = 1 Then Return True 'Amministrazione non verifica le autorizzazioni
-        ' If Autorizzazioni was never assigned, every section is allowed. An empty array instead
-        ' goes on to the defaults.
-        If _Permessi Is Nothing Then Return True
+        ' If Autorizzazioni was never assigned, every section takes the default, as with an
+        ' empty array.
+        If _Permessi Is Nothing Then Return COperatori.GetValueDefaultPermesso(IDSezione)
         For Each p As PermessiOperatore In _Permessi
             If IDSezione = p.ID Then Return p.abilitato
         Next
@@ -85,7 +85,7 @@ Public Class ClsOperatore
     End Function
     Private Function RitornaValorePermesso(ByVal Sezione As String) As Boolean
         If _IDGruppoOperatore = 1 Then Return True 'Amministrazione non verifica le autorizzazioni
-        If _Permessi Is Nothing Then Return True
+        If _Permessi Is Nothing Then Return COperatori.GetValueDefaultPermesso(Sezione)
 
         For Each p As PermessiOperatore In _Permessi
             ' The match ignores case and surrounding spaces. A Nothing section name throws.
