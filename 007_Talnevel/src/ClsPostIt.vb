@@ -322,7 +322,7 @@ Public Class ClsPostIt
             Dim n As Integer = x
             ' Only notes saved for a form with this name are shown. The others are skipped, but x
             ' still advances.
-            If _PostItItems(n).NomeFormContenitore = _frm.Name.ToString Then
+            If _PostItItems(n).NomeFormContenitore = _frm.Name.ToString AndAlso Not _frm.Controls.ContainsKey(Format(_PostItItems(n).Numero, "000000") & "PostIt") Then
                 ctrl = New PostIt()
                 'Attarengger lo style
                 ctrl.PostItStyle = _PostItItems(n).TypeStyle
