@@ -94,7 +94,7 @@ Public Class ClsPrimaNota
 
 
                 Item.Banca = row("Banca").ToString.Trim
-                If Not Item.carta Is Nothing Then Item.carta = row("Carta").ToString.Trim
+                If Not row("Carta") Is DBNull.Value Then Item.carta = row("Carta").ToString.Trim
                 Dim IDDoc As Integer = 0
                 If Not row("IDDocumento") Is DBNull.Value Then IDDoc = row("IDDocumento")
                 ' Operations linked to a document show "Documento" in place of their category.
@@ -223,6 +223,7 @@ Public Class ClsPrimaNota
                             If value.ID = IDr Then IDa = IDA_
                             If value.ID = IDA_ Then IDa = IDr
                             Dbase.SQLDelRecord("Primanota", "ID = " & IDa)
+                            If Not _Operazioni Is Nothing Then _Operazioni = Array.FindAll(_Operazioni, Function(op As _StrItem) op.Item.ID <> IDa)
 
                         End If
 
@@ -319,6 +320,7 @@ Public Class ClsPrimaNota
                     End If
                 Else
                     Modify = True
+                    If TabType = EnuTab.Trasferimento And I = 0 Then _IDDa = value.ID
                     Dbase.SQLUpdateRecord("PrimaNota", "ID = " & value.ID)
                 End If
 
@@ -490,7 +492,7 @@ Public Class ClsPrimaNota
         Dim newItem(Items.Length - 2) As StrSuddivisione
         Dim b As Short = 0
         For i As Int16 = 0 To Items.Length - 1
-            If Not Items(i).ID = IDSuddivisione Then
+            If Not Items(i).ID = IDSuddivisione OrElse b < i Then
                 newItem(b) = Items(i)
                 b += 1
             End If
@@ -637,7 +639,7 @@ Public Class ClsPrimaNota
     Function ReturnContoByIDBanca(ByVal IDbanca As Integer)
         Dim I As Int16 = 0
         For Each row As DataRow In dtConti.Rows
-            If row("IDbanca") = IDbanca Then Return Conti_Item(I)
+            If Not row("IDbanca") Is DBNull.Value AndAlso row("IDbanca") = IDbanca Then Return Conti_Item(I)
             I += 1
         Next
         Return Nothing
@@ -645,7 +647,7 @@ Public Class ClsPrimaNota
     Function ReturnContoByIDCarta(ByVal IDCarta As Integer)
         Dim I As Int16 = 0
         For Each row As DataRow In dtConti.Rows
-            If row("IDCarta") = IDCarta Then Return Conti_Item(I)
+            If Not row("IDCarta") Is DBNull.Value AndAlso row("IDCarta") = IDCarta Then Return Conti_Item(I)
             I += 1
         Next
         Return Nothing
@@ -1032,7 +1034,7 @@ Public Class ClsPrimaNota
         retItem.conto = DR(0)("conto")
         retItem.ID = DR(0)("ID")
         retItem.Principale = DR(0)("Principale")
-        retItem.Sede = DR(0)("Sede")
+        If Not DR(0)("Sede") Is DBNull.Value Then retItem.Sede = DR(0)("Sede")
 
         Return retItem
     End Function
@@ -1346,7 +1348,7 @@ Public Class ClsPrimaNota
             If _ItemChecked.Length = 0 Then Exit Sub
             For I As Int16 = 0 To _ItemChecked.Length - 1
                 If _Pagamenti(I).ElencoAcconti.Length > 1 Then
-                    Dim removedelemento As Boolean = False
+                    Dim removedelemento As Boolean = True
 
                     For I_ As Int16 = 0 To _Pagamenti(I).ElencoAcconti.Length - 1
                         If _ItemDilazionatiChecked(I, I_) Then
@@ -1452,6 +1454,7 @@ Public Class ClsPrimaNota
 
 
                     End Try
+                    ReDim accontiEle(0)
                     accontiEle(0) = Acconto
                     If Not row("IDDilazionato") Is DBNull.Value Then
                         Acconto = Nothing
