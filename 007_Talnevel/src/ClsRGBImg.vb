@@ -119,31 +119,31 @@ Public Class ClsRGBImg
                     Case 4 To 12
                         Dim DefB As Short = 0
                         Dim DefColMadd As Short = 0
-                        ' For hours 4 and 5 the quarter values replace the base rather than
-                        ' lowering it. At 4:20 DefB is -20, so channels rise by 20 beyond the
+                        ' For hours 4 and 5 the quarter values lower the base rather than
+                        ' replacing it. At 4:20 DefB is 160, so channels fall by 160 beyond the
                         ' fixed offsets.
                         If TCorruz = 4 Then
                             DefB = 180
                             If TQuarto = 2 Then
-                                DefB = -20
+                                DefB = DefB - 20
                             End If
                             If TQuarto = 3 Then
-                                DefB = -40
+                                DefB = DefB - 40
                             End If
                             If TQuarto = 4 Then
-                                DefB = -50
+                                DefB = DefB - 50
                             End If
                         End If
                         If TCorruz = 5 Then
                             DefB = 120
                             If TQuarto = 2 Then
-                                DefB = -20
+                                DefB = DefB - 20
                             End If
                             If TQuarto = 3 Then
-                                DefB = -40
+                                DefB = DefB - 40
                             End If
                             If TQuarto = 4 Then
-                                DefB = -50
+                                DefB = DefB - 50
                             End If
                         End If
                         If TCorruz = 6 Then
@@ -152,25 +152,25 @@ Public Class ClsRGBImg
                         If TCorruz = 7 Then
                             DefB = 60
                             If TQuarto = 2 Then
-                                DefB = -10
+                                DefB = DefB - 10
                             End If
                             If TQuarto = 3 Then
-                                DefB = -20
+                                DefB = DefB - 20
                             End If
                             If TQuarto = 4 Then
-                                DefB = -30
+                                DefB = DefB - 30
                             End If
                         End If
                         If TCorruz = 8 Then
                             DefB = 30
                             If TQuarto = 2 Then
-                                DefB = -10
+                                DefB = DefB - 10
                             End If
                             If TQuarto = 3 Then
-                                DefB = -20
+                                DefB = DefB - 20
                             End If
                             If TQuarto = 4 Then
-                                DefB = -30
+                                DefB = DefB - 30
                             End If
                         End If
                         If TCorruz = 9 Then
