@@ -248,9 +248,10 @@ Public Class ClsScorte
             Scorta.Scorta.IDArt = row.Item("IDArt")
             If row.Item("RiordMax") = True Then Scorta.Scorta.TipoRiordino = TipoRiordine.ScortaMinMax
             If row.Item("RiordConsumo") = True Then Scorta.Scorta.TipoRiordino = TipoRiordine.Consumo
-            ' Here RiordConsSM alone gives ConsumoAndScortaMinima whatever RiordConsumo holds, so
-            ' ScortaMinimaNoConsumo never comes out of this list.
-            If row.Item("RiordConsSM") = True Then Scorta.Scorta.TipoRiordino = TipoRiordine.ConsumoAndScortaMinima
+            ' RiordConsSM with RiordConsumo gives ConsumoAndScortaMinima, RiordConsSM alone gives
+            ' ScortaMinimaNoConsumo, as in the constructor.
+            If row.Item("RiordConsSM") = True And row.Item("RiordConsumo") = True Then Scorta.Scorta.TipoRiordino = TipoRiordine.ConsumoAndScortaMinima
+            If row.Item("RiordConsSM") = True And row.Item("RiordConsumo") = False Then Scorta.Scorta.TipoRiordino = TipoRiordine.ScortaMinimaNoConsumo
             If row.Item("RiordMax") = 0 And row.Item("RiordConsumo") = 0 And row.Item("RiordConsSM") = 0 Then Scorta.Scorta.TipoRiordino = TipoRiordine.None
             If row.Item("CSettimanale") = True Then Scorta.Scorta.Cadenza = TipoCadenza.Settimanale
             If row.Item("Bisettimanale") = True Then Scorta.Scorta.Cadenza = TipoCadenza.Bisettimanale
