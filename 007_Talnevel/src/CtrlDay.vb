@@ -245,7 +245,7 @@ Public Class CtrlDay
                     row.Item(7) = ""
                     row.Item(8) = ""
                     row.Item(9) = ""
-                    row.Item(10) = False
+                    row.Item(10) = _Eventi(i).GiornoIntero
                     row.Item(11) = True
                     ' An event starts and ends on the selected day.
                     row.Item(12) = DataApp.ToShortDateString
@@ -277,7 +277,7 @@ Public Class CtrlDay
                 File.Copy(AppLocal & "Planner\Appuntamenti\" & NomefileXml & ".xml", AppPath & "Planner\Appuntamenti\" & NomefileXml & ".xml", True)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -360,7 +360,7 @@ Public Class CtrlDay
                                 Dim i2 As Int16
                                 For i2 = Str.Riga To _Eventi.Length - 1
                                     If Not _Eventi(i2).Occupato Then
-                                        _Eventi(i2) = Str
+                                        _Eventi(i2) = y
                                         Exit For
                                     End If
                                 Next
