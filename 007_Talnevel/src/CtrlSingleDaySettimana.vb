@@ -184,11 +184,15 @@ Public Class CtrlSingleDaySettimana
             End With
             sk.ShowDialog()
             ' On Cancel the day is not reloaded, and the header text is left unchanged.
-            If sk.DialogResult = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+            If sk.DialogResult = System.Windows.Forms.DialogResult.Cancel Then sk.Dispose() : Exit Sub
             With sk.CtrlSingleDay1
                 Me.TextTestata = .TextTestata
             End With
             sk.Close()
+            sk.Dispose()
+            For i As Integer = CustomPanel2.Controls.Count - 1 To 0 Step -1
+                If TypeOf CustomPanel2.Controls(i) Is CtrlSingleDay Then CustomPanel2.Controls(i).Dispose()
+            Next
             ' Re-reads the day file so entries written while the dialog was open appear.
             CaricaEventi()
         End If
