@@ -357,6 +357,10 @@ Public Class DataListView
             Next
             Dim ValoreRiga As New System.Windows.Forms.ListViewItem(StrMatRtx)
             DListV.Items.Add(ValoreRiga)
+        Next
+        ' Colours are applied once every row is loaded, in display order, because a sorted list
+        ' places each new item at its sorted position.
+        For x = 0 To DListV.Items.Count - 1
             ' Even rows (0, 2, 4…) take colour A and odd rows take colour B. A back colour left at
             ' White counts as unset, so that row keeps the list colours and its fore colour is not
             ' applied either.
@@ -374,7 +378,6 @@ Public Class DataListView
             Else
                 ColoreRiga = False
             End If
-            x += 1
         Next
         ' Runs after the rows are loaded so the content can be measured. It starts at column 1
         ' when HideID is set, so the hidden column keeps width 0.
