@@ -20,12 +20,14 @@ Public Class FormFreezer
       PictureBox.SizeMode = PictureBoxSizeMode.AutoSize
       Dim g As Graphics = Form.CreateGraphics()
       With Form.ClientRectangle
-         PictureBox.Image = New Bitmap(.Width, .Height, g)
+         If .Width > 0 AndAlso .Height > 0 Then PictureBox.Image = New Bitmap(.Width, .Height, g)
          g.Dispose()
-         Dim gr As Graphics = Graphics.FromImage(PictureBox.Image)
-         ' Copies screen pixels, so any window overlapping the form is captured too.
-         gr.CopyFromScreen(Form.PointToScreen(New Point(.Left, .Top)), New Point(0, 0), New Size(.Width, .Height))
-         gr.Dispose()
+         If PictureBox.Image IsNot Nothing Then
+            Dim gr As Graphics = Graphics.FromImage(PictureBox.Image)
+            ' Copies screen pixels, so any window overlapping the form is captured too.
+            gr.CopyFromScreen(Form.PointToScreen(New Point(.Left, .Top)), New Point(0, 0), New Size(.Width, .Height))
+            gr.Dispose()
+         End If
       End With
       Form.Controls.Add(PictureBox)
       PictureBox.BringToFront()
@@ -37,7 +39,9 @@ Public Class FormFreezer
       If force Then FreezeCount = 0
       If FreezeCount > 0 Then Exit Sub
       Form.Controls.Remove(PictureBox)
+      Dim img As Image = PictureBox.Image
       PictureBox.Dispose()
+      If img IsNot Nothing Then img.Dispose()
       PictureBox = Nothing
    End Sub
    Public ReadOnly Property IsFrozen() As Boolean
