@@ -97,8 +97,8 @@ Public Class FrmBeneficiari
         Dim i As Int16
 
         For i = 0 To Beneficiari.Length - 1
-            ' Every line whose trimmed text equals the selected name is left out.
-            If Beneficiari(i).Trim <> NomeBeneficiario Then
+            ' Only the line at the selected row is left out.
+            If i <> row Then
                 TempBeneficiari(TempIndex) = Beneficiari(i)
                 TempIndex = TempIndex + 1
             End If
@@ -173,7 +173,7 @@ Public Class FrmBeneficiari
         NonPossoEliminare = VerificaNoteWithSottoCatego(idSottoCatego)
 
         If NonPossoEliminare = False Then
-            MsgBox("Impossibile Eliminare l'Elemento Selezionato", MsgBoxStyle.MsgBoxHelp)
+            MsgBox("Impossibile Eliminare l'Elemento Selezionato", MsgBoxStyle.Information)
             Exit Sub
         Else
             ' Calling the selection handler again refreshes ListView3 for the category that is
@@ -270,6 +270,7 @@ Public Class FrmBeneficiari
                 .ShowDialog()
                 NoteModificata = .modificato
                 .Close()
+                .Dispose()
             End With
             frm = Nothing
             ' When entries use the ID, the caller deletes only if the dialog's modificato flag is
@@ -333,6 +334,7 @@ Public Class FrmBeneficiari
                 .ShowDialog()
                 NoteModificata = .modificato
                 .Close()
+                .Dispose()
             End With
             frm = Nothing
             Return NoteModificata
