@@ -67,7 +67,7 @@ Public Class FrmCalcolatrice
                 Else
                     _num &= ","
                 End If
-            Case "bc" : _num = "0,00"
+            Case "bc" : _num = "0,00" : Operazione = EnuOperazione.Nessuna : _NumPrimaOperazione = 0
             Case "bback"
                 If _num.Length > 0 Then
                     _num = _num.Remove(_num.Length - 1)
@@ -82,6 +82,7 @@ Public Class FrmCalcolatrice
                 _percentuale = 0
                 PreOperazione()
                 Operazione = EnuOperazione.Nessuna
+                _NumPrimaOperazione = 0
                 Exit Sub
             Case "bpiu"
                 PreOperazione()
@@ -103,6 +104,7 @@ Public Class FrmCalcolatrice
                 _num = GeneraOperazione()
                 Label1.Text = _num
                 Operazione = EnuOperazione.Nessuna
+                _NumPrimaOperazione = 0
                 ' Hidden rather than closed, so the result stays readable in Label1.
                 Me.Hide()
                 Exit Sub
@@ -112,9 +114,9 @@ Public Class FrmCalcolatrice
     End Sub
 
     Private Sub PreOperazione()
-        ' Zero means no first operand is stored, so a chained operator first folds the pending
+        ' A pending operation means a first operand is stored, so a chained operator first folds the pending
         ' result into it: 2 + 3 + stores 5.
-        If _NumPrimaOperazione <> 0 Then
+        If Operazione <> EnuOperazione.Nessuna Then
             Label1.Text = GeneraOperazione()
             _NumPrimaOperazione = Label1.Text
             _num = ""
@@ -133,6 +135,7 @@ Public Class FrmCalcolatrice
     ''' </summary>
     Private Function GeneraOperazione()
         Dim _NumPrimaOperazione As Double = 0
+        If _num = "" AndAlso Operazione <> EnuOperazione.Nessuna Then Return Me._NumPrimaOperazione
         Select Case Operazione
             Case EnuOperazione.Diviso
                 _NumPrimaOperazione = Me._NumPrimaOperazione / _num
