@@ -130,9 +130,9 @@ Public Class FrmCercaArt
             "WHERE     (Articolo.IDCatego = " & _categoSearchArt(ComboCatego.SelectedIndex) & ") AND (PrzVendita.IDListino = " & IDlistino & ") AND " & _
             "(CodBar.Conf = 0) AND "
             If Not IsNumeric(TextBox1.Text) Then
-                condizione &= "(Articolo.Descrizione LIKE '%" & testo & "%') or Articolo.CodiceArticolo = '" & testo & "'"
+                condizione &= "((Articolo.Descrizione LIKE '%" & testo & "%') or Articolo.CodiceArticolo = '" & testo & "')"
             Else
-                condizione &= "(CodBar.CodBar = '" & testo & "') or Articolo.CodiceArticolo = '" & testo & "'"
+                condizione &= "((CodBar.CodBar = '" & testo & "') or Articolo.CodiceArticolo = '" & testo & "')"
             End If
             Dim TblDb As DataTable = Dbase.DatasetOpen(condizione, "SelArtCerca")
             Dim ecellitem(5) As String
