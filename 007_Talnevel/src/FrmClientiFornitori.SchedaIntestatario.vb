@@ -357,7 +357,7 @@ Partial Public Class FrmClientiFornitori
         Try
             ' Text shorter than seven characters makes Substring throw, and the empty Catch leaves
             ' it unchanged, so an empty field stays empty.
-            If TextBox15.Text.Substring(0, 7).ToLower <> "http://" Then
+            If TextBox15.Text.Substring(0, 7).ToLower <> "http://" AndAlso Not TextBox15.Text.ToLower.StartsWith("https://") Then
                 TextBox15.Text = "http://" & TextBox15.Text
             End If
         Catch ex As Exception
