@@ -164,9 +164,14 @@ Partial Public Class FrmClientiFornitori
     Private Sub DataGridView1_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles DataGridView1.EditingControlShowing
         e.CellStyle.BackColor = Color.Yellow
 
+        Dim txt As TextBox = TryCast(e.Control, TextBox)
+        If Not txt Is Nothing Then
+            RemoveHandler txt.KeyPress, AddressOf TextBox27_KeyPress
+            RemoveHandler txt.LostFocus, AddressOf TextBox27_LostFocus
+        End If
+
         ' Only column 4, the amount, gets the key and focus handlers.
-        If sender.CurrentCell.ColumnIndex = 4 And Not e.Control Is Nothing Then
-            Dim txt As TextBox = e.Control
+        If sender.CurrentCell.ColumnIndex = 4 And Not txt Is Nothing Then
             AddHandler txt.KeyPress, AddressOf TextBox27_KeyPress
             AddHandler txt.LostFocus, AddressOf TextBox27_LostFocus
 
@@ -195,8 +200,22 @@ Partial Public Class FrmClientiFornitori
             ' Expense types are re-read after the dialog closes, because it may have added new
             ' ones.
             _Spese = New ClsDocumenti.ClsSpeseDocumento(_Modalita)
+            Dim Importi As New Dictionary(Of String, Object())
+            For Each Riga As DataGridViewRow In DataGridView1.Rows
+                If Not Riga.Cells(2).Value Is Nothing Then
+                    Importi(Riga.Cells(2).Value.ToString) = New Object() {Riga.Cells(0).Value, Riga.Cells(4).Value}
+                End If
+            Next
+            DataGridView1.Rows.Clear()
             Call Carica_Spese()
+            For Each Riga As DataGridViewRow In DataGridView1.Rows
+                If Not Riga.Cells(2).Value Is Nothing AndAlso Importi.ContainsKey(Riga.Cells(2).Value.ToString) Then
+                    Riga.Cells(0).Value = Importi(Riga.Cells(2).Value.ToString)(0)
+                    Riga.Cells(4).Value = Importi(Riga.Cells(2).Value.ToString)(1)
+                End If
+            Next
         End With
+        Frm.Dispose()
 
     End Sub
 
@@ -543,7 +562,7 @@ Partial Public Class FrmClientiFornitori
         Select Case _IDTempoPagamento(sender.SelectedIndex)
             Case 2
                 ' Bonifico
-                If CheckedListBox2.GetItemChecked(2) Then
+                If CheckedListBox2.GetItemChecked(sender.SelectedIndex) Then
                     Abilita = True
                 Else
                     Abilita = False
