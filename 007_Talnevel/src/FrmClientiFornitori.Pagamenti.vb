@@ -100,7 +100,7 @@ Partial Public Class FrmClientiFornitori
                         ' Places the instalment list beside the ticked row, to the right of the
                         ' first column.
                         pnt.X = ListView1.Location.X + ListView1.Columns.Item(0).Width
-                        pnt.Y = ListView1.Items(item).Position.Y
+                        pnt.Y = ListView1.Location.Y + ListView1.Items(item).Position.Y
                         ListView3.Location = pnt
 
                         Dim DataRowItems(3) As String
