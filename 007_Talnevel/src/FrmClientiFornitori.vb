@@ -285,13 +285,12 @@ Partial Public Class FrmClientiFornitori
         If RadioButton5.Checked Then Dbase.SQLField("TrasportoaCura") = 2
         If RadioButton6.Checked Then Dbase.SQLField("TrasportoaCura") = 1
 
-        ' Only the first highlighted item counts. The branches below read the first checked item
-        ' of CheckedListBox2 instead.
-        If CheckedListBox1.SelectedIndices.Count > 0 Then
-            Dbase.SQLField("IDTipoPagamento") = _IDTipoPagamento(CheckedListBox1.SelectedIndices(0))
+        ' Only the first checked item counts, as in the branches below.
+        If CheckedListBox1.CheckedIndices.Count > 0 Then
+            Dbase.SQLField("IDTipoPagamento") = _IDTipoPagamento(CheckedListBox1.CheckedIndices(0))
         End If
-        If CheckedListBox2.SelectedIndices.Count > 0 Then
-            Dbase.SQLField("IDTempoPagamento") = _IDTempoPagamento(CheckedListBox2.SelectedIndices(0))
+        If CheckedListBox2.CheckedIndices.Count > 0 Then
+            Dbase.SQLField("IDTempoPagamento") = _IDTempoPagamento(CheckedListBox2.CheckedIndices(0))
         End If
 
         Dbase.SQLField("Accompagnatoria") = CheckBox1.Checked
