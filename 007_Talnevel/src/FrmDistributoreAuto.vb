@@ -227,7 +227,7 @@ Public Class FrmDistributoreAuto
         If ListView1.SelectedIndices.Count = 0 Then MsgBox("Selezionare un articolo dalla lista da eliminare", MsgBoxStyle.Information) : Exit Sub
         selItem = ListView1.SelectedIndices(0)
         ' With a single row left, removing it empties both the array and the list.
-        If _Articoli.Length = 1 Then _Articoli = Nothing : ListView1.Items.Clear() : Exit Sub
+        If _Articoli.Length = 1 Then _Articoli = Nothing : ListView1.Items.Clear() : Label17.Text = Format(0, "###0.00") : Label18.Text = Format(0, "###0.000") : Label19.Text = 0 : Exit Sub
         ' The new array has one fewer element. It is filled in order, skipping the selected index,
         ' so it stays aligned with ListView1 after RemoveAt.
         Dim Articoli(_Articoli.Length - 2) As StrArticoli
@@ -268,6 +268,7 @@ Public Class FrmDistributoreAuto
         If e.KeyChar = "." Then e.KeyChar = ","
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If _Articoli Is Nothing Then MsgBox("Nessun articolo da salvare!", MsgBoxStyle.Information) : Exit Sub
         Dim ds As New DataSet
         Dim DtH As New DataTable("DocDistributore")
         DtH.Columns.Add("Numero", Type.GetType("System.Int32"))
@@ -398,7 +399,7 @@ Public Class FrmDistributoreAuto
         Dim nomefile As Object = Format(numriferimento, "000") & datariferimento.Year.ToString.Substring(2, 2) & Format(datariferimento.Month, "00") & Format(datariferimento.Day, "00")
 
         ' Only Cancel aborts; a failed delete is ignored and the list is reloaded anyway.
-        Dim result As Short = MsgBox("Sei sicuro di eliminare la ricevuta selezionata?", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question)
+        Dim result As Short = MsgBox("Sei sicuro di eliminare la ricevuta selezionata?", MsgBoxStyle.OkCancel + MsgBoxStyle.Question)
         If result = MsgBoxResult.Cancel Then Exit Sub
         Try
             File.Delete(Generale.DatiPath & PathCarichi & "\" & nomefile & ".xml")
@@ -488,6 +489,7 @@ Public Class FrmDistributoreAuto
             'aggiorno il virtuale
             Dim maga1 As Object = maga(ComboBox2.SelectedIndex).ID
             If Not dbase.CommandBool("update Magazzini_Qu set quantita = quantita - " & quantita & " where IDArt = " & ID & " and IDMaga = " & maga1) Then
+                MsgBox("Articolo " & row("Descrizione") & " non modificato nel magazzino!", MsgBoxStyle.Exclamation)
 
             End If
 
