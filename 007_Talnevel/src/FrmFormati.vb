@@ -11,6 +11,7 @@ Public Class FrmFormati
 
     Private _Formati() As StrFormati
     Dim modifica As Boolean = False
+    Dim indiceModifica As Short = -1
 
     Private _IDCatego As Integer
     Public Property IDCatego() As Integer
@@ -33,6 +34,8 @@ Public Class FrmFormati
         index = ListBox1.SelectedIndex
         idformati = _Formati(index).ID
         Dbase.EseguiComando("delete from  Ristora_Formato where ID = " & idformati)
+        modifica = False
+        Button1.Enabled = False
         CaricaFormati()
     End Sub
 
@@ -91,7 +94,7 @@ Public Class FrmFormati
 
         '---Salva il formato
         If modifica Then
-            Dim Index As Short = ListBox1.SelectedIndex
+            Dim Index As Short = indiceModifica
             ' Single quotes are doubled so the description stays inside the SQL string literal.
             Dbase.EseguiComando("update Ristora_Formato set Descrizione = '" & TextBox1.Text.Replace("'", "''") & "', costosupp = " & costosupp & ", Big = " & bigindex & ", MezzaPorzio = " & mezzaportindex & " where ID = " & _Formati(Index).ID)
 
@@ -125,6 +128,7 @@ Public Class FrmFormati
         ' Clicking an item makes Save update that format; Nuovo switches back to inserting a new
         ' one.
         modifica = True
+        indiceModifica = ListBox1.SelectedIndex
         Button1.Enabled = True
 
         TextBox1.Text = ListBox1.Items.Item(ListBox1.SelectedIndex)
