@@ -6,8 +6,8 @@ Public Class FrmImpostaRete
     Dim ReteLocale As String = ""
     Dim Istanza As String = ""
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         If CheckBox1.Checked = False Then
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
             SetApp.Default.PostazionediRete = False
             SetApp.Default.NR = 0
             SetApp.Default.Save()
@@ -37,6 +37,7 @@ Public Class FrmImpostaRete
                     End If
                 End If
 
+                Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 With SetApp.Default
                     ' The radio buttons share one group, so only one is checked and NR ends up
                     ' between 1 and 5.
