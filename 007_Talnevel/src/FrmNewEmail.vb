@@ -74,7 +74,7 @@ Public Class FrmNewEmail
     Public Property BodyMsgStr() As String
         Get
             Dim ctrlO As editor = Me.tabPage1.Controls("editor1")
-            Return ctrlO.getHtml.toString
+            Return ctrlO.getHtml.innerHTML
         End Get
         Set(ByVal value As String)
             _HtmBodyStr = value
@@ -87,11 +87,11 @@ Public Class FrmNewEmail
         Me.Close()
     End Sub
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         If TextBox1.Text = "" Then
             MsgBox("Inserire l'oggetto dell'Email prima di continuare!", MsgBoxStyle.Information)
             Exit Sub
         End If
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         ' InviaEmail shows its own error message, so the dialog closes whether the send worked or
         ' not.
         InviaEmail()
@@ -176,6 +176,7 @@ Public Class FrmNewEmail
                 End Using
             Catch ex1 As Exception
                 MsgBox("exception: {0}" & ex1.ToString, MsgBoxStyle.Information)
+                Exit Sub
             End Try
             ' Each pick replaces Label3, so only the most recent attachment is sent.
             Me.Label3.Text = Data & "_" & Frag & ".zip"
@@ -184,10 +185,10 @@ Public Class FrmNewEmail
 
             Dim Dest As String = Generale.AppLocal & "Planner\Email\OutBox\" & System.IO.Path.GetFileName(nomefile)
             Me.Label3.Text = System.IO.Path.GetFileName(nomefile)
-            ' If a file with the same name is already in OutBox, it is kept and the new file is
-            ' not copied over it.
-            If IO.File.Exists(Dest) = False Then
-                System.IO.File.Copy(nomefile, Dest)
+            ' If a file with the same name is already in OutBox, the new file is copied over it,
+            ' unless the chosen file is that same file.
+            If String.Compare(System.IO.Path.GetFullPath(nomefile), System.IO.Path.GetFullPath(Dest.Replace("\"c, System.IO.Path.DirectorySeparatorChar)), True) <> 0 Then
+                System.IO.File.Copy(nomefile, Dest, True)
             End If
 
 
@@ -235,7 +236,7 @@ Public Class FrmNewEmail
 
             End If
 
-            Dim Msg As New System.Net.Mail.MailMessage
+            Using Msg As New System.Net.Mail.MailMessage
             ' When the list has entries they replace the combo text, which is then used only for
             ' the cache.
             If Me.ListBox1.Items.Count = 0 Then
@@ -252,7 +253,6 @@ Public Class FrmNewEmail
             End If
 
             Msg.Subject = Me.TextBox1.Text.Normalize
-            Msg.IsBodyHtml = True
             Dim edit As editor = Me.tabPage1.Controls("editor1")
             Dim comp As mshtml.IHTMLElement = edit.getHtml
             Dim a1 As String = "<html><head><title>" & Msg.Subject & "</title>"
@@ -303,6 +303,7 @@ Public Class FrmNewEmail
             oSmtp.PickupDirectoryLocation = Generale.AppLocal & "Planner\Email\OutBox\"
             oSmtp.DeliveryMethod = System.Net.Mail.SmtpDeliveryMethod.SpecifiedPickupDirectory
             oSmtp.Send(Msg)
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             Exit Sub
