@@ -16,6 +16,8 @@ Public Class FrmOperatori
                 Dbase.SQLDelRecord("Operatori", "ID = " & COperatori(ListBox1.SelectedIndex).ID)
                 COperatori = New clsOperatori
                 CaricaTutti()
+                OperatoreCorrente = Nothing
+                Button2.Text = "Conferma Inserimento"
                 TextBox1.Text = ""
                 TextBox2.Text = ""
                 TextBox3.Text = ""
@@ -44,18 +46,17 @@ Public Class FrmOperatori
             End If
         Next
 
-        If OperatoreCorrente Is Nothing Then
-            For i As Short = 0 To COperatori.Count - 1
-                If COperatori.Item(i).Nome.ToLower = TextBox1.Text.ToLower Then
-                    MsgBox("Attenzione, Utente già esistente, " & vbCr & _
-                           "Scegliere un altro Utente.", MsgBoxStyle.Exclamation)
-                    TextBox1.Text = ""
-                    TextBox2.Text = ""
-                    TextBox3.Text = ""
-                    Exit Sub
-                End If
-            Next
-        End If
+        For i As Short = 0 To COperatori.Count - 1
+            If OperatoreCorrente IsNot Nothing AndAlso COperatori.Item(i).ID = OperatoreCorrente.ID Then Continue For
+            If COperatori.Item(i).Nome.ToLower = TextBox1.Text.ToLower Then
+                MsgBox("Attenzione, Utente già esistente, " & vbCr & _
+                       "Scegliere un altro Utente.", MsgBoxStyle.Exclamation)
+                TextBox1.Text = ""
+                TextBox2.Text = ""
+                TextBox3.Text = ""
+                Exit Sub
+            End If
+        Next
 
         If TextBox1.Text = "" Or TextBox2.Text = "" Or TextBox3.Text = "" Then Exit Sub
 
@@ -148,7 +149,7 @@ Public Class FrmOperatori
             TextBox2.Text = OperatoreCorrente.password
             TextBox3.Text = OperatoreCorrente.password
             Button2.Text = "Modifica Utente Selez."
-            Button4.Visible = False
+            Button4.Visible = True
         End If
     End Sub
 
