@@ -133,7 +133,7 @@ Public Class FrmPlu
         End If
         If IsNumeric(PrezzoString) Then
             ' Digits are entered as cents, so pressing 1, 2 and 5 gives "125" and a price of 1.25.
-            PrezzoLibero = CInt(PrezzoString) / 100
+            PrezzoLibero = CDbl(PrezzoString) / 100
         Else
             PrezzoLibero = 0
         End If
