@@ -89,7 +89,7 @@ Public Class FrmReparti
         Generale.Dbase.SQLField("IvaVendita") = Me.ComboBox1.Text
         NL = Me.TextBox2.Text.Length
         If (NL > 49) Then
-            Me.TextBox2.Text = Me.TextBox2.Text.Substring(0, 48)
+            Me.TextBox2.Text = Me.TextBox2.Text.Substring(0, 49)
         End If
         Generale.Dbase.SQLField("Desc_Reparto") = Me.TextBox2.Text
         ' Label18 holds the ID of the last clicked row and reads "0" until a row is clicked.
