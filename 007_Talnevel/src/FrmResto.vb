@@ -134,8 +134,8 @@ Public Class FrmResto
             P1 = ImpoTastNum.Substring(0, ImpoTastNum.Length - 2)
             ' Leading zeros of the whole part are dropped only when it is above zero, so "00123"
             ' shows "1,23" while "005" keeps "0".
-            If CInt(ImpoTastNum.Substring(0, ImpoTastNum.Length - 2)) > 0 Then
-                P1 = CStr(CInt(ImpoTastNum.Substring(0, ImpoTastNum.Length - 2)))
+            If ImpoTastNum.Substring(0, ImpoTastNum.Length - 2).TrimStart("0"c) <> "" Then
+                P1 = ImpoTastNum.Substring(0, ImpoTastNum.Length - 2).TrimStart("0"c)
             End If
             Label2.Text = P1 & "," & ImpoTastNum.Substring(ImpoTastNum.Length - 2, 2)
         End If
