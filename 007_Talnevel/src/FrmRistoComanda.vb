@@ -400,7 +400,7 @@ Public Class FrmRistoComanda
         Indx = CShort(Indx + 1)
 
         ' "TOTALE €." is 9 characters, so padding the amount to CharRow-9 fills the line exactly.
-        stringaStampa(Indx) = "TOTALE €." & ReturnNumCharString(Format$(Totalefat, "###0.00"), CShort(_Impostazioni.CharRow - 9), Enuallinea.Right)
+        stringaStampa(Indx) = "TOTALE €." & ReturnNumCharString(Format$(Totalefat, "###0.00"), CShort(Math.Max(_Impostazioni.CharRow - 9, 0)), Enuallinea.Right)
         Indx = CShort(Indx + 1)
         stringaStampa(Indx) = "TOT PANETTI: " & CStr(totpanetti)
         Indx = CShort(Indx + 1)
@@ -516,6 +516,14 @@ Public Class FrmRistoComanda
             MsgBox("Attenzione, nessuna stampante installata!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
+        If ComboBox3.SelectedIndex < 0 Then
+            MsgBox("Attenzione, selezionare una stampante!", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        If Not IsNumeric(TextBox3.Text) Then
+            MsgBox("Attenzione, valore di fine riga non valido!", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         With SetRistoImpoStampa.Default
             .Stampante = CStr(ComboBox3.Items.Item(ComboBox3.SelectedIndex))
             .CharSize = CInt(ComboBox4.Items.Item(ComboBox4.SelectedIndex))
@@ -558,6 +566,7 @@ Public Class FrmRistoComanda
         anagrafica.Text = "Scheda nuovo Cliente"
         anagrafica.ImpostaAgente = FrmClientiFornitori.EnumIntestatario.Cliente
         anagrafica.ShowDialog()
+        anagrafica.Dispose()
         Carica_Fornitori()
     End Sub
 
@@ -793,13 +802,17 @@ Public Class FrmRistoComanda
         ypos = 10
         deltaY = 0
         ' The running number is printed large at the top, in Arial 36, above the ticket lines.
-        e.Graphics.DrawString(ReturnNumCharString(CStr(_Contatore), CShort(_Impostazioni.CharRow), Enuallinea.Center), New Font("Arial", 36, FontStyle.Bold), Brushes.Black, xpos, ypos + deltaY)
+        Using fontNumero As New Font("Arial", 36, FontStyle.Bold)
+            e.Graphics.DrawString(ReturnNumCharString(CStr(_Contatore), CShort(_Impostazioni.CharRow), Enuallinea.Center), fontNumero, Brushes.Black, xpos, ypos + deltaY)
+        End Using
 
         Dim beginy As Integer = 80
-        For i As Int16 = 0 To CShort(stringaStampa.Length - 1)
-            deltaY = (distanzaverticale * i) + beginy
-            e.Graphics.DrawString(stringaStampa(i), New Font(_Impostazioni.CharFont, _Impostazioni.CharSize, FontStyle.Bold), Brushes.Black, xpos, ypos + deltaY)
-        Next
+        Using fontRiga As New Font(_Impostazioni.CharFont, _Impostazioni.CharSize, FontStyle.Bold)
+            For i As Int16 = 0 To CShort(stringaStampa.Length - 1)
+                deltaY = (distanzaverticale * i) + beginy
+                e.Graphics.DrawString(stringaStampa(i), fontRiga, Brushes.Black, xpos, ypos + deltaY)
+            Next
+        End Using
 
     End Sub
 End Class
