@@ -153,8 +153,8 @@ Public Class FrmSchedaOrdineArticoliVari
     Private Sub CaricaConsumi()
         Dim i As Short
         Dim x As Short
-        ' One row counter per tab, for tab indexes 0 to 6.
-        Dim IndexRow(6) As Short
+        ' One row counter per tab.
+        Dim IndexRow(Tab1.TabCount - 1) As Short
         Dim Consumi As String = ""
         Dim Index, Riga As Short
         Dim Data As Date
@@ -208,7 +208,7 @@ Public Class FrmSchedaOrdineArticoliVari
         c2 = 0
         c3 = 0
         gestTab = New RoutForm.ClsGestTabacos
-        Dim IndexRow(6) As Short
+        Dim IndexRow(Tab1.TabCount - 1) As Short
         Dim num As String
 
         For x As Short = 0 To OrdArticoli.Count - 1
@@ -222,11 +222,12 @@ Public Class FrmSchedaOrdineArticoliVari
                 c2 = OrdArticoli(x).Ordine
                 num = OrdArticoli(x).Ordine
                 ' With reordering on, no stored order and consumption above half a pack, this
-                ' orders consumption divided by pack size, rounded by CInt. A pack of 10 with
-                ' consumption 35 gives 3.5, which becomes 4; consumption 25 gives 2.5, which
-                ' becomes 2 because CInt rounds halves to even.
+                ' orders consumption divided by pack size, rounded by CInt, as units of whole
+                ' packs. A pack of 10 with consumption 35 gives 3.5, which becomes 4 packs (40
+                ' units); consumption 25 gives 2.5, which becomes 2 packs because CInt rounds
+                ' halves to even.
                 If OrdArticoli(x).Scorta.RiordNone = False And OrdArticoli(x).Ordine = 0 And OrdArticoli(x).Consumi > OrdArticoli(x).Confezione / 2 Then
-                    num = CStr(CInt(OrdArticoli(x).Consumi / OrdArticoli(x).Confezione))
+                    num = CStr(CInt(OrdArticoli(x).Consumi / OrdArticoli(x).Confezione) * OrdArticoli(x).Confezione)
                 End If
                 ' RiordNone forces zero even when a stored order quantity exists.
                 If OrdArticoli(x).Scorta.RiordNone Then
@@ -286,6 +287,8 @@ Public Class FrmSchedaOrdineArticoliVari
         ' Columns 0 to 2 are Iva, Codice and Descrizione; only later columns get the key handlers.
         If sender.CurrentCell.ColumnIndex > 2 And e.Control IsNot Nothing Then
             Dim TxtBox As TextBox = CType(e.Control, TextBox)
+            RemoveHandler TxtBox.KeyPress, AddressOf TextBox1_KeyPress
+            RemoveHandler TxtBox.LostFocus, AddressOf TextBox1_LostFocus
             AddHandler TxtBox.KeyPress, AddressOf TextBox1_KeyPress
             AddHandler TxtBox.LostFocus, AddressOf TextBox1_LostFocus
         End If
@@ -315,10 +318,10 @@ Public Class FrmSchedaOrdineArticoliVari
     Private Sub OrdDataV_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles OrdDataVProva.CellEndEdit
         Dim appo2 As Double
         Dim Confezione As Double
-        If IsNumeric(sender.text) Then
-            sender.text = Funzioni.CtrlNDec(sender.Text, 3)
+        If IsNumeric(sender.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
+            sender.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Funzioni.CtrlNDec(CStr(sender.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), 3)
         Else
-            sender.text = "0,000"
+            sender.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "0,000"
         End If
 
         If sender.SelectedCells(0).Value > 0 Then
