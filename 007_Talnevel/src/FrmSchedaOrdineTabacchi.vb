@@ -85,7 +85,7 @@ Public Class FrmSchedaOrdineTabacchi
         '' determino la data riferimento - Di Base se in modifica non calcolo a ritroso
 
         If RadioButton1.Checked = True Then '' settimanale
-            DataRiferimento = Date.Now.AddDays(-8).Date
+            DataRiferimento = Date.Now.AddDays(-7).Date
         End If
         If RadioButton2.Checked = True Then '' quindicinale
             DataRiferimento = Date.Now.AddDays(-15).Date
@@ -350,6 +350,8 @@ Public Class FrmSchedaOrdineTabacchi
         ' column.
         If sender.CurrentCell.ColumnIndex > 2 And (Not e.Control Is Nothing) Then
             Dim txtBox As TextBox = DirectCast(e.Control, TextBox)
+            RemoveHandler txtBox.KeyPress, AddressOf TextBox1_KeyPress
+            RemoveHandler txtBox.LostFocus, AddressOf TextBox1_LostFocus
             AddHandler txtBox.KeyPress, AddressOf TextBox1_KeyPress
             AddHandler txtBox.LostFocus, AddressOf TextBox1_LostFocus
         End If
@@ -390,10 +392,10 @@ Public Class FrmSchedaOrdineTabacchi
 
         '' qua va controllata la cella che si e' modificata
         Dim Confezione As Double
-        If IsNumeric(sender.text) = True Then
-            sender.text = CtrlNDec(sender.text, 3)
+        If IsNumeric(sender.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) = True Then
+            sender.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = CtrlNDec(sender.Rows(e.RowIndex).Cells(e.ColumnIndex).Value, 3)
         Else
-            sender.text = "0,000"
+            sender.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "0,000"
         End If
 
         '' controllo che abbiano inserito una quantita
