@@ -23,6 +23,9 @@ Public Class FrmSupplementi
         CaricaSupplementi()
 
     End Sub
+    Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
+        CaricaSupplementi()
+    End Sub
     Private Sub CaricaSupplementi()
         ' The cached table is emptied before it is reloaded under the same name.
         If Not Dbase.myDataSet.Tables("DtSupplementi") Is Nothing Then
@@ -41,15 +44,15 @@ Public Class FrmSupplementi
 
         Dim dtSup As DataTable = Dbase.DatasetOpen("Select * from Ristora_Supplementi where IDCatego = " & _IDCatego & " order by " & Ordine & ", Descrizione", "DtSupplementi")
 
+        ListView10.Items.Clear()
+        ListView11.Items.Clear()
+
         If dtSup.Rows.Count = 0 Then
             Exit Sub
         End If
 
         Dim vItem(2) As String
         Dim Esc(2) As String
-
-        ListView10.Items.Clear()
-        ListView11.Items.Clear()
 
         For Each Row As DataRow In dtSup.Rows
             ' A row can have both flags set and then appears in both lists.
@@ -115,6 +118,7 @@ Public Class FrmSupplementi
 
         TextBox1.Text = ""
         TextBox2.Text = "0,00"
+        CheckBox1.Enabled = True
 
         ' The lists are reloaded from the database instead of adding the item directly, so the new
         ' entry appears in its stored order.
@@ -315,6 +319,7 @@ Public Class FrmSupplementi
         TextBox1.Text = sender.items(selindex).subitems(1).text
         If TabControl1.SelectedIndex = 0 Then TextBox2.Text = sender.items(selindex).subitems(2).text
 
+        CheckBox1.Checked = False
         CheckBox1.Enabled = False
 
     End Sub
