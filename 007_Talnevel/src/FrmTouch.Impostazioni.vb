@@ -38,15 +38,15 @@ Partial Public Class FrmTouch
         ' The list view's scroll range is read through user32, which other systems (Mono) lack.
         If Environment.OSVersion.Platform <> PlatformID.Win32NT Then Exit Sub
         Dim m_SCI As SCROLLINFO
-        m_SCI.cbSize = 200
+        m_SCI.cbSize = Marshal.SizeOf(m_SCI)
         m_SCI.fMask = SIF_RANGE Or SIF_PAGE Or SIF_POS
         Dim Risultato As Integer
 
         Dim Ris As Integer = GetScrollInfo(Lview.Handle, SB_VERT, m_SCI)
-        VScroll.LargeChange = m_SCI.cbSize
+        VScroll.LargeChange = 200
         ' Maximum is the list view's range minus its page, plus LargeChange, so the highest value
         ' the user can reach lines up with the list view's last page.
-        VScroll.Maximum = m_SCI.nMax - m_SCI.nPage + m_SCI.cbSize
+        VScroll.Maximum = m_SCI.nMax - m_SCI.nPage + VScroll.LargeChange
         Risultato = Win32.SendMessage(Lview.Handle, LVM_SETICONSPACING, 0, cy + cx)
     End Sub
 
@@ -396,7 +396,7 @@ Partial Public Class FrmTouch
         ' Carica Stato Magazzino
         ' '' GESTIONE MAGAZZINO
         Dim Magazzini As New ClsDocumenti.Magazzini
-        For i As Short = 0 To Magazzini.count
+        For i As Short = 0 To Magazzini.count - 1
             ' The first warehouse whose ID matches IDMagazzino is taken.
             If Magazzini(i).ID = SetVendita.Default.IDMagazzino Then
                 Stato.Magazzino = Magazzini(i)
