@@ -12,6 +12,7 @@ Partial Public Class FrmTouch
         ' panel made again and the first category shown).
         Dim frmR As New FrmRiorganizzaST With {.Owner = Me, .IDCatego = Catego.ID}
         frmR.ShowDialog(Me)
+        frmR.Dispose()
         frmR = Nothing
         ListCatego.RicaricaDatatableST()
         IndexSt = 0
@@ -386,7 +387,7 @@ Partial Public Class FrmTouch
                 IDArt = CurrPhoto.IDArt
                 index = CType(PhotoListView1.SelectedIndices(0), Short)
 
-                art = MyArts.OpenArticolo(index)
+                art = MyArts.OpenArticolo(IndexArt)
 
                 Select Case art.IDTipologia
 
@@ -518,7 +519,9 @@ Partial Public Class FrmTouch
         If e.KeyChar = "*" Then
             e.KeyChar = ChrW(0)
             ' The typed number becomes the quantity for the next item.
-            Generale.Stato.Quantita = CDbl(TxtEnter.Text)
+            If IsNumeric(TxtEnter.Text) Then
+                Generale.Stato.Quantita = CDbl(TxtEnter.Text)
+            End If
             TxtEnter.Text = ""
         End If
 
@@ -557,7 +560,7 @@ Partial Public Class FrmTouch
                     ' For periodicals, the five characters after the first 13 of the code are
                     ' passed on as an extra code.
                     If sender.text.ToString.Length > 13 Then
-                        Istr = sender.text.ToString.Substring(13, 5)
+                        Istr = Mid(sender.text.ToString, 14, 5)
                     End If
                     CaricaTransazioneEdicola(art, mult, Istr)
                     TxtEnter.Text = ""
