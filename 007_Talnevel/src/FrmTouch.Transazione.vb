@@ -97,9 +97,9 @@ Partial Public Class FrmTouch
                     StrEd.Uscita = Uscita
 
                 End If
-                ' Reached for every sale with an explicit issue, so it is logged as pending
-                ' whether stock was found, the first row was reused or the issue was not loaded.
-                AddSospesi(Myart.ID, Uscita)
+                ' Logged as pending only when no stock was found, whether the first row was reused
+                ' or the issue was not loaded.
+                If Not BolUscita Then AddSospesi(Myart.ID, Uscita)
             Else
                 qu = DtEdicola.Rows(0)("QM")
                 StrEd.ID = DtEdicola.Rows(0)("ID")
