@@ -356,6 +356,8 @@ Partial Public Class FrmTouch
 
     Private Sub Cambia_Prezzo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
 
+        If ListView2.SelectedIndices.Count = 0 Then Exit Sub
+
         FrmTastNum.ShowDialog()
 
         Dim NuovoPrezzo As String = FrmTastNum.Label1.Text
