@@ -86,7 +86,8 @@ Partial Public Class FrmTouch
             For i = 0 To TransazioneInCorso.count - 1
                 tr = TransazioneInCorso(i)
                 If tr.Articolo.IDIva <> 4 Then
-                    If CDbl(tr.prezzo) * tr.Quantita > CDbl(TransazioneInCorso(CDbl(PosCatego)).prezzo) * TransazioneInCorso(CDbl(PosCatego)).Quantita Then
+                    If TransazioneInCorso(CDbl(PosCatego)).Articolo.IDIva = 4 OrElse _
+                        CDbl(tr.prezzo) * tr.Quantita > CDbl(TransazioneInCorso(CDbl(PosCatego)).prezzo) * TransazioneInCorso(CDbl(PosCatego)).Quantita Then
                         PosCatego = i
                     End If
                     Imp += CDbl(tr.prezzo) * tr.Quantita
@@ -189,8 +190,8 @@ Partial Public Class FrmTouch
     End Sub
 
     Private Sub SalvaVincite(ByVal IDArt As Integer, ByVal Vincita As Double, ByVal Seriale As String)
-        ' The running totals are reduced before the category lookup. The Exit Sub below therefore
-        ' leaves them reduced and writes no Lotterie_Vincite record.
+        ' The running totals are reduced before the category lookup. The Exit Sub below restores
+        ' them first and writes no Lotterie_Vincite record.
         Stato.ImportoTransazioni -= Vincita
         Stato.ImportoTransazioniOperatore -= Vincita
 
@@ -200,6 +201,8 @@ Partial Public Class FrmTouch
                 Reparto = CShort(ListCatego.CategoField("LOTTERIE", RoutForm.CategoSys.campo.Reparto))
             Catch ex As Exception
                 MsgBox("Attenzione, l'articolo appartiene a una categoria disabilitata!", MsgBoxStyle.Exclamation)
+                Stato.ImportoTransazioni += Vincita
+                Stato.ImportoTransazioniOperatore += Vincita
                 Exit Sub
             End Try
 
@@ -329,8 +332,9 @@ Partial Public Class FrmTouch
             If Arti Is Nothing Then
                 MsgBox("Articolo non Trovato!", MsgBoxStyle.Exclamation)
                 TxtEnter.Text = ""
+            Else
+                CaricaTransazione(Arti, 1)
             End If
-            CaricaTransazione(Arti, 1)
             fls.Close()
             SpostaFocus()
         Else
