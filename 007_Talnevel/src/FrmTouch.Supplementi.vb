@@ -360,12 +360,14 @@ Partial Public Class FrmTouch
                     If Not AggSuppleUt Then
                         MsgBox("Selezionare un articolo a cui aggiungere al supplemento...!!!", MsgBoxStyle.Exclamation)
                         TRistoraSupplementocorrente = Nothing
+                        .Dispose()
                         Exit Sub
                     End If
                 End If
                 TRistoraSupplementocorrente = Nothing
             End If
             .Close()
+            .Dispose()
         End With
     End Sub
 
