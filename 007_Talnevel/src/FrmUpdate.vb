@@ -30,7 +30,7 @@ Public Class FrmUpdate
     Private _AggiornaSoloPrezzi As Boolean = False
     Public WriteOnly Property VaialDunque() As Boolean
         Set(ByVal value As Boolean)
-            _VaiAlDunque = True
+            _VaiAlDunque = value
         End Set
     End Property
     Private _VaiAlDunque As Boolean = False
@@ -77,6 +77,10 @@ Public Class FrmUpdate
         Button2.Enabled = True
         Button1.Enabled = True
         Timer2.Enabled = False
+        If e.Error IsNot Nothing OrElse e.Cancelled Then
+            If e.Error IsNot Nothing Then MsgBox(e.Error.Message)
+            Exit Sub
+        End If
         ProgressBar1.Value = 100
         If _AggiornaSoloPrezzi Then
             Text = "Aggiornamento dei Prezzi Tabacchi"
@@ -264,7 +268,11 @@ Public Class FrmUpdate
             Dim risposta As Short
             For i = 0 To .numeroRighe - 1
                 IDArt = 0
-                lista = listino.Select("codicearticolo like '" & .Riga(i, 0) & "' or codicearticolo like'" & Format(CInt(.Riga(i, 0)), "000") & "'")
+                If IsNumeric(.Riga(i, 0)) Then
+                    lista = listino.Select("codicearticolo like '" & .Riga(i, 0) & "' or codicearticolo like'" & Format(CInt(.Riga(i, 0)), "000") & "'")
+                Else
+                    lista = New DataRow() {}
+                End If
                 If lista.Length > 0 Then
                     Dim j As Short
                     For j = 0 To lista.Length - 1
@@ -274,7 +282,7 @@ Public Class FrmUpdate
                         End If
                     Next j
                 End If
-                If IDArt > 0 And IsNumeric(.Riga(i, 0)) And .Riga(i, 1) <> "" Then
+                If IDArt > 0 And IsNumeric(.Riga(i, 0)) And .Riga(i, 1) <> "" And IsNumeric(.Riga(i, 2)) Then
                     descrizione = Replace(.Riga(i, 1), "&", "ß")
                     If SetUpdate.Default.ChiestoUpdateDescrizione = False Then
                         risposta = MsgBox("Vuoi Modificare anche la descrizione degli articoli?", vbInformation + vbYesNo)
@@ -288,12 +296,13 @@ Public Class FrmUpdate
                     End If
                     Dim newdesc As String = ""
                     If SetUpdate.Default.UpdatePrezzi_Descrizione Then newdesc = ", Descrizione = '" & Replace(descrizione, "'", "`") & "'"
-                    nullo = Dbase.EseguiCommandF("update articolo set przAcquistoNodoc = " & Replace(.Riga(i, 2), ",", ".") & newdesc & " where IDCatego = 1 AND ID = " & IDArt) = 0
+                    Dim prezzo As String = Val(Replace(.Riga(i, 2), ",", ".")).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                    nullo = Dbase.EseguiCommandF("update articolo set przAcquistoNodoc = " & prezzo & newdesc & " where IDCatego = 1 AND ID = " & IDArt) = 0
                     If nullo Then
                         MsgBox("Attenzione, Articolo " & .Riga(i, 1) & " non trasferito...", MsgBoxStyle.Exclamation)
                     End If
                     If IDArt > 0 Then
-                        nullo = Dbase.EseguiCommandF("update PrzVendita set PrzVendita = " & Replace(.Riga(i, 2), ",", ".") & " where IDArt = " & IDArt) = 0
+                        nullo = Dbase.EseguiCommandF("update PrzVendita set PrzVendita = " & prezzo & " where IDArt = " & IDArt) = 0
                         If nullo Then
                             MsgBox("Attenzione, Articolo " & .Riga(i, 1) & " non trasferito...", MsgBoxStyle.Exclamation)
                         End If
@@ -359,6 +368,7 @@ Public Class FrmUpdate
 
         If _VaiAlDunque Then
             AvviaInstallazioneAggiornamentoProgramma()
+            Exit Sub
         End If
 
         If Not _AggiornaSoloPrezzi Then
