@@ -316,8 +316,8 @@ Public Class FrmVincite
         ' Crystal formula text must be a quoted string literal, so the surrounding double quotes
         ' are required.
         Rpt.DataDefinition.FormulaFields("UnboundString1").Text = """Stampa del " & MonthCalendar1.SelectionStart & """"
-        Rpt.DataDefinition.FormulaFields("UnboundNumber1").Text = Pagamenti
-        Rpt.DataDefinition.FormulaFields("UnboundNumber2").Text = Imposto
+        Rpt.DataDefinition.FormulaFields("UnboundNumber1").Text = Pagamenti.ToString(System.Globalization.CultureInfo.InvariantCulture)
+        Rpt.DataDefinition.FormulaFields("UnboundNumber2").Text = Imposto.ToString(System.Globalization.CultureInfo.InvariantCulture)
         ' The balance is sold minus paid. For example, 120 sold and 45 paid prints "Saldo: 75,00"
         ' under a comma-decimal culture.
         Rpt.DataDefinition.FormulaFields("UnboundString2").Text = """Saldo: " & Format(Imposto - Pagamenti, "###0.00") & """"
