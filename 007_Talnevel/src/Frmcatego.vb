@@ -242,6 +242,7 @@ Public Class FrmCatego
 
 
     Private Sub DEL_CATEGORIA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If ListView2.SelectedIndices.Count = 0 Then Exit Sub
         Dim Catego As String = ListView2.Items(ListView2.SelectedIndices(0)).SubItems(1).Text
         If CatSys.CategoSistema(Catego) Then
             MsgBox("Impossibile eliminare la Categoria selezionata, Categoria di sistema!", MsgBoxStyle.Exclamation)
@@ -385,7 +386,7 @@ Public Class FrmCatego
             Loop
             dr.Close()
             ' The first subcategory is preselected; a save that finds an existing name updates the
-            ' selected row.
+            ' matching row.
             If ListView3.Items.Count > 0 Then ListView3.Items(0).Selected = True
         End If
     End Sub
@@ -421,6 +422,10 @@ Public Class FrmCatego
         Dim Since As Boolean = False
         Dim X As Short
         ' A category must be selected in ListView2 before a subcategory can be saved.
+        If ListView2.SelectedIndices.Count = 0 Then
+            MsgBox("Selezionare una Categoria per salvare la Sottocategoria", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         Dim IDCatego As Integer = ListView2.Items(ListView2.SelectedIndices(0)).SubItems(0).Text
         Dbase.SQLField("IDCatego") = IDCatego
         Dbase.SQLField("Sottocategoria") = TextBox2.Text.ToUpper
@@ -432,7 +437,7 @@ Public Class FrmCatego
             Dbase.SQLField("visibile") = 1
         End If
         If CheckBox5.Checked = True Then
-            If ComboBox1.SelectedIndex <> 0 Then
+            If ComboBox1.SelectedIndex >= 0 Then
                 Dbase.SQLField("IDReparto") = ListRepart.Items(ComboBox1.SelectedIndex).SubItems(0).Text
             End If
         Else
@@ -448,7 +453,7 @@ Public Class FrmCatego
         Next
         Dim ID As Integer
         If Since = True Then
-            ID = ListView3.Items(ListView3.SelectedIndices(0)).SubItems(0).Text
+            ID = ListView3.Items(X).SubItems(0).Text
             Dbase.SQLUpdateRecord("SottoCatego", "ID = " & ID)
 
         Else
