@@ -36,9 +36,8 @@ Module Funzioni
 
     Public Sub CtrlUrl(ByVal controllo As TextBox)
         Try
-            ' Text shorter than 7 characters makes Substring throw, the catch swallows it, and the
-            ' text stays unprefixed.
-            If Not (controllo.Text.Substring(0, 7).ToLower() = "http://") Then
+            ' Text that does not already start with "http://" gets the prefix.
+            If controllo.Text <> "" AndAlso Not controllo.Text.ToLower().StartsWith("http://") Then
                 controllo.Text = "http://" + controllo.Text
             End If
         Catch ex As Exception
