@@ -187,6 +187,9 @@ Module Generale
         If piva.Length <> 11 Then
             Return False
         End If
+        For Each c As Char In piva
+            If c < "0"c OrElse c > "9"c Then Return False
+        Next
 
         Dim Ia(10) As Integer
         'Array Ia che contiene i caratteri (digit) del numero
@@ -552,11 +555,14 @@ Module Generale
             stringarisposta = responserisposta.ReadLine
             If Not stringarisposta Is Nothing Then
                 If stringarisposta <> "" Then
+                    If ConteggioNumRighe > arrayMsg.Length - 1 Then ReDim Preserve arrayMsg(ConteggioNumRighe)
                     arrayMsg(ConteggioNumRighe) = stringarisposta
                 End If
             End If
             ConteggioNumRighe += 1
         End While
+        responserisposta.Close()
+        A.Close()
         Return arrayMsg
     End Function
 
