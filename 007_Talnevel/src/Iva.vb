@@ -76,17 +76,17 @@ Public Class Iva
         Return MIva(Index).Iva
     End Function
     ''' <summary>
-    ''' CInt rounds the text before comparing, so a rate with decimals never matches its own text.
-    ''' With no match, the first rate's ID is returned, not 0.
+    ''' CDbl reads the text, decimals included, before comparing.
+    ''' With no match, 0 is returned, as ID does.
     ''' </summary>
     Function ReturnFieldID(ByVal iva As String) As Integer
         Dim i As Int16
         For i = 0 To MIva.Length - 1
-            If MIva(i).Iva = CInt(iva) Then
+            If MIva(i).Iva = CDbl(iva) Then
                 Return MIva(i).ID
             End If
         Next
-        Return MIva(0).ID
+        Return 0
     End Function
 
 End Class
