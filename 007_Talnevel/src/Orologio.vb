@@ -138,7 +138,7 @@ Public Class Orologio
         ''DEI MINUTI
 
 
-        Me.puntoOre = CalcolaPunto(angolo * Date.Now.Hour - 90, Me.raggioh)
+        Me.puntoOre = CalcolaPunto(CSng(30 * Date.Now.Hour + Date.Now.Minute / 2 - 90), Me.raggioh)
 
         'Rinfresca la form
         Me.PBClock.Refresh()
@@ -202,6 +202,9 @@ Public Class Orologio
         g.DrawLine(penSecondi, Me.centrox, Me.centroy, Me.puntoSecondi.X, Me.puntoSecondi.Y)
         g.DrawLine(penMinuti, Me.centrox, Me.centroy, Me.puntoMinuti.X, Me.puntoMinuti.Y)
         g.DrawLine(penOre, Me.centrox, Me.centroy, Me.puntoOre.X, Me.puntoOre.Y)
+        penSecondi.Dispose()
+        penMinuti.Dispose()
+        penOre.Dispose()
 
 
     End Sub
