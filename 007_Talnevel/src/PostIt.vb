@@ -137,6 +137,12 @@ Public Class PostIt
     End Function
     Private Sub PicBox_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         TBox.Visible = True
+        If PBox.Controls.ContainsKey("PicOk") Then
+            PBox.Controls("PicOk").Visible = True
+            PBox.Refresh()
+            TBox.Focus()
+            Exit Sub
+        End If
         Dim ImgOk As Image = My.Resources.check2
 
         Dim picOk As New PictureBox
@@ -160,7 +166,8 @@ Public Class PostIt
         ' False to force a new capture on the next paint.
         If Me.sfondato = False Then
             Me.sfondato = True
-            Dim rettangolo As Rectangle = New Rectangle((Me.Left) + 2, (Me.Top) + 2, Me.Width, Me.Height)
+            Dim pOrigine As Point = Me.Parent.PointToScreen(Me.Location)
+            Dim rettangolo As Rectangle = New Rectangle((pOrigine.X) + 2, (pOrigine.Y) + 2, Me.Width, Me.Height)
             Dim ScreenShot As New ScreenShot.ScreenCapture
             Dim bmp As Bitmap = ScreenShot.CaptureDeskTopRectangle(rettangolo, rettangolo.Width + 3, rettangolo.Height + 3)
             Me.BackgroundImage = bmp
@@ -173,6 +180,7 @@ Public Class PostIt
         e.Graphics.RotateTransform(-7)
         Dim iSpazioRigo As Int16 = 0
         Dim i As Int16
+        Dim pennello As New SolidBrush(Me.ForeColor)
         For i = 0 To Linee.Length - 1
             ' Lines of up to 25 chars are drawn whole. A longer line is not drawn if
             ' returnSubString gives Nothing.
@@ -181,14 +189,15 @@ Public Class PostIt
                 If Not DivStrings Is Nothing Then
                     Dim k As Int16
                     For k = 0 To DivStrings.Length - 1
-                        e.Graphics.DrawString(DivStrings(k), Me.FontPT, New SolidBrush(Me.ForeColor), Me.POSTXTX, Me.POSTXTY + 20 * i + iSpazioRigo, StringFormat.GenericDefault)
-                        iSpazioRigo += 20
+                        e.Graphics.DrawString(DivStrings(k), Me.FontPT, pennello, Me.POSTXTX, Me.POSTXTY + 20 * i + iSpazioRigo, StringFormat.GenericDefault)
+                        If k < DivStrings.Length - 1 Then iSpazioRigo += 20
                     Next
                 End If
             Else
-                e.Graphics.DrawString(Linee(i), Me.FontPT, New SolidBrush(Me.ForeColor), Me.TBox.Left, Me.TBox.Top + 20 * i + iSpazioRigo, StringFormat.GenericDefault)
+                e.Graphics.DrawString(Linee(i), Me.FontPT, pennello, Me.TBox.Left, Me.TBox.Top + 20 * i + iSpazioRigo, StringFormat.GenericDefault)
             End If
         Next
+        pennello.Dispose()
 
         Exit Sub
 
@@ -240,6 +249,7 @@ Public Class PostIt
                 NumSubStrings += 1
             ElseIf strBuffer.Length > Me.NUMEROCHAR_RIGA Then
                 NumChar = InStr(Me.NUMEROCHAR_RIGA - 10, strBuffer, StrToFind)
+                If NumChar = 0 Then NumChar = Me.NUMEROCHAR_RIGA
                 Strings(NumSubStrings) = strBuffer.Substring(0, NumChar)
                 strBuffer = strBuffer.Substring(NumChar)
                 NumSubStrings += 1
@@ -301,7 +311,7 @@ Public Class PostIt
         picBox.BringToFront()
         ' Setting Location raises LocationChanged, which raises ChangePosition and clears
         ' _DragInCorso. A later DropPost then does nothing until the next DragLeave.
-        picBox.Location = frmDest.PointToClient(New Point(e.X - frmDest.Left, e.Y - frmDest.Top))
+        picBox.Location = frmDest.PointToClient(New Point(e.X, e.Y))
         picBox.Location = New Point(picBox.Location.X, picBox.Location.Y)
         picBox.Visible = True
         Dim iContaPostit As Int16 = 0
@@ -312,7 +322,7 @@ Public Class PostIt
                 iContaPostit += 1
                 If ctr IsNot picBox Then
                     Dim rTemp As Rectangle = New Rectangle(ctr.Left, ctr.Top, ctr.Width, ctr.Height)
-                    If oRect.IntersectsWith(rTemp) Then
+                    If oRect.IntersectsWith(frmDest.RectangleToScreen(rTemp)) Then
                         picBox.BackgroundImage = bmp
                         Exit Sub
                     Else
@@ -344,8 +354,10 @@ Public Class PostIt
 
     Private Sub CustomPanel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles CustomPanel1.Paint
         ' Drawing the X twice, one pixel apart, gives a light shadow behind the dark letter.
-        e.Graphics.DrawString("X", New Font("Arial", 12, FontStyle.Regular, GraphicsUnit.Point), Brushes.AliceBlue, 10, 0)
-        e.Graphics.DrawString("X", New Font("Arial", 12, FontStyle.Regular, GraphicsUnit.Point), Brushes.DarkGreen, 11, 1)
+        Using fontX As New Font("Arial", 12, FontStyle.Regular, GraphicsUnit.Point)
+            e.Graphics.DrawString("X", fontX, Brushes.AliceBlue, 10, 0)
+            e.Graphics.DrawString("X", fontX, Brushes.DarkGreen, 11, 1)
+        End Using
     End Sub
 
     Private Function ReturnNumber(ByVal NomePostit As String) As Integer
