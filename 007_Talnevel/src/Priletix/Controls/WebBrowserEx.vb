@@ -45,7 +45,9 @@ Friend Class WebBrowserEx
         Public Sub NavigateError(ByVal pDisp As Object, ByRef URL As Object, ByRef frame As Object, ByRef statusCode As Object, ByRef cancel As Boolean) Implements DWebBrowserEvents2.NavigateError
 
             ' Pass this to an event handler for the control
-            parent.OnNavigateError(New WebBrowserNavigateErrorEventArgs(Convert.ToString(URL), Convert.ToString(frame), Convert.ToInt32(statusCode), cancel))
+            Dim e As New WebBrowserNavigateErrorEventArgs(Convert.ToString(URL), Convert.ToString(frame), Convert.ToInt32(statusCode), cancel)
+            parent.OnNavigateError(e)
+            cancel = e.Cancel
 
         End Sub
 #End Region
