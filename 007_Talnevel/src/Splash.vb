@@ -12,9 +12,9 @@ Public NotInheritable Class Splash
     Private PercorsoDBSetup As String
     Private Class ControlloIstanzeProgramma
 
-        Declare Function OpenIcon Lib "user32" Alias "OpenIcon" (ByVal hwnd As Long) As Long
+        Declare Function OpenIcon Lib "user32" Alias "OpenIcon" (ByVal hwnd As IntPtr) As Integer
 
-        Declare Function setforegroundwindow Lib "user32" Alias "setforegroundwindow" (ByVal hwnd As Long) As Long
+        Declare Function setforegroundwindow Lib "user32" Alias "setforegroundwindow" (ByVal hwnd As IntPtr) As Integer
 
         Public Shared Function IsAlreadyOpen(ByVal sApp As String) As Boolean
             Dim uProcess() As Process = Process.GetProcessesByName(sApp)
@@ -28,12 +28,17 @@ Public NotInheritable Class Splash
         End Function
         Public Shared Sub ActivatePrevIstance()
             Try
-                Dim prevProcess As New Process
-                Dim lHwnd As Long
-                Dim lret As Long
-                lHwnd = prevProcess.MainWindowHandle.ToInt32
+                Dim prevProcess As Process = Nothing
+                Dim lHwnd As IntPtr
+                Dim lret As Integer
+                Dim curProcess As Process = Process.GetCurrentProcess()
+                For Each p As Process In Process.GetProcessesByName(curProcess.ProcessName)
+                    If p.Id <> curProcess.Id Then prevProcess = p
+                Next
+                If prevProcess Is Nothing Then Exit Sub
+                lHwnd = prevProcess.MainWindowHandle
 
-                If lHwnd = 0 Then Exit Sub
+                If lHwnd = IntPtr.Zero Then Exit Sub
 
 
                 lret = OpenIcon(lHwnd)
