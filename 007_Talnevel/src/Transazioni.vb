@@ -73,7 +73,7 @@ Public Class Transazioni
         i = 0
 
 
-        If _transazioni Is Nothing Then
+        If _transazioni Is Nothing OrElse _transazioni.Length = 0 Then
             ReDim _transazioni(0)
         End If
 
@@ -304,12 +304,17 @@ Public Class Transazioni
 
 
         Dim Quantita As Double = 0
+        Dim Registrate As Integer = 0
+        Dim Indice As Integer
 
 
 Fine:
+        Indice = 0
 
 
         For Each trans As Transazione In _transazioni
+            Indice = Indice + 1
+            If Indice <= Registrate Then Continue For
 
 
             StatoIpod = False
@@ -344,7 +349,7 @@ Fine:
                             Dim Mq = Magazz.ReturnMagazzinoQSingle(_IDMagazzino, trans.Articolo.ID)
                             Dim VarQuMag As Double = Mq.Quantita
                             If VarQuMag + VarQuDose < 0 Then
-                                queryMag.item(0).Valore = Replace(VarQuMag + VarQuDose, ",", ".")
+                                queryMag.item(0).Valore = Replace(VarQuMag * -1, ",", ".")
                             Else
                                 queryMag.item(0).Valore = Replace(VarQuDose, ",", ".")
                             End If
@@ -436,8 +441,8 @@ Fine:
 
                 If Not StatoIpod Then
                     Dim scelta As Short = MsgBox("Attenzione, Articolo non movimentato, riprovare l'invio? ", MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation)
-                    ' Retry jumps back to Fine and restarts the loop at the first line of the
-                    ' basket, not at the failed one, so every earlier line is sent again.
+                    ' Retry jumps back to Fine; lines already posted are skipped, so the loop
+                    ' resumes at the failed one.
                     If scelta = MsgBoxResult.Retry Then GoTo Fine
 
                 End If
@@ -487,6 +492,7 @@ Fine:
             ' Runs for every line, including services with ID 0 and lines whose stock prompt was
             ' cancelled.
             RegistraCorrispettivi(trans)
+            Registrate = Registrate + 1
         Next
         '############################################################################################
         _Conto = False
@@ -746,8 +752,8 @@ Fine:
             Dbase.SQLField("Importo") = trans.Quantita * CDbl(trans.prezzo)
             ' In this insert, an article with Dosi but purchase price 0 gets no Utili field.
             If Not trans.Articolo.Dosi Is Nothing Then
-                If trans.Articolo.PrezzoAcquisto > 0 Then
-                    Dim PRZacquistoReale As Double = CDbl(trans.Articolo.PrezzoAcquisto / 1000) * trans.Articolo.Dosi(0).Quantita
+                If trans.Articolo.PrezzoAcquisto > 0 And trans.Articolo.Dosi(0).QuDoseIntera > 0 Then
+                    Dim PRZacquistoReale As Double = CDbl(trans.Articolo.PrezzoAcquisto) / trans.Articolo.Dosi(0).QuDoseIntera * trans.Articolo.Dosi(0).Quantita
                     Dbase.SQLField("Utili") = trans.Quantita * CDbl(trans.prezzo) - (trans.Quantita * PRZacquistoReale)
                 End If
             Else
