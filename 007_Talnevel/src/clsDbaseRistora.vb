@@ -56,7 +56,7 @@ Public Class clsDbaseRistora
     Friend Function Sales(ByVal index As Int16) As StrSale
         ' Past the end this returns a default StrSale, with ID 0 and Nome Nothing, rather than
         ' throwing.
-        If index > Sale.Length - 1 Then Return Nothing
+        If Sale Is Nothing OrElse index > Sale.Length - 1 Then Return Nothing
         Return Sale(index)
     End Function
 End Class
