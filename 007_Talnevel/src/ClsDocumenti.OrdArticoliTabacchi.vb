@@ -357,8 +357,8 @@ Partial Public Class ClsDocumenti
         End Sub
 
         Public Sub Del(ByVal OrdArt As clsOrdArticoliTabacchi.StrOrdArticolo)
-            ' Removes by ID alone and ignores Integrativo. The copy is one element shorter, so
-            ' exactly one element must carry this ID.
+            ' Removes every line with this ID, ignoring Integrativo; the copy is trimmed to the
+            ' lines kept, so the ID must be present.
             Dim ds(_OrdArticoli.Length - 2) As StrOrdArticolo
             Dim z As Short = 0
             Dim dw As StrOrdArticolo
@@ -369,6 +369,7 @@ Partial Public Class ClsDocumenti
                     z += 1
                 End If
             Next
+            ReDim Preserve ds(z - 1)
             _OrdArticoli = ds
         End Sub
 
