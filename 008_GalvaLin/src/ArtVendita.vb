@@ -281,7 +281,7 @@ Public Class ArtVendita
         If _Count = 0 And IDArt = 0 Then Return Nothing
 
 
-        For i As Short = 0 To Me.Articoli.Length - 1
+        For i As Short = 0 To If(Me.Articoli Is Nothing, -1, Me.Articoli.Length - 1)
             If Articoli(i).ID = IDArt Then
                 ' This is the instance held in Articoli, so NumSerie stays set on it for later
                 ' calls.
