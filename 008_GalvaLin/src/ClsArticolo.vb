@@ -358,7 +358,7 @@ Public Class ClsArticolo
     End Sub
 
     ''' <summary>
-    ''' The new array is one shorter than the current one, so exactly one entry must carry ID.
+    ''' The new array is one shorter than the current one, so only the first entry carrying ID is removed.
     ''' Removing the last entry leaves an empty array, not Nothing, which SalvaComposti treats as
     ''' delete-all.
     ''' </summary>
@@ -369,7 +369,7 @@ Public Class ClsArticolo
         Dim TmpBarComp(0 To _Composti.Length - 2) As ClsComposti
         i = 0
         For c = 0 To _Composti.Length - 1
-            If _Composti(c).ID <> ID Then
+            If _Composti(c).ID <> ID OrElse i < c Then
                 TmpBarComp(i) = _Composti(c)
                 i += 1
             End If
@@ -388,6 +388,7 @@ Public Class ClsArticolo
         Dim drow As DataRow
         Dim Ctrl As Short
 
+        If _Composti Is Nothing Then Exit Sub
         If Not Generale.Dbase.myDataSet.Tables("Art_Composti") Is Nothing Then
             ' An empty list deletes every composite of this article and stops here.
             If _Composti.Length = 0 Then
@@ -680,7 +681,7 @@ Public Class ClsArticolo
     ''' size 0, IDs 0, no barcode.
     ''' </summary>
     Public Function Item_Confezione(ByVal Index As Short) As Confezioni
-        If Index > _Conf.Length - 1 Then Return Nothing
+        If _Conf Is Nothing OrElse Index > _Conf.Length - 1 Then Return Nothing
         Return _Conf(Index)
     End Function
 
@@ -695,6 +696,7 @@ Public Class ClsArticolo
         Dim IDConf As Integer
         Dim _Exist As Boolean
         Dim drow As DataRow
+        If _Conf Is Nothing Then Exit Sub
         If Not Generale.Dbase.myDataSet.Tables("Art_Confezioni") Is Nothing Then
             Generale.Dbase.myDataSet.Tables("Art_Confezioni").Clear()
         End If
@@ -787,7 +789,7 @@ Public Class ClsArticolo
         i = 0
         ReDim TDB(0 To _Conf.Length - 2)
         For Each conf As Confezioni In _Conf
-            If Not CodBar.Trim.ToUpper = conf.Codbar.Trim.ToUpper Then
+            If Not CodBar.Trim.ToUpper = (conf.Codbar & "").Trim.ToUpper Then
                 TDB(i) = conf
                 i += 1
             End If
@@ -1287,8 +1289,10 @@ Public Class ClsArticolo
                 IDTipologia = 7
             Case CatTipology.Alimentari
                 IDTipologia = 8
-            Case CatTipology.TColor
+            Case CatTipology.Peso
                 IDTipologia = 9
+            Case CatTipology.TColor
+                IDTipologia = 15
             Case CatTipology.Ferramenta
                 IDTipologia = 10
             Case CatTipology.Lotterie
