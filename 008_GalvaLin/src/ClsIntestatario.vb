@@ -130,7 +130,7 @@ Public Class ClsIntestatario
     ''' </summary>
     Public Sub Load()
         caricaTutti()
-        Dim Q As QueryGest, I As Int16
+        Dim Q As QueryGest, I As Integer
         Dim Tab As String
 
         If _TipoAgente = EnuTipology.Fornitori Then
@@ -178,7 +178,7 @@ Public Class ClsIntestatario
     ''' table order wins.
     ''' </summary>
     Public Function ReturnIDFornitore(ByVal IDArticolo As Integer)
-        Dim I As Int16
+        Dim I As Integer
 
         For I = 0 To MFornIDArt.Length - 1
             If IDArticolo = MFornIDArt(I).IDArt Then
