@@ -209,7 +209,7 @@ Public Class CodBar
     End Sub
 
     Public Sub remove(ByVal CodBar As String)
-        Dim TmpCodBar(_CodBar.Length - 2) As _CBarSingle, j As Short = 0
+        Dim TmpCodBar(_CodBar.Length - 1) As _CBarSingle, j As Short = 0
 
         For i As Short = 0 To _CodBar.Length - 1
             If _CodBar(i).CodiceBarre.Trim <> CodBar.Trim Then
@@ -218,6 +218,7 @@ Public Class CodBar
             End If
         Next
 
+        ReDim Preserve TmpCodBar(j - 1)
         _CodBar = TmpCodBar
     End Sub
 
@@ -257,8 +258,10 @@ Public Class CodBar
         Next
 
         'mod 09/06/04
+        If Dx = 0 Then Return Nothing
+        If Index > (Dx - 1) Then Index = Dx - 1
 
-        Return _CodBar(Index)
+        Return Tmpcodbar(Index)
     End Function
 
 #End Region
@@ -329,7 +332,7 @@ Public Class CodBar
                 'Controllo ID Record a barre
                 IDBar = r("ID")
                 Trovato = False
-                For i As Short = 0 To _CodBar.Length - 1
+                For i As Short = 0 To Count - 1
                     If _CodBar(i).ID = IDBar Then
                         Trovato = True
                         Exit For
@@ -369,6 +372,7 @@ Public Class CodBar
                 Dbase.SQLUpdateRecord("codbar", "ID = " & _CodBar(i).ID)
             End If
         Next
+        CaricaCodici()
     End Sub
 #End Region
 
