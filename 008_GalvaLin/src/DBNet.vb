@@ -153,8 +153,10 @@ Public Class DBNet
 
         Catch sqlex As SqlClient.SqlException
             ' restituisco un messaggio
+            If t IsNot Nothing AndAlso t.Connection IsNot Nothing Then t.Rollback()
             Return ControlValue
         Catch ex As Exception
+            If t IsNot Nothing AndAlso t.Connection IsNot Nothing Then t.Rollback()
             Return ControlValue
         End Try
     End Function
@@ -173,7 +175,7 @@ Public Class DBNet
     End Sub
 
     Private Sub EseguiComando(ByVal stringSql As String, ByVal parametri As SqlClient.SqlParameter())
-        If DBase.State = ConnectionState.Closed Then
+        If DBase Is Nothing OrElse DBase.State = ConnectionState.Closed Then
             openDB()
         End If
 
@@ -253,7 +255,7 @@ Public Class DBNet
             Dim Cntr As Short = 0
             Dim Cntr2 As Short
             Try
-                Do While objQrows.Read
+                If objQrows.Read Then
 
                     Cntr2 = 0
                     ' popolo la mia struttura
@@ -262,12 +264,12 @@ Public Class DBNet
                         objCQueryFields.Add(objQrows.GetName(Cntr), objQrows.GetValue(Cntr))
                         Cntr = Cntr + 1
                         Cntr2 = Cntr2 + 1
-                    Loop Until Cntr2 > 1000
-                Loop
+                    Loop Until Cntr2 >= objQrows.FieldCount
+                End If
 
 
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "General Error")
             End Try
             objQrows.Close()
 
@@ -487,7 +489,7 @@ Public Class DBNet
     ' raistamente Apre il database e lo lascia aperto per successivi procesing
     Public Function OpenDBReturn(ByVal Percorso As String) As Boolean
         PercorsoFileDatabase = Percorso
-        OpenDBReturn()
+        Return OpenDBReturn()
     End Function
 
     ' raistamente Apre il database e lo lascia aperto per successivi procesing
@@ -582,8 +584,11 @@ Public Class DBNet
         ' e non all'eltab as db [es master]
 
         ' apro la connessione e inizio l'operazione
-        cmd.ExecuteNonQuery()
-        Connessione.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            Connessione.Close()
+        End Try
         MsgBox("Database " & NomeDatab & " Distrutto!", MsgBoxStyle.Information)
 
     End Sub
@@ -600,8 +605,8 @@ Public Class DBNet
         Dim PathDBLdf As String = IO.Path.GetDirectoryName(PathDBMdf) & "\TalnevelArch_dat_log.LDF"
 
         StringConnNoDB = "Data Source=" & Generale.DBServer & ";Integrated Security=True"
-        Dim sql As String = "IF EXISTS (SELECT * FROM master..sysdatabases WHERE Name = '" & _
-                         NomeDatab & "')" + Chr(13) + Chr(10) + "DROP DATABASE " + NomeDatab + Chr(13) & Chr(10) & _
+        Dim sql As String = "IF NOT EXISTS (SELECT * FROM master..sysdatabases WHERE Name = '" & _
+                         NomeDatab & "')" + Chr(13) + Chr(10) & _
                          "EXECUTE sp_attach_db @dbname = N'" & NomeDatab & "' " & Chr(13) & Chr(10) & _
                          ",@filename1 = N'" & PathDBMdf & "' " & _
                          Chr(13) & Chr(10) & ",@filename2 = N'" & PathDBLdf & "'"
@@ -652,7 +657,7 @@ Public Class DBNet
     Sub GuestActivate()
         Dim sql As String
 
-        sql = "GRANT CONNECT TO guest"
+        sql = "USE " & NomeDatab & Chr(13) & Chr(10) & "GRANT CONNECT TO guest"
 
         StringConnNoDB = "Data Source=" & Generale.DBServer & ";Integrated Security=True"
         Dim Connessione As New SqlClient.SqlConnection(StringConnNoDB)
@@ -693,6 +698,8 @@ Public Class DBNet
         Catch ex As Exception
 
             MsgBox(ex.Message, MsgBoxStyle.Critical, "General Error")
+        Finally
+            Connessione.Dispose()
         End Try
     End Sub
 
@@ -734,6 +741,8 @@ Public Class DBNet
                     stType = SqlDbType.Decimal
                 Case typeField.Boleano
                     stType = SqlDbType.Bit
+                Case typeField.Data
+                    stType = SqlDbType.DateTime
 
             End Select
 
@@ -791,7 +800,7 @@ Public Class DBNet
             MessageBox.Show(ex.Message)
         End Try
 
-        Return myDataSet.Tables
+        Return myDataSet.Tables(Tabella)
 
     End Function
 
@@ -802,6 +811,9 @@ Public Class DBNet
 
         Try
             Dim Tabella As String = "Tabella"
+            If myDataSet.Tables(Tabella) Is Nothing = False Then
+                myDataSet.Tables(Tabella).Clear()
+            End If
 
             Using mySqlCommand As New SqlClient.SqlCommand(sql, Me.DBase)
                 ' carica il dataset con i record selezionati
@@ -870,7 +882,7 @@ Public Class DBNet
 
                     If valueType Is GetType(System.DateTime) Then
 
-                        valueString = "'" & Convert.ToDateTime(currEntry.Value) & "'"
+                        valueString = "'" & Convert.ToDateTime(currEntry.Value).ToString("yyyy-MM-ddTHH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "'"
 
                         ' caso boleano
                     ElseIf valueType Is GetType(Boolean) Then
@@ -1065,7 +1077,7 @@ Public Class DBNet
                     End If
                 End If
 
-                strUpdate = String.Concat(strUpdate, currEntry.Key.ToString, "='", valueString, "', ")
+                strUpdate = String.Concat(strUpdate, currEntry.Key.ToString, "=", If(currEntry.Value Is Nothing, valueString, "'" & valueString & "'"), ", ")
 
             Next
 
