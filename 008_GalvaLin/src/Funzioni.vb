@@ -29,7 +29,7 @@ Module Funzioni
 
   Public Sub CtrlUrl(ByVal controllo As TextBox)
     Try
-      If controllo.Text.Substring(0, 7).ToLower <> "http://" Then
+      If controllo.Text <> "" AndAlso Not controllo.Text.ToLower.StartsWith("http://") Then
         controllo.Text = "http://" & controllo.Text
       End If
     Catch ex As Exception
