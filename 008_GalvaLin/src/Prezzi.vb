@@ -253,6 +253,7 @@ Public Class Prezzi
 
 
     Public Sub Add_PrzV(ByVal PrezzoVendita As _PrzV)
+        If _PrzVendita IsNot Nothing AndAlso _PrzVendita.Length = 1 AndAlso _PrzVendita(0) Is Nothing Then _PrzVendita = Nothing
         If _PrzVendita IsNot Nothing Then
         ' This is the same array, not a copy. Each entry is updated in place.
         Dim NewPrzV() As _PrzV = _PrzVendita
@@ -342,7 +343,7 @@ Public Class Prezzi
             For Each r As DataRow In DtPrzV.Rows
                 IdL = r("IDListino")
                 trovato = False
-                For h As Short = 0 To _PrzVendita.Length - 1
+                For h As Short = 0 To If(_PrzVendita Is Nothing, 0, _PrzVendita.Length) - 1
                     If _PrzVendita(h).IDListino = IdL Then
                         trovato = True
                         Exit For
@@ -363,7 +364,7 @@ Public Class Prezzi
             'inserimento prezzi
 
             'j primo elemento libero del tmp array
-            For i = 0 To _PrzVendita.Length - 1
+            For i = 0 To If(_PrzVendita Is Nothing, 0, _PrzVendita.Length) - 1
                 trovato = False
                 For g As Int16 = 0 To j - 1
                     'record già esistente , devo accertarmi che il prezzo sia invariato
@@ -391,7 +392,7 @@ Public Class Prezzi
 
             Next
         Else
-            For i = 0 To _PrzVendita.Length - 1
+            For i = 0 To If(_PrzVendita Is Nothing, 0, _PrzVendita.Length) - 1
                 Dbase.SQLField("PrzVendita") = _PrzVendita(i).PrezzoVendita
                 Dbase.SQLField("Ricarico") = _PrzVendita(i).Ricarico
                 If _PrzVendita(i).IDArt = 0 Then _PrzVendita(i).IDArt = _IDArt
