@@ -82,10 +82,11 @@ Public Class QueryGest
     For i = 0 To x.Length - 1
       _Campi(i).NomeCampo = x(i)
     Next
+    Dim q As String = _Query
     For i = 0 To _Campi.Length - 1
-      _Query = _Query.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
+      q = q.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
     Next
-    Return CType(Dbase.EseguiQuery(_Query), SqlClient.SqlDataReader)
+    Return CType(Dbase.EseguiQuery(q), SqlClient.SqlDataReader)
 
   End Function
 
@@ -106,10 +107,11 @@ Public Class QueryGest
     For i = 0 To x.Length - 1
       _Campi(i).NomeCampo = x(i)
     Next
+    Dim q As String = _Query
     For i = 0 To _Campi.Length - 1
-      _Query = _Query.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
+      q = q.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
     Next
-    Return Dbase.DatasetOpen(_Query, stringNameQ)
+    Return Dbase.DatasetOpen(q, stringNameQ)
   End Function
 
   Public Function commandbool() As Boolean
@@ -123,11 +125,12 @@ Public Class QueryGest
     For i = 0 To x.Length - 1
       _Campi(i).NomeCampo = x(i)
     Next
+    Dim q As String = _Query
     For i = 0 To _Campi.Length - 1
-      _Query = _Query.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
+      q = q.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
     Next
 
-    Return Dbase.CommandBool(_Query)
+    Return Dbase.CommandBool(q)
 
   End Function
 
@@ -174,6 +177,7 @@ Public Class QueryGest
       Dim a As String = Query.Substring(Open - 1, CloseP - Open + 1)
       array(ApProva) = Query.Substring(Open - 1, CloseP - Open + 1)
       Query = Query.Replace(array(ApProva), "_REPLACED_")
+      CloseP = Open + "_REPLACED_".Length
       ApProva += 1
     End While
     ReDim Preserve array(ApProva - 1)
