@@ -83,8 +83,8 @@ Partial Module RoutForm
             For Each Row As DataRow In dsCatego.Rows
                 Combo.Items.Add(Row("Categoria").ToString.Trim)
             Next
-            ' Throws when there are no categories, unlike comboSottoCatego, which returns early on
-            ' an empty list.
+            ' Like comboSottoCatego, returns early on an empty list.
+            If Combo.Items.Count = 0 Then Exit Sub
             Combo.SelectedIndex = 0
         End Sub
         ReadOnly Property count() As Integer
@@ -218,7 +218,11 @@ Partial Module RoutForm
                     If rw("Categoria").ToString.ToUpper.Trim = Categoria.ToUpper.Trim Then
                         ' The value is stored in a String, so numeric fields come back as text,
                         ' e.g. an ID of 5 returns "5".
-                        valore = rw.Item(NomeField(Campo))
+                        If IsDBNull(rw.Item(NomeField(Campo))) Then
+                            valore = ""
+                        Else
+                            valore = rw.Item(NomeField(Campo))
+                        End If
                         valore = valore.Trim
                         Exit For
                     End If
@@ -243,7 +247,11 @@ Partial Module RoutForm
                             Valore = rr.Item(NomeField(Campo)).ToString.Trim
                         Else
                             Dim rr As DataRow = rw
-                            Valore = rr.Item(NomeField(Campo))
+                            If IsDBNull(rr.Item(NomeField(Campo))) Then
+                                Valore = If(rr.Table.Columns(NomeField(Campo)).DataType Is GetType(String), "", "0")
+                            Else
+                                Valore = rr.Item(NomeField(Campo))
+                            End If
                         End If
                         Exit For
                     End If
@@ -390,6 +398,7 @@ Partial Module RoutForm
             Dim IDCat As String = CategoField(Categoria, campo.ID)
             Combo.Items.Clear()
             Dim Int As Short = 0
+            ReDim MSottoCategoID(DsSottoCatego.Rows.Count - 1)
             For Each Row As DataRow In DsSottoCatego.Rows
                 If Row("IDCatego") = IDCat Then
                     Combo.Items.Add(Row("SottoCategoria").ToString.Trim)
