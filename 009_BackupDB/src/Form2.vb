@@ -87,7 +87,7 @@ Public Class Form2
         ' WITH INIT overwrites any backup sets already in the file. The SQL Server service opens
         ' this path and needs write access to it.
         Dim sqlquery As String = _
-                    "BACKUP DATABASE TalnevelArch TO DISK = @BackupFile WITH INIT;"
+                    "BACKUP DATABASE @DBName TO DISK = @BackupFile WITH INIT;"
 
         'Prepara la Stringa di Connessione
         Dim sqlConnStr As String = (New SqlConnectionStringBuilder With {.DataSource = DBServer, .IntegratedSecurity = True}).ConnectionString
@@ -95,6 +95,7 @@ Public Class Form2
         Dim sqlConn As New SqlConnection(sqlConnStr)
         Dim sqlcmd As New SqlCommand(sqlquery, sqlConn)
         sqlcmd.Parameters.AddWithValue("@BackupFile", ServerFile & "Backups\Backup.bak")
+        sqlcmd.Parameters.AddWithValue("@DBName", MyDBName)
 
         ' Whatever the outcome, the End after this block stops the application at once.
         Try

@@ -567,7 +567,7 @@ class Engine : IDisposable
     Outcome Backup(List<Tok> s)
     {
         var sig = TSql.Significant(s);
-        string db = TSql.Name(sig[2]);
+        string db = sig[2].Text.StartsWith("@") ? Values.ToText(Eval(sig[2])) : TSql.Name(sig[2]);
         int to = sig.FindIndex(t => t.Text.Equals("DISK", StringComparison.OrdinalIgnoreCase));
         if (TSql.Word(s, 1) != "DATABASE" || to < 0 || to + 2 >= sig.Count) throw new SqlError(102, "Incorrect syntax near 'BACKUP'.");
         string target = Native(Values.ToText(Eval(sig[to + 2])));
