@@ -22,19 +22,21 @@ Public Class Form1
     Private Sub avviaSetup()
         Dim blnControllato As Boolean = False
         Dim resMsgBoxControllo As Short
+        Dim chiaveSql As Microsoft.Win32.RegistryKey = Nothing
         Try
             ' Any version-9.0 key counts as installed; edition and service pack are not checked,
             ' so the user must decide.
-            If (My.Computer.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Microsoft Sql Server\90") IsNot Nothing) Then
+            chiaveSql = My.Computer.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Microsoft Sql Server\90")
+            If (chiaveSql IsNot Nothing) Then
                 blnControllato = True
             End If
         Finally
-            My.Computer.Registry.CurrentUser.Close()
+            If chiaveSql IsNot Nothing Then chiaveSql.Close()
         End Try
         If blnControllato Then
             resMsgBoxControllo = MsgBox("Attenzione! SQL Server risulta installato, " & vbCr _
                                         & "Verificare se la versione è SQL 2005 Server Express SP2." & vbCr _
-                                        & "Vuoi continuare comunque?", MsgBoxStyle.Question + MsgBoxStyle.Critical + MsgBoxStyle.YesNo)
+                                        & "Vuoi continuare comunque?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
             If resMsgBoxControllo = vbYes Then
                 Try
                     'installazione saltata perché già installato
@@ -44,6 +46,7 @@ Public Class Form1
                     End
                 Catch exAddDB As Exception
                     ' errore del db
+                    MsgBox(exAddDB.Message, MsgBoxStyle.Critical)
                 End Try
                 End
             Else
@@ -73,6 +76,10 @@ Public Class Form1
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message, MsgBoxStyle.Critical)
+            End
+        End If
         Try
             MsgBox("fine del BackgroundWorker, adesso dovrei agganciare il Database", MsgBoxStyle.Information)
             Shell(IO.Path.Combine(My.Application.Info.DirectoryPath, "AddDB.exe"), vbHide, True, 1000000)
@@ -80,6 +87,7 @@ Public Class Form1
             Shell(IO.Path.Combine(My.Application.Info.DirectoryPath, "Talnevel.exe"), vbMinimizedFocus)
             End
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
         ' End above stops the process, so this is reached only if a Shell call throws.
         MsgBox("Proviamo ad eliminare sqlexpre32", MsgBoxStyle.Information)
