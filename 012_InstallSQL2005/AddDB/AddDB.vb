@@ -1,5 +1,5 @@
-' AddDB: the installer's step that attaches the TalnevelArch database (DBNet.AgganciaDatabase: drop, then
-' sp_attach_db) with its data file Dati\TalnevelDB\TalnevelArch_dat.mdf in Talnevel's application-data folder.
+' AddDB: the installer's step that attaches the TalnevelArch database (DBNet.AgganciaDatabase: sp_attach_db unless
+' already attached) with its data file Dati\TalnevelDB\TalnevelArch_dat.mdf in Talnevel's application-data folder.
 Module AddDB
     Sub Main()
         Dim AppData As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData

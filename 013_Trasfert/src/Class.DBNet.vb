@@ -52,9 +52,11 @@ Public Class DBNet
             EseguiCommandF = blnRowMod
         Catch Ex As SqlException
             EseguiCommandF = blnRowMod
+            If Item IsNot Nothing AndAlso Item.Connection IsNot Nothing Then Item.Rollback()
 
         Catch Ex As Exception
             EseguiCommandF = blnRowMod
+            If Item IsNot Nothing AndAlso Item.Connection IsNot Nothing Then Item.Rollback()
         End Try
     End Function
     Function CommandBool(ByVal stringSql As String) As Boolean
@@ -67,7 +69,7 @@ Public Class DBNet
         Dim righeModificate As Integer
         Dim blnRowMod As Boolean
 
-        If DBase.state = ConnectionState.Closed Then openDB()
+        If DBase Is Nothing OrElse DBase.state = ConnectionState.Closed Then openDB()
 
         Try
             Item = DBase.BeginTransaction
@@ -192,7 +194,7 @@ Public Class DBNet
         Set(ByVal Value As Object)
             If TypeOf (Value) Is Boolean Then
             Else
-                If IsNumeric(Value) And Value.ToString.Substring(0, 1) <> "0" Then
+                If IsNumeric(Value) AndAlso Value.ToString.Substring(0, 1) <> "0" Then
                     Value = CDbl(Value)
                 Else
                 End If
@@ -253,9 +255,12 @@ Public Class DBNet
         "DROP DATABASE " & NomeDatab & ""
         Dim sqlCon As New SqlConnection(StringConnNoDB)
         Dim sqlcmd As New SqlCommand(strsql, sqlCon)
-        sqlCon.Open()
-        sqlcmd.ExecuteNonQuery()
-        sqlCon.Close()
+        Try
+            sqlCon.Open()
+            sqlcmd.ExecuteNonQuery()
+        Finally
+            sqlCon.Close()
+        End Try
         MsgBox("Database " & NomeDatab & " Distrutto!", MsgBoxStyle.Information)
     End Sub
 
@@ -267,8 +272,7 @@ Public Class DBNet
     Public Sub AgganciaDatabase(ByVal PathDBMdf As String)
         Dim LogDBName As String = IO.Path.GetDirectoryName(PathDBMdf) & "\" & "TalnevelArch_dat_log.LDF"
         StringConnNoDB = "Data Source=.\SQLEXPRESS;Integrated Security=True"
-        Dim strsql As String = "IF EXISTS (SELECT * FROM master..sysdatabases WHERE Name = '" & NomeDatab & "')" & vbCrLf & _
-            "DROP DATABASE " & NomeDatab & vbCrLf & _
+        Dim strsql As String = "IF NOT EXISTS (SELECT * FROM master..sysdatabases WHERE Name = '" & NomeDatab & "')" & vbCrLf & _
             "EXECUTE sp_attach_db @dbname = N'" & NomeDatab & "' " & vbCrLf & _
             ",@filename1 = N'" & PathDBMdf & "' " & vbCrLf & _
             ",@filename2 = N'" & LogDBName & "'"
@@ -284,6 +288,8 @@ Public Class DBNet
             MsgBox(Ex.Message, MsgBoxStyle.Critical, "SQL Error")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "General Error")
+        Finally
+            sqlCon.Close()
         End Try
     End Sub
     Private Sub AgganciaDatabaseTmp()
@@ -361,13 +367,14 @@ Public Class DBNet
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
-        Return myDataSet.Tables
+        Return Nothing
     End Function
 
     Public Function DatasetOpen(ByVal sql As String) As Object
         openDB()
         Try
             Dim Tabella As String = "Tabella"
+            If myDataSet.Tables.Contains(Tabella) Then myDataSet.Tables.Remove(Tabella)
             Using command As New SqlCommand(sql, DBase)
                 mySqlDataAdapter = New SqlDataAdapter()
                 mySqlDataAdapter.SelectCommand = command
@@ -417,7 +424,7 @@ Public Class DBNet
 
                     dbTyp = eee.Value.GetType()
                     If dbTyp Is GetType(System.DateTime) Then
-                        MyValue = "'" & CType(Convert.ToDateTime(eee.Value), String) & "'"
+                        MyValue = "'" & Convert.ToDateTime(eee.Value).ToString("yyyy-MM-ddTHH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
                     ElseIf dbTyp Is GetType(Boolean) Then
                         Dim MyTempVar As Boolean = Convert.ToBoolean(eee.Value)
                         If MyTempVar Then
@@ -527,7 +534,7 @@ Public Class DBNet
                         MyValue = KeyHash.Value.ToString
                     End If
                 End If
-                sql = sql & KeyHash.Key.ToString & "='" & MyValue & "', "
+                If KeyHash.Value Is Nothing Then sql = sql & KeyHash.Key.ToString & "=NULL, " Else sql = sql & KeyHash.Key.ToString & "='" & MyValue & "', "
             Next
             sql = sql.Substring(0, sql.Length - 2)
             sql = sql & " where " & Query
