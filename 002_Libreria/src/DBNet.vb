@@ -38,7 +38,7 @@ Public Class DBNet
     Function EseguiCommandF(ByVal stringSql As String) As Integer
         Dim rowsEffected As Integer
         Dim Result As Short = 0
-        If DBase.State = ConnectionState.Closed Then openDB()
+        If DBase Is Nothing OrElse DBase.State = ConnectionState.Closed Then openDB()
         Try
             Dim trans As SqlTransaction
             trans = DBase.BeginTransaction()
@@ -448,7 +448,7 @@ Public Class DBNet
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
-        Return myDataSet.Tables
+        Return myDataSet.Tables(Tabella)
     End Function
 
     Public Function DatasetOpen(ByVal sql As String)
@@ -469,7 +469,7 @@ Public Class DBNet
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
-        Return myDataSet.Tables
+        Return myDataSet.Tables("Tabella")
     End Function
 
     Public Sub DatasetUpdate(ByVal dt As DataTable)
@@ -603,7 +603,7 @@ Public Class DBNet
                 Else
                     Dim type As Type = DE.Value.GetType()
                     If type Is GetType(DateTime) Then
-                        Info = CStr(Convert.ToDateTime(DE.Value))
+                        Info = Convert.ToDateTime(DE.Value).ToString("yyyy-MM-ddTHH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
                     ElseIf type Is GetType(Boolean) Then
                         Dim Valore As Boolean = Convert.ToBoolean(DE.Value)
                         If Valore Then

@@ -127,7 +127,7 @@ Public Class DBNet
 
         Dim ControlValue As Short = 0
 
-        If DBase.State = ConnectionState.Closed Then
+        If DBase Is Nothing OrElse DBase.State = ConnectionState.Closed Then
             openDB()
         End If
 
@@ -834,7 +834,7 @@ Public Class DBNet
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
-        Return myDataSet.Tables
+        Return myDataSet.Tables("Tabella")
     End Function
 
     ' update con specificata il nome di una tabella
@@ -1049,7 +1049,7 @@ Public Class DBNet
                     Dim valueType As Type
                     valueType = currEntry.Value.GetType
                     If valueType Is GetType(System.DateTime) Then
-                        valueString = Convert.ToDateTime(currEntry.Value)
+                        valueString = Convert.ToDateTime(currEntry.Value).ToString("yyyy-MM-ddTHH:mm:ss", Globalization.CultureInfo.InvariantCulture)
                         ' caso boleano
 
 

@@ -36,7 +36,7 @@ Public Class DBNet
         Dim Item As SqlTransaction
         Dim righeModificate As Integer
         Dim blnRowMod As Short = False
-        If DBase.state = ConnectionState.Closed Then openDB()
+        If DBase Is Nothing OrElse DBase.state = ConnectionState.Closed Then openDB()
         Try
             Item = DBase.BeginTransaction
             If DBase.state = ConnectionState.Closed Then openDB()
@@ -115,13 +115,14 @@ Public Class DBNet
 
             I = 0
             Try
-                While sqlReader.Read
-                    For K = 0 To 1000
+                If sqlReader.Read Then
+                    For K = 0 To sqlReader.FieldCount - 1
                         objCQueryFields.Add(sqlReader.GetName(I), sqlReader.GetValue(I))
                         I = I + 1
                     Next
-                End While
+                End If
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "General Error")
             End Try
 
             sqlReader.Close()
@@ -388,7 +389,7 @@ Public Class DBNet
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
-        Return myDataSet.Tables
+        Return Nothing
     End Function
 
     Public Sub DatasetUpdate(ByVal dt As DataTable)
@@ -518,7 +519,7 @@ Public Class DBNet
                 Else
                     dbTyp = KeyHash.Value.GetType()
                     If dbTyp Is GetType(System.DateTime) Then
-                        MyValue = CType(Convert.ToDateTime(KeyHash.Value), String)
+                        MyValue = Convert.ToDateTime(KeyHash.Value).ToString("yyyy-MM-ddTHH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
                     ElseIf dbTyp Is GetType(Boolean) Then
                         Dim MyTempVar As Boolean = Convert.ToBoolean(KeyHash.Value)
                         If MyTempVar Then
