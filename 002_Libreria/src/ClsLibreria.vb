@@ -64,7 +64,7 @@ Public Class ClsLibreria
             Dim myruc As SqlDataReader = Dbase.EseguiQuery(sqlstr)
 
             If myruc.HasRows = False Then
-                myruc.Close() : Exit Sub
+                _editori = Nothing : myruc.Close() : Exit Sub
             Else
                 ReDim _editori(10000)
                 Dim cx As Short = 0

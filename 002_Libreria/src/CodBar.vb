@@ -447,6 +447,7 @@ Public Class CodBar
             End If
 
         Next
+        CaricaCodici()
 
     End Sub
 

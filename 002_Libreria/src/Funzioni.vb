@@ -142,7 +142,7 @@ Module Funzioni
     ''' <remarks></remarks>
     Public Function UltimoGiornoMese(ByVal DataRiferimento As Date)
         Dim Dt As DateTime = DataRiferimento
-        Return Date.Parse(DateTime.DaysInMonth(Dt.Year, Dt.Month) & "/" & Dt.Month & "/" & Dt.Year)
+        Return New Date(Dt.Year, Dt.Month, DateTime.DaysInMonth(Dt.Year, Dt.Month))
     End Function
 
     ''' <summary>

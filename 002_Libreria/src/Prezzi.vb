@@ -306,16 +306,12 @@ Public Class Prezzi
                 End If
             Next
 
-            Dim PvAgg As New QueryGest("PrezziVendita")
-            PvAgg(0).Valore = Me._IDArt
-            DtPrzV = PvAgg.Dtable
-
         Else
             'Inserimento di tutto
             Dim Primo As Short
 
             ' This path runs only when Carica_PrezziVendita never ran or stopped at ID 0.
-            For Primo = 0 To Me._PrzVendita.Length - 1
+            For Primo = 0 To CInt(Count_PrzV()) - 1
 
 
                 Generale.Dbase.SQLField("PrzVendita") = Me._PrzVendita(Primo).PrezzoVendita
@@ -328,6 +324,9 @@ Public Class Prezzi
                 Generale.Dbase.SQLAddrecord("PrzVendita")
             Next
         End If
+        Dim PvAgg As New QueryGest("PrezziVendita")
+        PvAgg(0).Valore = Me._IDArt
+        DtPrzV = PvAgg.Dtable
     End Sub
 
     ''' <summary>

@@ -211,8 +211,7 @@ Module RoutForm
             For Each row As DataRow In dsCatego.Rows
                 Combo.Items.Add(row("Categoria").ToString.Trim)
             Next
-            ' At least one category is required, since SelectedIndex = 0 on an empty combo raises
-            ' an exception.
+            If Combo.Items.Count = 0 Then Exit Sub
             Combo.SelectedIndex = 0
         End Sub
 
@@ -350,7 +349,7 @@ Module RoutForm
 
                 For Each _Row As DataRow In dsCatego.Rows
                     If _Row("Categoria").ToString.ToUpper.Trim = Categoria.ToUpper.Trim Then
-                        Value = _Row.Item(NomeField(campo))
+                        If IsDBNull(_Row.Item(NomeField(campo))) Then Value = "" Else Value = _Row.Item(NomeField(campo))
                         Value = Value.Trim
                         Exit For
                     End If
@@ -375,6 +374,8 @@ Module RoutForm
                         ' Controlla se il campo è una stringa
                         If row.Item(NomeField(campo)).GetType().Name = "String" Then
                             Value = row.Item(NomeField(campo)).ToString.Trim
+                        ElseIf IsDBNull(row.Item(NomeField(campo))) Then
+                            Value = If(row.Table.Columns(NomeField(campo)).DataType Is GetType(String), "", "0")
                         Else
                             Value = row.Item(NomeField(campo))
                         End If
@@ -578,7 +579,7 @@ Module RoutForm
             End If
 
             Dim _NSottoCatego As Int16 = 0
-
+            ReDim MSottoCategoID(DsSottoCatego.Rows.Count - 1)
             For Each Row As DataRow In DsSottoCatego.Rows
                 If Row("IDCatego") = IDCategos Then
 

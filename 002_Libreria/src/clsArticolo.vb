@@ -502,13 +502,13 @@ Public Class ClsArticolo
             Exit Sub
         End If
 
-        ' The new array has room for exactly one fewer element. This expects exactly one entry
-        ' with the given ID.
+        ' The new array has room for exactly one fewer element; only the first entry with the
+        ' given ID is removed.
         ReDim nComposti(_Composti.Length - 2)
 
         i = 0
         For k = 0 To _Composti.Length - 1
-            If Not _Composti(k).ID = ID Then
+            If Not _Composti(k).ID = ID OrElse i < k Then
                 nComposti(i) = _Composti(k)
                 i += 1
             End If
@@ -523,6 +523,7 @@ Public Class ClsArticolo
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub SalvaComposti()
+        If _Composti Is Nothing Then Exit Sub
         Dim dTable As DataTable
         Dim query As QueryGest
         Dim trovato As Boolean
@@ -867,7 +868,7 @@ Public Class ClsArticolo
 
         ' An index past the end returns an empty Confezioni, with quantity 0 and no barcode,
         ' instead of throwing.
-        If Index > Me._Conf.Length - 1 Then
+        If Me._Conf Is Nothing OrElse Index > Me._Conf.Length - 1 Then
             Return ListaConf
         End If
 
@@ -876,6 +877,7 @@ Public Class ClsArticolo
     End Function
 
     Private Sub Save_Confezioni()
+        If Me._Conf Is Nothing Then Exit Sub
 
         Dim Query As QueryGest
         Dim dTable As DataTable
@@ -994,7 +996,7 @@ Public Class ClsArticolo
         For Each Conf In Me._Conf
             ' Barcodes are compared trimmed and case-insensitively. The result is kept only when
             ' exactly one packaging was removed.
-            If Not CodBar.Trim.ToUpper = Conf.Codbar.Trim.ToUpper Then
+            If Not CodBar.Trim.ToUpper = (Conf.Codbar & "").Trim.ToUpper Then
                 confezioni(nConf) = Conf
                 nConf += 1
             End If
@@ -1012,7 +1014,7 @@ Public Class ClsArticolo
         Dim Confezioni() As Confezioni, i As Short, k As Short
         Dim Conf As Confezioni
         ' Index is zero-based. The result array is one shorter than _Conf.
-        If Index > Me._Conf.Length Then Exit Sub
+        If Index >= Me._Conf.Length Then Exit Sub
         ReDim Confezioni(Me._Conf.Length - 2)
         i = 0 : k = 0
         For Each Conf In Me._Conf
@@ -1380,7 +1382,7 @@ Public Class ClsArticolo
     Public Property Confezione() As Double
         Get
             ' Reports 1 when no packagings exist, otherwise the quantity of the first packaging.
-            If _Conf Is Nothing Then Return 1
+            If _Conf Is Nothing OrElse _Conf.Length = 0 Then Return 1
             Confezione = CType(_Conf(0).Confezione, Double)
         End Get
         Set(ByVal Value As Double)
@@ -1522,8 +1524,10 @@ Public Class ClsArticolo
                 IDTipologia = 7
             Case CatTipology.Alimentari
                 IDTipologia = 8
-            Case CatTipology.TColor
+            Case CatTipology.Peso
                 IDTipologia = 9
+            Case CatTipology.TColor
+                IDTipologia = 15
             Case CatTipology.Ferramenta
                 IDTipologia = 10
             Case CatTipology.Lotterie

@@ -125,7 +125,7 @@ Public Class ClsIntestatario
     ''' </summary>
     Sub Load()
         caricaTutti()
-        Dim cx As Short = 0
+        Dim cx As Integer = 0
         Dim sql As String
         If _TipoAgente = EnuTipology.Fornitori Then
             sql = "IDFornitori_Articoli"
@@ -167,7 +167,7 @@ Public Class ClsIntestatario
     ''' The first link found for the item wins. 0 means the item has no linked party.
     ''' </summary>
     Function ReturnIDFornitore(ByVal IDArticolo As Integer)
-        For cx As Short = 0 To MFornIDArt.Length - 1
+        For cx As Integer = 0 To MFornIDArt.Length - 1
             If IDArticolo = MFornIDArt(cx).IDArt Then Return MFornIDArt(cx).IDForn
         Next
         Return 0

@@ -135,7 +135,7 @@ Partial Public Class FrmEdicola
                 ' The user is asked to confirm only when either list holds articles. Closing then
                 ' discards the temp edit marker and the temp note.
                 If ListView1.Items.Count > 0 Or ListView2.Items.Count > 0 Then
-                    If MsgBox("Attenzione, Bolla Non Salvata ... vuoi continuare? ", MsgBoxStyle.Question + MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+                    If MsgBox("Attenzione, Bolla Non Salvata ... vuoi continuare? ", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                         Exit Sub
                     End If
                 End If

@@ -359,7 +359,11 @@ Public Class CalendarioCustom
                 Dim Fil As String = AA.ToString.Substring(2, 2) & Format(dDay.Month, "00") & Format(dDay.Day, "00") & sufCop
                 If IO.File.Exists(AppLocal & "Planner\Appuntamenti\" & Fil & ".xml") Then
                     Dim DS As New DataSet
-                    DS.ReadXml(AppLocal & "Planner\Appuntamenti\" & Fil & ".xml")
+                    Try
+                        DS.ReadXml(AppLocal & "Planner\Appuntamenti\" & Fil & ".xml")
+                    Catch ex As Exception
+                        MsgBox(ex.Message)
+                    End Try
                     Dim dt As New DataTable
                     dt = DS.Tables("Scheda")
                     If dt Is Nothing OrElse dt.Rows.Count = 0 Then

@@ -988,7 +988,7 @@ Public Class ClsArticolo
         Dim j As Short = 0
         Dim i As Short
         For i = 0 To _Composti.Length - 1
-            If Not (_Composti(i).ID = ID) Then
+            If Not (_Composti(i).ID = ID) OrElse j < i Then
                 StrComp(j) = _Composti(i)
                 j = j + 1
             End If
@@ -1604,11 +1604,11 @@ Public Class ClsArticolo
         _Conf(index) = confezione
     End Sub
     ''' <summary>
-    ''' An index past the end returns a default Confezioni: size 0, IDConf 0, no barcode. A negative
-    ''' Index or a list that is Nothing throws.
+    ''' An index past the end, or a list that is Nothing, returns a default Confezioni: size 0,
+    ''' IDConf 0, no barcode. A negative Index throws.
     ''' </summary>
     Public Function Item_Confezione(ByVal Index As Short) As Confezioni
-        If Index > _Conf.Length - 1 Then
+        If _Conf Is Nothing OrElse Index > _Conf.Length - 1 Then
             Return Nothing
         End If
         Return _Conf(Index)
@@ -1710,7 +1710,7 @@ Public Class ClsArticolo
         Dim i As Short = 0
         Dim ConfTemp(_Conf.Length - 2) As Confezioni
         For Each conf As Confezioni In _Conf
-            If Not (CodBar.Trim.ToUpper = conf.Codbar.Trim.ToUpper) Then
+            If Not (CodBar.Trim.ToUpper = (conf.Codbar & "").Trim.ToUpper) Then
                 ConfTemp(i) = conf
 
                 i += 1

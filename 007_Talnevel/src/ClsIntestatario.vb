@@ -108,7 +108,7 @@ Public Class ClsIntestatario
         End If
         Q = New QueryGest(L)
 
-        Dim I As Short
+        Dim I As Integer
         ' With no links this yields an empty array, and ReturnIDFornitore then returns 0.
         ReDim MFornIDArt(Q.Dtable.Rows.Count - 1)
         For Each R As DataRow In Q.Dtable.Rows
@@ -172,7 +172,7 @@ Public Class ClsIntestatario
     Public Function ReturnIDFornitore(ByVal IDArticolo As Integer)
 
         ' The first link found for the article wins, and 0 means no link.
-        For I As Short = 0 To MFornIDArt.Length - 1
+        For I As Integer = 0 To MFornIDArt.Length - 1
             If IDArticolo = MFornIDArt(I).IDArt Then Return MFornIDArt(I).IDForn
         Next
 

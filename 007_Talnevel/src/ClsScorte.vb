@@ -209,10 +209,14 @@ Public Class ClsScorte
             Case TipoRiordine.None
                 Dbase.SQLField("RiordNone") = 1
         End Select
-        ' ID 0 means there is no stored record yet. ID is not read back after the insert, so a
-        ' further save on this instance takes the insert branch again.
+        ' ID 0 means there is no stored record yet; the new ID is read back after the insert.
         If _Scorta.ID = 0 Then
             Dbase.SQLAddrecord("riordino")
+            Dim QYNuova As New QueryGest("Scorte")
+            QYNuova.Item(0).Valore = _Scorta.IDArt
+            For Each row As DataRow In QYNuova.Dtable.Rows
+                _Scorta.ID = row.Item("ID")
+            Next
         Else
             Dbase.SQLUpdateRecord("riordino", "ID = " & _Scorta.ID)
         End If

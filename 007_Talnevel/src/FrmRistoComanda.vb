@@ -373,13 +373,11 @@ Public Class FrmRistoComanda
                 Ristorante = _Transazioni.Item(Indx2).Descrizione
                 Totalefat = Totalefat + _Transazioni.Item(Indx2).Quantita * _Transazioni.Item(Indx2).prezzo
                 If _Transazioni.Item(Indx2).MezzaPorzione = True Then
-                    ' The layout is quantity, space, name padded to CharRow-8, space, then a price
-                    ' field exactly four characters wide. ReturnNumCharString cuts anything longer
-                    ' than four from the right. With CharRow 20 and quantity "2", the line is
-                    ' 2+12+1+4 = 19 characters.
-                    stringaStampa(Indx) = _Transazioni.Item(Indx2).Quantita & "-(1/2) " & ReturnNumCharString(Ristorante, CShort(_Impostazioni.CharRow - 8), Enuallinea.Left) & " " & ReturnNumCharString(Format$(_Transazioni.Item(Indx2).prezzo * _Transazioni.Item(Indx2).Quantita, "###0.00"), 4, Enuallinea.Right)
+                    ' The layout is quantity, space, name padded to CharRow-8, space, then the
+                    ' line's amount.
+                    stringaStampa(Indx) = _Transazioni.Item(Indx2).Quantita & "-(1/2) " & ReturnNumCharString(Ristorante, CShort(_Impostazioni.CharRow - 8), Enuallinea.Left) & " " & Format$(_Transazioni.Item(Indx2).prezzo * _Transazioni.Item(Indx2).Quantita, "###0.00")
                 Else
-                    stringaStampa(Indx) = _Transazioni.Item(Indx2).Quantita & " " & ReturnNumCharString(Ristorante, CShort(_Impostazioni.CharRow - 8), Enuallinea.Left) & " " & ReturnNumCharString(Format$(_Transazioni.Item(Indx2).prezzo * _Transazioni.Item(Indx2).Quantita, "###0.00"), 4, Enuallinea.Right)
+                    stringaStampa(Indx) = _Transazioni.Item(Indx2).Quantita & " " & ReturnNumCharString(Ristorante, CShort(_Impostazioni.CharRow - 8), Enuallinea.Left) & " " & Format$(_Transazioni.Item(Indx2).prezzo * _Transazioni.Item(Indx2).Quantita, "###0.00")
                 End If
                 Indx = CShort(Indx + 1)
                 If _Transazioni.Item(Indx2).IfRistora IsNot Nothing Then

@@ -436,7 +436,7 @@ Partial Public Class FrmTouch
         Generale.Dbase.SQLField("img") = Photo.NomeThumbnail
         Generale.Dbase.SQLField("Position") = indx
 
-        ARUSE = MyArts.OpenArticolo(CShort(PhotoListView1.SelectedIndices(0)))
+        ARUSE = MyArts.OpenArticolo(CShort(CType(PhotoListView1.SelectedItems(0).Tag, Photo).IndexArt))
         Generale.Dbase.SQLField("IDArt") = ARUSE.ID
         ' Long descriptions are cut for the label. A 60-character description is stored as its
         ' first 49 characters, and one of exactly 50 is stored whole.
@@ -492,7 +492,7 @@ Partial Public Class FrmTouch
         '-----------------------------------------------------------------------
         pathLocal = Generale.AppLocal + TouchForm.Default.PathImg + "\" + CatName
 
-        ARUSE = MyArts.OpenArticolo(CShort(PhotoListView1.SelectedIndices(0)))
+        ARUSE = MyArts.OpenArticolo(CShort(CType(PhotoListView1.SelectedItems(0).Tag, Photo).IndexArt))
         ' The file is named after the article ID padded to 8 digits. For example, ID 42 gives
         ' 00000042.jpg, so a new photo replaces the article's previous one.
         Dim filename = Format(ARUSE.ID, "00000000") + ".jpg"

@@ -112,16 +112,15 @@ Module Funzioni
         ' Day 15 exists in every month; the month comes from today and the year from Annocorrente.
         Dim tmpData As Date = CDate("15" & "/" & Date.Today.Month & "/" & Annocorrente)
 
-        ' Parsing "day/month/year" relies on the current culture putting the day first; for
-        ' February 2024 this builds "29/2/2024".
-        UltimoGiornoMese = Date.Parse(Date.DaysInMonth(tmpData.Year, tmpData.Month) & "/" & tmpData.Month & "/" & tmpData.Year)
+        ' For February 2024 this gives 29/2/2024.
+        UltimoGiornoMese = New Date(tmpData.Year, tmpData.Month, Date.DaysInMonth(tmpData.Year, tmpData.Month))
     End Function
 
     'Restituisce l'ultimo giorno del mese di riferimento
     Public Function UltimoGiornoMese(ByVal DataRiferimento As Date)
         Dim tmpData As Date = DataRiferimento
 
-        UltimoGiornoMese = Date.Parse(Date.DaysInMonth(tmpData.Year, tmpData.Month) & "/" & tmpData.Month & "/" & tmpData.Year)
+        UltimoGiornoMese = New Date(tmpData.Year, tmpData.Month, Date.DaysInMonth(tmpData.Year, tmpData.Month))
     End Function
 
     'Restituisce il primo giorno del mese corrente

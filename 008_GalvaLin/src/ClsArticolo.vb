@@ -802,7 +802,7 @@ Public Class ClsArticolo
     ''' Removes by position in _Conf rather than by content.
     ''' </summary>
     Public Sub Del_Confezione(ByVal Index As Short)
-        If Index > _Conf.Length Then Exit Sub
+        If Index >= _Conf.Length Then Exit Sub
         Dim ConfTmp(0 To _Conf.Length - 2) As Confezioni
         Dim i As Short
         Dim c As Short
@@ -1176,7 +1176,7 @@ Public Class ClsArticolo
     ''' </summary>
     Public Property Confezione() As Double
         Get
-            If _Conf Is Nothing Then Return 1
+            If _Conf Is Nothing OrElse _Conf.Length = 0 Then Return 1
             Return _Conf(0).Confezione
         End Get
         Set(ByVal Value As Double)

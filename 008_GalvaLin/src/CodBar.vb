@@ -194,9 +194,9 @@ Public Class CodBar
     End Sub
 
     Public Sub remove(ByVal CodBarSingle As _CBarSingle)
-        ' The result has one slot fewer than before, so exactly one entry must match the trimmed
-        ' code. Removing the last entry leaves an empty array, not Nothing.
-        Dim TmpCodBar(_CodBar.Length - 2) As _CBarSingle, j As Short = 0
+        ' The result keeps the entries that do not match the trimmed code. Removing the last
+        ' entry leaves an empty array, not Nothing.
+        Dim TmpCodBar(_CodBar.Length - 1) As _CBarSingle, j As Short = 0
 
         For i As Short = 0 To _CodBar.Length - 1
             If _CodBar(i).CodiceBarre.Trim <> CodBarSingle.CodiceBarre.Trim Then
@@ -204,7 +204,7 @@ Public Class CodBar
                 j = j + 1
             End If
         Next
-
+        ReDim Preserve TmpCodBar(j - 1)
         _CodBar = TmpCodBar
     End Sub
 

@@ -203,6 +203,8 @@ Public Class FrmFoto
 
   Private Sub btnStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
     ClosePreviewWindow()
+    btnSave.Enabled = False
+    btnStop.Enabled = False
     btnStart.Enabled = True
   End Sub
 

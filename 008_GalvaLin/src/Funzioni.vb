@@ -107,13 +107,13 @@ Module Funzioni
 
   Public Function UltimoGiornoMese()
     Dim DataCorrente As Date = Date.Today
-    Return Date.Parse(System.DateTime.DaysInMonth(DataCorrente.Year, DataCorrente.Month) & "/" & DataCorrente.Month & "/" & DataCorrente.Year)
+    Return New Date(DataCorrente.Year, DataCorrente.Month, System.DateTime.DaysInMonth(DataCorrente.Year, DataCorrente.Month))
 
   End Function
 
   Public Function UltimoGiornoMese(ByVal DataRiferimento As Date)
     Dim DataCorrente As Date = DataRiferimento
-    Return Date.Parse(System.DateTime.DaysInMonth(DataCorrente.Year, DataCorrente.Month) & "/" & DataCorrente.Month & "/" & DataCorrente.Year)
+    Return New Date(DataCorrente.Year, DataCorrente.Month, System.DateTime.DaysInMonth(DataCorrente.Year, DataCorrente.Month))
 
   End Function
 

@@ -397,6 +397,10 @@ Partial Module RoutForm
             ' IDCat holds the ID as text. It is an empty string when no category has that name.
             Dim IDCat As String = CategoField(Categoria, campo.ID)
             Combo.Items.Clear()
+            If IDCat = "" Then
+                _MSCat = New SottocategoSingle() {}
+                Exit Sub
+            End If
             Dim Int As Short = 0
             ReDim MSottoCategoID(DsSottoCatego.Rows.Count - 1)
             For Each Row As DataRow In DsSottoCatego.Rows
