@@ -13,18 +13,54 @@ Public Class BackupDBTests
     Private ReadOnly Home As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Private ReadOnly Tabella As String = "Bk" & Guid.NewGuid().ToString("N").Substring(0, 8)
     Private ReadOnly Copia As String = "Copia" & Guid.NewGuid().ToString("N").Substring(0, 8)
+    ' the database that Backup made the table in (another one than TalnevelArch is dropped whole)
+    Private DbTabella As String
 
     Public Sub Dispose() Implements IDisposable.Dispose
         SqlConnection.ClearAllPools()
         TrasfertTests.Master("IF EXISTS (SELECT * FROM master..sysdatabases WHERE Name = '" & Copia & "') DROP DATABASE " & Copia)
-        Dim db As New DBNet("TalnevelArch", "SQLEXPRESS")
-        db.TableDelete(Tabella)
+        If DbTabella = "TalnevelArch" Then
+            Dim db As New DBNet("TalnevelArch", "SQLEXPRESS")
+            db.TableDelete(Tabella)
+        End If
         Directory.Delete(Home, True)
     End Sub
 
     <Fact>
     Public Sub Backup_SavesTheDatabaseInTheFolderOfPathBackup()
-        Dim db As New DBNet("TalnevelArch", "SQLEXPRESS")
+        Dim cartella As String = Backup("TalnevelArch")
+
+        Assert.True(File.Exists(Path.Combine(cartella, "Backup.bak")))
+        Assert.True(New FileInfo(Path.Combine(cartella, "Backup.bak")).Length > 0)
+        ' the copy of the data file that BackupDB made beside it holds the table as it was
+        TrasfertTests.Master("EXECUTE sp_attach_db @dbname = N'" & Copia & "', @filename1 = N'" & Path.Combine(cartella, "TalnevelArch_dat.mdf") & "'")
+        Dim copiaDb As New DBNet(Copia, "SQLEXPRESS")
+        copiaDb.QueryReturn(Tabella, "ID = 1")
+        Assert.Equal("salvata", copiaDb("Nota"))
+        copiaDb.closeDB()
+    End Sub
+
+    <Fact>
+    Public Sub Backup_OfTheDatabaseThatPathBackupNames()
+        Dim altro As String = "Altro" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        TrasfertTests.Master("CREATE DATABASE " & altro)
+        Try
+            Dim cartella As String = Backup(altro)
+            TrasfertTests.Master("EXECUTE sp_attach_db @dbname = N'" & Copia & "', @filename1 = N'" & Path.Combine(cartella, "Backup.bak") & "'")
+            Using c As New SqlConnection("Data Source=.\SQLEXPRESS;Integrated Security=True;Database=" & Copia)
+                c.Open()
+                Assert.Equal("salvata", New SqlCommand("select Nota from " & Tabella & " where ID = 1", c).ExecuteScalar())
+            End Using
+        Finally
+            SqlConnection.ClearAllPools()
+            TrasfertTests.Master("DROP DATABASE " & altro)
+        End Try
+    End Sub
+
+    ' A table with one row in the database, then BackupDB run on it; gives the folder of pathBackup.csb.
+    Private Function Backup(ByVal nomeDb As String) As String
+        DbTabella = nomeDb
+        Dim db As New DBNet(nomeDb, "SQLEXPRESS")
         db.TableCreate(Tabella, {"Nota", ""}, {"varchar(20)", ""})
         db.SQLAddrecord(Tabella, {"Nota", ""}, {"'salvata'", ""})
         db.closeDB()
@@ -33,7 +69,7 @@ Public Class BackupDBTests
         Dim cartella As String = Path.Combine(Home, "Salvataggi")
         Directory.CreateDirectory(dati)
         Directory.CreateDirectory(cartella)
-        File.WriteAllLines(Path.Combine(dati, "pathBackup.csb"), {cartella, ".\SQLEXPRESS", "TalnevelArch"})
+        File.WriteAllLines(Path.Combine(dati, "pathBackup.csb"), {cartella, ".\SQLEXPRESS", nomeDb})
 
         Dim bin As String = Path.GetFullPath(Path.Combine(BinTest, "..", "..", "bin"))
         Dim psi As New ProcessStartInfo("mono", "BackupDB.exe") With {.UseShellExecute = False, .WorkingDirectory = bin}
@@ -56,14 +92,6 @@ Public Class BackupDBTests
             If Not p.HasExited Then p.Kill()
             Assert.True(p.HasExited AndAlso premuto)
         End Using
-
-        Assert.True(File.Exists(Path.Combine(cartella, "Backup.bak")))
-        Assert.True(New FileInfo(Path.Combine(cartella, "Backup.bak")).Length > 0)
-        ' the copy of the data file that BackupDB made beside it holds the table as it was
-        TrasfertTests.Master("EXECUTE sp_attach_db @dbname = N'" & Copia & "', @filename1 = N'" & Path.Combine(cartella, "TalnevelArch_dat.mdf") & "'")
-        Dim copiaDb As New DBNet(Copia, "SQLEXPRESS")
-        copiaDb.QueryReturn(Tabella, "ID = 1")
-        Assert.Equal("salvata", copiaDb("Nota"))
-        copiaDb.closeDB()
-    End Sub
+        Return cartella
+    End Function
 End Class

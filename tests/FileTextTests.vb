@@ -18,6 +18,12 @@ Public Class FileTextTests
         Assert.Equal(2, ft.NumeroCampi)
         Assert.Equal("Ditron", ft(0, 0))
         Assert.Equal("0", ft(1, 1))
+
+        ' a blank line after the first row, and a later row with more fields
+        ft = New FileText(NuovoFile("{a}{b}", "", "{c}{d}{e}"))
+        ft.Open()
+        Assert.Equal(2, ft.numeroRighe)
+        Assert.Equal("e", ft(1, 2))
     End Sub
 
     <Fact>

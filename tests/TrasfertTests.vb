@@ -109,6 +109,33 @@ Public Class TrasfertTests
         Assert.False(Db.Stato())
         Assert.Single(Righe("select * from Articoli"))
     End Sub
+
+    <Fact>
+    Public Sub AgganciaDatabase_AgainOnTheAttachedDatabase_KeepsItsData()
+        ' as AddDB attaches TalnevelArch: the stand-in makes the data file from the script the first time
+        Dim nome As String = "Agg" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim mdf As String = IO.Path.Combine(IO.Path.GetTempPath(), nome, "Dati.mdf")
+        Dim aggancio As New DBNet(nome, "SQLEXPRESS")
+        ' the box that tells it is attached
+        Dim t As New Timer With {.Interval = 10}
+        AddHandler t.Tick, Sub() If Application.OpenForms.Count > 0 Then Application.OpenForms(0).Close()
+        t.Start()
+        Try
+            aggancio.AgganciaDatabase(mdf)
+            aggancio.TableCreate("Note", {"Testo", ""}, {"varchar(20)", ""})
+            aggancio.SQLAddrecord("Note", {"Testo", ""}, {"'tenuta'", ""})
+            ' run again as a program of its own, with no connection of this one left open
+            aggancio.closeDB()
+            SqlConnection.ClearAllPools()
+            aggancio.AgganciaDatabase(mdf)
+            aggancio.QueryReturn("Note", "ID = 1")
+            Assert.Equal("tenuta", aggancio("Testo"))
+        Finally
+            t.Stop()
+            SqlConnection.ClearAllPools()
+            Master("IF EXISTS (SELECT * FROM master..sysdatabases WHERE Name = '" & nome & "') DROP DATABASE " & nome)
+        End Try
+    End Sub
 End Class
 
 ' 008's copy of DBNet (GalvaLin), which connects to Generale's DBServer and DBNome (.\SQLEXPRESS,

@@ -4,7 +4,7 @@ Imports System.Linq
 Imports Xunit
 
 ' The till's sale, rung up once by ApriMDIGo (tests/ApriMDIGo/Cassa.vb) behind the licence check, as a
-' cashier does: an article sold 3 times, one returned, one at 3,50 with 10 + Sconto, one at two price lists and the
+' cashier does: an article entered and taken off again with -, then sold 3 times, one returned, one at 3,50 with 10 + Sconto, one at two price lists and the
 ' Fattura made from that sale. The register is set to one that is neither RCH nor Ditron (as ConfigReg does), so that
 ' Crea Documento offers the documents; a department, a category with a subcategory, category 9 (the discount's) when
 ' it is missing, the articles with their stock, a second price list and a customer are the test's own.

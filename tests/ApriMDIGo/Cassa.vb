@@ -2,7 +2,7 @@ Imports System.Reflection
 
 ' VenditaTests' and CassaTests' part of the helper (ApriMDIGo.exe Cassa ..., Crediti ...): the till (FrmTouch) opened from the desktop's
 ' "Punto vendita" and rung up through its own handlers, one step a tick of ApriMDIGo's timer. The arguments are
-' the test's barcodes and names: an article sold 3 times, one returned (Reso), one at 3,50 with 10 + Sconto,
+' the test's barcodes and names: an article entered and taken off again (its quantity down to 0 with -), then sold 3 times, one returned (Reso), one at 3,50 with 10 + Sconto,
 ' one sold at the first and at the second price list, then a Fattura from that sale (Crea Documento) for a
 ' customer, saved. Prints what the till shows, the takings after each step and the message boxes (ApriMDIGo's Messaggio).
 Module Cassa
@@ -62,6 +62,12 @@ Module Cassa
         Dim vendita As String = a(2), reso As String = a(3), scontato As String = a(4), listini As String = a(5)
         ApriCassa(desktop)
         Accoda(Sub()
+                          ' the line opened in the edit panel (a click on the till's list), chosen, -, Conferma
+                          Digita(vendita, ChrW(Keys.Enter))
+                          Gestore(Touch, "ListView1_Click", Touch, EventArgs.Empty)
+                          CType(Controllo(Touch, "ListView2"), ListView).Items(0).Selected = True
+                          CType(Controllo(Touch, "Button26"), Button).PerformClick()
+                          CType(Controllo(Touch, "Button16"), Button).PerformClick()
                           Digita("3", "*"c)
                           Digita(vendita, ChrW(Keys.Enter))
                           Totale()
