@@ -115,29 +115,9 @@ Public Class Orologio
         Me.puntoSecondi = Me.CalcolaPunto(6 * Date.Now.Second - 90, Me.raggios)
         Me.puntoMinuti = Me.CalcolaPunto(6 * Date.Now.Minute - 90, Me.raggiom)
 
-        Dim angolo As Integer
-        'indica l'angolo raggiunto dalla lancetta in base all'ora
-
         'in un periodo di un'ora la lancetta delle ore si sposta di 30d
         'e non di 6d come quella dei minuti.
         'Infatti compie 5 tacche in un'ora.
-
-        'INIZIO DETERMINAZIONE DELL'ANGOLO IN BASE AL VALORE
-        'DEI MINUTI
-        Select Case Date.Now.Minute
-            Case Is <= 30
-                angolo = 30
-            Case Is > 50
-                angolo = 32
-            Case Is > 40
-                angolo = 31
-            Case Is > 30
-                angolo = 31
-        End Select
-        ''FINE DETERMINAZIONE DELL'ANGOLO IN BASE AL VALORE
-        ''DEI MINUTI
-
-
         Me.puntoOre = CalcolaPunto(CSng(30 * Date.Now.Hour + Date.Now.Minute / 2 - 90), Me.raggioh)
 
         'Rinfresca la form
