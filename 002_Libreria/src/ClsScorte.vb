@@ -198,11 +198,7 @@ Public Class ClsScorte
         ' ID is updated.
         If _Scorta.ID = Nothing Then
             Dbase.SQLAddrecord("riordino")
-            Dim q As New QueryGest("Scorte")
-            q.Item(0).Valore = _Scorta.IDArt
-            For Each R As DataRow In q.Dtable.Rows
-                _Scorta.ID = R("ID")
-            Next
+            _Scorta.ID = Dbase.LastID("riordino")
         Else
             Dbase.SQLUpdateRecord("riordino", "ID = " & _Scorta.ID)
         End If

@@ -212,11 +212,7 @@ Public Class ClsScorte
         ' ID 0 means there is no stored record yet; the new ID is read back after the insert.
         If _Scorta.ID = 0 Then
             Dbase.SQLAddrecord("riordino")
-            Dim QYNuova As New QueryGest("Scorte")
-            QYNuova.Item(0).Valore = _Scorta.IDArt
-            For Each row As DataRow In QYNuova.Dtable.Rows
-                _Scorta.ID = row.Item("ID")
-            Next
+            _Scorta.ID = Dbase.LastID("riordino")
         Else
             Dbase.SQLUpdateRecord("riordino", "ID = " & _Scorta.ID)
         End If

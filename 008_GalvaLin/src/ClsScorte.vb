@@ -248,11 +248,7 @@ Public Class ClsScorte
 
         If _Scorta.ID = 0 Then
             Call Generale.Dbase.SQLAddrecord("riordino")
-            Dim Qs As QueryGest = New QueryGest("Scorte")
-            Qs(0).Valore = _Scorta.IDArt
-            For Each RowS As DataRow In Qs.Dtable.Rows
-                _Scorta.ID = RowS("ID")
-            Next
+            _Scorta.ID = Generale.Dbase.LastID("riordino")
         Else
             Call Generale.Dbase.SQLUpdateRecord("riordino", "ID = " & _Scorta.ID)
         End If
