@@ -5,8 +5,8 @@ Imports Xunit
 
 ' Talnevel's customers' screen, FrmClientiFornitori from Talnevel.exe with Talnevel's and GalvaLin's Generale
 ' set as Splash leaves them (folders under HOME, the connection, the lookups): a customer is added, changed and deleted
-' through ToolBar3's own ButtonClick, the buttons pressed as the toolbar raises them; each message box is answered with
-' its first button (OK, Yes), as a user confirming.
+' through ToolBar3's own ButtonClick, the buttons pressed as the toolbar raises them, and found by the name's search
+' (Button9) with an apostrophe in the text; each message box is answered with its first button (OK, Yes), as a user confirming.
 Public Class ClientiFornitoriTests
 
     Private Shared ReadOnly Bin As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(ClientiFornitoriTests).Assembly.Location), "..", "..", "bin"))
@@ -84,15 +84,20 @@ Public Class ClientiFornitoriTests
             Dim riga As ListViewItem = elenco.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "TEST CLIENTE")
             riga.Selected = True
             Premi(elenco, "OnClick", EventArgs.Empty)
-            Ctl(Of TextBox)(frm, "TextBox1").Text = "TEST CLIENTE MODIFICATO"
+            Ctl(Of TextBox)(frm, "TextBox1").Text = "TEST CLIENTE DELL'ORTO"
             Premi(barra, "OnButtonClick", New ToolBarButtonClickEventArgs(barra.Buttons(4)))
-            Assert.Equal({"TEST CLIENTE MODIFICATO"}, Nomi(c))
+            Assert.Equal({"TEST CLIENTE DELL'ORTO"}, Nomi(c))
 
-            riga = elenco.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "TEST CLIENTE MODIFICATO")
+            Ctl(Of RadioButton)(frm, "RD01").Checked = True
+            Ctl(Of TextBox)(frm, "TxtSearch").Text = "DELL'ORTO"
+            Premi(Ctl(Of Button)(frm, "Button9"), "OnClick", EventArgs.Empty)
+            Assert.Equal({"TEST CLIENTE DELL'ORTO"}, elenco.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text.Trim))
+
+            riga = elenco.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = "TEST CLIENTE DELL'ORTO")
             riga.Selected = True
             Premi(barra, "OnButtonClick", New ToolBarButtonClickEventArgs(barra.Buttons(3)))
             Assert.Empty(Nomi(c))
-            Assert.DoesNotContain("TEST CLIENTE MODIFICATO", elenco.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+            Assert.DoesNotContain("TEST CLIENTE DELL'ORTO", elenco.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
             Assert.Equal(4, messaggi.Count)
         Finally
             t.Dispose()

@@ -61,17 +61,18 @@ Public Class DBNet
             Return Result
         End Try
     End Function
-    Function CommandBool(ByVal stringSql As String) As Boolean
-        Call EseguiComando(stringSql)
+    Function CommandBool(ByVal stringSql As String, Optional ByVal parametri As SqlParameter() = Nothing) As Boolean
+        Call EseguiComando(stringSql, parametri)
         Return _SQLUpdateResult
     End Function
-    Sub EseguiComando(ByVal stringSql As String)
+    Sub EseguiComando(ByVal stringSql As String, Optional ByVal parametri As SqlParameter() = Nothing)
         If DBase Is Nothing OrElse DBase.State = ConnectionState.Closed Then openDB()
         Try
             Dim rowsEffected As Integer
             Dim trans As SqlTransaction
             trans = DBase.BeginTransaction()
             Dim command As New SqlCommand(stringSql, DBase, trans)
+            If parametri IsNot Nothing Then command.Parameters.AddRange(parametri)
             rowsEffected = command.ExecuteNonQuery()
             _SQLUpdateResult = False
             If rowsEffected = 0 Then
@@ -147,10 +148,11 @@ Public Class DBNet
         End Try
         Return DBNull.Value
     End Function
-    Public Function EseguiQuery(ByVal stringSql As String)
+    Public Function EseguiQuery(ByVal stringSql As String, Optional ByVal parametri As SqlParameter() = Nothing)
         openDB()
         Try
             Dim localcommand As New SqlCommand(stringSql, DBase)
+            If parametri IsNot Nothing Then localcommand.Parameters.AddRange(parametri)
             Dim reader As SqlDataReader = localcommand.ExecuteReader()
             Return reader
         Catch x As SqlException
@@ -430,11 +432,12 @@ Public Class DBNet
 
 #Region "DataSet"
 
-    Public Function DatasetOpen(ByVal sql As String, ByVal Tabella As String)
+    Public Function DatasetOpen(ByVal sql As String, ByVal Tabella As String, Optional ByVal parametri As SqlParameter() = Nothing)
         openDB()
         If Not myDataSet.Tables(Tabella) Is Nothing Then myDataSet.Tables(Tabella).Clear()
         Try
             Using cmd As New SqlCommand(sql, DBase)
+                If parametri IsNot Nothing Then cmd.Parameters.AddRange(parametri)
                 mySqlDataAdapter = New SqlDataAdapter
                 mySqlDataAdapter.SelectCommand = cmd
                 mySqlDataAdapter.Fill(myDataSet, Tabella)

@@ -78,10 +78,8 @@ Partial Public Class FrmEdicola
         End Function
 
         Public Function ReturnAltriArticoli(ByVal testo As String, ByVal TipoRicerca As EnuTipoRicercaIDArticolo) As ClsEdicola.StrArticoloEdicola()
-            ' Empty text returns Nothing; apostrophes are doubled before the text reaches the
-            ' query.
+            ' Empty text returns Nothing.
             If testo = "" Then Return Nothing
-            testo = Replace(testo, "'", "''")
 
             Select Case TipoRicerca
                 Case EnuTipoRicercaIDArticolo.Testo

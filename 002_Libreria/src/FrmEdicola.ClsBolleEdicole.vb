@@ -168,13 +168,11 @@ Partial Public Class FrmEdicola
             End Set
         End Property
         Public Function ReturnIDArticolo(ByVal testo As String, ByVal TipoRicerca As EnuTipoRicercaIDArticolo) As Integer
-            ' Quotes are doubled because the text is placed inside quoted filter expressions.
-            testo = Replace(testo, "'", "''")
             Dim id As Integer = 0
             If TipoRicerca = EnuTipoRicercaIDArticolo.CodiceArticolo Then
                 ' No wildcards are added, so this is an exact code match unless the text itself
                 ' holds * or %.
-                Dim dr As DataRow() = DTAnagrafeEdicola.Select("CodiceArticolo like '" & testo & "'")
+                Dim dr As DataRow() = DTAnagrafeEdicola.Select("CodiceArticolo like '" & Replace(testo, "'", "''") & "'")
                 If dr.Length > 0 Then
                     id = dr(0)("ID")
                 End If
@@ -275,7 +273,7 @@ Partial Public Class FrmEdicola
                     If dt1.Rows.Count = 0 Then
                         ' The fallback takes the first catalogue row whose description contains
                         ' the text, with no pick list.
-                        Dim DR As DataRow() = DTAnagrafeEdicola.Select("Descrizione like '%" & testo & "%'")
+                        Dim DR As DataRow() = DTAnagrafeEdicola.Select("Descrizione like '%" & Replace(testo, "'", "''") & "%'")
                         If DR.Length > 0 Then
                             id = DR(0)("ID")
                         End If

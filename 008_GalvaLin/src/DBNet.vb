@@ -165,8 +165,8 @@ Public Class DBNet
 
     ' ELENCO DEI METODI PER EFFETTURARE LE VARIE OPERAZIONI SUL DATABASE
 
-    Function CommandBool(ByVal stringSql As String) As Boolean
-        EseguiComando(stringSql)
+    Function CommandBool(ByVal stringSql As String, Optional ByVal parametri As SqlClient.SqlParameter() = Nothing) As Boolean
+        EseguiComando(stringSql, parametri)
         Return _SQLUpdateResult
     End Function
 
@@ -337,7 +337,7 @@ Public Class DBNet
     End Function
 
     ' esegue una query e ritorna un values
-    Function EseguiQuery(ByVal stringSql As String)
+    Function EseguiQuery(ByVal stringSql As String, Optional ByVal parametri As SqlClient.SqlParameter() = Nothing)
 
         openDB()
         Dim SqlCmd As SqlClient.SqlCommand
@@ -346,6 +346,7 @@ Public Class DBNet
         Try
             ' configuro l'oggetto command
             SqlCmd = New SqlClient.SqlCommand(stringSql, DBase)
+            If parametri IsNot Nothing Then SqlCmd.Parameters.AddRange(parametri)
 
             ' ritorna un risultato 
             Dim objQrows As SqlClient.SqlDataReader
@@ -767,7 +768,7 @@ Public Class DBNet
     End Function
 
     'Carica il dataset con i record selezionati e chiude il database
-    Function DatasetOpen(ByVal sql As String, ByVal Tabella As String)
+    Function DatasetOpen(ByVal sql As String, ByVal Tabella As String, Optional ByVal parametri As SqlClient.SqlParameter() = Nothing)
         ' apre il database
         openDB()
         If myDataSet.Tables(Tabella) Is Nothing = False Then
@@ -776,6 +777,7 @@ Public Class DBNet
         Try
 
             Using mySqlCommand As New SqlClient.SqlCommand(sql, Me.DBase)
+                If parametri IsNot Nothing Then mySqlCommand.Parameters.AddRange(parametri)
                 ' carica il dataset con i record selezionati e chiude il database
 
                 mySqlDataAdapter = New SqlClient.SqlDataAdapter

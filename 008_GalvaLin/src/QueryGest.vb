@@ -83,10 +83,11 @@ Public Class QueryGest
       _Campi(i).NomeCampo = x(i)
     Next
     Dim q As String = _Query
+    Dim parametri As New List(Of SqlClient.SqlParameter)
     For i = 0 To _Campi.Length - 1
-      q = q.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
+      q = Sostituisci(q, _Campi(i), parametri)
     Next
-    Return CType(Dbase.EseguiQuery(q), SqlClient.SqlDataReader)
+    Return CType(Dbase.EseguiQuery(q, parametri.ToArray), SqlClient.SqlDataReader)
 
   End Function
 
@@ -108,10 +109,11 @@ Public Class QueryGest
       _Campi(i).NomeCampo = x(i)
     Next
     Dim q As String = _Query
+    Dim parametri As New List(Of SqlClient.SqlParameter)
     For i = 0 To _Campi.Length - 1
-      q = q.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
+      q = Sostituisci(q, _Campi(i), parametri)
     Next
-    Return Dbase.DatasetOpen(q, stringNameQ)
+    Return Dbase.DatasetOpen(q, stringNameQ, parametri.ToArray)
   End Function
 
   Public Function commandbool() As Boolean
@@ -126,12 +128,25 @@ Public Class QueryGest
       _Campi(i).NomeCampo = x(i)
     Next
     Dim q As String = _Query
+    Dim parametri As New List(Of SqlClient.SqlParameter)
     For i = 0 To _Campi.Length - 1
-      q = q.Replace(_Campi(i).NomeCampo, _Campi(i).Valore)
+      q = Sostituisci(q, _Campi(i), parametri)
     Next
 
-    Return Dbase.CommandBool(q)
+    Return Dbase.CommandBool(q, parametri.ToArray)
 
+  End Function
+
+  ' Il valore del campo sostituisce il suo nome nel testo della query, tranne fra apici: li entra come parametro,
+  ' unito al testo fra apici che lo circonda, cosi' quel che contiene e' letto come valore e mai come SQL.
+  Private Function Sostituisci(ByVal q As String, ByVal c As Campo, ByVal parametri As List(Of SqlClient.SqlParameter)) As String
+    Dim nome As String = "@Campo" & parametri.Count
+    Dim testo As String = q
+    q = Text.RegularExpressions.Regex.Replace(q, "'([^']*)" & Text.RegularExpressions.Regex.Escape(c.NomeCampo) & "([^']*)'",
+      Function(m As Text.RegularExpressions.Match) If(testo.Substring(0, m.Index).Split("'"c).Length Mod 2 = 0, m.Value,
+        If(m.Groups(1).Value = "", "", "'" & m.Groups(1).Value & "' + ") & nome & If(m.Groups(2).Value = "", "", " + '" & m.Groups(2).Value & "'")))
+    If q <> testo Then parametri.Add(New SqlClient.SqlParameter(nome, If(TypeOf c.Valore Is Date, c.Valore, CStr(c.Valore))))
+    Return q.Replace(c.NomeCampo, c.Valore)
   End Function
 
   Private Function FieldReturn() As Campo()
