@@ -5,7 +5,7 @@ Imports Xunit
 ' Nuova e-mail and Aggiornamenti with their servers, behind the licence check: ApriMDIGo -comandi runs
 ' Talnevel and drives its desktop's screens (tests/ApriMDIGo). The mail server is Debian's aiosmtpd, which stores each
 ' message in the Maildir $HOME/mail (scripts/steps/65-mail.sh); the update server is the Lanlara stand-in, which hands
-' out the files of $HOME/download.example/public (scripts/steps/70-lanlara.sh).
+' out the files of $HOME/download.example/public over HTTPS only (scripts/steps/70-lanlara.sh).
 Public Class EmailAggiornamentiTests
 
     Private Shared ReadOnly Home As String = Environment.GetEnvironmentVariable("HOME")

@@ -44,7 +44,7 @@ Public Class FrmUpdate
         Dim Uri As Uri
         AddHandler client.DownloadFileCompleted, AddressOf DownloadFileCallback2
         Try
-            Uri = New Uri("http://download.example/public/listino.csb")
+            Uri = New Uri("https://download.example/public/listino.csb")
             client.DownloadFileAsync(Uri, DatiLocal & "Temp\listino.csb", client)
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -64,7 +64,7 @@ Public Class FrmUpdate
             FilePath = DatiLocal & strServer(4)
             AddHandler client.DownloadFileCompleted, AddressOf DownloadFileCallback2
             Try
-                Uri = New Uri("http://download.example/public/" & strServer(4))
+                Uri = New Uri("https://download.example/public/" & strServer(4))
                 client.DownloadFileAsync(Uri, DatiLocal & "Temp\" & strServer(4), client)
             Catch ex As Exception
                 MsgBox(ex.Message)
