@@ -32,6 +32,25 @@ Public Class OrdiniTests
         End Using
     End Sub
 
+    ' A supplier's invoice saved through ClsDocumenti reopens (New ClsDocumenti(ID, modalità), as the documents' list
+    ' opens one) as an invoice: the type read from IDTipoDoc is the one that the save wrote.
+    <Fact>
+    Public Sub Fattura_SalvataERiaperta_ResaFattura()
+        SchedaArticoloTests.ImpostaGenerale()
+        Dim id() As Integer = Aggiungi()
+        Try
+            Dim doc As New Talnevel.ClsDocumenti(Talnevel.ClsDocumenti.TypeDocumento.Fattura, Talnevel.ClsDocumenti.TypeDocModalita.Acquisto)
+            Dim riga As New Talnevel.ClsDocumenti.StructArtDocumento With {.Articolo = New Talnevel.ClsArticolo(id(0)), .Descrizione = "ORDINI", .Quantita = 1, .Prezzo = 5.5}
+            doc.addArticolo(riga)
+            doc.Fornitore = doc.Fornitore_Return(id(1))
+            doc.data = Today
+            doc.save()
+            Assert.Equal(Talnevel.ClsDocumenti.TypeDocumento.Fattura, New Talnevel.ClsDocumenti(doc.ID, Talnevel.ClsDocumenti.TypeDocModalita.Acquisto).tipodoc)
+        Finally
+            Elimina(id)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Ordine_SalvatoERilettoDaOrdiniOpen()
         Dim id() As Integer = Aggiungi()

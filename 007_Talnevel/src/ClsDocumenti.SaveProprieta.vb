@@ -614,17 +614,17 @@ Partial Public Class ClsDocumenti
             Case 0
                 Return TypeDocumento.Preventivo
             Case 1
-                Return TypeDocumento.Buono
+                Return TypeDocumento.Fattura
             Case 2
                 Return TypeDocumento.Ordine
             Case 3
                 Return TypeDocumento.DDT
             Case 4
-                Return TypeDocumento.Fattura
-            Case 5
                 Return TypeDocumento.Ricevuta
-            Case 6
+            Case 5
                 Return TypeDocumento.NotaAccredito
+            Case 6
+                Return TypeDocumento.Buono
             Case Else
                 Return TypeDocumento.Preventivo
         End Select
