@@ -397,6 +397,7 @@ Public Class FrmPatentino
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        If _Articoli Is Nothing Then Exit Sub
 
         Dim ds As New DataSet
         Dim dtdoc As New DataTable("DocPatentino")
@@ -443,7 +444,6 @@ Public Class FrmPatentino
         dtdoc.Columns.Add("stecche", Type.GetType("System.Double"))
         dtdoc.Columns.Add("PrzVenditaKilo", Type.GetType("System.Double"))
         dtdoc.Columns.Add("Importo", Type.GetType("System.Double"))
-        ' Needs at least one item; an empty receipt leaves _Articoli Nothing.
         For i As Int16 = 0 To _Articoli.Length - 1
             Dim I1 As Integer
             I1 = i

@@ -71,12 +71,14 @@ Module ApriMDIGo
         Next
     End Sub
 
-    ' EsportaPatentino supplier: Patentino's first receipt exported as an order to the supplier (Esporta in Ordine).
+    ' EsportaPatentino supplier: Patentino's Salva (Button2) on the receipt still empty, then its first receipt exported
+    ' as an order to the supplier (Esporta in Ordine).
     Private Sub EsportaPatentino(ByVal args() As String)
         For Each b As Button In Desktop.Controls("FlowLayoutPanel1").Controls
             If b.Text = "Patentino" Then b.PerformClick()
         Next
         Dim patentino As Form = Aperta(Of Talnevel.FrmPatentino)()
+        CType(patentino.Controls.Find("Button2", True)(0), Button).PerformClick()
         CType(patentino.Controls.Find("TabControl1", True)(0), TabControl).SelectedIndex = 1
         CType(patentino.Controls.Find("ListView2", True)(0), ListView).Items(0).Selected = True
         Dim fornitori As ComboBox = patentino.Controls.Find("ComboBox3", True)(0)
