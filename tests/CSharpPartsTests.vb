@@ -34,11 +34,14 @@ Public Class CSharpPartsTests
         If p IsNot Nothing AndAlso Not p.HasExited Then p.Kill() : p.WaitForExit(5000)
     End Sub
 
-    <Fact>
-    Public Sub Galdara_SendsScontrinoLineByLineOnTheSerialPort()
+    ' The stop bits that ConfigReg saved: 1, or 0, which the port takes as one.
+    <Theory>
+    <InlineData("1")>
+    <InlineData("0")>
+    Public Sub Galdara_SendsScontrinoLineByLineOnTheSerialPort(ByVal bitStop As String)
         Dim d As String = Cartella("Galdara.exe")
         File.WriteAllLines(Path.Combine(d, "ECR", "ImpVel.txt"), {"300", "100"})
-        File.WriteAllLines(Path.Combine(d, "ECR", "CommXonSweda.txt"), {"1", "9600", "E", "7", "1"})
+        File.WriteAllLines(Path.Combine(d, "ECR", "CommXonSweda.txt"), {"1", "9600", "E", "7", bitStop})
         File.WriteAllLines(Path.Combine(d, "ECR", "Scontrino.txt"), {"1T", "3/1,50/PANE", "4"})
         Dim ricevuto As String = Path.Combine(d, "COM1.txt")
         Dim device As Process = Avvia(Path.Combine(Bin, "..", "stubs", "SerialPort", "device.sh"), "COM1 COM1.txt", d)

@@ -60,8 +60,8 @@ namespace Galdara {
                     this.SerialPort1.Parity = System.IO.Ports.Parity.Even;
                 }
                 this.SerialPort1.DataBits = Conversions.ToInteger(Porta[3]);
-                // Porta[4] is read as a number; any value other than 0, 1 or 2 leaves the port's
-                // current stop bits.
+                // Porta[4] is read as a number; 0 gives one stop bit, as no port sends none, and any
+                // value other than 0, 1 or 2 leaves the port's current stop bits.
                 if ((Conversions.ToDouble(Porta[4]) == 1)) {
                     this.SerialPort1.StopBits = System.IO.Ports.StopBits.One;
                 }
@@ -69,7 +69,7 @@ namespace Galdara {
                     this.SerialPort1.StopBits = System.IO.Ports.StopBits.Two;
                 }
                 if ((Conversions.ToDouble(Porta[4]) == 0)) {
-                    this.SerialPort1.StopBits = System.IO.Ports.StopBits.None;
+                    this.SerialPort1.StopBits = System.IO.Ports.StopBits.One;
                 }
                 try {
                     this.SerialPort1.Open();
