@@ -70,4 +70,31 @@ Public Class CodBarTests
             End Try
         End Using
     End Sub
+
+    ' The A4 sheet (PrintDocument1, 20 labels a page with the default settings): 19 copies of one code and 2 of
+    ' another, so the first page ends on the second code's first copy; the second page holds its second copy alone,
+    ' in the first slot.
+    <Fact>
+    Public Sub StampaA4_RigaACavalloDiDuePagine_OgniCopiaUnaVolta()
+        Using f As New Global.CodBar.FrmCodBar()
+            Dim coda As ListView = CType(f.Controls.Find("ListView2", True)(0), ListView)
+            coda.Items.Add(New ListViewItem({"A", "PROVA A", "4006381333931", "19", "1,50"}))
+            coda.Items.Add(New ListViewItem({"B", "PROVA B", "5901234123457", "2", "1,50"}))
+            Dim doc As Printing.PrintDocument = CType(f.GetType().GetProperty("PrintDocument1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Printing.PrintDocument)
+            Dim anteprima As New Printing.PreviewPrintController
+            doc.PrintController = anteprima
+            doc.Print()
+            Dim pagine() As Printing.PreviewPageInfo = anteprima.GetPreviewPageInfo()
+            Assert.Equal(2, pagine.Length)
+            ' the columns that the second page draws on: one label's width
+            Dim pagina As Bitmap = CType(pagine(1).Image, Bitmap)
+            Dim colonne As New List(Of Integer)
+            For x As Integer = 0 To pagina.Width - 1 Step 2
+                For y As Integer = 0 To pagina.Height - 1 Step 4
+                    If pagina.GetPixel(x, y).R < 128 Then colonne.Add(x) : Exit For
+                Next
+            Next
+            Assert.InRange(colonne.Max() - colonne.Min(), 50, 200)
+        End Using
+    End Sub
 End Class

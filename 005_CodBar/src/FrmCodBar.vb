@@ -509,8 +509,9 @@ Public Class FrmCodBar
             If cRiga.Length() <> 13 Then GoTo prossimarecord
 
             ' On resume PosizioneInQuxRow holds the copy already printed, so it steps past it.
-            If PosizioneInQuxRow <> 1 And PosizioneInQuxRow < QuRL Then
+            If (PosizioneInQuxRow <> 1 Or ContinuoNumRiga) And PosizioneInQuxRow < QuRL Then
                 PosizioneInQuxRow = PosizioneInQuxRow + 1
+                ContinuoNumRiga = False
             End If
 
             For numQ As Short = PosizioneInQuxRow To QuRL
