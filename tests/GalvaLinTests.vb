@@ -103,6 +103,27 @@ Public Class GalvaLinTests
         End Try
     End Sub
 
+    ' Two articles on one side with the barcode of one on the other side, whichever side the note lists first: the
+    ' first pairs with it, the second has a row of its own, and each shows (per row of the detail list, the delivered
+    ' article's description, then the returned one's).
+    <Theory>
+    <InlineData("FO", "RR", "GAZZETTA UNO|GAZZETTA DUE/|GAZZETTA TRE")>
+    <InlineData("RR", "FO", "GAZZETTA DUE|GAZZETTA UNO/GAZZETTA TRE|")>
+    Public Sub FrmInforiv_DueArticoliStessoCodiceABarre_UnaRigaCiascuno(ByVal primo As String, ByVal altri As String, ByVal attese As String)
+        Dim righe As New List(Of String)
+        righe.AddRange(Articolo(primo, "GAZZETTA UNO", "9771120498008", "GAZZ00001", "0000010"))
+        righe.AddRange(Articolo(altri, "GAZZETTA DUE", "9771120498008", "GAZZ00002", "0000010"))
+        righe.AddRange(Articolo(altri, "GAZZETTA TRE", "9771120498008", "GAZZ00003", "0000010"))
+        righe.Add(Chiusura)
+        Dim frm As GalvaLin.frmInforiv = Importa(righe)
+        Try
+            Dim dettaglio As ListView = CType(frm.Controls.Find("ListView2", True)(0), ListView)
+            Assert.Equal(attese, String.Join("/", dettaglio.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(1).Text & "|" & r.SubItems(8).Text)))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     ' FrmDifformita's "Bilancia" (Button1) on the selected discrepancy: fewer counted than the note (QB 10, QC 7)
     ' puts the difference on QM and the article's stock (Qu_Ordinario) becomes the sum of its QM; more counted
     ' (QC 12) raises QB. Either way the discrepancy row goes.

@@ -447,7 +447,7 @@ loopfine:
                         flagOut(k) = True
                         presoOut = False
                         For k1 = 0 To ArtsIn.Length - 1
-                            If ArtsIn(k1).Codbar = ArtsOut(k).Codbar And flagIn(k1) = False Then
+                            If ArtsIn(k1).Codbar = ArtsOut(k).Codbar And flagIn(k1) = False And presoOut = False Then
                                 If k1 = 0 Then
                                     righeusciteprese(j) = -1
                                 Else
@@ -509,7 +509,7 @@ loopfine:
                         If ArtsOut Is Nothing Then
                         Else
                             For k1 = 0 To ArtsOut.Length - 1
-                                If ArtsOut(k1).Codbar = ArtsIn(k).Codbar And flagOut(k1) = False Then
+                                If ArtsOut(k1).Codbar = ArtsIn(k).Codbar And flagOut(k1) = False And presoIn = False Then
                                     If k1 = 0 Then
                                         righeusciteprese2(j) = -1
                                     Else
