@@ -262,9 +262,9 @@ Public Class FrmSuddividi
 
             suddivisione.IDCatego = ids.IDCatego
             suddivisione.IDSottoCatego = ids.IDSottoCatego
-            suddivisione.Categoria = DataGridView1.Rows(i).Cells(0).Value.ToString
+            suddivisione.Categoria = CStr(DataGridView1.Rows(i).Cells(0).Value)
             suddivisione.SottoCategoria = sottocatego
-            suddivisione.Descrizione = DataGridView1.Rows(i).Cells(2).Value.ToString
+            suddivisione.Descrizione = CStr(DataGridView1.Rows(i).Cells(2).Value)
             suddivisione.Importo = DataGridView1.Rows(i).Cells(3).Value
             suddivisione.Iva = DataGridView1.Rows(i).Cells(4).Value
 

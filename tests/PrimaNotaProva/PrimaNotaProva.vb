@@ -14,7 +14,8 @@ Module PrimaNotaProva
         Return frm.GetType.GetProperty(nome, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(frm)
     End Function
 
-    ' FrmSuddividi, once it shows: the splits in its grid's rows, from the first, then Immetti.
+    ' FrmSuddividi, once it shows: the splits in its grid's rows, from the first (with no subcategory, the
+    ' description is left empty too), then Immetti.
     Private Sub Suddividi(ByVal t As Timer, ByVal righe() As String)
         For Each f As Form In Application.OpenForms
             If TypeOf f Is Talnevel.FrmSuddividi AndAlso f.Visible Then
@@ -23,7 +24,7 @@ Module PrimaNotaProva
                 For i As Integer = 0 To righe.Length - 1
                     If i >= griglia.Rows.Count - 1 Then griglia.Rows.Add()
                     Dim v() As String = righe(i).Split(";"c)
-                    griglia.Rows(i).SetValues(v(0), v(1), v(1), v(2), "0")
+                    griglia.Rows(i).SetValues(v(0), v(1), If(v(1) = "", Nothing, v(1)), v(2), "0")
                 Next
                 Ctl(f, "Button2").PerformClick()
                 Exit Sub
