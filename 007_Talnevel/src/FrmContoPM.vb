@@ -316,6 +316,7 @@ Public Class FrmContoPM
 
         Me.TextBox4.Text = ""
         Me.TextBox3.Text = "0,00"
+        Me.TextBox3.Enabled = True
         Me.TextBox20.Text = "0,00"
 
         ' This clears every IBAN box in GroupBox4, whatever their number.

@@ -2,8 +2,10 @@ Imports System.Reflection
 
 ' PrimaNotaTests' helper, not a part of the suite. Talnevel's prima nota screens in a program with Talnevel's
 ' company and product (Talnevel's Generale finds <AppLocal> by them), on the connection that Splash makes for
-' Talnevel and GalvaLin. "conti BANCA CARTA": FrmContoPM saves a bank and a card (Salva on their tabs), each
-' with its account. "movimento CONTO BENEFICIARIO CATEGORIA;SOTTOCATEGORIA;IMPORTO ...": FrmPrimaNota, on the
+' Talnevel and GalvaLin. "conti BANCA CARTA": FrmContoPM saves a bank (with its IBAN) and a card (Salva on their
+' tabs), each with its account; then, on the screen opened again, it picks the first bank of its list, presses Nuova
+' scheda and prints whether the initial balance (TextBox3) takes input.
+' "movimento CONTO BENEFICIARIO CATEGORIA;SOTTOCATEGORIA;IMPORTO ...": FrmPrimaNota, on the
 ' account named, saves an expense to the payee, split through FrmSuddividi (one grid row for each split, then
 ' Immetti); then a new ClsPrimaNota opens the account (openConto) and the helper prints its movements, each
 ' followed by its splits.
@@ -44,10 +46,20 @@ Module PrimaNotaProva
             frm.Show()
             Ctl(frm, "TabControl1").SelectedIndex = 1
             Ctl(frm, "TextBox4").Text = args(1)
+            For Each p As String() In {({"TxtIB01", "IT"}), ({"TxtIB02", "60"}), ({"TxtIB03", "X"}), ({"TxtIB04", "05428"}), ({"TxtIB05", "11101"}), ({"TxtIB06", "00000012345"})}
+                Ctl(frm, p(0)).Text = p(1)
+            Next
             Ctl(frm, "Button6").PerformClick()
             Ctl(frm, "TabControl1").SelectedIndex = 2
             Ctl(frm, "TextBox18").Text = args(2)
             Ctl(frm, "Button8").PerformClick()
+            frm = New Talnevel.FrmContoPM With {.primanota = New Talnevel.ClsPrimaNota}
+            frm.Show()
+            Ctl(frm, "TabControl1").SelectedIndex = 1
+            Ctl(frm, "ListView2").Items(0).Selected = True
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(frm, "ListView2"), {EventArgs.Empty})
+            Ctl(frm, "Button3").PerformClick()
+            Console.WriteLine("SaldoIniziale" & vbTab & Ctl(frm, "TextBox3").Enabled)
         Else
             Dim frm As New Talnevel.FrmPrimaNota With {.primanota = New Talnevel.ClsPrimaNota}
             frm.Show()
