@@ -86,7 +86,7 @@ Public Class QueryGest
         Dim sql As String = _Query
         Dim parametri As New List(Of SqlParameter)
         For i = 0 To CType(_Campi.Length - 1, Short)
-            sql = Sostituisci(sql, _Campi(i), parametri)
+            sql = GalvaLin.QueryGest.Sostituisci(sql, _Campi(i).NomeCampo, _Campi(i).Valore, parametri)
         Next
         Return Dbase.DatasetOpen(sql, tabella, parametri.ToArray)
     End Function
@@ -110,7 +110,7 @@ Public Class QueryGest
         Dim sql As String = _Query
         Dim parametri As New List(Of SqlParameter)
         For i = 0 To CType(_Campi.Length - 1, Short)
-            sql = Sostituisci(sql, _Campi(i), parametri)
+            sql = GalvaLin.QueryGest.Sostituisci(sql, _Campi(i).NomeCampo, _Campi(i).Valore, parametri)
         Next
         Return Dbase.EseguiQuery(sql, parametri.ToArray)
     End Function
@@ -127,22 +127,11 @@ Public Class QueryGest
         Dim sql As String = _Query
         Dim parametri As New List(Of SqlParameter)
         For i = 0 To CType(_Campi.Length - 1, Short)
-            sql = Sostituisci(sql, _Campi(i), parametri)
+            sql = GalvaLin.QueryGest.Sostituisci(sql, _Campi(i).NomeCampo, _Campi(i).Valore, parametri)
         Next
         Return Dbase.CommandBool(sql, parametri.ToArray)
     End Function
 #Region " FUNCTION "
-    ' Il valore del campo sostituisce il suo nome nel testo della query, tranne fra apici: li entra come parametro,
-    ' unito al testo fra apici che lo circonda, cosi' quel che contiene e' letto come valore e mai come SQL.
-    Private Function Sostituisci(ByVal sql As String, ByVal c As Campo, ByVal parametri As List(Of SqlParameter)) As String
-        Dim nome As String = "@Campo" & parametri.Count
-        Dim testo As String = sql
-        sql = Text.RegularExpressions.Regex.Replace(sql, "'([^']*)" & Text.RegularExpressions.Regex.Escape(c.NomeCampo) & "([^']*)'",
-            Function(m As Text.RegularExpressions.Match) If(testo.Substring(0, m.Index).Split("'"c).Length Mod 2 = 0, m.Value,
-                If(m.Groups(1).Value = "", "", "'" & m.Groups(1).Value & "' + ") & nome & If(m.Groups(2).Value = "", "", " + '" & m.Groups(2).Value & "'")))
-        If sql <> testo Then parametri.Add(New SqlParameter(nome, If(TypeOf c.Valore Is Date, c.Valore, CStr(c.Valore))))
-        Return sql.Replace(c.NomeCampo, c.Valore)
-    End Function
     Private Function FieldReturn() As Campo()
         Dim Righe() As String = IO.File.ReadAllLines(AppLocal & "\Query\" & _NameQ & ".txt")
         _Query = ""

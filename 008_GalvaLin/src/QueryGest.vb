@@ -85,7 +85,7 @@ Public Class QueryGest
     Dim q As String = _Query
     Dim parametri As New List(Of SqlClient.SqlParameter)
     For i = 0 To _Campi.Length - 1
-      q = Sostituisci(q, _Campi(i), parametri)
+      q = Sostituisci(q, _Campi(i).NomeCampo, _Campi(i).Valore, parametri)
     Next
     Return CType(Dbase.EseguiQuery(q, parametri.ToArray), SqlClient.SqlDataReader)
 
@@ -111,7 +111,7 @@ Public Class QueryGest
     Dim q As String = _Query
     Dim parametri As New List(Of SqlClient.SqlParameter)
     For i = 0 To _Campi.Length - 1
-      q = Sostituisci(q, _Campi(i), parametri)
+      q = Sostituisci(q, _Campi(i).NomeCampo, _Campi(i).Valore, parametri)
     Next
     Return Dbase.DatasetOpen(q, stringNameQ, parametri.ToArray)
   End Function
@@ -130,7 +130,7 @@ Public Class QueryGest
     Dim q As String = _Query
     Dim parametri As New List(Of SqlClient.SqlParameter)
     For i = 0 To _Campi.Length - 1
-      q = Sostituisci(q, _Campi(i), parametri)
+      q = Sostituisci(q, _Campi(i).NomeCampo, _Campi(i).Valore, parametri)
     Next
 
     Return Dbase.CommandBool(q, parametri.ToArray)
@@ -139,14 +139,15 @@ Public Class QueryGest
 
   ' Il valore del campo sostituisce il suo nome nel testo della query, tranne fra apici: li entra come parametro,
   ' unito al testo fra apici che lo circonda, cosi' quel che contiene e' letto come valore e mai come SQL.
-  Private Function Sostituisci(ByVal q As String, ByVal c As Campo, ByVal parametri As List(Of SqlClient.SqlParameter)) As String
+  ' Anche la QueryGest di Libreria sostituisce i suoi campi con questa.
+  Public Shared Function Sostituisci(ByVal q As String, ByVal NomeCampo As String, ByVal Valore As Object, ByVal parametri As List(Of SqlClient.SqlParameter)) As String
     Dim nome As String = "@Campo" & parametri.Count
     Dim testo As String = q
-    q = Text.RegularExpressions.Regex.Replace(q, "'([^']*)" & Text.RegularExpressions.Regex.Escape(c.NomeCampo) & "([^']*)'",
+    q = Text.RegularExpressions.Regex.Replace(q, "'([^']*)" & Text.RegularExpressions.Regex.Escape(NomeCampo) & "([^']*)'",
       Function(m As Text.RegularExpressions.Match) If(testo.Substring(0, m.Index).Split("'"c).Length Mod 2 = 0, m.Value,
         If(m.Groups(1).Value = "", "", "'" & m.Groups(1).Value & "' + ") & nome & If(m.Groups(2).Value = "", "", " + '" & m.Groups(2).Value & "'")))
-    If q <> testo Then parametri.Add(New SqlClient.SqlParameter(nome, If(TypeOf c.Valore Is Date, c.Valore, CStr(c.Valore))))
-    Return q.Replace(c.NomeCampo, c.Valore)
+    If q <> testo Then parametri.Add(New SqlClient.SqlParameter(nome, If(TypeOf Valore Is Date, Valore, CStr(Valore))))
+    Return q.Replace(NomeCampo, Valore)
   End Function
 
   Private Function FieldReturn() As Campo()
