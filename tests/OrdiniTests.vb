@@ -51,6 +51,33 @@ Public Class OrdiniTests
         End Try
     End Sub
 
+    ' A supplier's credit note is stored negative, and stays so when the same note is saved again (after an edit):
+    ' its amount and its line's quantity.
+    <Fact>
+    Public Sub NotaAccredito_SalvataDueVolte_RestaNegativa()
+        SchedaArticoloTests.ImpostaGenerale()
+        Dim id() As Integer = Aggiungi()
+        Try
+            Dim doc As New Talnevel.ClsDocumenti(Talnevel.ClsDocumenti.TypeDocumento.NotaAccredito, Talnevel.ClsDocumenti.TypeDocModalita.Acquisto)
+            doc.addArticolo(New Talnevel.ClsDocumenti.StructArtDocumento With {.Articolo = New Talnevel.ClsArticolo(id(0)), .Descrizione = "ORDINI", .Quantita = 2, .Prezzo = 5})
+            doc.Fornitore = doc.Fornitore_Return(id(1))
+            doc.data = Today
+            doc.Imponibile = 10
+            doc.save()
+            doc.save()
+            Using c As SqlConnection = QueryTests.Connessione()
+                Dim cmd As New SqlCommand("select d.Imponibile, a.Quantita from Doc_Acquisti d inner join Doc_Acquisti_Articoli a on a.IDDoc = d.ID where d.ID = @id", c)
+                cmd.Parameters.AddWithValue("@id", doc.ID)
+                Using rd As SqlDataReader = cmd.ExecuteReader()
+                    Assert.True(rd.Read())
+                    Assert.Equal({-10.0, -2.0}, {CDbl(rd(0)), CDbl(rd(1))})
+                End Using
+            End Using
+        Finally
+            Elimina(id)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Ordine_SalvatoERilettoDaOrdiniOpen()
         Dim id() As Integer = Aggiungi()

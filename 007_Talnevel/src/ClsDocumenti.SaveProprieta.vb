@@ -63,8 +63,8 @@ Partial Public Class ClsDocumenti
             ' in place. Example: Imponibile 100 and Imposta 22 become -100 and -22. With
             ' NotaCreditoImponibileIvaInclusa set, Imponibile becomes -122. With
             ' NotaCreditoNoIva set, Imposta becomes 0. Totale always takes the final
-            ' Imponibile.
-            If Doc.TipoDoc = TypeDocumento.NotaAccredito Then
+            ' Imponibile. A note already negated (saved before, or reopened) is saved as it is.
+            If Doc.TipoDoc = TypeDocumento.NotaAccredito And Doc.Imponibile > 0 Then
                 Doc.Imponibile = Doc.Imponibile * -1
                 Doc.Imposta = Doc.Imposta * -1
                 If SetDocumenti.Default.NotaCreditoImponibileIvaInclusa Then Doc.Imponibile = Doc.Imponibile + Doc.Imposta
@@ -135,8 +135,9 @@ Partial Public Class ClsDocumenti
                 End If
                 Dbase.SQLField("IDDoc") = Doc.ID
                 ' Credit note quantities are negated on the line held in Artidocs, so callers
-                ' reading ArticoliDocs afterwards see the negative value.
-                If Doc.TipoDoc = TypeDocumento.NotaAccredito Then
+                ' reading ArticoliDocs afterwards see the negative value; a line already negative
+                ' stays so.
+                If Doc.TipoDoc = TypeDocumento.NotaAccredito And Artidocs(z).Quantita > 0 Then
                     Artidocs(z).Quantita = Artidocs(z).Quantita * -1
                 End If
                 Dbase.SQLField("Quantita") = Artidocs(z).Quantita
