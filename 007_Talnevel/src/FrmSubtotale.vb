@@ -42,9 +42,11 @@ Public Class FrmSubtotale
     Private FlAnalitico As FileText
     Private FlAnalitico_TMP As FileText
     Private flDeb As FileText
+    ' The ID of the first credit that this dialog wrote to XMLDebiti.xml, 0 while it wrote none.
+    Private _PrimoIDCredito As Integer = 0
     ''' <summary>
-    ''' Cancelling discards any partial payments already made, because they live only in the
-    ''' temporary file until a closing button is pressed.
+    ''' Cancelling discards any partial payments already made: they live only in the temporary file
+    ''' until a closing button is pressed, and Chiudi_Form takes out the credits they wrote.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         _TipoChiusura = EnuTipoPagamento.Niente
@@ -304,6 +306,7 @@ Public Class FrmSubtotale
                         id = CInt(dtdebiti.Rows(dtdebiti.Rows.Count - 1)("ID")) + 1
                     End If
                 End If
+                If _PrimoIDCredito = 0 Then _PrimoIDCredito = id
                 Dim newRow As DataRow
 
                 ' One row per sale item carries the description and quantity with a zero amount.
@@ -346,7 +349,7 @@ Public Class FrmSubtotale
     End Sub
     ''' <summary>
     ''' With Niente, every amount registered in this session, partial payments included, is thrown
-    ''' away with the temporary file. Any other closing type adds each temporary row into the daily
+    ''' away with the temporary file, and the credits written since _PrimoIDCredito leave XMLDebiti.xml. Any other closing type adds each temporary row into the daily
     ''' file, matched on operator and method, before the temporary file is deleted.
     ''' </summary>
     Private Sub Chiudi_Form()
@@ -354,6 +357,14 @@ Public Class FrmSubtotale
             Case EnuTipoPagamento.Niente
                 'Cancella File di Appoggio
                 IO.File.Delete(FILE_NAME_TMP)
+                If _PrimoIDCredito <> 0 Then
+                    Dim debiti As New DataSet
+                    debiti.ReadXml(Generale.AppPath & "movimenti\subtotale\XMLDebiti.xml")
+                    For Each r As DataRow In debiti.Tables("Debiti").Select("Convert(ID, 'System.Int32') >= " & _PrimoIDCredito)
+                        r.Delete()
+                    Next
+                    debiti.Tables("Debiti").WriteXml(Generale.AppPath & "movimenti\subtotale\XMLDebiti.xml")
+                End If
                 Me.DialogResult = DialogResult.OK
             Case Else
                 '

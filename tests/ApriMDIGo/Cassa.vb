@@ -109,7 +109,8 @@ Module Cassa
     End Sub
 
     ' CassaTests' sales (ApriMDIGo.exe Crediti codes codes customer codes): the codes of a(2), then Enter on the empty
-    ' entry box (TOTALE); the codes of a(3), then SubTotale, where the payment CREDITO is chosen for the customer a(4)
+    ' entry box (TOTALE); the codes of a(3), then SubTotale, where the payment CREDITO is chosen for the customer a(4),
+    ' the whole amount paid as a part (Button14) and the dialog cancelled (Button1); SubTotale again, CREDITO for a(4)
     ' and the sale closed with Scontrino; then VedoCrediti's window: a line for each debtor it lists with the amount,
     ' and whether the till is still open. Then the tables (FrmTavoli, the till's Tavoli): a sale of the codes of a(5)
     ' left on table 1, another on table 3, table 3's taken back into the till, the codes added again and closed with
@@ -124,14 +125,21 @@ Module Cassa
                    ' SubTotale waits in its dialog: pressed once this tick has returned
                    Touch.BeginInvoke(New Action(AddressOf CType(Controllo(Touch, "Button22"), Button).PerformClick))
                End Sub)
-        Passi.Enqueue(Function()
-                          Dim subtotale As Form = Aperta("FrmSubtotale")
-                          If subtotale Is Nothing Then Return False
-                          CType(Controllo(subtotale, "ListBox1"), ListBox).SelectedItem = "CREDITO"
-                          CType(Controllo(subtotale, "ComboBox1"), ComboBox).Text = a(4)
-                          CType(Controllo(subtotale, "ButtonScontrino"), Button).PerformClick()
-                          Return True
-                      End Function)
+        For Each chiusura As String In {"Button1", "ButtonScontrino"}
+            Dim tasto As String = chiusura
+            Passi.Enqueue(Function()
+                              Dim subtotale As Form = Aperta("FrmSubtotale")
+                              If subtotale Is Nothing Then Return False
+                              CType(Controllo(subtotale, "ListBox1"), ListBox).SelectedItem = "CREDITO"
+                              CType(Controllo(subtotale, "ComboBox1"), ComboBox).Text = a(4)
+                              If tasto = "Button1" Then
+                                  CType(Controllo(subtotale, "Button14"), Button).PerformClick()
+                                  Touch.BeginInvoke(New Action(AddressOf CType(Controllo(Touch, "Button22"), Button).PerformClick))
+                              End If
+                              CType(Controllo(subtotale, tasto), Button).PerformClick()
+                              Return True
+                          End Function)
+        Next
         Passi.Enqueue(Function()
                           If Aperta("FrmSubtotale") IsNot Nothing Then Return False
                           Dim crediti As New VedoCrediti.FrmVedoCrediti
