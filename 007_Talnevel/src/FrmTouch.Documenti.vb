@@ -236,7 +236,7 @@ Partial Public Class FrmTouch
                     For nn As Short = 0 To artdoc.MagazzinoRif.Length - 1
                         artdoc.MagazzinoRif(nn).Predefinito = False
                         If artdoc.MagazzinoRif(nn).IDMagazzino = IDMag Then
-                            artdoc.MagazzinoRif(nn).Quantita = artdoc.MagazzinoRif(nn).Quantita + artdoc.Quantita
+                            artdoc.MagazzinoRif(nn).Quantita = artdoc.MagazzinoRif(nn).Quantita + TransazioneInCorso(ii).Quantita
                             artdoc.MagazzinoRif(nn).Predefinito = True
                         End If
                     Next
@@ -252,7 +252,7 @@ Partial Public Class FrmTouch
                     .DescMagazzino = Generale.Stato.Magazzino.Descrizione
                     .Predefinito = True
                     .PuntoVendita = Generale.Stato.Magazzino.PuntoVendita
-                    .Quantita = artdoc.Quantita
+                    .Quantita = TransazioneInCorso(ii).Quantita
                 End With
                 artdoc.MagazzinoRif = StrMag
             End If
