@@ -109,4 +109,32 @@ Public Class ClientiFornitoriTests
             c.Dispose()
         End Try
     End Sub
+
+    ' An agent's commission for one customer (type Cliente), as the customer's card (ComboBox7, TextBox26) reads it:
+    ' saved through add_Provv and read back as Cliente, for that customer.
+    <Fact>
+    Public Sub Agente_ProvvigionePerCliente_RilettaPerQuelCliente()
+        SchedaArticoloTests.ImpostaGenerale()
+        Dim c As SqlConnection = QueryTests.Connessione()
+        Dim cmd As New SqlCommand("insert into Clienti (RagioneSoc) values (@nome); insert into Agenti (Nome_Agente, TipoProvvigione, VariTipoProvvigione) values (@nome, 1, 1); " &
+                                  "select cast(SCOPE_IDENTITY() as int), (select max(ID) from Clienti where RagioneSoc = @nome)", c)
+        cmd.Parameters.AddWithValue("@nome", "TEST CLIENTE AGENTE")
+        Dim id(1) As Integer
+        Using r As SqlDataReader = cmd.ExecuteReader()
+            r.Read()
+            id = {r.GetInt32(0), r.GetInt32(1)}
+        End Using
+        Try
+            Dim agente As New Talnevel.ClsDocumenti.Agenti(id(0))
+            agente.add_Provv(New Talnevel.ClsDocumenti.Agenti.StrSchemaProvvigioneAdd With {.TipoProvvigione = Talnevel.ClsDocumenti.Agenti.EnTipoProvvigioni.Cliente, .IDRiferimento = id(1), .Provvigione = 4.5})
+            Dim p As Talnevel.ClsDocumenti.Agenti.StrProvvigioni = New Talnevel.ClsDocumenti.Agenti(id(0)).items_Provvigioni(0)
+            Assert.Equal({"Cliente", CStr(id(1)), "TEST CLIENTE AGENTE"}, {p.Tipo.ToString, CStr(p.IDRiferimento), p.Riferimento.Trim})
+        Finally
+            cmd = New SqlCommand("delete from Agenti_Provvigioni where IDAgente = @ag; delete from Agenti where ID = @ag; delete from Clienti where ID = @cl", c)
+            cmd.Parameters.AddWithValue("@ag", id(0))
+            cmd.Parameters.AddWithValue("@cl", id(1))
+            cmd.ExecuteNonQuery()
+            c.Dispose()
+        End Try
+    End Sub
 End Class

@@ -193,8 +193,8 @@ Partial Public Class ClsDocumenti
 
         ''' <summary>
         ''' Stored type IDs are not the enum values: Categoria is enum value 1 but stored as 2, Zona
-        ''' is 4 in both. Convert only through ReturnIDTProvv and ReturnTProvv. A type with no case
-        ''' here returns 0.
+        ''' is 4 in both, Cliente is 3 and stored as 6. Convert only through ReturnIDTProvv and
+        ''' ReturnTProvv.
         ''' </summary>
         Private Function ReturnIDTProvv(ByVal Tipo As EnTipoProvvigioni) As Integer
 
@@ -204,6 +204,7 @@ Partial Public Class ClsDocumenti
                 Case EnTipoProvvigioni.Fornitore : Return 3
                 Case EnTipoProvvigioni.Zona : Return 4
                 Case EnTipoProvvigioni.Articolo : Return 5
+                Case EnTipoProvvigioni.Cliente : Return 6
 
             End Select
 
@@ -211,7 +212,7 @@ Partial Public Class ClsDocumenti
         End Function
 
         ''' <summary>
-        ''' Reverse of ReturnIDTProvv. An ID outside 1 to 5 falls through and returns the enum
+        ''' Reverse of ReturnIDTProvv. An ID outside 1 to 6 falls through and returns the enum
         ''' default, Fissa.
         ''' </summary>
         Private Function ReturnTProvv(ByVal ID As Integer) As EnTipoProvvigioni
@@ -222,6 +223,7 @@ Partial Public Class ClsDocumenti
                 Case 3 : Return EnTipoProvvigioni.Fornitore
                 Case 4 : Return EnTipoProvvigioni.Zona
                 Case 5 : Return EnTipoProvvigioni.Articolo
+                Case 6 : Return EnTipoProvvigioni.Cliente
             End Select
 
 
