@@ -59,13 +59,13 @@ Public Class PrimaNotaTests
         End Using
     End Sub
 
-    ' Salva on the Banche and on the Carte di Credito tab: each new account is linked to its own new bank or card; a
-    ' bank picked in the list, then Nuova scheda, leaves the initial balance open for the next bank.
+    ' Salva on the Banche and on the Carte di Credito tab: each new account is linked to its own new bank or card; the
+    ' new bank is in the list at once, and picked there, then Nuova scheda, leaves the initial balance open for the next bank.
     <Fact>
     Public Sub ContoPM_NuovaBancaENuovaCarta_ContiCollegati()
         Using c As SqlConnection = QueryTests.Connessione()
             Try
-                Assert.Equal({"SaldoIniziale" & vbTab & "True"}, Prova("conti", "PROVA BANCA", "PROVA CARTA"))
+                Assert.Equal({"Banca" & vbTab & "PROVA BANCA", "SaldoIniziale" & vbTab & "True"}, Prova("conti", "PROVA BANCA", "PROVA CARTA"))
                 Assert.Equal(1, CInt(Esegui(c, "select count(*) from PrimaNota_Conti c join PrimaNota_Banche b on b.ID = c.IDBanca where c.Descrizione = @banca and b.Banca = @banca and c.IDTipo = 1")))
                 Assert.Equal(1, CInt(Esegui(c, "select count(*) from PrimaNota_Conti c join PrimaNota_Carte k on k.ID = c.IDCarta where c.Descrizione = @carta and k.Descrizione = @carta and c.IDTipo = 2")))
             Finally

@@ -238,6 +238,7 @@ Public Class FrmContoPM
         End If
 
         caricaConti()
+        CaricaListaBanche()
 
         NuovaScheda_Click(Button3, Nothing)
         _modifica = False

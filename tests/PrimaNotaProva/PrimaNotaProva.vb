@@ -3,7 +3,7 @@ Imports System.Reflection
 ' PrimaNotaTests' helper, not a part of the suite. Talnevel's prima nota screens in a program with Talnevel's
 ' company and product (Talnevel's Generale finds <AppLocal> by them), on the connection that Splash makes for
 ' Talnevel and GalvaLin. "conti BANCA CARTA": FrmContoPM saves a bank (with its IBAN) and a card (Salva on their
-' tabs), each with its account; then, on the screen opened again, it picks the first bank of its list, presses Nuova
+' tabs), each with its account; then it picks the new bank in its list, prints the bank that the tab shows, presses Nuova
 ' scheda and prints whether the initial balance (TextBox3) takes input.
 ' "movimento CONTO BENEFICIARIO CATEGORIA;SOTTOCATEGORIA;IMPORTO ...": FrmPrimaNota, on the
 ' account named, saves an expense to the payee, split through FrmSuddividi (one grid row for each split, then
@@ -53,11 +53,12 @@ Module PrimaNotaProva
             Ctl(frm, "TabControl1").SelectedIndex = 2
             Ctl(frm, "TextBox18").Text = args(2)
             Ctl(frm, "Button8").PerformClick()
-            frm = New Talnevel.FrmContoPM With {.primanota = New Talnevel.ClsPrimaNota}
-            frm.Show()
             Ctl(frm, "TabControl1").SelectedIndex = 1
-            Ctl(frm, "ListView2").Items(0).Selected = True
+            For Each banca As ListViewItem In Ctl(frm, "ListView2").Items
+                banca.Selected = banca.SubItems(1).Text = args(1)
+            Next
             GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(frm, "ListView2"), {EventArgs.Empty})
+            Console.WriteLine("Banca" & vbTab & Ctl(frm, "TextBox4").Text)
             Ctl(frm, "Button3").PerformClick()
             Console.WriteLine("SaldoIniziale" & vbTab & Ctl(frm, "TextBox3").Enabled)
         Else
