@@ -102,7 +102,11 @@ Public Class OrdiniTests
             "<DocElements><ID>" & id(0) & "</ID><CodiceArticolo>9001</CodiceArticolo><Descrizione>ORDINI</Descrizione><Quantita>0.04</Quantita>" &
             "<pacchetti>2</pacchetti><stecche>1</stecche><PrzVenditaKilo>312.5</PrzVenditaKilo><Importo>12.5</Importo></DocElements></NewDataSet>")
         Try
-            Assert.Equal("Ordine salvato correttamente.", TalnevelDesktopTests.ApriMDIGo("EsportaPatentino ORDINI", 120).Single(Function(l) l(0) = "Patentino")(2))
+            Dim righe As List(Of String()) = TalnevelDesktopTests.ApriMDIGo("EsportaPatentino ORDINI", 120)
+            Assert.Equal("Ordine salvato correttamente.", righe.Single(Function(l) l(0) = "Patentino")(2))
+            ' the receipt reloaded and saved again leaves the counter of receipts where it was
+            Dim contatore() As String = righe.Single(Function(l) l(0) = "Contatore")
+            Assert.Equal(contatore(1), contatore(2))
             Using c As SqlConnection = QueryTests.Connessione()
                 Dim cmd As New SqlCommand("select d.Totale, a.Prezzo, a.Quantita, a.Confezione from Doc_Acquisti d inner join Doc_Acquisti_Articoli a on a.IDDoc = d.ID " &
                                           "where d.IDFornitore = @forn and d.LettDoc = 'Pat' and d.NumDoc = 999", c)

@@ -465,14 +465,16 @@ Public Class FrmPatentino
         ' File name layout is three-digit receipt number, two-digit year, month and day. Receipt 7
         ' gives "007" followed by six date digits. Every reader below rebuilds this name from
         ' number and date. Saving again with the same number and date overwrites the file, which
-        ' is how a receipt reloaded by Button10 replaces its earlier version.
+        ' is how a receipt reloaded by Button10 replaces its earlier version; only a new file moves the
+        ' receipts' counter on.
         Dim ft As String = Format(CInt(TextBox1.Text), "000") & d1.Year.ToString.Substring(2, 2) & Format(d1.Month, "00") & Format(d1.Day, "00")
 
         If Not Directory.Exists(Generale.DatiPath & "Patentini\") Then Directory.CreateDirectory(Generale.DatiPath & "Patentini\")
+        Dim Nuova As Boolean = Not File.Exists(Generale.DatiPath & "Patentini\" & ft & ".xml")
         ds.WriteXml(Generale.DatiPath & "Patentini\" & ft & ".xml")
 
         MsgBox("Documento Salvato!", MsgBoxStyle.Information)
-        SetPatentino.Default.NumRicevuta = CInt(TextBox1.Text)
+        If Nuova Then SetPatentino.Default.NumRicevuta = CInt(TextBox1.Text)
         SetPatentino.Default.sconto = CDbl(TextBox4.Text)
         SetPatentino.Default.NumEsercente = TextBox5.Text
         SetPatentino.Default.Save()

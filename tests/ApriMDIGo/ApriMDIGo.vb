@@ -72,7 +72,8 @@ Module ApriMDIGo
     End Sub
 
     ' EsportaPatentino supplier: Patentino's Salva (Button2) on the receipt still empty, then its first receipt exported
-    ' as an order to the supplier (Esporta in Ordine).
+    ' as an order to the supplier (Esporta in Ordine); then that receipt reloaded (Button10) and saved again: the receipts'
+    ' counter (SetPatentino's NumRicevuta) before and after.
     Private Sub EsportaPatentino(ByVal args() As String)
         For Each b As Button In Desktop.Controls("FlowLayoutPanel1").Controls
             If b.Text = "Patentino" Then b.PerformClick()
@@ -84,7 +85,13 @@ Module ApriMDIGo
         Dim fornitori As ComboBox = patentino.Controls.Find("ComboBox3", True)(0)
         fornitori.SelectedIndex = fornitori.FindStringExact(args(2))
         CType(patentino.Controls.Find("Button12", True)(0), Button).PerformClick()
-        Console.WriteLine("Patentino" & vbTab & ChiudiFinestre() & vbTab & String.Join("|", Messaggi))
+        Dim esito As String = String.Join("|", Messaggi)
+        Dim impostazioni As Object = GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel.SetPatentino").GetProperty("Default").GetValue(Nothing)
+        Dim prima As String = CStr(impostazioni("NumRicevuta"))
+        CType(patentino.Controls.Find("Button10", True)(0), Button).PerformClick()
+        CType(patentino.Controls.Find("Button2", True)(0), Button).PerformClick()
+        Console.WriteLine("Patentino" & vbTab & ChiudiFinestre() & vbTab & esito)
+        Console.WriteLine("Contatore" & vbTab & prima & vbTab & CStr(impostazioni("NumRicevuta")))
     End Sub
 
     Private Sub Passo(ByVal sender As Object, ByVal e As EventArgs)
