@@ -97,4 +97,24 @@ Public Class CodBarTests
             Assert.InRange(colonne.Max() - colonne.Min(), 50, 200)
         End Using
     End Sub
+
+    ' The A4 sheet's first label at the position chosen in ComboBox3 (1 is the page's first slot): one code, one copy, at
+    ' position 1 and at position 2; on the first page it lies one label further on at 2.
+    <Fact>
+    Public Sub StampaA4_PosizioneIniziale_IlPrimoCodiceNelPostoScelto()
+        Dim inizio As New List(Of Integer)
+        For Each posizione As String In {"1", "2"}
+            Using f As New Global.CodBar.FrmCodBar()
+                CType(f.Controls.Find("ListView2", True)(0), ListView).Items.Add(New ListViewItem({"A", "PROVA A", "4006381333931", "1", "1,50"}))
+                f.Controls.Find("ComboBox3", True)(0).Text = posizione
+                Dim doc As Printing.PrintDocument = CType(f.GetType().GetProperty("PrintDocument1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Printing.PrintDocument)
+                Dim anteprima As New Printing.PreviewPrintController
+                doc.PrintController = anteprima
+                doc.Print()
+                Dim pagina As Bitmap = CType(anteprima.GetPreviewPageInfo()(0).Image, Bitmap)
+                inizio.Add(Enumerable.Range(0, pagina.Width).First(Function(x) Enumerable.Range(0, pagina.Height \ 4).Any(Function(y) pagina.GetPixel(x, y * 4).R < 128)))
+            End Using
+        Next
+        Assert.InRange(inizio(1) - inizio(0), 150, 300)
+    End Sub
 End Class

@@ -457,14 +457,14 @@ Public Class FrmCodBar
         For r = 0 To ListView2.Items.Count - 1
             progressivo += CInt(ListView2.Items(r).SubItems(3).Text)
         Next
-        ' NumeroCopie is reused as the number of slots left empty on the first page. It takes the
-        ' ComboBox3 value only when that is above 1 and within one page's slots.
+        ' NumeroCopie is reused as the number of slots left empty on the first page: those before the
+        ' ComboBox3 position, only when that is above 1 and within one page's slots.
         NumeroCopie = 0
 
         ' NUOVO **********************************
         ' se è la prima pagina la stampa parte dalla posizione indicata nella combobox3
         If pagina = 0 And ComboBox3.Text > 1 And ComboBox3.Text <= numcolonnepag * numrighepag Then
-            NumeroCopie = ComboBox3.Text
+            NumeroCopie = ComboBox3.Text - 1
         End If
         ' ***************************************
 
