@@ -1247,7 +1247,7 @@ Exit_:
 
         ' Imposta le grandezze massime ammesse dalla stampante in uso 
 
-        If Not IsNumeric(TextBox8.Text) Or Not IsNumeric(TextBox7.Text) Then
+        If Not IsNumeric(TextBox5.Text) Or Not IsNumeric(TextBox6.Text) Then
             MsgBox("Attenzione, occorre inserire dei valori numerici.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -1256,7 +1256,7 @@ Exit_:
         larg = 400 ' 384
         altez = 180 '161
 
-        If CInt(TextBox8.Text) > larg Or CInt(TextBox7.Text) > altez Then
+        If CInt(TextBox5.Text) > larg Or CInt(TextBox6.Text) > altez Then
             MsgBox("Attenzione i valori massimi da inserire sono: Larghezza " & larg & "Altezza " & altez, vbInformation)
             Exit Sub
 
