@@ -341,7 +341,8 @@ Partial Public Class ClsDocumenti
         End Sub
 
         Public Sub Del(ByVal Index As Short)
-            ' An index past the end is ignored. Otherwise the array shrinks by one.
+            ' An index past the end is ignored. Otherwise the array shrinks by one, and the temporary
+            ' file loses the same record, so that its records stay in the array's order for Add.
             If Index > _OrdArticoli.Length - 1 Then Exit Sub
             Dim ds(_OrdArticoli.Length - 2) As StrOrdArticolo
             Dim z As Short = 0
@@ -354,6 +355,14 @@ Partial Public Class ClsDocumenti
                 End If
             Next
             _OrdArticoli = ds
+            Dim FT As New FileText(Generale.DatiLocal & "OrdTemp.tmp")
+            FT.CharOpen = "{"c
+            FT.CharClose = "}"c
+            FT.Open()
+            If Index < FT.numeroRighe Then
+                FT.RemoveAt(Index)
+                FT.save()
+            End If
         End Sub
 
         Public Sub Del(ByVal OrdArt As clsOrdArticoliTabacchi.StrOrdArticolo)
