@@ -804,7 +804,8 @@ Public Class ClsArticolo
             iConf = 0
             For i = 0 To Me._Conf.Length - 1
                 If Not Me._Conf(i).Confezione = 0.0 Then
-                    If Not Me._Conf(i).Codbar = "" And Not Me._Conf(i).Confezione = 1 Then
+                    ' Only the default packaging (quantity 1 without a barcode) drops out.
+                    If Not (Me._Conf(i).Codbar = "" And Me._Conf(i).Confezione = 1) Then
                         conf(iConf) = Me._Conf(i)
                         iConf += 1
                     End If
