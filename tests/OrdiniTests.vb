@@ -32,6 +32,15 @@ Public Class OrdiniTests
         End Using
     End Sub
 
+    ' A supplier's document of the type given, with one line of the test's article (quantity, price), to its supplier, today.
+    Private Shared Function Documento(ByVal tipo As Talnevel.ClsDocumenti.TypeDocumento, ByVal id() As Integer, ByVal quantita As Double, ByVal prezzo As Double) As Talnevel.ClsDocumenti
+        Dim doc As New Talnevel.ClsDocumenti(tipo, Talnevel.ClsDocumenti.TypeDocModalita.Acquisto)
+        doc.addArticolo(New Talnevel.ClsDocumenti.StructArtDocumento With {.Articolo = New Talnevel.ClsArticolo(id(0)), .Descrizione = "ORDINI", .Quantita = quantita, .Prezzo = prezzo})
+        doc.Fornitore = doc.Fornitore_Return(id(1))
+        doc.data = Today
+        Return doc
+    End Function
+
     ' A supplier's invoice saved through ClsDocumenti reopens (New ClsDocumenti(ID, modalità), as the documents' list
     ' opens one) as an invoice: the type read from IDTipoDoc is the one that the save wrote.
     <Fact>
@@ -39,11 +48,7 @@ Public Class OrdiniTests
         SchedaArticoloTests.ImpostaGenerale()
         Dim id() As Integer = Aggiungi()
         Try
-            Dim doc As New Talnevel.ClsDocumenti(Talnevel.ClsDocumenti.TypeDocumento.Fattura, Talnevel.ClsDocumenti.TypeDocModalita.Acquisto)
-            Dim riga As New Talnevel.ClsDocumenti.StructArtDocumento With {.Articolo = New Talnevel.ClsArticolo(id(0)), .Descrizione = "ORDINI", .Quantita = 1, .Prezzo = 5.5}
-            doc.addArticolo(riga)
-            doc.Fornitore = doc.Fornitore_Return(id(1))
-            doc.data = Today
+            Dim doc As Talnevel.ClsDocumenti = Documento(Talnevel.ClsDocumenti.TypeDocumento.Fattura, id, 1, 5.5)
             doc.save()
             Assert.Equal(Talnevel.ClsDocumenti.TypeDocumento.Fattura, New Talnevel.ClsDocumenti(doc.ID, Talnevel.ClsDocumenti.TypeDocModalita.Acquisto).tipodoc)
         Finally
@@ -58,10 +63,7 @@ Public Class OrdiniTests
         SchedaArticoloTests.ImpostaGenerale()
         Dim id() As Integer = Aggiungi()
         Try
-            Dim doc As New Talnevel.ClsDocumenti(Talnevel.ClsDocumenti.TypeDocumento.NotaAccredito, Talnevel.ClsDocumenti.TypeDocModalita.Acquisto)
-            doc.addArticolo(New Talnevel.ClsDocumenti.StructArtDocumento With {.Articolo = New Talnevel.ClsArticolo(id(0)), .Descrizione = "ORDINI", .Quantita = 2, .Prezzo = 5})
-            doc.Fornitore = doc.Fornitore_Return(id(1))
-            doc.data = Today
+            Dim doc As Talnevel.ClsDocumenti = Documento(Talnevel.ClsDocumenti.TypeDocumento.NotaAccredito, id, 2, 5)
             doc.Imponibile = 10
             doc.save()
             doc.save()
