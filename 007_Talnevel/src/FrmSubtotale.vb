@@ -349,8 +349,9 @@ Public Class FrmSubtotale
     End Sub
     ''' <summary>
     ''' With Niente, every amount registered in this session, partial payments included, is thrown
-    ''' away with the temporary file, and the credits written since _PrimoIDCredito leave XMLDebiti.xml. Any other closing type adds each temporary row into the daily
-    ''' file, matched on operator and method, before the temporary file is deleted.
+    ''' away with the temporary file, and the credits written since _PrimoIDCredito leave
+    ''' XMLDebiti.xml. Any other closing type adds each temporary row into the daily file, matched
+    ''' on operator and method, before the temporary file is deleted.
     ''' </summary>
     Private Sub Chiudi_Form()
         Select Case _TipoChiusura
