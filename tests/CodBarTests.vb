@@ -71,6 +71,15 @@ Public Class CodBarTests
         End Using
     End Sub
 
+    ' The pages that the A4 sheet (PrintDocument1) prints for the form's queue, through a print preview.
+    Private Shared Function PagineA4(ByVal f As Global.CodBar.FrmCodBar) As Printing.PreviewPageInfo()
+        Dim doc As Printing.PrintDocument = CType(f.GetType().GetProperty("PrintDocument1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Printing.PrintDocument)
+        Dim anteprima As New Printing.PreviewPrintController
+        doc.PrintController = anteprima
+        doc.Print()
+        Return anteprima.GetPreviewPageInfo()
+    End Function
+
     ' The A4 sheet (PrintDocument1, 20 labels a page with the default settings): 19 copies of one code and 2 of
     ' another, so the first page ends on the second code's first copy; the second page holds its second copy alone,
     ' in the first slot.
@@ -80,11 +89,7 @@ Public Class CodBarTests
             Dim coda As ListView = CType(f.Controls.Find("ListView2", True)(0), ListView)
             coda.Items.Add(New ListViewItem({"A", "PROVA A", "4006381333931", "19", "1,50"}))
             coda.Items.Add(New ListViewItem({"B", "PROVA B", "5901234123457", "2", "1,50"}))
-            Dim doc As Printing.PrintDocument = CType(f.GetType().GetProperty("PrintDocument1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Printing.PrintDocument)
-            Dim anteprima As New Printing.PreviewPrintController
-            doc.PrintController = anteprima
-            doc.Print()
-            Dim pagine() As Printing.PreviewPageInfo = anteprima.GetPreviewPageInfo()
+            Dim pagine() As Printing.PreviewPageInfo = PagineA4(f)
             Assert.Equal(2, pagine.Length)
             ' the columns that the second page draws on: one label's width
             Dim pagina As Bitmap = CType(pagine(1).Image, Bitmap)
@@ -107,11 +112,7 @@ Public Class CodBarTests
             Using f As New Global.CodBar.FrmCodBar()
                 CType(f.Controls.Find("ListView2", True)(0), ListView).Items.Add(New ListViewItem({"A", "PROVA A", "4006381333931", "1", "1,50"}))
                 f.Controls.Find("ComboBox3", True)(0).Text = posizione
-                Dim doc As Printing.PrintDocument = CType(f.GetType().GetProperty("PrintDocument1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Printing.PrintDocument)
-                Dim anteprima As New Printing.PreviewPrintController
-                doc.PrintController = anteprima
-                doc.Print()
-                Dim pagina As Bitmap = CType(anteprima.GetPreviewPageInfo()(0).Image, Bitmap)
+                Dim pagina As Bitmap = CType(PagineA4(f)(0).Image, Bitmap)
                 inizio.Add(Enumerable.Range(0, pagina.Width).First(Function(x) Enumerable.Range(0, pagina.Height \ 4).Any(Function(y) pagina.GetPixel(x, y * 4).R < 128)))
             End Using
         Next
