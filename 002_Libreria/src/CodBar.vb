@@ -189,8 +189,10 @@ Public Class CodBar
     ''' <summary>
     ''' The result keeps only the entries that do not match, so a code not in the list leaves
     ''' every entry. Removing the only entry leaves an empty array, not Nothing, so Count returns 0.
+    ''' With no codes loaded there is nothing to remove.
     ''' </summary>
     Public Sub remove(ByVal CodBarSingle As _CBarSingle)
+        If Me._CodBar Is Nothing Then Exit Sub
         Dim ArrCod(Me._CodBar.Length - 1) As _CBarSingle
         Dim Primo, Secondo As Short
         Secondo = 0
@@ -207,6 +209,7 @@ Public Class CodBar
     End Sub
 
     Public Sub remove(ByVal CodBar As String)
+        If Me._CodBar Is Nothing Then Exit Sub
         Dim ArrCod(Me._CodBar.Length - 1) As _CBarSingle
         Dim Primo, Secondo As Short
         Secondo = 0

@@ -195,7 +195,8 @@ Public Class CodBar
 
     Public Sub remove(ByVal CodBarSingle As _CBarSingle)
         ' The result keeps the entries that do not match the trimmed code. Removing the last
-        ' entry leaves an empty array, not Nothing.
+        ' entry leaves an empty array, not Nothing. With no codes loaded there is nothing to remove.
+        If _CodBar Is Nothing Then Exit Sub
         Dim TmpCodBar(_CodBar.Length - 1) As _CBarSingle, j As Short = 0
 
         For i As Short = 0 To _CodBar.Length - 1
@@ -209,6 +210,7 @@ Public Class CodBar
     End Sub
 
     Public Sub remove(ByVal CodBar As String)
+        If _CodBar Is Nothing Then Exit Sub
         Dim TmpCodBar(_CodBar.Length - 1) As _CBarSingle, j As Short = 0
 
         For i As Short = 0 To _CodBar.Length - 1
