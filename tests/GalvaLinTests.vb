@@ -25,8 +25,8 @@ Public Class GalvaLinTests
                 Riga(140, 0, dettaglio, 19, "0000004711", 29, "000000001", 61, quantita, 82, "0000003", 129, "NN", 131, "20261221")}
     End Function
 
-    ' The note's summary line (BC): date, number, kind, copies, amount.
-    Private Shared ReadOnly Chiusura As String = Riga(70, 0, "BC", 2, "001", 9, "20261214", 17, "C", 19, "0000004711", 29, "BOLLA CONSEGNA", 49, "00000200", 57, "000025", 63, "00")
+    ' The note's summary line (BC): date, number, kind, copies, amount (25,05).
+    Private Shared ReadOnly Chiusura As String = Riga(70, 0, "BC", 2, "001", 9, "20261214", 17, "C", 19, "0000004711", 29, "BOLLA CONSEGNA", 49, "00000200", 57, "000025", 63, "05")
 
     ' Writes the .dat file (its name: yymmdd, then the distributor's code) in a folder of its own, points
     ' PathInforiv at it, opens frmInforiv on the first distributor of agenzie.csb, picks the note and loads it.
@@ -49,8 +49,8 @@ Public Class GalvaLinTests
     End Function
 
     ' Delivered articles (FO, and FB on consignment, FU): each pair becomes an ArtsIn entry (raw columns kept) and a
-    ' row of the detail list (issue, description, quantity, prices as numbers); the summary line names the note;
-    ' Button2 hands it on.
+    ' row of the detail list (issue, description, quantity, prices as numbers); the list of notes shows the note's
+    ' amount, and the summary line names it; Button2 hands it on.
     <Fact>
     Public Sub FrmInforiv_ImportaGliArticoliConsegnati()
         Dim righe As New List(Of String)
@@ -61,6 +61,7 @@ Public Class GalvaLinTests
         righe.Add(Chiusura)
         Dim frm As GalvaLin.frmInforiv = Importa(righe)
         Try
+            Assert.Equal("25,05", CType(frm.Controls.Find("ListView1", True)(0), ListView).Items(0).SubItems(6).Text)
             Assert.Equal({"FO", "FO", "FB", "FU"}, frm.ArtsIn.Select(Function(a) a.Tipologia2).ToArray())
             Assert.True(frm.ArtsIn(2).ContoDeposito)
             Assert.Null(frm.ArtsOut)
@@ -105,15 +106,17 @@ Public Class GalvaLinTests
 
     ' Two articles on one side with the barcode of one on the other side, whichever side the note lists first: the
     ' first pairs with it, the second has a row of its own, and each shows (per row of the detail list, the delivered
-    ' article's description, then the returned one's).
+    ' article's description, then the returned one's). With another barcode (015) none pairs: each has a row of its own.
     <Theory>
-    <InlineData("FO", "RR", "GAZZETTA UNO|GAZZETTA DUE/|GAZZETTA TRE")>
-    <InlineData("RR", "FO", "GAZZETTA DUE|GAZZETTA UNO/GAZZETTA TRE|")>
-    Public Sub FrmInforiv_DueArticoliStessoCodiceABarre_UnaRigaCiascuno(ByVal primo As String, ByVal altri As String, ByVal attese As String)
+    <InlineData("FO", "RR", "008", "GAZZETTA UNO|GAZZETTA DUE/|GAZZETTA TRE")>
+    <InlineData("RR", "FO", "008", "GAZZETTA DUE|GAZZETTA UNO/GAZZETTA TRE|")>
+    <InlineData("FO", "RR", "015", "GAZZETTA UNO|/|GAZZETTA DUE/|GAZZETTA TRE")>
+    <InlineData("RR", "FO", "015", "|GAZZETTA UNO/GAZZETTA DUE|/GAZZETTA TRE|")>
+    Public Sub FrmInforiv_DueArticoliStessoCodiceABarre_UnaRigaCiascuno(ByVal primo As String, ByVal altri As String, ByVal codbarAltri As String, ByVal attese As String)
         Dim righe As New List(Of String)
         righe.AddRange(Articolo(primo, "GAZZETTA UNO", "9771120498008", "GAZZ00001", "0000010"))
-        righe.AddRange(Articolo(altri, "GAZZETTA DUE", "9771120498008", "GAZZ00002", "0000010"))
-        righe.AddRange(Articolo(altri, "GAZZETTA TRE", "9771120498008", "GAZZ00003", "0000010"))
+        righe.AddRange(Articolo(altri, "GAZZETTA DUE", "9771120498" & codbarAltri, "GAZZ00002", "0000010"))
+        righe.AddRange(Articolo(altri, "GAZZETTA TRE", "9771120498" & codbarAltri, "GAZZ00003", "0000010"))
         righe.Add(Chiusura)
         Dim frm As GalvaLin.frmInforiv = Importa(righe)
         Try

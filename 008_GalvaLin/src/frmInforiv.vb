@@ -225,10 +225,10 @@ Public Class frmInforiv
 
                             Dim impbolla As Double
                             ' The amount is six integer digits at 57 and two decimals at 63,
-                            ' joined with a comma. For example "000123" and "45" give "123,45",
+                            ' joined with a comma. For example "000123" and "05" give "123,05",
                             ' which becomes 123.45 only under a culture that uses a comma as the
                             ' decimal separator.
-                            impbolla = CInt(stringaInput.Substring(57, 6)) & "," & CInt(stringaInput.Substring(63, 2))
+                            impbolla = CInt(stringaInput.Substring(57, 6)) & "," & stringaInput.Substring(63, 2)
                             el(6) = impbolla
 
                             Dim testh As Integer
@@ -486,7 +486,7 @@ loopfine:
                 If ArtsOut.Length < ArtsIn.Length Then
                     For k3 As Int16 = 0 To ArtsIn.Length - 1
                         If flagIn(k3) = False Then
-                            righeusciteprese(j) = k3
+                            righeusciteprese(j) = If(k3 = 0, -1, k3)
                             j = j + 1
                         End If
                     Next
@@ -552,7 +552,7 @@ loopfine:
                 If ArtsIn.Length < ArtsOut.Length Then
                     For k3 As Int16 = 0 To ArtsOut.Length - 1
                         If flagOut(k3) = False Then
-                            righeusciteprese2(j) = k3
+                            righeusciteprese2(j) = If(k3 = 0, -1, k3)
                             j = j + 1
                         End If
                     Next
