@@ -118,4 +118,19 @@ Public Class CodBarTests
         Next
         Assert.InRange(inizio(1) - inizio(0), 150, 300)
     End Sub
+
+    ' 38 copies from position 6 (5 slots left empty) take three pages of 20 labels: 15, 20 and 3; the third page holds
+    ' its 3 labels in its first row alone.
+    <Fact>
+    Public Sub StampaA4_PosizioneIniziale_TrePagine_LUltimaConIlResto()
+        Using f As New Global.CodBar.FrmCodBar()
+            CType(f.Controls.Find("ListView2", True)(0), ListView).Items.Add(New ListViewItem({"A", "PROVA A", "4006381333931", "38", "1,50"}))
+            f.Controls.Find("ComboBox3", True)(0).Text = "6"
+            Dim pagine() As Printing.PreviewPageInfo = PagineA4(f)
+            Assert.Equal(3, pagine.Length)
+            Dim pagina As Bitmap = CType(pagine(2).Image, Bitmap)
+            Dim fondo As Integer = Enumerable.Range(0, pagina.Height \ 4).Last(Function(y) Enumerable.Range(0, pagina.Width \ 2).Any(Function(x) pagina.GetPixel(x * 2, y * 4).R < 128)) * 4
+            Assert.InRange(fondo, 0, pagina.Height \ 4)
+        End Using
+    End Sub
 End Class

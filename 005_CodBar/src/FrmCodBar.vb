@@ -458,12 +458,13 @@ Public Class FrmCodBar
             progressivo += CInt(ListView2.Items(r).SubItems(3).Text)
         Next
         ' NumeroCopie is reused as the number of slots left empty on the first page: those before the
-        ' ComboBox3 position, only when that is above 1 and within one page's slots.
+        ' ComboBox3 position, only when that is above 1 and within one page's slots. Every page counts
+        ' them in the number of pages below; only the first page skips them.
         NumeroCopie = 0
 
         ' NUOVO **********************************
         ' se è la prima pagina la stampa parte dalla posizione indicata nella combobox3
-        If pagina = 0 And ComboBox3.Text > 1 And ComboBox3.Text <= numcolonnepag * numrighepag Then
+        If ComboBox3.Text > 1 And ComboBox3.Text <= numcolonnepag * numrighepag Then
             NumeroCopie = ComboBox3.Text - 1
         End If
         ' ***************************************
