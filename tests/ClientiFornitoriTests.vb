@@ -111,10 +111,11 @@ Public Class ClientiFornitoriTests
     End Sub
 
     ' An agent's commission for one customer (type Cliente), as the customer's card (ComboBox7, TextBox26) reads it:
-    ' saved through add_Provv and read back as Cliente, for that customer.
+    ' saved through add_Provv and read back as Cliente, for that customer. A new agent, before any rate, counts none.
     <Fact>
     Public Sub Agente_ProvvigionePerCliente_RilettaPerQuelCliente()
         SchedaArticoloTests.ImpostaGenerale()
+        Assert.Equal(0, CInt(New Talnevel.ClsDocumenti.Agenti().count_Provvs))
         Dim c As SqlConnection = QueryTests.Connessione()
         Dim cmd As New SqlCommand("insert into Clienti (RagioneSoc) values (@nome); insert into Agenti (Nome_Agente, TipoProvvigione, VariTipoProvvigione) values (@nome, 1, 1); " &
                                   "select cast(SCOPE_IDENTITY() as int), (select max(ID) from Clienti where RagioneSoc = @nome)", c)

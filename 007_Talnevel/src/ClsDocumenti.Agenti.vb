@@ -321,15 +321,17 @@ Partial Public Class ClsDocumenti
 
         End Function
         ''' <summary>
-        ''' Follows the same ID = 0 rule as items_Provvigioni.
+        ''' Follows the same ID = 0 rule as items_Provvigioni. With no rates it is 0.
         ''' </summary>
         Public ReadOnly Property count_Provvs()
             Get
 
                 If _Agente.ID = Nothing Then
+                    If _NuovoAgenteImpostaProvvigioni Is Nothing Then Return 0
                     Return _NuovoAgenteImpostaProvvigioni.Length
                 Else
 
+                    If _Agente.Provvigioni Is Nothing Then Return 0
                     Return _Agente.Provvigioni.Length
 
                 End If
@@ -598,8 +600,11 @@ Partial Public Class ClsDocumenti
             Dim r As DataRow
             Dim c As Int16
             Dim t As DataTable = Dbase.DatasetOpen("select * from Magazzini", "magazzini")
-            ' With no rows, _magazzini is left as it was, which is Nothing on the first load.
-            If t.Rows.Count = 0 Then Exit Sub
+            ' With no rows the list is empty, so count is 0 and a deleted last warehouse leaves it.
+            If t.Rows.Count = 0 Then
+                _magazzini = New Magazzino() {}
+                Exit Sub
+            End If
 
             _magazzini = Nothing
             ReDim _magazzini(0 To t.Rows.Count - 1)
