@@ -34,7 +34,7 @@ Public Class PrimaNotaTests
 
     ' The expense's splits (category, subcategory, amount) as FrmSuddividi's Immetti hands them back: saved by Add
     ' under the movement, read back by openConto with the account's movements; a split with no subcategory keeps
-    ' its row's category.
+    ' its row's category, and one whose name another category's subcategory shares is that of its row's category.
     <Theory>
     <InlineData("PROVA SCAFFALE")>
     <InlineData("")>
@@ -43,6 +43,7 @@ Public Class PrimaNotaTests
             Esegui(c, "insert into PrimaNota_Conti (Descrizione, IDTipo, Principale, sistema, attivo) values (@conto, 0, 0, 0, 1); " &
                       "insert into PrimaNota_Categorie (Descrizione, entrata) values (@merce, 0); " &
                       "insert into PrimaNota_Sottocatego (IDCategoria, Descrizione) values (SCOPE_IDENTITY(), 'PROVA SCAFFALE'); " &
+                      "insert into PrimaNota_Sottocatego (IDCategoria, Descrizione) select ID, 'PROVA BOLLETTA' from PrimaNota_Categorie where Descrizione = @merce; " &
                       "insert into PrimaNota_Categorie (Descrizione, entrata) values (@luce, 0); " &
                       "insert into PrimaNota_Sottocatego (IDCategoria, Descrizione) values (SCOPE_IDENTITY(), 'PROVA BOLLETTA')")
             Try
@@ -61,15 +62,21 @@ Public Class PrimaNotaTests
 
     ' Salva on the Banche and on the Carte di Credito tab: each new account is linked to its own new bank or card; the
     ' new bank is in the list at once, and picked there, then Nuova scheda, leaves the initial balance open for the next bank.
+    ' Modifica with no bank selected leaves the next bank to be saved as new; a bank without an IBAN, picked after one with
+    ' it, is modified without it; Modifica on the card of the account picked renames that card, with no new card or account.
     <Fact>
     Public Sub ContoPM_NuovaBancaENuovaCarta_ContiCollegati()
         Using c As SqlConnection = QueryTests.Connessione()
             Try
                 Assert.Equal({"Banca" & vbTab & "PROVA BANCA", "SaldoIniziale" & vbTab & "True"}, Prova("conti", "PROVA BANCA", "PROVA CARTA"))
                 Assert.Equal(1, CInt(Esegui(c, "select count(*) from PrimaNota_Conti c join PrimaNota_Banche b on b.ID = c.IDBanca where c.Descrizione = @banca and b.Banca = @banca and c.IDTipo = 1")))
-                Assert.Equal(1, CInt(Esegui(c, "select count(*) from PrimaNota_Conti c join PrimaNota_Carte k on k.ID = c.IDCarta where c.Descrizione = @carta and k.Descrizione = @carta and c.IDTipo = 2")))
+                Assert.Equal(1, CInt(Esegui(c, "select count(*) from PrimaNota_Banche where Banca = @p0 and isnull(IBAN, '') = ''", "PROVA BANCA 2")))
+                Assert.Equal(1, CInt(Esegui(c, "select count(*) from PrimaNota_Conti c join PrimaNota_Carte k on k.ID = c.IDCarta where c.Descrizione = @carta and k.Descrizione = @p0 and c.IDTipo = 2", "PROVA CARTA 2")))
+                Assert.Equal(1, CInt(Esegui(c, "select count(*) from PrimaNota_Carte where Descrizione in (@carta, @p0)", "PROVA CARTA 2")))
+                Assert.Equal(1, CInt(Esegui(c, "select count(*) from PrimaNota_Conti where Descrizione in (@carta, @p0)", "PROVA CARTA 2")))
             Finally
-                Esegui(c, "delete from PrimaNota_Conti where Descrizione in (@banca, @carta); delete from PrimaNota_Banche where Banca = @banca; delete from PrimaNota_Carte where Descrizione = @carta")
+                Esegui(c, "delete from PrimaNota_Conti where Descrizione in (@banca, @carta, @p0, @p1); delete from PrimaNota_Banche where Banca in (@banca, @p0); " &
+                          "delete from PrimaNota_Carte where Descrizione in (@carta, @p1)", "PROVA BANCA 2", "PROVA CARTA 2")
             End Try
         End Using
     End Sub

@@ -253,6 +253,8 @@ Public Class FrmContoPM
     Private Sub ModificaBanche_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         _modifica = True
         Me.BancheAdd()
+        ' With no bank selected BancheAdd saves nothing and leaves the flag set.
+        _modifica = False
         'messa qui perchè il clear button sortisce effetto cambiando indice listview (include BancheAdd)
         Me.Button1.Enabled = False
         Me.Button6.Enabled = True
@@ -266,6 +268,13 @@ Public Class FrmContoPM
     Private Sub carta_Add()
         Dim newCarta As New ClsPrimaNota.StrCarte
         Dim saldoiniziale As Double = 0.0
+        ' In edit mode the card is that of the account selected in the list, whose selection enables
+        ' Modifica. With no card account selected nothing is saved.
+        If _modifica Then
+            If Me.ListView1.SelectedIndices.Count = 0 Then Exit Sub
+            newCarta.ID = primanota.Conti_Item(ListView1.SelectedIndices(0)).IDCarta
+            If newCarta.ID = 0 Then Exit Sub
+        End If
 
         newCarta.Descrizione = TextBox18.Text
         saldoiniziale = TextBox17.Text
@@ -286,7 +295,8 @@ Public Class FrmContoPM
         newConto.SaldoIniziale = saldoiniziale
         newConto.Tipo = ClsPrimaNota.EnuTipo.CartaDiCredito
         newConto.IDbanca = 0
-        Me.primanota.Conti_Add = newConto
+        ' Only a new card gets its own account, as with banks. Editing a card leaves that account alone.
+        If _modifica = False Then Me.primanota.Conti_Add = newConto
 
         caricaConti()
         _modifica = False
@@ -302,6 +312,8 @@ Public Class FrmContoPM
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Me._modifica = True
         Me.carta_Add()
+        ' With no card account selected carta_Add saves nothing and leaves the flag set.
+        Me._modifica = False
 
     End Sub
 
@@ -452,7 +464,7 @@ Public Class FrmContoPM
 
         ' A 26-character IBAN is split back into the six boxes by the same widths used to join it
         ' in BancheAdd: 2+2+1+5+5+11 = 26, starting at 0, 2, 4, 5, 10 and 15. Any other length
-        ' leaves the boxes as they were.
+        ' empties the boxes.
         If Me.primanota.Banche_Item(posiz).IBAN.Trim.Length = 26 Then
             Me.TxtIB01.Text = Me.primanota.Banche_Item(posiz).IBAN.Substring(0, 2)
             Me.TxtIB02.Text = Me.primanota.Banche_Item(posiz).IBAN.Substring(2, 2)
@@ -461,6 +473,9 @@ Public Class FrmContoPM
             Me.TxtIB05.Text = Me.primanota.Banche_Item(posiz).IBAN.Substring(10, 5)
             Me.TxtIB06.Text = Me.primanota.Banche_Item(posiz).IBAN.Substring(15, 11)
         Else
+            For Each ctrl As Control In Me.GroupBox4.Controls
+                If TypeOf ctrl Is TextBox Then ctrl.Text = ""
+            Next
             MsgBox("IBAN errato", MsgBoxStyle.Exclamation)
         End If
 

@@ -110,13 +110,15 @@ Public Class FrmSuddividi
     End Sub
 
     ''' <summary>
-    ''' Matches by description alone and takes the first hit. When nothing matches, both IDs stay 0.
+    ''' Matches by description among the subcategories of the category given, and takes the first hit. When
+    ''' nothing matches, the subcategory's ID stays 0 and the category's is the one given.
     ''' </summary>
-    Private Function ReturnIDSottoCatego(ByVal Sottocategoria As String) As StrCategoandSotto
+    Private Function ReturnIDSottoCatego(ByVal Sottocategoria As String, ByVal IDCatego As Integer) As StrCategoandSotto
         Dim Categoandsotto As New StrCategoandSotto
+        Categoandsotto.IDCatego = IDCatego
 
         For i As Int32 = 0 To primanota.SottoCategorie_Count - 1
-            If primanota.SottoCategorie_Item(i).Descrizione = Sottocategoria Then
+            If primanota.SottoCategorie_Item(i).Descrizione = Sottocategoria And primanota.SottoCategorie_Item(i).IDCatego = IDCatego Then
                 Categoandsotto.IDCatego = primanota.SottoCategorie_Item(i).IDCatego
                 Categoandsotto.IDSottoCatego = primanota.SottoCategorie_Item(i).ID
 
@@ -256,9 +258,8 @@ Public Class FrmSuddividi
             sottocatego = DataGridView1.Rows(i).Cells(1).Value
 
             ids = New StrCategoandSotto
-            ids = ReturnIDSottoCatego(DataGridView1.Rows(i).Cells(1).Value)
-            ' with no subcategory, the category is the one of the row's own cell
-            If ids.IDSottoCatego = 0 Then ids.IDCatego = (From r As DsetPrimaNota.CategorieRow In DsetPrimaNota.Categorie Where r.Descrizione = CStr(DataGridView1.Rows(i).Cells(0).Value) Select r.ID).FirstOrDefault
+            ' the subcategory among those of the category in the row's own cell
+            ids = ReturnIDSottoCatego(DataGridView1.Rows(i).Cells(1).Value, (From r As DsetPrimaNota.CategorieRow In DsetPrimaNota.Categorie Where r.Descrizione = CStr(DataGridView1.Rows(i).Cells(0).Value) Select r.ID).FirstOrDefault)
 
             suddivisione.IDCatego = ids.IDCatego
             suddivisione.IDSottoCatego = ids.IDSottoCatego

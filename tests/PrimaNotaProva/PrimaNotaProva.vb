@@ -4,7 +4,9 @@ Imports System.Reflection
 ' company and product (Talnevel's Generale finds <AppLocal> by them), on the connection that Splash makes for
 ' Talnevel and GalvaLin. "conti BANCA CARTA": FrmContoPM saves a bank (with its IBAN) and a card (Salva on their
 ' tabs), each with its account; then it picks the new bank in its list, prints the bank that the tab shows, presses Nuova
-' scheda and prints whether the initial balance (TextBox3) takes input.
+' scheda and prints whether the initial balance (TextBox3) takes input. Then Modifica with the bank no longer selected, and a
+' second bank (BANCA 2) saved without an IBAN; the first bank picked, then the second (its "IBAN errato" closed), and
+' Modifica; last, the card's account picked in the list of accounts, the card renamed CARTA 2 and Modifica on its tab.
 ' "movimento CONTO BENEFICIARIO CATEGORIA;SOTTOCATEGORIA;IMPORTO ...": FrmPrimaNota, on the
 ' account named, saves an expense to the payee, split through FrmSuddividi (one grid row for each split, then
 ' Immetti); then a new ClsPrimaNota opens the account (openConto) and the helper prints its movements, each
@@ -34,6 +36,21 @@ Module PrimaNotaProva
         Next
     End Sub
 
+    ' A bank picked in the list (ListView2), as a click on it: with a name not in the list, none.
+    Private Sub Banca(ByVal frm As Form, ByVal nome As String)
+        For Each b As ListViewItem In Ctl(frm, "ListView2").Items
+            b.Selected = b.SubItems(1).Text = nome
+        Next
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(frm, "ListView2"), {EventArgs.Empty})
+    End Sub
+
+    ' A message box, once it shows, is closed.
+    Private Sub ChiudiMessaggio(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms
+            If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then f.Close() : Exit Sub
+        Next
+    End Sub
+
     <STAThread()>
     Sub Main(ByVal args() As String)
         Dim generale As Type = GetType(Talnevel.ClsPrimaNota).Assembly.GetType("Talnevel.Generale")
@@ -54,13 +71,27 @@ Module PrimaNotaProva
             Ctl(frm, "TextBox18").Text = args(2)
             Ctl(frm, "Button8").PerformClick()
             Ctl(frm, "TabControl1").SelectedIndex = 1
-            For Each banca As ListViewItem In Ctl(frm, "ListView2").Items
-                banca.Selected = banca.SubItems(1).Text = args(1)
-            Next
-            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(frm, "ListView2"), {EventArgs.Empty})
+            Banca(frm, args(1))
             Console.WriteLine("Banca" & vbTab & Ctl(frm, "TextBox4").Text)
             Ctl(frm, "Button3").PerformClick()
             Console.WriteLine("SaldoIniziale" & vbTab & Ctl(frm, "TextBox3").Enabled)
+            Dim messaggi As New Timer With {.Interval = 300, .Enabled = True}
+            AddHandler messaggi.Tick, AddressOf ChiudiMessaggio
+            Banca(frm, args(1))
+            Banca(frm, "")
+            Ctl(frm, "Button1").PerformClick()
+            Ctl(frm, "Button3").PerformClick()
+            Ctl(frm, "TextBox4").Text = args(1) & " 2"
+            Ctl(frm, "Button6").PerformClick()
+            Banca(frm, args(1))
+            Banca(frm, args(1) & " 2")
+            Ctl(frm, "Button1").PerformClick()
+            Ctl(frm, "TabControl1").SelectedIndex = 2
+            For Each conto As ListViewItem In Ctl(frm, "ListView1").Items
+                conto.Selected = conto.SubItems(1).Text = args(2)
+            Next
+            Ctl(frm, "TextBox18").Text = args(2) & " 2"
+            Ctl(frm, "Button7").PerformClick()
         Else
             Dim frm As New Talnevel.FrmPrimaNota With {.primanota = New Talnevel.ClsPrimaNota}
             frm.Show()
