@@ -91,18 +91,22 @@ Public Class OrdiniTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub Patentino_EsportaInOrdine_TieneIPrezzi()
+    ' A receipt of 2 packs saved as one carton gives 2 packs a carton; saved as no carton (less than half of one), the
+    ' article's own packaging (1 piece, as it has none).
+    <Theory>
+    <InlineData("1", 2.0)>
+    <InlineData("0", 1.0)>
+    Public Sub Patentino_EsportaInOrdine_TieneIPrezzi(ByVal stecche As String, ByVal confezione As Double)
         Dim id() As Integer = Aggiungi()
         Dim oggi As Date = Today
         Dim ricevuta As String = Path.Combine(QueryTests.AppLocal(), "Dati", "Patentini", "999" & oggi.ToString("yyMMdd") & ".xml")
-        ' a receipt of 2 packs (a carton) at 6,25, as FrmPatentino's Salva writes it
+        ' a receipt of 2 packs at 6,25, as FrmPatentino's Salva writes it
         Directory.CreateDirectory(Path.GetDirectoryName(ricevuta))
         File.WriteAllText(ricevuta, "<NewDataSet><DocPatentino><Numero>999</Numero><data>" & oggi.ToString("yyyy-MM-dd") & "T10:00:00</data>" &
             "<NumEsercente>0</NumEsercente><TotImporto>12.5</TotImporto><TotKg>0.04</TotKg><TotStecche>1</TotStecche><sconto>0</sconto>" &
             "<Netto>12.5</Netto><TotSconto>0</TotSconto><Ditta>ORDINI</Ditta><IDDitta>1</IDDitta><scaricato>false</scaricato></DocPatentino>" &
             "<DocElements><ID>" & id(0) & "</ID><CodiceArticolo>9001</CodiceArticolo><Descrizione>ORDINI</Descrizione><Quantita>0.04</Quantita>" &
-            "<pacchetti>2</pacchetti><stecche>1</stecche><PrzVenditaKilo>312.5</PrzVenditaKilo><Importo>12.5</Importo></DocElements></NewDataSet>")
+            "<pacchetti>2</pacchetti><stecche>" & stecche & "</stecche><PrzVenditaKilo>312.5</PrzVenditaKilo><Importo>12.5</Importo></DocElements></NewDataSet>")
         Try
             Dim righe As List(Of String()) = TalnevelDesktopTests.ApriMDIGo("EsportaPatentino ORDINI", 120)
             Assert.Equal("Ordine salvato correttamente.", righe.Single(Function(l) l(0) = "Patentino")(2))
@@ -116,7 +120,7 @@ Public Class OrdiniTests
                 Using rd As SqlDataReader = cmd.ExecuteReader()
                     Assert.True(rd.Read())
                     ' the order's total, the price of a pack, the packs, the packs of a carton
-                    Assert.Equal({12.5, 6.25, 2.0, 2.0}, {rd.GetDouble(0), rd.GetDouble(1), rd.GetDouble(2), rd.GetDouble(3)})
+                    Assert.Equal({12.5, 6.25, 2.0, confezione}, {rd.GetDouble(0), rd.GetDouble(1), rd.GetDouble(2), rd.GetDouble(3)})
                 End Using
             End Using
         Finally

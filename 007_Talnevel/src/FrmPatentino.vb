@@ -519,7 +519,7 @@ Public Class FrmPatentino
         ' where Replace is applied.
         RpPat.DataDefinition.FormulaFields("UnboundNumber5").Text = SetUte.Default.RivNum
         RpPat.DataDefinition.FormulaFields("UnboundString2").Text = "'" & Replace(SetUte.Default.Citta, "'", "''") & "'"
-        RpPat.DataDefinition.FormulaFields("UnboundString3").Text = "'" & SetUte.Default.indirizzo & "'"
+        RpPat.DataDefinition.FormulaFields("UnboundString3").Text = "'" & Replace(SetUte.Default.indirizzo, "'", "''") & "'"
         RpPat.DataDefinition.FormulaFields("UnboundString4").Text = "'" & dtdoc.Rows(0).Item("Numero") & "'"
         Dim data As Date
         data = dtdoc.Rows(0).Item("data")
@@ -530,7 +530,7 @@ Public Class FrmPatentino
         Dim strF As ClsIntestatario.StrIntestatario
         strF = clienti.ReturnFornitore(dtdoc.Rows(0).Item("IDDitta"))
         RpPat.DataDefinition.FormulaFields("UnboundString8").Text = "'" & Replace(strF.Citta, "'", "''") & "'"
-        RpPat.DataDefinition.FormulaFields("UnboundString9").Text = "'" & strF.Indirizzo & "'"
+        RpPat.DataDefinition.FormulaFields("UnboundString9").Text = "'" & Replace(strF.Indirizzo, "'", "''") & "'"
         RpPat.DataDefinition.FormulaFields("UnboundString15").Text = "'" & strF.PartitaIva & "'"
 
         ' Str always writes "." as the decimal separator, whatever the culture, which is the form
@@ -808,9 +808,13 @@ Public Class FrmPatentino
             With artic
                 .CodiceArticolo = di.Item("CodiceArticolo")
                 ' Packs per carton is recovered from the saved totals: 40 packs over 4 cartons
-                ' gives 10. This is Double division, so zero cartons gives Infinity, or NaN when
-                ' packs are also zero.
-                .Confezione = Rpl(di.Item("pacchetti")) / Rpl(di.Item("stecche"))
+                ' gives 10. A line of less than half a carton is saved with zero cartons, so then
+                ' the article's own packaging is taken.
+                If Rpl(di.Item("stecche")) = 0 Then
+                    .Confezione = New ClsArticolo(IDA).Confezione
+                Else
+                    .Confezione = Rpl(di.Item("pacchetti")) / Rpl(di.Item("stecche"))
+                End If
                 .Descrizione = di.Item("Descrizione")
                 .ID = IDA
                 .IDTipoArticolo = 6
