@@ -538,9 +538,9 @@ Partial Public Class FrmTouch
         If Not File.Exists(Path.Combine(pathLocal, filename)) Then
             File.Copy(WebcamFullImagePath, (Path.Combine(pathLocal, filename)))
         End If
-        ' The AppPath copy is made only when none exists there yet.
-        If Not File.Exists(Path.Combine(filepath, filename)) Then
-            File.Copy(WebcamFullImagePath, (Path.Combine(filepath, filename)))
+        ' The AppPath copy replaces the one there, unless AppPath is this same folder.
+        If Path.Combine(filepath, filename) <> WebcamFullImagePath Then
+            File.Copy(WebcamFullImagePath, (Path.Combine(filepath, filename)), True)
         End If
         '----------------------------------------------------------------------------------------
 
