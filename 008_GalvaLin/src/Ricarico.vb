@@ -19,8 +19,7 @@ Partial Module RoutForm
                 ' is the decimal separator.
                 Mric(i) = Replace(Matrix(i), ".", ",")
             Next
-            ' _Count is set only here. Add and remove leave it unchanged, and Item checks against
-            ' it.
+            ' Add and remove set _Count again, and Item checks against it.
             _Count = Mric.Length
             Return Mric
         End Function
@@ -30,20 +29,22 @@ Partial Module RoutForm
         Sub Add(ByVal valore As Double)
             ReDim Preserve Mric(Mric.Length)
             Mric(Mric.Length - 1) = valore
+            _Count = Mric.Length
         End Sub
         Sub remove(ByVal valore As Double)
             Dim MiCount As Int16 = 0
-            ' The new array is one slot shorter. Every element exactly equal to valore is dropped,
-            ' so with two matches the last slot stays 0. When valore is absent, the copy runs past
-            ' the end and throws.
-            Dim MySt(Mric.Length - 2) As Double
+            ' Every element exactly equal to valore is dropped, and the new array keeps the rest.
+            ' When valore is absent, nothing changes.
+            Dim MySt(Mric.Length - 1) As Double
             For i As Int16 = 0 To Mric.Length - 1
                 If Not Mric(i) = valore Then
                     MySt(MiCount) = Mric(i)
                     MiCount = MiCount + 1
                 End If
             Next
+            ReDim Preserve MySt(MiCount - 1)
             Mric = MySt
+            _Count = Mric.Length
         End Sub
         Function Item(ByVal index As Int16)
             ' An index past the count gives DBNull.Value instead of throwing. A negative index
