@@ -60,6 +60,12 @@ Public Class TrasfertTests
         r = Righe("select ID, Descrizione, Prezzo from Articoli order by ID")
         Assert.Equal({CObj(1), "Pane nero", 1.5D}, r(0))
         Assert.Equal({CObj(2), "Latte", 0.9D}, r(1))
+
+        ' the pair without a table's name: the update finds the table that the open filled
+        dt = Db.DatasetOpen("select * from Articoli")
+        dt.Select("Codice = '77'")(0)("Prezzo") = 1.1D
+        Db.DatasetUpdate()
+        Assert.Equal({CObj(2), "Latte", 1.1D}, Righe("select ID, Descrizione, Prezzo from Articoli order by ID")(1))
     End Sub
 
     <Fact>
@@ -167,6 +173,13 @@ Public Class GalvaLinDBNetTests
             r = db.EseguiQuery("select Prezzo from " & tabella & " where Nome = 'pane'")
             Assert.True(r.Read())
             Assert.Equal(1.35, r(0))
+            r.Close()
+            ' the update without a table's name finds the table that the open filled
+            dt.Rows(0)("Prezzo") = 1.5
+            db.DatasetUpdate()
+            r = db.EseguiQuery("select Prezzo from " & tabella)
+            Assert.True(r.Read())
+            Assert.Equal(1.5, r(0))
             r.Close()
         Finally
             db.TableDelete(tabella)

@@ -440,6 +440,8 @@ Public Class DBNet
                 If parametri IsNot Nothing Then cmd.Parameters.AddRange(parametri)
                 mySqlDataAdapter = New SqlDataAdapter
                 mySqlDataAdapter.SelectCommand = cmd
+                ' DatasetUpdate() updates through the default mapping ("Table"): it names this table.
+                mySqlDataAdapter.TableMappings.Add("Table", Tabella)
                 mySqlDataAdapter.Fill(myDataSet, Tabella)
                 If Not DTNCDbase Then closeDB()
                 Return myDataSet.Tables(Tabella)
@@ -462,6 +464,8 @@ Public Class DBNet
             Using cmd As New SqlCommand(sql, DBase)
                 mySqlDataAdapter = New SqlDataAdapter
                 mySqlDataAdapter.SelectCommand = cmd
+                ' DatasetUpdate() updates through the default mapping ("Table"): it names this table.
+                mySqlDataAdapter.TableMappings.Add("Table", Tabella)
                 mySqlDataAdapter.Fill(myDataSet, Tabella)
                 Return myDataSet.Tables(Tabella)
             End Using

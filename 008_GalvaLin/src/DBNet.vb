@@ -784,6 +784,8 @@ Public Class DBNet
 
                 mySqlDataAdapter.SelectCommand = mySqlCommand
 
+                ' DatasetUpdate() updates through the default mapping ("Table"): it names this table.
+                mySqlDataAdapter.TableMappings.Add("Table", Tabella)
                 mySqlDataAdapter.Fill(myDataSet, Tabella)
 
                 ' Close the connection.
@@ -824,6 +826,8 @@ Public Class DBNet
 
                 mySqlDataAdapter.SelectCommand = mySqlCommand
 
+                ' DatasetUpdate() updates through the default mapping ("Table"): it names this table.
+                mySqlDataAdapter.TableMappings.Add("Table", Tabella)
                 mySqlDataAdapter.Fill(myDataSet, Tabella)
                 Return myDataSet.Tables(Tabella)
             End Using

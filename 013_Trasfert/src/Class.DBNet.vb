@@ -355,6 +355,8 @@ Public Class DBNet
             Using command As New SqlCommand(sql, DBase)
                 mySqlDataAdapter = New SqlDataAdapter()
                 mySqlDataAdapter.SelectCommand = command
+                ' DatasetUpdate() updates through the default mapping ("Table"): it names this table.
+                mySqlDataAdapter.TableMappings.Add("Table", Tabella)
                 mySqlDataAdapter.Fill(myDataSet, Tabella)
                 If DTNCDbase = False Then
                     closeDB()
@@ -379,6 +381,8 @@ Public Class DBNet
             Using command As New SqlCommand(sql, DBase)
                 mySqlDataAdapter = New SqlDataAdapter()
                 mySqlDataAdapter.SelectCommand = command
+                ' DatasetUpdate() updates through the default mapping ("Table"): it names this table.
+                mySqlDataAdapter.TableMappings.Add("Table", Tabella)
                 mySqlDataAdapter.Fill(myDataSet, Tabella)
                 Return myDataSet.Tables(Tabella)
             End Using
