@@ -43,13 +43,15 @@ Public Class RegCassaTests
     End Sub
 
     ' ScontrinoCassa.txt as CLSRegCassa writes it: a sale of 2, a sale, a 10% discount, an allowance
-    ' whose description is empty, a subtotal.
-    Private Sub ScriviScontrino()
+    ' whose description is empty, with maggiorazione a surcharge, a subtotal: 4,20 less 10%, less 0,50, plus 0,30
+    ' is 3,58.
+    Private Sub ScriviScontrino(Optional ByVal maggiorazione As Boolean = False)
         Dim ft As New FileText(Path.Combine(AppLocal, "ScontrinoCassa.txt")) With {.CharOpen = "["c, .CharClose = "]"c}
         ft.Append({CStr(2.0), "Pane", CStr(1.5), "1", "VENDITA"})
         ft.Append({CStr(1.0), "Giornale", CStr(1.2), "2", "VENDITA"})
         ft.Append({CStr(10.0), "SCONTO", CStr(0.0), "1", "SCONTOPERCENTUALE"})
         ft.Append({CStr(1.0), "", CStr(0.5), "1", "ABBUONO"})
+        If maggiorazione Then ft.Append({CStr(1.0), "Maggiorazione", CStr(0.3), "1", "MAGGIORAZIONEVALORE"})
         ft.Append({CStr(1.0), "SUBTOTALE", CStr(3.7), "1", "SUBTOTALE"})
     End Sub
 
@@ -89,7 +91,7 @@ Public Class RegCassaTests
 
     <Fact>
     Public Sub RegNoFiscale_SendsReceiptToDitronThenRch()
-        ScriviScontrino()
+        ScriviScontrino(True)
         Attiva("DITRON")
         Esegui("reg_nofiscale.exe")
         Assert.Equal({"nofis apri",
@@ -97,7 +99,8 @@ Public Class RegCassaTests
                       "nofis riga='1 X E.1.20  Giornale'",
                       "nofis riga='€.0.00  Giornale'",
                       "nofis riga='1 X E.0.50  '",
-                      "nofis riga='TOT." & Format(3.7, "###0.00") & "'",
+                      "nofis riga='E.0.30  '",
+                      "nofis riga='TOT." & Format(3.58, "###0.00") & "'",
                       "nofis riga=''", "nofis riga=''", "nofis chiudi"}, ComandiDitron())
 
         Attiva("RCH")
@@ -105,8 +108,8 @@ Public Class RegCassaTests
         Assert.Equal({"=C1", "=o/*1",
                       "=""/(€.3.00 2 x Pane)", "=""/(€.1.20 Giornale)",
                       "=s", "=%/*10",
-                      "=""/(€.-0.50 ABBUONO)",
-                      "=""/(---------------)", "=""/(€. " & Format(3.7, "###0.00") & " T0TALE)", "=c"}, ComandiRCH())
+                      "=""/(€.-0.50 ABBUONO)", "=""/(€.0.30 MAGGIORAZ.)",
+                      "=""/(---------------)", "=""/(€. " & Format(3.58, "###0.00") & " T0TALE)", "=c"}, ComandiRCH())
     End Sub
 
     <Fact>

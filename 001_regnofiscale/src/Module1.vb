@@ -239,12 +239,14 @@ Module Module1
                                 Dim sconto As Double = _Operazioni(i).Quantita
 
                                 Doc(Riga) = "nofis riga='" & "€." & PrzPerFile & "  " & Descrizione & "'"
+                                TotaleDocumento = TotaleDocumento - TotaleDocumento / 100 * sconto
 
                                 Riga = Riga + 1
 
                             Case EnuTipoOperazione.Maggiorazione
 
                                 Doc(Riga) = "nofis riga='" & "E." & PrzPerFile & "  " & Descrizione & "'"
+                                TotaleDocumento = TotaleDocumento + _Operazioni(i).Prezzo * _Operazioni(i).Quantita
                                 Riga = Riga + 1
 
                             Case EnuTipoOperazione.storno
@@ -504,6 +506,7 @@ Module Module1
                                 PosVoceNonFiscale = PosVoceNonFiscale + 1
 
                                 Doc(Riga) = "=%/*" & Sconto
+                                TotaleDocumento = TotaleDocumento - TotaleDocumento / 100 * Sconto
 
                                 Riga = Riga + 1
                                 PosVoceNonFiscale = PosVoceNonFiscale + 1
