@@ -112,12 +112,13 @@ Public Class ClientiFornitoriTests
 
     ' An agent's commission for one customer (type Cliente), as the customer's card (ComboBox7, TextBox26) reads it:
     ' saved through add_Provv and read back as Cliente, for that customer. A new agent, before any rate, counts none.
+    ' The agent, the only one, deleted from the agents' list is no longer in it.
     <Fact>
     Public Sub Agente_ProvvigionePerCliente_RilettaPerQuelCliente()
         SchedaArticoloTests.ImpostaGenerale()
         Assert.Equal(0, CInt(New Talnevel.ClsDocumenti.Agenti().count_Provvs))
         Dim c As SqlConnection = QueryTests.Connessione()
-        Dim cmd As New SqlCommand("insert into Clienti (RagioneSoc) values (@nome); insert into Agenti (Nome_Agente, TipoProvvigione, VariTipoProvvigione) values (@nome, 1, 1); " &
+        Dim cmd As New SqlCommand("insert into Clienti (RagioneSoc) values (@nome); insert into Agenti (Nome_Agente, TipoProvvigione, VariTipoProvvigione, email, Telefono, Telefono2) values (@nome, 1, 1, '', '', ''); " &
                                   "select cast(SCOPE_IDENTITY() as int), (select max(ID) from Clienti where RagioneSoc = @nome)", c)
         cmd.Parameters.AddWithValue("@nome", "TEST CLIENTE AGENTE")
         Dim id(1) As Integer
@@ -130,6 +131,10 @@ Public Class ClientiFornitoriTests
             agente.add_Provv(New Talnevel.ClsDocumenti.Agenti.StrSchemaProvvigioneAdd With {.TipoProvvigione = Talnevel.ClsDocumenti.Agenti.EnTipoProvvigioni.Cliente, .IDRiferimento = id(1), .Provvigione = 4.5})
             Dim p As Talnevel.ClsDocumenti.Agenti.StrProvvigioni = New Talnevel.ClsDocumenti.Agenti(id(0)).items_Provvigioni(0)
             Assert.Equal({"Cliente", CStr(id(1)), "TEST CLIENTE AGENTE"}, {p.Tipo.ToString, CStr(p.IDRiferimento), p.Riferimento.Trim})
+            Dim lista As New Talnevel.ClsDocumenti.Agenti()
+            Dim scelto As Talnevel.ClsDocumenti.Agenti.StrAgente = lista(0)
+            lista.Kill()
+            Assert.Equal(0, lista.Agenti_Count)
         Finally
             cmd = New SqlCommand("delete from Agenti_Provvigioni where IDAgente = @ag; delete from Agenti where ID = @ag; delete from Clienti where ID = @cl", c)
             cmd.Parameters.AddWithValue("@ag", id(0))

@@ -156,4 +156,30 @@ Public Class OrdiniTests
             VenditaFixture.Valore("delete from Articolo where IDCatego = @p0; delete from Sottocatego where IDCatego = @p0; delete from Categorie where ID = @p0", cat)
         End Try
     End Sub
+
+    ' Patentino opened with the saved client's index past the list (a client removed since) opens with none chosen; a
+    ' pack of 25 g added three times merges into one row of 0,075 kg and 3 packs; the receipt saved, the only one, and
+    ' deleted leaves the receipts' list empty.
+    <Fact>
+    Public Sub Patentino_PacchettiInUnaRiga_RicevutaEliminata()
+        Dim id() As Integer = Aggiungi()
+        Dim c As SqlConnection = QueryTests.Connessione()
+        Dim cmd As New SqlCommand("update Articolo set rapporto = 25 where ID = @art; insert into CodBar (IDArt, CodBar) values (@art, '8000000090017'); " &
+                                  "insert into PrzVendita (IDArt, IDListino, PrzVendita) values (@art, 1, 5)", c)
+        cmd.Parameters.AddWithValue("@art", id(0))
+        cmd.ExecuteNonQuery()
+        Try
+            Dim righe As List(Of String()) = TalnevelDesktopTests.ApriMDIGo("RicevutaPatentino ORDINI 9001", 120)
+            Assert.Equal({"Cliente", "-1"}, righe.Single(Function(l) l(0) = "Cliente"))
+            ' the rows, then the row: code, description, kilos, packs, cartons, amount
+            Assert.Equal({"Righe", "1", "9001", "ORDINI", "0,075", "3", "3", "15,00"}, righe.Single(Function(l) l(0) = "Righe"))
+            Assert.Equal({"Ricevute", "0"}, righe.Single(Function(l) l(0) = "Ricevute").Take(2))
+        Finally
+            cmd = New SqlCommand("delete from CodBar where IDArt = @art; delete from PrzVendita where IDArt = @art", c)
+            cmd.Parameters.AddWithValue("@art", id(0))
+            cmd.ExecuteNonQuery()
+            c.Dispose()
+            Elimina(id)
+        End Try
+    End Sub
 End Class

@@ -35,8 +35,8 @@ Partial Public Class ClsDocumenti
             Dim c As Int16
 
 
-            ' With no rows it returns before the ReDim, so _Agenti keeps whatever it held before.
-            If QAgent.Dtable.Rows.Count = 0 Then Exit Sub
+            ' With no rows the list is emptied, so an agent deleted last is no longer listed.
+            If QAgent.Dtable.Rows.Count = 0 Then _Agenti = Nothing : Exit Sub
             ReDim _Agenti(0 To QAgent.Dtable.Rows.Count - 1)
             c = 0
 

@@ -83,7 +83,7 @@ Public Class FrmPatentino
         If Not Directory.Exists(Generale.DatiPath & "Patentini\") Then Directory.CreateDirectory(Generale.DatiPath & "Patentini\")
 
         f = Directory.GetFiles(Generale.DatiPath & "Patentini\")
-        If f Is Nothing Or f.Length = 0 Then Exit Sub
+        If f Is Nothing Or f.Length = 0 Then ListView2.Items.Clear() : Exit Sub
         ' Sorting by name then reversing puts the highest receipt number first. The number leads
         ' the name, so it outweighs the date.
         Array.Sort(f)
@@ -120,8 +120,8 @@ Public Class FrmPatentino
         clienti = New ClsIntestatario(ClsIntestatario.EnuTipology.Clienti)
         clienti.Load()
         clienti.CaricaCombo(ComboBox1)
-        ' Restores the last chosen client. The saved index must still fit the client list.
-        ComboBox1.SelectedIndex = SetPatentino.Default.ClientiSelectIndex
+        ' Restores the last chosen client, when the saved index still fits the client list.
+        If SetPatentino.Default.ClientiSelectIndex < ComboBox1.Items.Count Then ComboBox1.SelectedIndex = SetPatentino.Default.ClientiSelectIndex
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
@@ -218,9 +218,9 @@ Public Class FrmPatentino
                 i1 = I
                 If art.ID = _Articoli(I).ID Then
                     ' Merges a repeated item into its existing row. TextBox3 is in grams and
-                    ' quantita in kilos, rounded to two decimals through Format. For example, 0.50
-                    ' kg plus 200 g gives 0.70.
-                    _Articoli(i1).quantita = Format(_Articoli(i1).quantita + CDbl(TextBox3.Text) / 1000, "###0.00")
+                    ' quantita in kilos, rounded to three decimals (whole grams) through Format. For
+                    ' example, 0.500 kg plus 200 g gives 0.700.
+                    _Articoli(i1).quantita = Format(_Articoli(i1).quantita + CDbl(TextBox3.Text) / 1000, "###0.000")
                     ' Packs follow from kilos and grams per pack. With 0.70 kg and rapporto 20,
                     ' this gives 700 / 20 = 35 packs. pacchetti and stecche are Integer, so each
                     ' quotient is rounded to even: 35 / 10 = 3.5 cartons becomes 4, and 2.5 would
@@ -253,8 +253,8 @@ Public Class FrmPatentino
         st.ID = art.ID
         st.descrizione = art.Descrizione
         st.codice = art.CodiceArticolo
-        ' Kilos are kept to two decimals; 1234 g becomes 1.23 kg and is shown as "1,230".
-        st.quantita = Format(CDbl(TextBox3.Text) / 1000, "###0.00")
+        ' Kilos are kept to three decimals; 1234 g becomes 1.234 kg and is shown as "1,234".
+        st.quantita = Format(CDbl(TextBox3.Text) / 1000, "###0.000")
         st.pacchetti = CDbl(TextBox3.Text) / art.rapporto
         st.stecche = CDbl(TextBox3.Text) / art.rapporto / art.Confezione
         st.PrzVenditaKg = Format(1000 / art.rapporto * art.PrezzoVendita, "###0.00")

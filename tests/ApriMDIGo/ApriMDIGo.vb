@@ -6,7 +6,7 @@ Imports System.Reflection
 ' the desktop (FrmTraspare) opens by itself, the licence check's, and closes them. Then it presses each entry
 ' of the desktop in turn and prints a line for it: the entry, the titles of the windows that it
 ' opened (the desktop owns them; they are closed before the next entry) and the message boxes that came up.
-' The entries named on its command line are left out. With Ordine or EsportaPatentino first on it, it does that job of
+' The entries named on its command line are left out. With Ordine, EsportaPatentino or RicevutaPatentino first on it, it does that job of
 ' OrdiniTests instead; with Cassa first, it rings up VenditaTests' sale, with Crediti CassaTests', with Pizza PizzaTests' (Cassa.vb). With -comandi it presses none by itself: each line of its
 ' standard input is a command, tab-separated, done in turn and answered with a line (the command, its result, the
 ' message boxes that came up since the last answer): "Voce", entry: presses it (the titles of the desktop's windows);
@@ -19,6 +19,8 @@ Module ApriMDIGo
     Private Voci As New List(Of Button)
     Private Messaggi As New List(Of String)
     Private Comandi As Concurrent.BlockingCollection(Of String)
+    ' The answer given to the next message box (OK for a question), instead of closing it.
+    Private Risposta As DialogResult = DialogResult.None
 
     Private Function Aperta(Of T As Form)() As Form
         For Each f As Form In Application.OpenForms
@@ -44,6 +46,7 @@ Module ApriMDIGo
             If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
                 Dim testo As FieldInfo = f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Messaggi.Add(If(testo Is Nothing, f.Text, CStr(testo.GetValue(f))).Replace(vbCr, " ").Replace(vbLf, " "))
+                If Risposta <> DialogResult.None Then f.DialogResult = Risposta : Risposta = DialogResult.None
                 f.Close()
                 Exit Sub
             End If
@@ -92,6 +95,40 @@ Module ApriMDIGo
         CType(patentino.Controls.Find("Button2", True)(0), Button).PerformClick()
         Console.WriteLine("Patentino" & vbTab & ChiudiFinestre() & vbTab & esito)
         Console.WriteLine("Contatore" & vbTab & prima & vbTab & CStr(impostazioni("NumRicevuta")))
+    End Sub
+
+    ' RicevutaPatentino client code: Patentino opened again with the saved client's index past the list (as after a
+    ' client was removed): the client chosen then; a single pack of the article (code) added three times, with automatic
+    ' loading, into one row: the rows and that row; then the receipt saved (Button2), the only one, and deleted
+    ' (Button8, confirmed): the receipts listed then.
+    Private Sub RicevutaPatentino(ByVal args() As String)
+        Dim impostazioni As Object = GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel.SetPatentino").GetProperty("Default").GetValue(Nothing)
+        Dim patentino As Form = Nothing
+        For volta As Integer = 1 To 2
+            For Each b As Button In Desktop.Controls("FlowLayoutPanel1").Controls
+                If b.Text = "Patentino" Then b.PerformClick()
+            Next
+            patentino = Aperta(Of Talnevel.FrmPatentino)()
+            If volta = 1 Then impostazioni("ClientiSelectIndex") = CShort(CType(patentino.Controls.Find("ComboBox1", True)(0), ComboBox).Items.Count) : ChiudiFinestre()
+        Next
+        Dim clienti As ComboBox = patentino.Controls.Find("ComboBox1", True)(0)
+        Console.WriteLine("Cliente" & vbTab & clienti.SelectedIndex)
+        clienti.SelectedIndex = clienti.FindStringExact(args(2))
+        CType(patentino.Controls.Find("CheckBox1", True)(0), CheckBox).Checked = False
+        CType(patentino.Controls.Find("CheckBox3", True)(0), CheckBox).Checked = True
+        patentino.Controls.Find("TextBox2", True)(0).Text = args(3)
+        For volta As Integer = 1 To 3
+            CType(patentino.Controls.Find("Button6", True)(0), Button).PerformClick()
+        Next
+        Dim righe As ListView = patentino.Controls.Find("ListView1", True)(0)
+        Console.WriteLine("Righe" & vbTab & righe.Items.Count & vbTab & String.Join(vbTab, righe.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text)))
+        CType(patentino.Controls.Find("Button2", True)(0), Button).PerformClick()
+        CType(patentino.Controls.Find("TabControl1", True)(0), TabControl).SelectedIndex = 1
+        Dim ricevute As ListView = patentino.Controls.Find("ListView2", True)(0)
+        ricevute.Items(0).Selected = True
+        Risposta = DialogResult.OK
+        CType(patentino.Controls.Find("Button8", True)(0), Button).PerformClick()
+        Console.WriteLine("Ricevute" & vbTab & ricevute.Items.Count & vbTab & ChiudiFinestre() & vbTab & String.Join("|", Messaggi))
     End Sub
 
     Private Sub Passo(ByVal sender As Object, ByVal e As EventArgs)
@@ -150,6 +187,7 @@ Module ApriMDIGo
                 Dim args() As String = Environment.GetCommandLineArgs
                 If args.Length > 2 AndAlso args(1) = "Ordine" Then Ordine(args) : Voci.Clear()
                 If args.Length > 2 AndAlso args(1) = "EsportaPatentino" Then EsportaPatentino(args) : Voci.Clear()
+                If args.Length > 3 AndAlso args(1) = "RicevutaPatentino" Then RicevutaPatentino(args) : Voci.Clear()
                 If Stato - 3 = Voci.Count Then
                     Console.WriteLine("Fine")
                     Environment.Exit(0)
