@@ -24,6 +24,7 @@ Public Class OrdiniTests
     Private Shared Sub Elimina(ByVal id() As Integer)
         Using c As SqlConnection = QueryTests.Connessione()
             Dim cmd As New SqlCommand("delete from Doc_Acquisti_Articoli where IDArt = @art; delete from Doc_Acquisti where IDFornitore = @forn; " &
+                                      "delete from CodBar where IDArt = @art; delete from PrzVendita where IDArt = @art; " &
                                       "delete from Articolo where ID = @art; delete from Fornitori where ID = @forn; delete from Clienti where RagioneSoc = @nome", c)
             cmd.Parameters.AddWithValue("@art", id(0))
             cmd.Parameters.AddWithValue("@forn", id(1))
@@ -163,22 +164,15 @@ Public Class OrdiniTests
     <Fact>
     Public Sub Patentino_PacchettiInUnaRiga_RicevutaEliminata()
         Dim id() As Integer = Aggiungi()
-        Dim c As SqlConnection = QueryTests.Connessione()
-        Dim cmd As New SqlCommand("update Articolo set rapporto = 25 where ID = @art; insert into CodBar (IDArt, CodBar) values (@art, '8000000090017'); " &
-                                  "insert into PrzVendita (IDArt, IDListino, PrzVendita) values (@art, 1, 5)", c)
-        cmd.Parameters.AddWithValue("@art", id(0))
-        cmd.ExecuteNonQuery()
         Try
+            VenditaFixture.Valore("update Articolo set rapporto = 25 where ID = @p0; insert into CodBar (IDArt, CodBar) values (@p0, '8000000090017'); " &
+                                  "insert into PrzVendita (IDArt, IDListino, PrzVendita) values (@p0, 1, 5)", id(0))
             Dim righe As List(Of String()) = TalnevelDesktopTests.ApriMDIGo("RicevutaPatentino ORDINI 9001", 120)
             Assert.Equal({"Cliente", "-1"}, righe.Single(Function(l) l(0) = "Cliente"))
             ' the rows, then the row: code, description, kilos, packs, cartons, amount
             Assert.Equal({"Righe", "1", "9001", "ORDINI", "0,075", "3", "3", "15,00"}, righe.Single(Function(l) l(0) = "Righe"))
             Assert.Equal({"Ricevute", "0"}, righe.Single(Function(l) l(0) = "Ricevute").Take(2))
         Finally
-            cmd = New SqlCommand("delete from CodBar where IDArt = @art; delete from PrzVendita where IDArt = @art", c)
-            cmd.Parameters.AddWithValue("@art", id(0))
-            cmd.ExecuteNonQuery()
-            c.Dispose()
             Elimina(id)
         End Try
     End Sub

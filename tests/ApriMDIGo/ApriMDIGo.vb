@@ -29,6 +29,18 @@ Module ApriMDIGo
         Return Nothing
     End Function
 
+    ' Presses the desktop's entry of that name.
+    Private Sub Premi(ByVal voce As String)
+        For Each b As Button In Desktop.Controls("FlowLayoutPanel1").Controls
+            If b.Text = voce Then b.PerformClick()
+        Next
+    End Sub
+
+    ' The settings of that class of Talnevel (SetPatentino, ...), read and written by name.
+    Private Function Impostazioni(ByVal classe As String) As Object
+        Return GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel." & classe).GetProperty("Default").GetValue(Nothing)
+    End Function
+
     ' The titles of the windows that the desktop owns, which are closed.
     Private Function ChiudiFinestre() As String
         Dim titoli As New List(Of String)
@@ -78,9 +90,7 @@ Module ApriMDIGo
     ' as an order to the supplier (Esporta in Ordine); then that receipt reloaded (Button10) and saved again: the receipts'
     ' counter (SetPatentino's NumRicevuta) before and after.
     Private Sub EsportaPatentino(ByVal args() As String)
-        For Each b As Button In Desktop.Controls("FlowLayoutPanel1").Controls
-            If b.Text = "Patentino" Then b.PerformClick()
-        Next
+        Premi("Patentino")
         Dim patentino As Form = Aperta(Of Talnevel.FrmPatentino)()
         CType(patentino.Controls.Find("Button2", True)(0), Button).PerformClick()
         CType(patentino.Controls.Find("TabControl1", True)(0), TabControl).SelectedIndex = 1
@@ -89,12 +99,11 @@ Module ApriMDIGo
         fornitori.SelectedIndex = fornitori.FindStringExact(args(2))
         CType(patentino.Controls.Find("Button12", True)(0), Button).PerformClick()
         Dim esito As String = String.Join("|", Messaggi)
-        Dim impostazioni As Object = GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel.SetPatentino").GetProperty("Default").GetValue(Nothing)
-        Dim prima As String = CStr(impostazioni("NumRicevuta"))
+        Dim prima As String = CStr(Impostazioni("SetPatentino")("NumRicevuta"))
         CType(patentino.Controls.Find("Button10", True)(0), Button).PerformClick()
         CType(patentino.Controls.Find("Button2", True)(0), Button).PerformClick()
         Console.WriteLine("Patentino" & vbTab & ChiudiFinestre() & vbTab & esito)
-        Console.WriteLine("Contatore" & vbTab & prima & vbTab & CStr(impostazioni("NumRicevuta")))
+        Console.WriteLine("Contatore" & vbTab & prima & vbTab & CStr(Impostazioni("SetPatentino")("NumRicevuta")))
     End Sub
 
     ' RicevutaPatentino client code: Patentino opened again with the saved client's index past the list (as after a
@@ -102,16 +111,13 @@ Module ApriMDIGo
     ' loading, into one row: the rows and that row; then the receipt saved (Button2), the only one, and deleted
     ' (Button8, confirmed): the receipts listed then.
     Private Sub RicevutaPatentino(ByVal args() As String)
-        Dim impostazioni As Object = GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel.SetPatentino").GetProperty("Default").GetValue(Nothing)
-        Dim patentino As Form = Nothing
-        For volta As Integer = 1 To 2
-            For Each b As Button In Desktop.Controls("FlowLayoutPanel1").Controls
-                If b.Text = "Patentino" Then b.PerformClick()
-            Next
-            patentino = Aperta(Of Talnevel.FrmPatentino)()
-            If volta = 1 Then impostazioni("ClientiSelectIndex") = CShort(CType(patentino.Controls.Find("ComboBox1", True)(0), ComboBox).Items.Count) : ChiudiFinestre()
-        Next
-        Dim clienti As ComboBox = patentino.Controls.Find("ComboBox1", True)(0)
+        Premi("Patentino")
+        Dim clienti As ComboBox = Aperta(Of Talnevel.FrmPatentino)().Controls.Find("ComboBox1", True)(0)
+        Impostazioni("SetPatentino")("ClientiSelectIndex") = CShort(clienti.Items.Count)
+        ChiudiFinestre()
+        Premi("Patentino")
+        Dim patentino As Form = Aperta(Of Talnevel.FrmPatentino)()
+        clienti = patentino.Controls.Find("ComboBox1", True)(0)
         Console.WriteLine("Cliente" & vbTab & clienti.SelectedIndex)
         clienti.SelectedIndex = clienti.FindStringExact(args(2))
         CType(patentino.Controls.Find("CheckBox1", True)(0), CheckBox).Checked = False
@@ -203,16 +209,14 @@ Module ApriMDIGo
     Private Function Comando(ByVal c() As String) As String
         Select Case c(0)
             Case "Voce"
-                For Each b As Button In Desktop.Controls("FlowLayoutPanel1").Controls
-                    If b.Text = c(1) Then b.PerformClick()
-                Next
+                Premi(c(1))
                 Return String.Join("|", Desktop.OwnedForms.Select(Function(f) f.Text))
             Case "Chiudi"
                 Return ChiudiFinestre()
             Case "Fine"
                 Environment.Exit(0)
             Case "Impostazione"
-                Return CStr(GetType(Talnevel.MDIGo).Assembly.GetType("Talnevel." & c(1)).GetProperty("Default").GetValue(Nothing)(c(2)))
+                Return CStr(Impostazioni(c(1))(c(2)))
         End Select
         Dim ctl As Control = Desktop.OwnedForms.Last.Controls.Find(c(0), True)(0)
         If ctl.GetType.GetProperty(c(1)) Is Nothing Then Return CStr(CallByName(ctl, c(1), CallType.Method, c.Skip(2).ToArray))
